@@ -1,0 +1,54 @@
+Partial Class RegistroGarraVio
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents lblPrograma As System.Windows.Forms.Label
+    Friend WithEvents cmdCambiarPrograma As System.Windows.Forms.Button
+    Friend WithEvents fr123 As System.Windows.Forms.Panel
+    Friend WithEvents cmdCompleta As System.Windows.Forms.Button
+    Friend WithEvents cmdBasica As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents lblProgramaRegistrar As Label
+    Friend WithEvents dtpHasta As DateTimePicker
+    Friend WithEvents Label39 As Label
+    Friend WithEvents txtReg1 As TextBox
+    Friend WithEvents lblRecargo As Label
+    Friend WithEvents txtReg2 As TextBox
+    Friend WithEvents txtReg3 As TextBox
+    Friend WithEvents txtReg5 As TextBox
+    Friend WithEvents txtReg4 As TextBox
+    Friend WithEvents lblDisco As Label
+    Friend WithEvents lblProcesador As Label
+    Friend WithEvents Button5 As Button
+    Friend WithEvents frSolver As Panel
+    Friend WithEvents cmdDefinitivo As Button
+    Friend WithEvents cmdMantenimiento As Button
+    Friend WithEvents cmdAnual As Button
+    Friend WithEvents frDatosRegistro As Panel
+    Friend WithEvents frProgramas As Panel
+    Friend WithEvents panelProgramas As PanelTactil.PanelTactil
+    Friend WithEvents cmdCancelarProg As Button
+    Friend WithEvents cmdAceptarProg As Button
+    Friend WithEvents lblAvisoCrack As Label
+    Friend WithEvents txtVersion As TextBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents picEnviarCorreo1 As PictureBox
+    Friend WithEvents txtLocal As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents picCopiar As PictureBox
+    Friend WithEvents txtID As MaskedTextBox
+    Friend WithEvents frRegistro2015 As Panel
+    Friend WithEvents txtR15_1 As TextBox
+    Friend WithEvents picCopiar15 As PictureBox
+    Friend WithEvents picEnviarCorreo15 As PictureBox
+    Friend WithEvents txtR15_5 As TextBox
+    Friend WithEvents txtR15_4 As TextBox
+    Friend WithEvents txtR15_3 As TextBox
+    Friend WithEvents txtR15_2 As TextBox
+    Friend WithEvents lblProgramaAux As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents lblCaducidad As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents lblVersion As Label
+    Friend WithEvents lblVersionAnterior As Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmClientes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdLlamamos As Button
+    Friend WithEvents cmdNosLlaman As Button
+    Friend WithEvents frNuevaLlamada As Panel
+    Friend WithEvents cmdCancelarLlamada As Button
+    Friend WithEvents cmdAceptarLlamada As Button
+    Friend WithEvents Label25 As Label
+    Friend WithEvents txtNuevaLlamada As TextBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents cbTipoCliente As ComboBox
+    Friend WithEvents frMasDatos As Panel
+    Friend WithEvents cmdMenosDatos As Button
+    Friend WithEvents cmdMasDatos As Button
+    Friend WithEvents tmrMasDatos As Timer
+    Friend WithEvents Label32 As Label
+    Friend WithEvents txtFechaAlta As TextBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents txtRiesgoCurso As TextBox
+    Friend WithEvents txtRiesgoMaximo As TextBox
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label38 As Label
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents cbTransportista As ComboBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents cbPortes As ComboBox
+    Friend WithEvents cbVencimientos As ComboBox
+    Friend WithEvents cbFPago As ComboBox
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents txtSwift As TextBox
+    Friend WithEvents txtCuenta As MaskedTextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents txtIBAN As TextBox
+    Friend WithEvents txtNomBanco As TextBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents tmrMenosDatos As Timer
+    Friend WithEvents frEstadisticas As Panel
+    Friend WithEvents Label37 As Label
+    Friend WithEvents gridEstadisticas As DataGridView
+    Friend WithEvents picCalcular As PictureBox
+    Friend WithEvents frBuscaPresupuesto As Panel
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents txtNumero As TextBox
+    Friend WithEvents Label1 As Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmClientes
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdContConfi As System.Windows.Forms.Button
+    Friend WithEvents btnLimpiarBD As System.Windows.Forms.Button
+    Friend WithEvents btnTablonNotas As System.Windows.Forms.Button
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents btnAgenda As System.Windows.Forms.Button
+    Friend WithEvents btnEnviarEmail As System.Windows.Forms.Button
+    Friend WithEvents btnImprimirSobre As System.Windows.Forms.Button
+    Friend WithEvents btnEstadisticaXProducto As System.Windows.Forms.Button
+    Friend WithEvents btnVentasAnuales As System.Windows.Forms.Button
+    Friend WithEvents btnEstadisticas As System.Windows.Forms.Button
+    Friend WithEvents btnVentasDiarias As System.Windows.Forms.Button
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Borrar_hist As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents Historial As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents NroMovimiento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents fechapago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Debe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Haber As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Saldo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents importePago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Pago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents codFPago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Devolucion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Deuda As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents PagoXDevolucion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Forma_Pago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Observacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Empleado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents num_pago As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents num_Abono As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button13 As System.Windows.Forms.Button
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents bote As BoteLicencias
+    Friend WithEvents id_azure_1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents programa_azure_1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Modificar_az_1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents enviar_promo_1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents cliente_azure_1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents telefono_azure_1 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

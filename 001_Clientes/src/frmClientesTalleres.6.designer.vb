@@ -1,0 +1,49 @@
+Partial Class frmClientesTalleres
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents frPasarelaCobros As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents txtPWPasarela As System.Windows.Forms.TextBox
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents txtIDPasarela As System.Windows.Forms.TextBox
+    Friend WithEvents cbZona As System.Windows.Forms.ComboBox
+    Friend WithEvents txtTelefono2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents frMasDatos As System.Windows.Forms.Panel
+    Friend WithEvents frEnviarEmail As System.Windows.Forms.Panel
+    Friend WithEvents lblCaracteres As System.Windows.Forms.Label
+    Friend WithEvents cmdCancelarEmail As System.Windows.Forms.Button
+    Friend WithEvents cmdEnviarEmail As System.Windows.Forms.Button
+    Friend WithEvents txtMensajeCorreo As System.Windows.Forms.TextBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents txtDirEnvio As System.Windows.Forms.TextBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents txtAsunto As System.Windows.Forms.TextBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents frVencimientos As System.Windows.Forms.Panel
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents txtVenc3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVenc1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVenc2 As System.Windows.Forms.TextBox
+    Friend WithEvents lblVencimiento As System.Windows.Forms.Label
+    Friend WithEvents optDebito As System.Windows.Forms.RadioButton
+    Friend WithEvents optCredito As System.Windows.Forms.RadioButton
+    Friend WithEvents frListaClientes As System.Windows.Forms.Panel
+    Friend WithEvents lblnomEmp As System.Windows.Forms.Label
+    Friend WithEvents gridClientes As System.Windows.Forms.DataGridView
+End Class

@@ -1,0 +1,49 @@
+Partial Class frmClientesTalleres
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents codigo_cli As DataGridViewTextBoxColumn
+    Friend WithEvents Nombre As DataGridViewTextBoxColumn
+    Friend WithEvents Label54 As Label
+    Friend WithEvents cbEmpleados As ComboBox
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents txtYoutube As TextBox
+    Friend WithEvents Label60 As Label
+    Friend WithEvents txtLine As TextBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents txtTwitter As TextBox
+    Friend WithEvents Label49 As Label
+    Friend WithEvents txtFacebook As TextBox
+    Friend WithEvents txtEmail2 As TextBox
+    Friend WithEvents Label50 As Label
+    Friend WithEvents Label51 As Label
+    Friend WithEvents picClientesEmpleado As PictureBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents Label45 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents txtFechaAlta As TextBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents picCalcular As PictureBox
+    Friend WithEvents txtRiesgoCurso As TextBox
+    Friend WithEvents txtRiesgoMaximo As TextBox
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label38 As Label
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents cbTransportista As ComboBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents cbPortes As ComboBox
+    Friend WithEvents cbVencimientos As ComboBox
+    Friend WithEvents cbFPago As ComboBox
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents lblObligatorioCuenta As Label
+    Friend WithEvents lblObligatorioBanco As Label
+    Friend WithEvents txtSwift As TextBox
+    Friend WithEvents txtCuenta As MaskedTextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents txtIBAN As TextBox
+    Friend WithEvents txtNomBanco As TextBox
+    Friend WithEvents Label29 As Label
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmClientesTalleres
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label30 As Label
+    Friend WithEvents cmdMenosDatos As Button
+    Friend WithEvents Label9 As Label
+    Friend WithEvents txtWeb As TextBox
+    Friend WithEvents PictureBox5 As PictureBox
+    Friend WithEvents Label44 As Label
+    Friend WithEvents cbTarifas As ComboBox
+    Friend WithEvents frMensaje As Panel
+    Friend WithEvents Label43 As Label
+    Friend WithEvents cmdMasDatos As Button
+    Friend WithEvents Label26 As Label
+    Friend WithEvents cbTipoCliente As ComboBox
+    Friend WithEvents frDirEnt As Panel
+    Friend WithEvents Panel7 As Panel
+    Friend WithEvents cbPais_Ent As ComboBox
+    Friend WithEvents txtDirEnt As TextBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents txtCPEnt As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents txtProvEnt As TextBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents txtPobEnt As TextBox
+    Friend WithEvents txtContacto As TextBox
+    Friend WithEvents Label23 As Label
+    Friend WithEvents frTab As Panel
+    Friend WithEvents btnAgenda As Button
+    Friend WithEvents btnEnviarEmail As Button
+    Friend WithEvents btnEstadisticaXProducto As Button
+    Friend WithEvents btnVentasAnuales As Button
+    Friend WithEvents btnEstadisticas As Button
+    Friend WithEvents btnVentasDiarias As Button
+    Friend WithEvents btnTablonNotas As Button
+    Friend WithEvents frPresupuestos As Panel
+    Friend WithEvents cmdNuevoVentaTPV As Button
+    Friend WithEvents frRegistros As Panel
+    Friend WithEvents txtPendiente As TextBox
+    Friend WithEvents lblInfoPendiente As Label
+    Friend WithEvents cmdBuscarVenta As Button
+    Friend WithEvents cmdNuevoPresupuesto As Button
+    Friend WithEvents Label11 As Label
+    Friend WithEvents gridVentas As DataGridView
+    Friend WithEvents frLlamadas As Panel
+    Friend WithEvents frNuevaLlamada As Panel
+    Friend WithEvents cmdCancelarLlamada As Button
+End Class

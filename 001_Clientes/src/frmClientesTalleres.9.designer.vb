@@ -1,0 +1,53 @@
+Partial Class frmClientesTalleres
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmdAceptarLlamada As System.Windows.Forms.Button
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtNuevaLlamada As System.Windows.Forms.TextBox
+    Friend WithEvents frLlamaCliente As System.Windows.Forms.Panel
+    Friend WithEvents frLlamamos As System.Windows.Forms.Panel
+    Friend WithEvents lblLlaman As System.Windows.Forms.Label
+    Friend WithEvents lblLlamamos As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents gridLlamadas As System.Windows.Forms.DataGridView
+    Friend WithEvents idLlamada As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FechaLlamada As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents HoraLlamada As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DescLlamada As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EmpleadoLlamada As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TipoLlamada As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents llamadarecibida As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents EliminarLlamada As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents cmdLlamamos As System.Windows.Forms.Button
+    Friend WithEvents cmdNosLlaman As System.Windows.Forms.Button
+    Friend WithEvents frEstadisticas As System.Windows.Forms.Panel
+    Friend WithEvents chartEstadisticas As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents gridEstadisticas As System.Windows.Forms.DataGridView
+    Friend WithEvents Mes As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NumVentas As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Neto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Descuento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Impuesto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Total As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents totalEntero As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents txtMensaje As System.Windows.Forms.TextBox
+    Friend WithEvents lblIngMensaje As System.Windows.Forms.Label
+    Friend WithEvents cmdEliminarMensaje As System.Windows.Forms.Button
+    Friend WithEvents lblMensaje As System.Windows.Forms.Label
+    Friend WithEvents cmdNuevoMensaje As System.Windows.Forms.Button
+    Friend WithEvents cmdGuardarMensaje As System.Windows.Forms.Button
+    Friend WithEvents cmdAlbaranes As System.Windows.Forms.Button
+    Friend WithEvents cmdPresupuestos As System.Windows.Forms.Button
+    Friend WithEvents cmdHistEnvios As System.Windows.Forms.Button
+    Friend WithEvents cmdFacturas As System.Windows.Forms.Button
+    Friend WithEvents cmdMensaje As System.Windows.Forms.Button
+    Friend WithEvents cmdComunicacion As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents chkVip As System.Windows.Forms.CheckBox
+    Friend WithEvents chkClienteMuerto As System.Windows.Forms.CheckBox
+    Friend WithEvents chkNoAtender As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Panel6 As Panel
+    Friend WithEvents lblEjemploColor As Label
+    Friend WithEvents picFoto As PictureBox
+    Friend WithEvents picColor As PictureBox
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents txtMovil As TextBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents frMasDatos As Panel
+    Friend WithEvents Label32 As Label
+    Friend WithEvents txtFechaAlta As TextBox
+    Friend WithEvents GroupBox3 As GroupBox
+    Friend WithEvents picCalcular As PictureBox
+    Friend WithEvents txtRiesgoCurso As TextBox
+    Friend WithEvents txtRiesgoMaximo As TextBox
+    Friend WithEvents Label36 As Label
+    Friend WithEvents Label38 As Label
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents cbTransportista As ComboBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents cbPortes As ComboBox
+    Friend WithEvents cbVencimientos As ComboBox
+    Friend WithEvents cbFPago As ComboBox
+    Friend WithEvents Label33 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents Label35 As Label
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents txtSwift As TextBox
+    Friend WithEvents txtCuenta As MaskedTextBox
+    Friend WithEvents Label27 As Label
+    Friend WithEvents Label28 As Label
+    Friend WithEvents txtIBAN As TextBox
+    Friend WithEvents txtNomBanco As TextBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label30 As Label
+    Friend WithEvents cmdMenosDatos As Button
+    Friend WithEvents cmdMasDatos As Button
+    Friend WithEvents tmrMasDatos As Timer
+    Friend WithEvents tmrMenosDatos As Timer
+    Friend WithEvents frOkCancel As Panel
+    Friend WithEvents cmdCancelar As Button
+    Friend WithEvents cmdGuardar As Button
+    Friend WithEvents frListaClientes As Panel
+    Friend WithEvents lblnomEmp As Label
+    Friend WithEvents gridClientes As DataGridView
+    Friend WithEvents Label54 As Label
+    Friend WithEvents picClientesEmpleado As PictureBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents Button1 As Button
+    Friend WithEvents cmdYoutube As Button
+End Class
