@@ -17,6 +17,16 @@ Public Class ABD
 		Abrir = cnn
 	End Function
 
+	' Opens the caller's own connection with the configured string; one already open stays as it is.
+	Public Sub Abrir(ByRef sqlc As SqlConnection)
+		Call Leer()
+		If sqlc.State = ConnectionState.Closed Then
+			sqlc.ConnectionString = Conect
+			sqlc.Open()
+			Grabar()
+		End If
+	End Sub
+
 	Public Sub Cerrar(ByRef a As SqlConnection)
 		a.Close()
 	End Sub
