@@ -1,0 +1,53 @@
+using System.ComponentModel;
+using CrystalDecisions.Shared;
+using CrystalDecisions.CrystalReports.Engine;
+
+namespace Cheques
+{
+    public class contindld : ReportClass
+    {
+        public contindld()
+        {
+        }
+
+        public override string ResourceName
+        {
+            get { return "contindld.rpt"; }
+            set {}
+        }
+		
+		public override bool NewGenerator
+		{
+			get
+			{
+				return true;
+			}
+			set{}
+		}
+
+		public override string FullResourceName
+		{
+			get
+			{
+				return "Cheques.contindld.rpt";
+			}
+			set{}
+		}
+
+		[Browsable(false)]
+		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+		public CrystalDecisions.CrystalReports.Engine.Section Section1 => ReportDefinition.Sections[0];
+		[Browsable(false)]
+		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+		public CrystalDecisions.CrystalReports.Engine.Section Section2 => ReportDefinition.Sections[1];
+		[Browsable(false)]
+		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+		public CrystalDecisions.CrystalReports.Engine.Section Section3 => ReportDefinition.Sections[2];
+		[Browsable(false)]
+		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+		public CrystalDecisions.CrystalReports.Engine.Section Section4 => ReportDefinition.Sections[3];
+		[Browsable(false)]
+		[DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+		public CrystalDecisions.CrystalReports.Engine.Section Section5 => ReportDefinition.Sections[4];
+	}
+}
