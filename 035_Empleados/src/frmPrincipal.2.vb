@@ -65,7 +65,7 @@ Partial Public Class frmPrincipal
 
     Private Sub InitializeForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Me.BackColor = ColorPalette.ObtenerColor_Barras
+        Me.BackColor = _colorizer.ObtenerColor_Barras
 
         _lastSearch = Application.StartupPath & ResourceStringReader.ReadString(53)
         If _isNew Then
@@ -97,8 +97,8 @@ Partial Public Class frmPrincipal
         ' fetched.
         LoadPermissions()
 
-        _canModify = PermissionChecker.ObtenerRestriccionModificar(_database, Me.Name, ResourceStringReader.ReadString(68))
-        PermissionChecker.ObtenerListaRestricciones(_database)
+        _canModify = _permissions.ObtenerRestriccionModificar(_database, Me.Name, ResourceStringReader.ReadString(68))
+        _permissions.ObtenerListaRestricciones(_database)
 
 
     End Sub
@@ -262,11 +262,11 @@ Partial Public Class frmPrincipal
 
         Dim nuevacelda As Long = e.RowIndex
 
-        ' A header click (negative index) or an index past the last row maps to 0. Only an index
-        ' above 0 moves the current cell and refills the fields.
-        If nuevacelda < 0 Or (nuevacelda < gridEmpleados.Rows.Count) = False Then nuevacelda = 0
+        ' A header click (negative index) or an index past the last row is ignored; any row,
+        ' the first one too, moves the current cell and refills the fields.
+        If nuevacelda < 0 Or (nuevacelda < gridEmpleados.Rows.Count) = False Then nuevacelda = -1
 
-        If nuevacelda > 0 Then
+        If nuevacelda > -1 Then
             gridEmpleados.ClearSelection()
             gridEmpleados.CurrentCell = gridEmpleados.Rows(nuevacelda).Cells(ResourceStringReader.ReadString(1324))
             gridEmpleados.Refresh()

@@ -20,7 +20,8 @@ Partial Class frmPrincipal
     Friend WithEvents direccion As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents localidad As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents provincia As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents color As System.Windows.Forms.DataGridViewTextBoxColumn
+    ' Grid column "color"; its field is named colorColumna, since a member named color hides the Color type from the form's code.
+    Friend WithEvents colorColumna As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents imagen As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents clave As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents mostrar_agenda As System.Windows.Forms.DataGridViewTextBoxColumn

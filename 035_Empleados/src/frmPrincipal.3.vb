@@ -232,8 +232,8 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub LoadClientsGrid()
-        ' The code is appended as a number to close the subquery.
-        Dim sql As String = "select CIF, Nombre, Apellidos, Direccion,poblacion  from clientes Where IdCliente in (Select IdCliente from Empleados_Clientes where idEmpleado =" & codigo
+        ' The code is appended as a number, then the subquery is closed.
+        Dim sql As String = "select CIF, Nombre, Apellidos, Direccion,poblacion  from clientes Where IdCliente in (Select IdCliente from Empleados_Clientes where idEmpleado =" & codigo & ")"
         Dim dt As DataTable = _database.ConsultaBD_DataTable(sql)
         Me.gridClientes.DataSource = dt
     End Sub
