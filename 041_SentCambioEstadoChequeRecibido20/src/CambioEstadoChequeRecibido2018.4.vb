@@ -287,14 +287,5 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Return True
     End Function
 
-    ''' <summary>
-    ''' Maps the exact text "NULL" to DBNull.Value. Any other value, including an empty string, is
-    ''' passed on unchanged.
-    ''' </summary>
-    Private Shared Function ValorParametro(ByVal valor As String) As Object
-        If valor = "NULL" Then Return DBNull.Value
-        Return valor
-    End Function
-
 
 End Class
