@@ -8,7 +8,7 @@
 Public Class Fecha
     Inherits TextBox
 
-    Public Const SinMensaje As String = "0"
+    Private Const SinMensaje As String = "0"
     Private Shared ReadOnly Cultura As CultureInfo = CultureInfo.GetCultureInfo("es-PY")
     Private Shared ReadOnly Formatos As String() = {"d/M/yyyy", "d/M/yy", "d-M-yyyy", "d-M-yy", "d.M.yyyy", "ddMMyyyy", "ddMMyy"}
 
@@ -25,7 +25,7 @@ Public Class Fecha
     End Sub
 
     ''' <summary>Reads a day-first date; False when the text is not one.</summary>
-    Public Shared Function Interpretar(ByVal texto As String, ByRef resultado As Date) As Boolean
+    Private Shared Function Interpretar(ByVal texto As String, ByRef resultado As Date) As Boolean
         texto = If(texto, "").Trim()
         If texto = "" Then Return False
         ' A bound date column brings its time of day after a space ("15/12/2026 0:00:00"): only the

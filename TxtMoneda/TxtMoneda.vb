@@ -12,7 +12,7 @@ Public Class TxtMoneda
     ' A number written with "." only as thousands separators: 1.500 or 12.345.678.
     Private Shared ReadOnly Miles As New Regex("^-?\d{1,3}(\.\d{3})+$")
 
-    Private _base As String = "0"
+    Private _base As String = ""
     Private _decimales As Integer
     Private _formateando As Boolean
 

@@ -63,7 +63,7 @@ Namespace CrystalReports.Engine
         End Property
 
         ' The data the report shows, as last handed to SetDataSource.
-        Public ReadOnly Property DataSource() As DataSet
+        Friend ReadOnly Property DataSource() As DataSet
             Get
                 Return _datos
             End Get
@@ -90,7 +90,7 @@ Namespace CrystalReports.Engine
         End Sub
 
         ' The report's title: its layout name without the extension.
-        Public Overridable ReadOnly Property Titulo() As String
+        Friend ReadOnly Property Titulo() As String
             Get
                 Dim nombre As String = ResourceName
                 If String.IsNullOrEmpty(nombre) Then Return Me.GetType().Name

@@ -1,13 +1,11 @@
 ' Stand-in for vbWindowsUI.VSNetMenuProvider (the library is not served by any registry).
 ' The MDI menus mark every item OwnerDraw and hand it to SetImageIndex, so this provider measures
 ' and draws each item's text (no images: the program passes -1 throughout).
-<ProvideProperty("ImageIndex", GetType(MenuItem))>
 Public Class VSNetMenuProvider
     Inherits Component
-    Implements IExtenderProvider
 
     Private Const MargenImagen As Integer = 24
-    Private ReadOnly _indices As New Dictionary(Of MenuItem, Integer)
+    Private ReadOnly _items As New HashSet(Of MenuItem)
 
     Public Sub New()
     End Sub
@@ -17,22 +15,12 @@ Public Class VSNetMenuProvider
         container.Add(Me)
     End Sub
 
-    Public Function CanExtend(ByVal extendee As Object) As Boolean Implements IExtenderProvider.CanExtend
-        Return TypeOf extendee Is MenuItem
-    End Function
-
-    Public Function GetImageIndex(ByVal item As MenuItem) As Integer
-        Dim indice As Integer
-        If _indices.TryGetValue(item, indice) Then Return indice
-        Return -1
-    End Function
-
+    ' The provider takes the item over: from now on it measures and draws it.
     Public Sub SetImageIndex(ByVal item As MenuItem, ByVal value As Integer)
-        If Not _indices.ContainsKey(item) Then
+        If _items.Add(item) Then
             AddHandler item.MeasureItem, AddressOf MedirItem
             AddHandler item.DrawItem, AddressOf DibujarItem
         End If
-        _indices(item) = value
     End Sub
 
     Private Shared Function EsSuperior(ByVal item As MenuItem) As Boolean
