@@ -5,10 +5,10 @@
 # stand-in (stubs/SqlServer), which speaks TDS on 127.0.0.1 and hands the T-SQL on to PostgreSQL.
 #   scripts/db.sh start | stop | status
 # Ports: ELRIVO_SQL_PORT (TDS, default 1433, the one 014_BD/src/Total.xml names),
-#        ELRIVO_PG_PORT (PostgreSQL, default 54329, 127.0.0.1 only).
+#        ELRIVO_PG_PORT (PostgreSQL, default 54329, 127.0.0.1 only); ELRIVO_RUN (default run/).
 set -euo pipefail
 ROOT="$(cd "$(dirname "$0")/.." && pwd)"
-RUN="$ROOT/run"
+RUN="${ELRIVO_RUN:-$ROOT/run}"
 SQL_PORT="${ELRIVO_SQL_PORT:-1433}"
 PG_PORT="${ELRIVO_PG_PORT:-54329}"
 DB=elrivo

@@ -61,6 +61,7 @@ sealed class Batch
     }
 
     string LastPg;
+    long rowCount;
 
     sealed class TsqlException : Exception
     {
@@ -154,12 +155,14 @@ sealed class Batch
             {
                 long n = WriteResult(rd, w, names);
                 rd.Close();
+                rowCount = n;
                 w.Done(doneToken, 0x11, curCmd, n);
             }
             else
             {
                 rd.Close();
                 int n = rd.RecordsAffected;
+                rowCount = Math.Max(n, 0);
                 w.Done(doneToken, n >= 0 ? 0x11 : 0x01, curCmd, Math.Max(n, 0));
             }
         }
@@ -192,8 +195,10 @@ sealed class Batch
         return $"CAST({expr} AS {pgType})";
     }
 
-    static string VarText(Dictionary<string, Var> vars, Tok k)
+    string VarText(Dictionary<string, Var> vars, Tok k)
     {
+        if (k.Text.StartsWith("@@"))
+            return k.Text.ToUpperInvariant() switch { "@@TRANCOUNT" => session.InTransaction ? "1" : "0", "@@ROWCOUNT" => rowCount.ToString(), "@@ERROR" => "0", "@@VERSION" => "'Microsoft SQL Server stand-in'", _ => "NULL" };
         if (!vars.TryGetValue(k.Text, out var v)) throw new TsqlException(137, $"Must declare the scalar variable \"{k.Text}\".");
         return Lit(v.Value, v.PgType);
     }
@@ -211,7 +216,7 @@ sealed class Batch
             TimeSpan t => $"'{t:hh\\:mm\\:ss}'",
             byte[] b => $"'\\x{Convert.ToHexString(b)}'::bytea",
             Guid g => $"'{g}'",
-            double x => x.ToString("R", Inv),
+            double x => $"CAST({x.ToString("R", Inv)} AS double precision)",
             float x => x.ToString("R", Inv),
             IFormattable f => f.ToString(null, Inv),
             _ => Translator.Literal(v.ToString())
@@ -263,6 +268,19 @@ sealed class Batch
     sealed class Col
     {
         public string Name; public Type Clr; public string PgType; public int Precision, Scale; public bool Long, Big;
+    }
+
+    /// <summary>UserType, flags, TYPE_INFO and value of a lone value (an output parameter).</summary>
+    public static void WriteColumn(TdsWriter w, object v)
+    {
+        if (v is long l && l >= int.MinValue && l <= int.MaxValue) v = (int)l;
+        var c = new Col { Clr = v?.GetType() ?? typeof(string), Precision = 38, Scale = v is decimal d ? d.Scale : 0 };
+        if (c.Clr == typeof(long)) c.Big = true;
+        if (!IsKnown(c.Clr)) { v = System.Convert.ToString(v, Inv); c.Clr = typeof(string); }
+        c.Long = (v is string s && s.Length > 4000) || (v is byte[] b && b.Length > 8000);
+        w.Int(0); w.UShort(0x0001);
+        WriteTypeInfo(w, c);
+        WriteValue(w, c, v);
     }
 
     long WriteResult(NpgsqlDataReader rd, TdsWriter w, Dictionary<string, string> names)

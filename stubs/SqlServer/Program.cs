@@ -77,11 +77,12 @@ sealed class Session
                 var (type, status, data) = ReadMessage();
                 if (data == null) break;
                 var w = new TdsWriter();
+                if (Program.Trace) Console.Error.WriteLine($"msg {type:X2} {status:X2}: {Convert.ToHexString(data)}");
                 if ((status & 0x08) != 0 || (status & 0x10) != 0)
                 {
                     // The pool hands this connection to a new user: drop what the last one left open.
                     if ((status & 0x08) != 0 && InTransaction) RollbackAll();
-                    w.EnvChange(18, Array.Empty<byte>(), Array.Empty<byte>());
+                    w.EnvChange(18, Tds.BVarByte(Array.Empty<byte>()), Tds.BVarByte(Array.Empty<byte>()));
                 }
                 switch (type)
                 {
@@ -218,14 +219,15 @@ sealed class Session
         if (nameLen == 0xFFFF) proc = r.UShort() == 10 ? "sp_executesql" : "proc";
         else proc = r.Unicode(nameLen);
         r.UShort(); // option flags
-        var ps = new List<(string name, object value, byte type)>();
+        var ps = new List<(string name, object value, byte type, bool output)>();
         while (!r.End)
         {
             if (r.Peek == 0x80 || r.Peek == 0xFF) break; // another RPC in the same message: not used
             string name = r.Unicode(r.Byte());
-            r.Byte(); // status flags
+            bool output = (r.Byte() & 0x01) != 0;
             var (val, t) = r.TypedValue();
-            ps.Add((name, val, t));
+            ps.Add((name, val, t, output));
+            if (Program.Trace) Console.Error.WriteLine($"param {name} {t:X2} {val} -> {r.Pos}");
         }
         var vars = new Dictionary<string, Batch.Var>(StringComparer.OrdinalIgnoreCase);
         string sql;
@@ -242,6 +244,13 @@ sealed class Session
         }
         bool ok = batch.Execute(sql, vars, w, true);
         w.Byte(0x79); w.Int(0);
+        // Output parameters (SqlClient asks for @@TRANCOUNT this way): RETURNVALUE tokens.
+        for (int i = 0; i < ps.Count; i++)
+            if (ps[i].output && vars.TryGetValue(ps[i].name, out var v))
+            {
+                w.Byte(0xAC); w.UShort(i); w.Bytes(Tds.BVarChar(ps[i].name)); w.Byte(1);
+                Batch.WriteColumn(w, v.Value);
+            }
         w.Done(0xFE, ok ? 0 : 0x02, 0, 0);
     }
 
@@ -260,6 +269,9 @@ sealed class Session
         tranId = 0; tranName = null; savepoints.Clear();
     }
 
+    // Transaction-manager requests give the name's length in bytes, not characters.
+    static string TmName(TdsReader r) => r.End ? "" : r.Unicode(r.Byte() / 2);
+
     void TransactionManager(byte[] d, TdsWriter w)
     {
         var r = new TdsReader(d, SkipAllHeaders(d));
@@ -271,7 +283,7 @@ sealed class Session
                 case 5: // begin
                 {
                     r.Byte(); // isolation level: every level runs as READ COMMITTED here
-                    string name = r.End ? "" : r.Unicode(r.Byte());
+                    string name = TmName(r);
                     if (InTransaction) { Exec("SAVEPOINT \"" + Guid.NewGuid().ToString("N") + "\""); break; }
                     Exec("BEGIN ISOLATION LEVEL READ COMMITTED");
                     tranId = Interlocked.Increment(ref nextTran);
@@ -290,7 +302,7 @@ sealed class Session
                 }
                 case 8: // rollback [name]
                 {
-                    string name = r.End ? "" : r.Unicode(r.Byte());
+                    string name = TmName(r);
                     if (!InTransaction) { w.Error(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.", 16); w.Done(0xFD, 2, 0, 0); return; }
                     int sp = savepoints.LastIndexOf(name);
                     if (name.Length > 0 && sp >= 0)
@@ -314,7 +326,7 @@ sealed class Session
                 }
                 case 9: // save
                 {
-                    string name = r.Unicode(r.Byte());
+                    string name = TmName(r);
                     if (!InTransaction) { w.Error(628, "Cannot issue SAVE TRANSACTION when there is no active transaction.", 16); w.Done(0xFD, 2, 0, 0); return; }
                     Exec("SAVEPOINT \"" + name.Replace("\"", "\"\"") + "\"");
                     savepoints.Add(name);
@@ -387,6 +399,7 @@ sealed class TdsReader
     int p;
     public TdsReader(byte[] data, int offset) { d = data; p = offset; }
     public bool End => p >= d.Length;
+    public int Pos => p;
     public byte Peek => d[p];
     public byte Byte() => d[p++];
     public int UShort() { int v = BitConverter.ToUInt16(d, p); p += 2; return v; }
@@ -503,7 +516,7 @@ sealed class TdsReader
                 return (b == null ? null : Encoding.Unicode.GetString(b), t);
             }
             default:
-                throw new NotSupportedException($"parameter type 0x{t:X2}");
+                throw new NotSupportedException($"parameter type 0x{t:X2} at {p - 1}");
         }
     }
 

@@ -495,7 +495,6 @@ sealed class Translator
                     Put(k.Text.StartsWith("0x", StringComparison.OrdinalIgnoreCase) ? $"'\\x{k.Text.Substring(2)}'::bytea" : k.Text, sp);
                     break;
                 case K.Var:
-                    if (k.Text.StartsWith("@@")) { Put(k.Text.ToUpperInvariant() switch { "@@ROWCOUNT" => "0", "@@ERROR" => "0", "@@TRANCOUNT" => "0", _ => "NULL" }, sp); break; }
                     Put(varText(k), sp);
                     break;
                 case K.Op:

@@ -13,7 +13,7 @@ BEGIN
   IF $2 IN (1, 101, 10, 110) AND s ~ '^\d{1,2}[/.-]\d{1,2}[/.-]\d{2,4}' THEN
     s := regexp_replace(s, '^(\d{1,2})([/.-])(\d{1,2})', '\3\2\1');
   END IF;
-  RETURN CAST(s AS timestamp(3));
+  RETURN timestamp_in(s::cstring, 0, 3);
 END $f$;
 CREATE OR REPLACE FUNCTION tsql_datetime(timestamp, integer) RETURNS timestamp(3) LANGUAGE sql IMMUTABLE AS 'SELECT $1::timestamp(3)';
 CREATE OR REPLACE FUNCTION tsql_datetime(date, integer) RETURNS timestamp(3) LANGUAGE sql IMMUTABLE AS 'SELECT $1::timestamp(3)';
