@@ -314,12 +314,10 @@ CREATE TABLE cobranzas (
   codmoneda numeric(18),
   codsucursal numeric(18),
   codusuario numeric(18),
-  apellido citext,
   cotizacion1 numeric(18,2),
   cotizacion1mr numeric(18,2),
   cotizacion2 numeric(18,2),
   cotizacion2mr numeric(18,2),
-  desforcobro citext,
   fecgra timestamp(3),
   fechacobro timestamp(3),
   fechaproceso timestamp(3),
@@ -327,7 +325,6 @@ CREATE TABLE cobranzas (
   importerecibo numeric(18,2),
   monedarecibo numeric(18),
   mon_codmoneda numeric(18),
-  nombre citext,
   numcomprobante citext,
   saldocobro numeric(18,2),
   saldorecibo numeric(18,2),
@@ -891,7 +888,12 @@ CREATE TABLE proveedor (
   codzona numeric(18),
   apellido citext,
   nombre citext,
-  numproveedor citext
+  numproveedor citext,
+  ruc citext,
+  direccion citext,
+  telefono citext,
+  celular citext,
+  fecgra timestamp(3)
 );
 CREATE TABLE responsable (
   codempresa numeric(18),

@@ -28,12 +28,13 @@ sealed class Batch
         var names = ColumnNames(tokens);
         int doneToken = inProc ? 0xFF : 0xFD;
         var tr = new Translator(k => VarText(vars, k));
-        foreach (var st in Lexer.Statements(tokens))
+        var stmts = Lexer.Statements(tokens);
+        for (int i = 0; i < stmts.Count;)
         {
             string pgSql = null;
             try
             {
-                pgSql = Run(st, vars, tr, w, names, doneToken);
+                i = Step(stmts, i, true, vars, tr, w, names, doneToken);
             }
             catch (Exception e) when (e is PostgresException or NpgsqlException or TsqlException or InvalidCastException or OverflowException or FormatException or NotSupportedException or ArgumentException)
             {
@@ -67,6 +68,31 @@ sealed class Batch
     {
         public int Number;
         public TsqlException(int n, string m) : base(m) { Number = n; }
+    }
+
+    static bool Lone(List<Tok> st, string word) => st.Count == 1 && st[0].Is(word);
+
+    /// <summary>Runs (or, when run is false, steps over) the statement or BEGIN..END block at i,
+    /// with IF .. [ELSE ..]; gives the index after it.</summary>
+    int Step(List<List<Tok>> stmts, int i, bool run, Dictionary<string, Var> vars, Translator tr, TdsWriter w, Dictionary<string, string> names, int doneToken)
+    {
+        var st = stmts[i];
+        if (Lone(st, "BEGIN"))
+        {
+            int j = i + 1;
+            while (j < stmts.Count && !Lone(stmts[j], "END")) j = Step(stmts, j, run, vars, tr, w, names, doneToken);
+            return j + 1;
+        }
+        if (st[0].Is("IF"))
+        {
+            bool cond = run && Convert.ToInt32(Scalar("CASE WHEN " + tr.Tr(st, 1, st.Count) + " THEN 1 ELSE 0 END")) == 1;
+            int j = i + 1 < stmts.Count ? Step(stmts, i + 1, run && cond, vars, tr, w, names, doneToken) : i + 1;
+            if (j < stmts.Count && Lone(stmts[j], "ELSE")) j = j + 1 < stmts.Count ? Step(stmts, j + 1, run && !cond, vars, tr, w, names, doneToken) : j + 1;
+            return j;
+        }
+        if (Lone(st, "END") || Lone(st, "ELSE")) return i + 1;
+        if (run) Run(st, vars, tr, w, names, doneToken);
+        return i + 1;
     }
 
     static readonly HashSet<string> Ignored = new(StringComparer.OrdinalIgnoreCase) { "PRINT", "GO" };
@@ -137,7 +163,7 @@ sealed class Batch
             w.Done(doneToken, 0x11, 0xC1, last == null ? 0 : 1);
             return q;
         }
-        if (first.Is("IF") || first.Is("WHILE") || first.Is("EXEC") || first.Is("EXECUTE"))
+        if (first.Is("WHILE") || first.Is("EXEC") || first.Is("EXECUTE"))
             throw new TsqlException(50000, $"{first.Up} is not supported by this stand-in.");
 
         string pg = tr.Statement(st);

@@ -165,8 +165,7 @@ static class Lexer
                 else if (k.Is("SET") && first == "UPDATE" && !sawSet) split = false;
                 else if ((k.Is("TRANSACTION") || k.Is("TRAN"))) split = false;
                 else if (first == "BEGIN" && cur.Count == 1 && (k.Is("TRAN") || k.Is("TRANSACTION"))) split = false;
-                else if (k.Is("END") && first == "SELECT") split = Find(cur, 0, cur.Count, x => x.Is("CASE")) < 0 && !OpenCase(cur);
-                else if (k.Is("ELSE") && OpenCase(cur)) split = false;
+                else if ((k.Is("END") || k.Is("ELSE")) && OpenCase(cur)) split = false;
                 else if ((k.Is("DELETE") || k.Is("UPDATE")) && (prev.Is("ON") || prev.Is("FOR"))) split = false;
                 if (split) { r.Add(cur); cur = new(); sawSet = sawBody = false; }
             }

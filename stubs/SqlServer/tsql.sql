@@ -187,11 +187,20 @@ BEGIN
       EXECUTE format('CREATE OPERATOR %s (LEFTARG = timestamp, RIGHTARG = text, FUNCTION = tsql_%s_dt)', op, t);
       EXECUTE format('CREATE OPERATOR %s (LEFTARG = text, RIGHTARG = timestamp, FUNCTION = tsql_%s_td)', op, t);
     END LOOP;
-    -- Text written into numeric and date columns converts as SQL Server converts it.
-    CREATE FUNCTION tsql_text_numeric(text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $f$SELECT nullif(btrim($1), '')::numeric$f$;
-    CREATE CAST (text AS numeric) WITH FUNCTION tsql_text_numeric(text) AS ASSIGNMENT;
-    CREATE CAST (citext AS numeric) WITH FUNCTION tsql_text_numeric(text) AS ASSIGNMENT;
-    CREATE CAST (text AS timestamp) WITH FUNCTION tsql_datetime(text) AS ASSIGNMENT;
-    CREATE CAST (citext AS timestamp) WITH FUNCTION tsql_datetime(citext) AS ASSIGNMENT;
   END IF;
+END $d$;
+
+-- Text written into numeric and date columns converts as SQL Server converts it.
+CREATE OR REPLACE FUNCTION tsql_text_numeric(text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $f$SELECT nullif(btrim($1), '')::numeric$f$;
+DO $d$
+DECLARE src text; dst text;
+BEGIN
+  FOREACH src IN ARRAY ARRAY['text', 'citext', 'varchar'] LOOP
+    FOREACH dst IN ARRAY ARRAY['numeric', 'timestamp'] LOOP
+      IF NOT EXISTS (SELECT 1 FROM pg_cast WHERE castsource = src::regtype AND casttarget = dst::regtype) THEN
+        EXECUTE format('CREATE CAST (%s AS %s) WITH FUNCTION %s AS ASSIGNMENT', src, dst,
+          CASE dst WHEN 'numeric' THEN 'tsql_text_numeric(text)' WHEN 'timestamp' THEN CASE src WHEN 'citext' THEN 'tsql_datetime(citext)' ELSE 'tsql_datetime(text)' END END);
+      END IF;
+    END LOOP;
+  END LOOP;
 END $d$;
