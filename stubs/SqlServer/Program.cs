@@ -180,7 +180,7 @@ sealed class Session
         {
             pg = new NpgsqlConnection(Program.PgConnectionString);
             pg.Open();
-            using var cmd = new NpgsqlCommand("SET DateStyle = 'ISO, DMY'", pg);
+            using var cmd = new NpgsqlCommand("SET DateStyle = 'ISO, DMY'; SET search_path = tsql, public", pg);
             cmd.ExecuteNonQuery();
         }
         catch (Exception e)

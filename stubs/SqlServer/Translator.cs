@@ -510,8 +510,9 @@ sealed class Translator
     {
         if (IsCharType(type))
         {
+            // Text made here compares as the columns do: without regard to case.
             string f = $"tsql_fmt({expr}, {style})";
-            return type == "text" ? f : $"CAST({f} AS {type})";
+            return type == "text" ? $"CAST({f} AS citext)" : $"CAST(CAST({f} AS {type}) AS citext)";
         }
         if (type.StartsWith("timestamp")) return $"tsql_datetime({expr}, {style})";
         if (type == "date") return $"CAST(tsql_datetime({expr}, {style}) AS date)";

@@ -204,3 +204,26 @@ BEGIN
     END LOOP;
   END LOOP;
 END $d$;
+
+-- Text compares as SQL Server's default collation compares it: without regard to case (citext)
+-- nor to trailing blanks. These operators, in schema tsql ahead of public on the stand-in's
+-- search_path, stand before citext's own.
+CREATE SCHEMA IF NOT EXISTS tsql;
+DO $d$
+DECLARE op text; t text; l text; r text;
+BEGIN
+  FOREACH op IN ARRAY ARRAY['=', '<>', '<', '>', '<=', '>='] LOOP
+    t := CASE op WHEN '=' THEN 'eq' WHEN '<>' THEN 'ne' WHEN '<' THEN 'lt' WHEN '>' THEN 'gt' WHEN '<=' THEN 'le' ELSE 'ge' END;
+    FOREACH l IN ARRAY ARRAY['citext', 'text'] LOOP
+      FOREACH r IN ARRAY ARRAY['citext', 'text'] LOOP
+        CONTINUE WHEN l = 'text' AND r = 'text';
+        EXECUTE format('CREATE OR REPLACE FUNCTION tsql.ci_%s_%s_%s(%s, %s) RETURNS boolean LANGUAGE sql IMMUTABLE AS '
+          '$f$SELECT lower(rtrim($1::text, '' '')) %s lower(rtrim($2::text, '' ''))$f$', t, l, r, l, r, op);
+        IF NOT EXISTS (SELECT 1 FROM pg_operator o JOIN pg_namespace n ON n.oid = o.oprnamespace
+                       WHERE n.nspname = 'tsql' AND o.oprname = op AND o.oprleft = l::regtype AND o.oprright = r::regtype) THEN
+          EXECUTE format('CREATE OPERATOR tsql.%s (LEFTARG = %s, RIGHTARG = %s, FUNCTION = tsql.ci_%s_%s_%s)', op, l, r, t, l, r);
+        END IF;
+      END LOOP;
+    END LOOP;
+  END LOOP;
+END $d$;
