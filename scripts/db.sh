@@ -3,7 +3,7 @@
 # (created and loaded from database/schema.sql, each screen group's database/tables-*.sql and
 # database/seed.sql when new) and the SQL Server
 # stand-in (stubs/SqlServer), which speaks TDS on 127.0.0.1 and hands the T-SQL on to PostgreSQL.
-#   scripts/db.sh start | stop | status
+#   scripts/db.sh start | stop | status | reset (drops the cluster, so the next start loads the schema anew)
 # Ports: ELRIVO_SQL_PORT (TDS, default 1433, the one 014_BD/src/Total.xml names),
 #        ELRIVO_PG_PORT (PostgreSQL, default 54329, 127.0.0.1 only); ELRIVO_RUN (default run/).
 set -euo pipefail
@@ -81,5 +81,6 @@ case "${1:-}" in
   stop) stop_all ;;
   status) as_pg "$PGBIN/pg_ctl" -D "$PGDATA" status || true
           [ -f "$RUN/sqlserver.pid" ] && kill -0 "$(cat "$RUN/sqlserver.pid")" 2>/dev/null && echo "stand-in running" ;;
-  *) echo "usage: $0 start|stop|status" >&2; exit 2 ;;
+  reset) stop_all; rm -rf "$PGDATA" ;;
+  *) echo "usage: $0 start|stop|status|reset" >&2; exit 2 ;;
 esac
