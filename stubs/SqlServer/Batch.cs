@@ -36,7 +36,7 @@ sealed class Batch
             {
                 i = Step(stmts, i, true, vars, tr, w, names, doneToken);
             }
-            catch (Exception e) when (e is PostgresException or NpgsqlException or TsqlException or InvalidCastException or OverflowException or FormatException or NotSupportedException or ArgumentException)
+            catch (Exception e) when (e is not IOException)
             {
                 int number = 50000, cls = 16;
                 string msg = e.Message;
@@ -272,7 +272,8 @@ sealed class Batch
 
     // ---- results ----
     static readonly HashSet<string> PgMadeNames = new(StringComparer.OrdinalIgnoreCase)
-    { "?column?", "coalesce", "isnull", "case", "tsql_fmt", "tsql_datetime", "tsql_len", "tsql_month", "tsql_year", "tsql_day", "tsql_dateadd", "tsql_datediff", "tsql_datepart", "tsql_trunc", "tsql_bit", "getdate", "numeric", "int4", "int8", "text", "varchar", "timestamp", "date", "bool" };
+    { "?column?", "coalesce", "isnull", "case", "getdate", "numeric", "int2", "int4", "int8", "float8", "text", "varchar", "citext", "timestamp", "date", "bool",
+      "repeat", "chr", "strpos", "gen_random_uuid", "octet_length", "ceil", "ln", "atan2", "exists" };
 
     /// <summary>Names as the batch spells them (PostgreSQL folds them to lower case).</summary>
     static Dictionary<string, string> ColumnNames(List<Tok> t)
@@ -317,7 +318,7 @@ sealed class Batch
         for (int i = 0; i < n; i++)
         {
             string pgName = rd.GetName(i);
-            string name = names.TryGetValue(pgName, out var nm) ? nm : PgMadeNames.Contains(pgName) ? "" : pgName.ToUpperInvariant();
+            string name = names.TryGetValue(pgName, out var nm) ? nm : PgMadeNames.Contains(pgName) || pgName.StartsWith("tsql_") ? "" : pgName.ToUpperInvariant();
             cols[i] = new Col { Name = name, Clr = rd.GetFieldType(i), PgType = rd.GetDataTypeName(i), Precision = schema[i].NumericPrecision ?? 0, Scale = schema[i].NumericScale ?? -1 };
         }
         var rows = new List<object[]>();
