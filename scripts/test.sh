@@ -5,8 +5,8 @@ set -u
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all LANG=es_PY.UTF-8
 dotnet build Elrivo.sln -nologo -v q || exit 1
-started=
-if [ -x scripts/db.sh ]; then scripts/db.sh start || exit 1; started=1; fi
+scripts/db.sh start || exit 1
+trap 'scripts/db.sh stop' EXIT
 runner=$(ls -d ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 rm -rf TestResults; mkdir -p TestResults
 status=0
@@ -14,7 +14,6 @@ for dll in tests/*/bin/Debug/*.Tests.dll; do
   name=$(basename "$dll" .dll)
   xvfb-run -a mono "$runner" "$dll" -noshadow -parallel none -xml "TestResults/$name.xml" || status=1
 done
-[ -n "$started" ] && scripts/db.sh stop
 passed=0; failed=0
 for x in TestResults/*.xml; do
   [ -f "$x" ] || continue
