@@ -302,7 +302,7 @@ CREATE TABLE cobrador (
   descobrador citext,
   fecgra timestamp(3),
   numcobrador citext,
-  usuario citext
+  usuario numeric(18)
 );
 CREATE TABLE cobranzas (
   codcliente numeric(18),
@@ -1150,7 +1150,7 @@ CREATE TABLE vendedor (
   fecgra timestamp(3),
   numvendedor citext,
   telefono citext,
-  usuario citext
+  usuario numeric(18)
 );
 CREATE TABLE ventas (
   codcliente numeric(18),

@@ -191,7 +191,7 @@ BEGIN
 END $d$;
 
 -- Text written into numeric and date columns converts as SQL Server converts it.
-CREATE OR REPLACE FUNCTION tsql_text_numeric(text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $f$SELECT nullif(btrim($1), '')::numeric$f$;
+CREATE OR REPLACE FUNCTION tsql_text_numeric(text) RETURNS numeric LANGUAGE sql IMMUTABLE AS $f$SELECT numeric_in(nullif(btrim($1), '')::cstring, 0, -1)$f$;
 DO $d$
 DECLARE src text; dst text;
 BEGIN
