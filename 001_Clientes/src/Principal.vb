@@ -1,6 +1,9 @@
 Imports System.IO
 Imports System.Xml
 
+' The screens' tests (tests/Clientes.Tests) fill the forms' Friend controls.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Clientes.Tests")>
+
 ''' <summary>
 ''' The program's globals and shared routines, reached as Principal.X and unqualified. Sub Main
 ''' reads the user, company, branch, system and PC codes from OndaNet.xml beside the program,
