@@ -15,7 +15,7 @@ Imports MetroFramework.Animation
 Partial Public Class MDIClientes2
     Inherits MetroFramework.Forms.MetroForm
 
-    Public sentInformes As SentInformes.Informes
+    Public sentInformes As New SentInformes.Informes
 
 #Region "Notificaciones"
     Private Sub PorClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorClienteToolStripMenuItem.Click

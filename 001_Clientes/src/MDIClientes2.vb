@@ -119,4 +119,39 @@ Partial Class MDIClientes2
         End If
     End Sub
 
+    ''' <summary>
+    ''' Módulos: the modules of this system with the rights the user holds on each (a module the
+    ''' user has no row for shows none), in the report viewer.
+    ''' </summary>
+    Private Sub VerificarModulos()
+        Ver = New VerInformes
+        reporte = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        reporte.SetDataSource(DsModulos())
+        Ver.Text = "Módulos"
+        Ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        Ver.MyCrystalReportViewer1.ReportSource = reporte
+        Ver.WindowState = FormWindowState.Maximized
+        Ver.Show()
+    End Sub
+
+    Public Function DsModulos() As DataSet
+        Dim ser As New BD.ABD
+        Dim cnn As SqlClient.SqlConnection = ser.Abrir()
+        Try
+            Dim da As New SqlClient.SqlDataAdapter("SELECT RTRIM(M.NUMMODULO) AS NUMMODULO, RTRIM(M.DESMODULO) AS MODULO, ISNULL(MU.CONSULTAR, 0) AS CONSULTAR, ISNULL(MU.INSERTAR, 0) AS INSERTAR, " &
+                                                   "ISNULL(MU.MODIFICAR, 0) AS MODIFICAR, ISNULL(MU.ELIMINAR, 0) AS ELIMINAR, ISNULL(MU.INFORME, 0) AS INFORME " &
+                                                   "FROM MODULOS M INNER JOIN SISTEMAS S ON S.CODSISTEMAS = M.CODSISTEMAS " &
+                                                   "LEFT JOIN MODULOUSUARIO MU ON MU.CODMODULO = M.CODMODULO AND MU.CODUSUARIO = @USUARIO AND MU.CODEMPRESA = @EMPRESA " &
+                                                   "WHERE S.NUMSISTEMAS = @SISTEMA AND M.CODEMPRESA = @EMPRESA ORDER BY M.DESMODULO", cnn)
+            da.SelectCommand.Parameters.AddWithValue("@USUARIO", UsuCodigo)
+            da.SelectCommand.Parameters.AddWithValue("@EMPRESA", EmpCodigo)
+            da.SelectCommand.Parameters.AddWithValue("@SISTEMA", CStr(NumSistemas))
+            Dim ds As New DataSet
+            da.Fill(ds, "Modulos")
+            Return ds
+        Finally
+            cnn.Close()
+        End Try
+    End Function
+
 End Class

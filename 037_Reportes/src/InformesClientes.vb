@@ -119,3 +119,26 @@ Public Class InfRendicionMigracion
         End Set
     End Property
 End Class
+
+''' <summary>
+''' Uso de Notas de Crédito.
+''' </summary>
+Public Class infRangoUsoNCE
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "infRangoUsoNCE.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "Reportes.infRangoUsoNCE.rpt"
+        End Get
+        Set(ByVal value As String)
+        End Set
+    End Property
+End Class

@@ -335,5 +335,19 @@ namespace SentInformes
                                      "WHERE B.CODEMPRESA = @EmpCodigo ORDER BY CO.NUMCOBRADOR, B.FECHACOBRO, B.NUMCOMPROBANTE", "@EmpCodigo", EmpCodigo);
             return Informe(EmpDescripcion, "Rendición de Recibos", "", det);
         }
+        // Uso de Notas de Crédito: the customers' credit notes (DEVOLUCION) that meet condiciones
+        // (the range screen's "AND ..." text over CL, the customer, and D, the note); estado 1 keeps
+        // the used ones (no balance left), 2 the unused ones (balance left), 0 all.
+        public DataSet InfUsoNotaCredito(long EmpCodigo, string EmpDescripcion, string condiciones, int estado)
+        {
+            string sentencia = "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) AS APELLIDO, RTRIM(CL.NOMBRE) AS NOMBRE, RTRIM(D.NUMDEVOLUCION) AS NOTACREDITO, " +
+                               "D.FECHADEVOLUCION AS FECHA, D.IMPORTE, D.SALDO, D.IMPORTE - D.SALDO AS USADO " +
+                               "FROM DEVOLUCION D INNER JOIN CLIENTES CL ON CL.CODCLIENTE = D.CODCLIENTE " +
+                               "WHERE D.CODEMPRESA = @EmpCodigo " + condiciones;
+            if (estado == 1) sentencia += " AND D.SALDO = 0";
+            if (estado == 2) sentencia += " AND D.SALDO > 0";
+            DataTable det = Consulta(sentencia + " ORDER BY CL.NUMCLIENTE, D.FECHADEVOLUCION", "@EmpCodigo", EmpCodigo);
+            return Informe(EmpDescripcion, "Uso de Notas de Crédito", estado == 1 ? "Usadas" : estado == 2 ? "No usadas" : "Todas", det);
+        }
     }
 }
