@@ -1,10 +1,10 @@
 'Code tables kept by one screen each (Iva, EstadoCheque, Cobrador, Sistemas, EstadoCivil, CargoContacto,
-'Rutas, Chofer): insert, read, change, read, delete through each library's own class.
+'Rutas, Chofer, Sucursal, FormaCobro): insert, read, change, read, delete through each library's own class.
 'Every test works in company 9812 and removes that company's rows before and after.
 Public Class TablasTests
 
     Private Const Emp As Integer = 9812
-    Private Shared ReadOnly Tablas() As String = {"IVA", "ESTADOCHEQUE", "COBRADOR", "SISTEMAS", "ESTADOCIVIL", "CARGOCONTACTO", "RUTAS", "CHOFERES"}
+    Private Shared ReadOnly Tablas() As String = {"IVA", "ESTADOCHEQUE", "COBRADOR", "SISTEMAS", "ESTADOCIVIL", "CARGOCONTACTO", "RUTAS", "CHOFERES", "SUCURSAL", "ZONA", "TIPOFORMACOBRO"}
 
     Public Sub New()
         Limpiar(Emp, Tablas)
@@ -155,6 +155,49 @@ Public Class TablasTests
             Assert.Equal("España 200", c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)("DIRECCION"))
             Assert.True(c.Eliminar(cod))
             Assert.Equal(0, c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
+        Finally
+            Limpiar(Emp, Tablas)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Sucursal_InsertReadChangeDelete()
+        Dim s As New SentSucursal.Sucursal
+        Ejecutar("INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98121, " & Emp & ", 'Z1', 'Centro')",
+                 "INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98122, " & Emp & ", 'Z2', 'Este')")
+        Try
+            Assert.True(s.Insertar("1", "Casa central", "Palma 100", "98121", "021 100", 1, CStr(Emp)))
+            Dim cod As Long = Codigo(s.DsRecorrerCodigo(Emp))
+            Dim fila As DataRow = s.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
+            Assert.Equal("Casa central", fila("DESSUCURSAL"))
+            Assert.Equal("Centro", fila("DESZONA"))
+            Assert.True(s.Modificar(CInt(cod), "1", "Sucursal Este", "Ruta 2 km 10", "98122", "021 200", 1, Emp))
+            fila = s.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
+            Assert.Equal("Sucursal Este", fila("DESSUCURSAL"))
+            Assert.Equal("Este", fila("DESZONA"))
+            Assert.True(s.Eliminar(CStr(cod)))
+            Assert.Equal(0, s.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
+        Finally
+            Limpiar(Emp, Tablas)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FormaCobro_InsertReadChangeDelete()
+        Dim f As New SentFormaCobro.formaCobro
+        Try
+            Assert.NotEqual(0, f.Insertar("EF", "Efectivo", "", "0", 1, 1, 1, Emp))
+            Dim cod As Long = Codigo(f.DsRecorrerCodigo(Emp))
+            Dim fila As DataRow = f.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
+            Assert.Equal("Efectivo", fila("desforcobro"))
+            Assert.Equal(0, CInt(fila("PRIORIDAD")))
+            Assert.True(f.Modificar(CInt(cod), 1, Emp, "EF", "Efectivo en caja", "", "1", "1", "0"))
+            fila = f.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
+            Assert.Equal("Efectivo en caja", fila("desforcobro"))
+            Assert.Equal(1, CInt(fila("PRIORIDAD")))
+            Assert.Equal(0, CInt(fila("CAJA")))
+            Assert.True(f.Eliminar(CStr(cod)))
+            Assert.Equal(0, f.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
         Finally
             Limpiar(Emp, Tablas)
         End Try
