@@ -1,0 +1,94 @@
+'Received cheques: IngresoCheque (entry, change, delete), CambioEstadoChequeRecibido and CambioEstadoChequeRecibido2018
+'(change of state), each through its own class, on a cheque of company 9815 with its bank, client, currency, states,
+'form of payment, collector and branch. Every test removes the company's rows before and after.
+Public Class ChequesTests
+
+    Private Const Emp As Integer = 9815
+    Private Shared ReadOnly Tablas() As String = {"CHEQUERECIBIDO", "COBRANZAS", "CLIENTES", "MONEDA", "ESTADOCHEQUE", "TIPOFORMACOBRO",
+                                                  "COBRADOR", "SUCURSAL", "CAJACHEQUESRECIBIDOS"}
+
+    Public Sub New()
+        Terminar()
+        Ejecutar("INSERT INTO BANCO(CODBANCO, NUMBANCO, DESBANCO) VALUES(98151, 'B1', 'Banco Uno')",
+                 "INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98151, " & Emp & ", 'C1', 'Ana', 'Vera')",
+                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98151, " & Emp & ", 'GS', 'Guaraníes', 0, 1)",
+                 "INSERT INTO ESTADOCHEQUE(CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES(98151, " & Emp & ", 'CAR', 'En cartera', 1)",
+                 "INSERT INTO ESTADOCHEQUE(CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES(98152, " & Emp & ", 'DEP', 'Depositado', 0)",
+                 "INSERT INTO TIPOFORMACOBRO(CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD) VALUES(98151, " & Emp & ", 'CH', 'Cheque', '0')",
+                 "INSERT INTO COBRADOR(CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES(98151, " & Emp & ", 'K1', 'Juan Cobrador')",
+                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98151, " & Emp & ", '1', 'Casa central')")
+    End Sub
+
+    Private Shared Sub Terminar()
+        Limpiar(Emp, Tablas)
+        Ejecutar("DELETE FROM BANCO WHERE CODBANCO = 98151")
+    End Sub
+
+    'A cheque of 1.500.000 Gs. entered through IngresoCheque, as the cheque entry screen saves it.
+    Private Shared Sub IngresarCheque()
+        Assert.True(New sentIngresoCheques.IngresoCheque().Insertar(98151, "0012345", 98151, 98151, 98151, "15/03/2024", "15/03/2024", "30/04/2024",
+                                                                     98151, 98151, "Ana Vera", "1500000", 98151, "1", "1", 1, CStr(Emp)))
+    End Sub
+
+    <Fact>
+    Public Sub IngresoCheque_InsertReadChangeDelete()
+        Dim i As New sentIngresoCheques.IngresoCheque
+        Try
+            IngresarCheque()
+            Dim clave As DataRow = i.DsRecorrerCodigo(Emp).Tables(0).Rows(0)
+            Assert.Equal("0012345", CStr(clave("NUMCHEQUE")).Trim)
+            Dim fila As DataRow = i.DsRecorrerDescripcion("0012345", 98151, Emp).Tables(0).Rows(0)
+            Assert.Equal("Vera, Ana", fila("CLIENTE"))
+            Assert.Equal(1500000D, CDec(fila("IMPORTE")))
+            Assert.Equal("30/04/2024", fila("FECHAVENCIMIENTO"))
+            Assert.Equal("En cartera", fila("DESESTADO"))
+            Dim cobranza As Long = CLng(fila("CODCOBRANZA"))
+            Assert.True(i.Modificar(cobranza, 98151, "0012345", 98151, 98151, 98151, "15/03/2024", "16/03/2024", "31/05/2024",
+                                    98152, 98151, "Ana Vera", 1750000D, 98151, 1D, 1D, 1, CStr(Emp)))
+            fila = i.DsRecorrerDescripcion("0012345", 98151, Emp).Tables(0).Rows(0)
+            Assert.Equal(1750000D, CDec(fila("IMPORTE")))
+            Assert.Equal("31/05/2024", fila("FECHAVENCIMIENTO"))
+            Assert.Equal("16/03/2024", fila("FECHAPROCESO"))
+            Assert.Equal("Depositado", fila("DESESTADO"))
+            Assert.True(i.Eliminar(98151, "0012345", cobranza, 98151, 98151))
+            Assert.Equal(0, i.DsRecorrerDescripcion("0012345", 98151, Emp).Tables(0).Rows.Count)
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM COBRANZAS WHERE CODEMPRESA = " & Emp)))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CambioEstadoChequeRecibido_ChangesStateAndDueDate()
+        Dim c As New SentCambioEstadoChequeRecibido.CambioEstadoChequeRecibido
+        Try
+            IngresarCheque()
+            Assert.Equal(1, c.DsRecorrerCodigo(Emp).Tables(0).Rows.Count)
+            Assert.True(c.Modificar("0012345", 98151, 98152, "10/05/2024", 1, Emp))
+            Dim fila As DataRow = c.DsRecorrerDescripcion("0012345", 98151, Emp).Tables(0).Rows(0)
+            Assert.Equal("Depositado", fila("DESESTADO"))
+            Assert.Equal("10/05/2024", fila("FECHAVENCIMIENTO"))
+            Assert.Equal("Ana Vera", fila("CLIENTE"))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CambioEstadoChequeRecibido2018_ChangesStateNumberAndDrawer()
+        Dim c As New SentCambioEstadoChequeRecibido2018.CambioEstadoChequeRecibido2018
+        Try
+            IngresarCheque()
+            Assert.True(c.Modificar2018("0012345", 98151, 98152, 1, 0, Emp, 0, "15/03/2024", "0012346", "20/05/2024", "Ana M. Vera", "0"))
+            Assert.Equal(0, c.DsRecorrerDescripcion("0012345", 98151, Emp, 0).Tables(0).Rows.Count)
+            Dim fila As DataRow = c.DsRecorrerDescripcion("0012346", 98151, Emp, 0).Tables(0).Rows(0)
+            Assert.Equal("Depositado", fila("DESESTADO"))
+            Assert.Equal("20/05/2024", fila("FECHAVENCIMIENTO"))
+            Assert.Equal("Ana M. Vera", fila("LIBRADOR"))
+            Assert.Equal("Juan Cobrador", fila("DESCOBRADOR"))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+End Class
