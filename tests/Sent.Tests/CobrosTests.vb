@@ -1,0 +1,99 @@
+'Client debts and their collection: DebitosCliente (a debit with its instalments) and CobroRetencion (a collection
+'that pays instalments), insert, read, change, read, delete through each library's own class, in company 9816
+'with its client, currency, branch, voucher type, collector, form of payment and seller.
+Public Class CobrosTests
+
+    Private Const Emp As Integer = 9816
+    Private Shared ReadOnly Tablas() As String = {"FACTURAAFECTADA", "FACTURACOBRAR", "COBRANZAS", "VENTAS", "CLIENTES", "MONEDA", "SUCURSAL",
+                                                  "COBRADOR", "TIPOFORMACOBRO", "VENDEDOR"}
+
+    Public Sub New()
+        Terminar()
+        Ejecutar("INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98161, " & Emp & ", 'C1', 'Ana', 'Vera')",
+                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98161, " & Emp & ", 'GS', 'Guaraníes', 0, 1)",
+                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98161, " & Emp & ", '1', 'Casa central')",
+                 "INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98161, 'ND', 'Nota de débito')",
+                 "INSERT INTO COBRADOR(CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES(98161, " & Emp & ", 'K1', 'Juan Cobrador')",
+                 "INSERT INTO TIPOFORMACOBRO(CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD) VALUES(98161, " & Emp & ", 'EF', 'Efectivo', '1')",
+                 "INSERT INTO VENDEDOR(CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES(98161, " & Emp & ", 'V1', 'Carlos Ruiz')")
+    End Sub
+
+    Private Shared Sub Terminar()
+        Limpiar(Emp, Tablas)
+        Ejecutar("DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE = 98161")
+    End Sub
+
+    Private Shared Function Cuotas(ByVal ParamArray filas()() As Object) As DataTable
+        Dim dt As New DataTable
+        dt.Columns.Add("cuota")
+        dt.Columns.Add("vencimiento")
+        dt.Columns.Add("importe")
+        For Each f() As Object In filas
+            dt.Rows.Add(f)
+        Next
+        Return dt
+    End Function
+
+    Private Shared Function Saldo(ByVal venta As Long, ByVal cuota As Integer) As Decimal
+        Return CDec(Valor("SELECT SALDOCUOTA FROM FACTURACOBRAR WHERE CODVENTA = " & venta & " AND CODNUMEROCUOTA = " & cuota))
+    End Function
+
+    <Fact>
+    Public Sub DebitosCliente_InsertReadChangeDelete()
+        Dim d As New SentDebitosCliente.DebitosCliente
+        Try
+            Dim cod As Long = d.Insertar(0, 98161, 1, Emp, 98161, 98161, 98161, "001-001-0000123", "15/03/2024", "1", "1", "0", "300000", "30000", "0",
+                                         98161, 0, Cuotas({1, "15/04/2024", "150.000"}, {2, "15/05/2024", "150.000"}))
+            Assert.NotEqual(0L, cod)
+            Assert.Equal(cod, CLng(d.DsRecorrerCodigo(Emp).Tables(0).Rows(0)(0)))
+            Dim fila As DataRow = d.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
+            Assert.Equal("Vera, Ana", fila("nombrecliente"))
+            Assert.Equal("15/03/2024", fila("FECHAVENTA"))
+            Assert.Equal(300000D, CDec(fila("totalgravada")))
+            Assert.Equal(150000D, Saldo(cod, 2))
+            Assert.True(d.Modificar(cod, 98161, 1, Emp, 98161, 98161, 98161, 98161, "001-001-0000123", New Date(2024, 3, 20), "1", "1", "0", "330000", "33000", "0", "0",
+                                    Cuotas({1, "20/04/2024", "330.000"})))
+            fila = d.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
+            Assert.Equal("20/03/2024", fila("FECHAVENTA"))
+            Assert.Equal(330000D, CDec(fila("totalgravada")))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM FACTURACOBRAR WHERE CODVENTA = " & cod)))
+            Assert.Equal(330000D, Saldo(cod, 1))
+            Assert.True(d.Eliminar(cod, 98161, Cuotas({1, "20/04/2024", "330.000"})))
+            Assert.Equal(0, d.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM FACTURACOBRAR WHERE CODVENTA = " & cod)))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CobroRetencion_InsertReadChangeDelete()
+        Dim c As New SentCobroRetencion.CobroRetencion
+        Ejecutar("INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA) VALUES(98161, 1, " & Emp & ", 100000, 100000)")
+        Dim pagos As New DataTable
+        pagos.Columns.Add("cuota", GetType(Integer))
+        pagos.Columns.Add("nro_debito", GetType(Long))
+        pagos.Columns.Add("apagar", GetType(Decimal))
+        pagos.Rows.Add(1, 98161L, 30000D)
+        Try
+            Dim cod As Integer = c.Insertar("0001", 1, Emp, 98161, 98161, 98161, 98161, 98161, 98161, "2", 30000, 0, 0, 1, 1, "15/03/2024", pagos)
+            Assert.NotEqual(0, cod)
+            Assert.Equal(CLng(cod), CLng(c.DsRecorrerCodigo(Emp).Tables(0).Rows(0)(0)))
+            Dim fila As DataRow = c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
+            Assert.Equal(30000D, CDec(fila("IMPORTECOBRO")))
+            Assert.Equal("Vera Ana", fila("NOMBRES"))
+            Assert.Equal(New Date(2024, 3, 15), CDate(fila("FECHACOBRO")))
+            Assert.Equal(70000D, Saldo(98161, 1))
+            pagos.Rows(0)("apagar") = 20000D
+            Assert.True(c.Modificar(cod, "0001", 1, Emp, 98161, 98161, 98161, 98161, 98161, 98161, "2", 30000, 0, 5000, 1, 1, "15/03/2024", pagos))
+            Assert.Equal(5000D, CDec(c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)("TOTALDESCUENTO")))
+            Assert.Equal(50000D, Saldo(98161, 1))
+            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM FACTURAAFECTADA WHERE CODCOBRANZA = " & cod)))
+            Assert.True(c.Eliminar(CStr(cod)))
+            Assert.Equal(0, c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+End Class
