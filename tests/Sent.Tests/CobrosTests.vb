@@ -1,10 +1,11 @@
-'Client debts and their collection: DebitosCliente (a debit with its instalments) and CobroRetencion (a collection
-'that pays instalments), insert, read, change, read, delete through each library's own class, in company 9816
+'Client debts and their collection: DebitosCliente (a debit with its instalments), CobroRetencion (a collection
+'that pays instalments) and Pagare (a promissory note that takes over an invoice's instalments), insert, read,
+'change, read, delete through each library's own class, in company 9816
 'with its client, currency, branch, voucher type, collector, form of payment and seller.
 Public Class CobrosTests
 
     Private Const Emp As Integer = 9816
-    Private Shared ReadOnly Tablas() As String = {"FACTURAAFECTADA", "FACTURACOBRAR", "COBRANZAS", "VENTAS", "CLIENTES", "MONEDA", "SUCURSAL",
+    Private Shared ReadOnly Tablas() As String = {"PAGAREFACTURA", "PAGAREDEUDORES", "PAGARE", "FACTURAAFECTADA", "FACTURACOBRAR", "COBRANZAS", "VENTAS", "CLIENTES", "MONEDA", "SUCURSAL",
                                                   "COBRADOR", "TIPOFORMACOBRO", "VENDEDOR"}
 
     Public Sub New()
@@ -19,8 +20,9 @@ Public Class CobrosTests
     End Sub
 
     Private Shared Sub Terminar()
+        Ejecutar("DELETE FROM PAGARECUOTAS WHERE CODPAGARE IN (SELECT CODPAGARE FROM PAGARE WHERE CODEMPRESA = " & Emp & ")",
+                 "DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE = 98161")
         Limpiar(Emp, Tablas)
-        Ejecutar("DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE = 98161")
     End Sub
 
     Private Shared Function Cuotas(ByVal ParamArray filas()() As Object) As DataTable
@@ -91,6 +93,45 @@ Public Class CobrosTests
             Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM FACTURAAFECTADA WHERE CODCOBRANZA = " & cod)))
             Assert.True(c.Eliminar(CStr(cod)))
             Assert.Equal(0, c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Pagare_InsertReadDelete_MovesTheInvoiceBalanceAndBack()
+        Dim p As New SentPagare.Pagare
+        Ejecutar("INSERT INTO VENTAS(CODVENTA, CODEMPRESA, CODCLIENTE, CODMONEDA, CODCOMPROBANTE, NUMVENTA, COTIZACION1, COTIZACION2) VALUES(98161, " & Emp & ", 98161, 98161, 98161, '77', 1, 1)",
+                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA) VALUES(98161, 1, " & Emp & ", 300000, 300000)")
+        Dim factura As New DataTable
+        For Each c As String In {"Codventa", "CantidadDecimales", "CotizacionDia"}
+            factura.Columns.Add(c)
+        Next
+        factura.Rows.Add(98161, 0, 1)
+        Dim afectada As DataTable = p.Ventas_Debitos_Cuotas("FC.CODVENTA = 98161", Emp).Tables(0)
+        Dim codeudores As New DataTable
+        codeudores.Columns.Add("Cedula")
+        Try
+            Dim pagare As Long = p.Insertar(98161, 98161, "15/03/2024", 98161, "1", "1", "300000", "15/05/2024", "Refinanciación",
+                                            factura, Cuotas({1, "15/04/2024", "150.000"}, {2, "15/05/2024", "150.000"}), codeudores, afectada,
+                                            1, Emp, 98161, 1D, 0, "127.0.0.1", 0, 0, False, 500)
+            Assert.NotEqual(0L, pagare)
+            Dim operacion As Long = CLng(p.DsRecorrerCodigo(Emp).Tables(0).Rows(0)("CODOPERACION"))
+            Dim fila As DataRow = p.DsRecorrerDescripcion(operacion, Emp).Tables(0).Rows(0)
+            Assert.Equal("Vera, Ana", fila("NOMBRECLIENTE"))
+            Assert.Equal(300000D, CDec(fila("SALDOPAGARE")))
+            Assert.Equal("500/1", CStr(fila("NUMPAGARE")).Trim)
+            Assert.Equal(0D, Saldo(98161, 1))
+            Dim cuotasLeidas As Integer = 0
+            Dim dr As SqlDataReader = p.DsRecorrerCuotas(operacion)
+            While dr.Read()
+                cuotasLeidas += 1
+            End While
+            dr.Close()
+            Assert.Equal(2, cuotasLeidas)
+            Assert.True(p.Eliminar(operacion, Emp))
+            Assert.Equal(0, p.DsRecorrerDescripcion(operacion, Emp).Tables(0).Rows.Count)
+            Assert.Equal(300000D, Saldo(98161, 1))
         Finally
             Terminar()
         End Try
