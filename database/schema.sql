@@ -43,6 +43,7 @@ CREATE TABLE auditoriatablas (
 );
 CREATE TABLE banco (
   codbanco numeric(18),
+  codempresa numeric(18),
   desbanco citext,
   numbanco citext
 );
@@ -661,6 +662,7 @@ CREATE TABLE iva (
   prioridad numeric(18)
 );
 CREATE TABLE librador (
+  codempresa numeric(18),
   codlibrador numeric(18),
   deslibrador citext,
   numlibrador citext
@@ -966,6 +968,7 @@ CREATE TABLE tintometrico (
   usagra numeric(18)
 );
 CREATE TABLE tipocheque (
+  codempresa numeric(18),
   codtipocheque numeric(18),
   destipocheque citext,
   numtipocheque citext
@@ -983,6 +986,7 @@ CREATE TABLE tipocliente (
 );
 CREATE TABLE tipocomprobante (
   codcomprobante numeric(18),
+  codempresa numeric(18),
   descomprobante citext,
   numtipocompro citext
 );
@@ -996,6 +1000,7 @@ CREATE TABLE tipocredito (
   prioridad citext
 );
 CREATE TABLE tipodebito (
+  codempresa numeric(18),
   codtipodebito numeric(18),
   destipodebito citext,
   imprimecheque numeric(18),
