@@ -1,6 +1,6 @@
 Option Strict Off
 Imports System.Data.SqlClient
-Public Class EstadoCheque
+Partial Public Class EstadoCheque
     Private sql As String
     Private ser As New BD.ABD
     Private sentFuncion As New Funcion.Funcion

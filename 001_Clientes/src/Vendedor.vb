@@ -1,0 +1,813 @@
+Imports System.IO
+Imports System.Xml
+Imports System.Reflection
+Partial Public Class Vendedor
+    Inherits System.Windows.Forms.Form
+    Dim sentfuncion As New Funcion.Funcion
+    Dim sentVendedor As New SentVendedor.SentVendedor
+    Dim CargarDatos As Boolean = True
+    Dim ds As New DataTable
+    Dim DsMover As New DataTable
+    Dim color1, color2 As String
+#Region " Windows Form Designer generated code "
+
+    Private Sub ColorChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _
+    TopLeftColor.ColorChanged, BottomRightColor.ColorChanged
+        Me.Refresh()
+        color1 = TopLeftColor.Color.Name.ToString
+        color2 = BottomRightColor.Color.Name.ToString
+    End Sub
+
+    Protected Overrides Sub OnPaintBackground(ByVal e As PaintEventArgs)
+        Dim pincel As Brush
+
+        Try
+            pincel = New Drawing2D.LinearGradientBrush(Me.ClientRectangle, TopLeftColor.Color, BottomRightColor.Color, Drawing2D.LinearGradientMode.ForwardDiagonal)
+            e.Graphics.FillRectangle(pincel, Me.ClientRectangle)
+        Catch
+        Finally
+            If Not pincel Is Nothing Then pincel.Dispose()
+        End Try
+
+    End Sub
+#End Region
+
+#Region "Configuraciones del estado del Formulario"
+    Public Sub Configuraciones()
+        ' Lee del archivo de configuración el estado de la ventana
+        ' y los colores del fondo
+        Dim fileConfig As System.IO.FileInfo
+        Dim miEnsamblado As Assembly
+        Dim miStringLocalizacionEXE As String
+        miEnsamblado = Assembly.GetExecutingAssembly
+        miStringLocalizacionEXE = miEnsamblado.Location
+        Dim filename As String = miStringLocalizacionEXE
+
+        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(filename)
+
+        fileConfig = New System.IO.FileInfo(miStringLocalizacionEXE & "\ElriVo.xml")
+        Dim docXML As New Xml.XmlDocument
+        docXML.Load(fileConfig.FullName)
+        Dim nodoXML As XmlNode
+
+        For Each nodoXML In docXML.Item("configuration").Item("Usuario")
+
+            If (nodoXML.Name = "add") Then
+                If nodoXML.Attributes.GetNamedItem("key").Value = "Vendedor" Then
+                    If nodoXML.Attributes.GetNamedItem("value").Value = "1" Then
+                        Me.WindowState = FormWindowState.Maximized
+                    Else
+                        Me.WindowState = FormWindowState.Normal
+                    End If
+                End If
+                If nodoXML.Attributes.GetNamedItem("key").Value = "VendedorColor1" Then
+                    TopLeftColor.Color = Color.FromName(nodoXML.Attributes.GetNamedItem("value").Value.ToString)
+                End If
+                If nodoXML.Attributes.GetNamedItem("key").Value = "VendedorColor2" Then
+                    BottomRightColor.Color = Color.FromName(nodoXML.Attributes.GetNamedItem("value").Value.ToString)
+                End If
+            End If
+
+        Next
+
+    End Sub
+
+    Private Sub Vendedor_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        Dim fileConfig As System.IO.FileInfo
+        Dim miEnsamblado As Assembly
+        Dim miStringLocalizacionEXE As String
+        miEnsamblado = Assembly.GetExecutingAssembly
+        miStringLocalizacionEXE = miEnsamblado.Location
+        Dim filename As String = miStringLocalizacionEXE
+
+        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(filename)
+        fileConfig = New System.IO.FileInfo(miStringLocalizacionEXE & "\ElriVo.xml")
+
+        Dim docXML As New XmlDocument
+        docXML.Load(fileConfig.FullName)
+        Dim nodoXML As XmlNode
+
+        For Each nodoXML In docXML.Item("configuration").Item("Usuario")
+
+            If (nodoXML.Name = "add") Then
+                If nodoXML.Attributes.GetNamedItem("key").Value = "Vendedor" Then
+                    If Me.WindowState = FormWindowState.Maximized Then
+                        nodoXML.Attributes.GetNamedItem("value").Value = "1"
+                    Else
+                        nodoXML.Attributes.GetNamedItem("value").Value = "0"
+                    End If
+                End If
+                If nodoXML.Attributes.GetNamedItem("key").Value = "VendedorColor1" Then
+                    nodoXML.Attributes.GetNamedItem("value").Value = color1
+                End If
+                If nodoXML.Attributes.GetNamedItem("key").Value = "VendedorColor2" Then
+                    nodoXML.Attributes.GetNamedItem("value").Value = color2
+                End If
+            End If
+
+        Next
+        docXML.Save(fileConfig.FullName)
+    End Sub
+
+    Private Sub Vendedor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        Me.Refresh()
+    End Sub
+
+#End Region
+
+#Region "Procedimientos para dar Estilo al Formulario"
+
+    Private Sub AsignarEventos(ByVal elControl As Control)
+        Dim funcion As New Funcion.Funcion
+
+        ' Cambiando Estilo al form
+        ' De acuerdo a la resolusion de pantall
+        Dim tam1, tam2, tam3, tam4 As Single
+        tam1 = Principal.TAMANO1 + 0.25
+        tam2 = Principal.TAMANO2 + 0.25
+        tam3 = Principal.TAMANO3 + 0.25
+        tam4 = Principal.TAMANO4 + 0.25
+
+        Dim miControl As Control
+        For Each miControl In elControl.Controls
+            AddHandler miControl.KeyPress, AddressOf Salir
+
+            If miControl.GetType.Name = "TextBox" Or miControl.GetType.Name = "RadioButton" Or miControl.GetType.Name = "ComboBox" Then
+                miControl.Font = New Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, 0)
+                miControl.ForeColor = System.Drawing.Color.FromArgb(funcion.ColorRed(Principal.CONCOLOR1), funcion.ColorGreen(Principal.CONCOLOR1), funcion.ColorBlue(Principal.CONCOLOR1))
+            End If
+            If miControl.GetType.Name = "Label" Or miControl.GetType.Name = "GroupBox" Then
+                miControl.Font = New Font("Microsoft Sans Serif", tam2, FontStyle.Regular, GraphicsUnit.Point, 0)
+                miControl.ForeColor = System.Drawing.Color.FromArgb(funcion.ColorRed(Principal.CONCOLOR2), funcion.ColorGreen(Principal.CONCOLOR2), funcion.ColorBlue(Principal.CONCOLOR2))
+            End If
+            If miControl.GetType.Name = "CheckBox" Then
+                miControl.Font = New Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, 0)
+                miControl.ForeColor = System.Drawing.Color.FromArgb(funcion.ColorRed(Principal.CONCOLOR4), funcion.ColorGreen(Principal.CONCOLOR4), funcion.ColorBlue(Principal.CONCOLOR4))
+            End If
+            If miControl.GetType.Name = "Button" Then
+                miControl.Font = New Font("Microsoft Sans Serif", tam3, FontStyle.Regular, GraphicsUnit.Point, 0)
+                miControl.ForeColor = System.Drawing.Color.FromArgb(funcion.ColorRed(Principal.CONCOLOR3), funcion.ColorGreen(Principal.CONCOLOR3), funcion.ColorBlue(Principal.CONCOLOR3))
+            End If
+        Next
+    End Sub
+#End Region
+#Region "Procedimientos para manipular el formulario"
+    Private Sub Salir(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = 27 Then Me.Close()
+    End Sub
+    Public Sub HabilitarBotones()
+        cmdNuevo.Enabled = True
+        cmdModificar.Enabled = True
+        cmdGrabar.Enabled = False
+        cmdCancelar.Enabled = False
+        cmdEliminar.Enabled = True
+        cmdBuscar.Enabled = True
+        cmdPrimero.Enabled = True
+        cmdAnterior.Enabled = True
+        cmdSiguiente.Enabled = True
+        cmdUltimo.Enabled = True
+    End Sub
+
+    Public Sub DeshabilitarBotones()
+        cmdNuevo.Enabled = False
+        cmdModificar.Enabled = False
+        cmdGrabar.Enabled = True
+        cmdCancelar.Enabled = True
+        cmdEliminar.Enabled = False
+        cmdBuscar.Enabled = False
+        cmdPrimero.Enabled = False
+        cmdAnterior.Enabled = False
+        cmdSiguiente.Enabled = False
+        cmdUltimo.Enabled = False
+    End Sub
+
+    Public Sub Mensaje(ByVal mensaje_desplegar As String)
+        If (mensaje_desplegar <> "0") Then
+            WinPopup1.WinPopupTitulo = "ElriVo"
+            WinPopup1.WinPopupMensaje = mensaje_desplegar
+            WinPopup1.WinPopupAutoHide = True
+            WinPopup1.WinPopupGosthSpeed = 25
+            WinPopup1.WinPopupAutoShow = True
+            WinPopup1.WinPopupGosth = True
+        End If
+    End Sub
+    Public Sub VerificarDatos()
+        If CargarDatos Then
+            ds.Clear()
+            ds = sentVendedor.DsRecorrerCodigo(Principal.EmpCodigo)
+            AsignarDataBinds(ds)
+            CargarDatos = False
+        End If
+    End Sub
+    Public Sub Limpiar()
+        TextBox1.Text = ""
+        TextBox2.Text = ""
+        TextBox3.Text = ""
+        TextBox4.Text = ""
+        TextBox5.Text = ""
+        TextBox6.Text = ""
+        TextBox7.Text = ""
+        TextBox7.Tag = 0
+        Label11.Text = ""
+        TextBox8.Text = ""
+        TextBox8.Tag = 0
+        Label12.Text = ""
+        TextBox9.Text = ""
+        TextBox9.Tag = 0
+        Label13.Text = ""
+        TextBox10.Text = ""
+        TextBox10.Tag = 0
+        Label14.Text = ""
+        TextBox11.Text = ""
+        TextBox11.Tag = 0
+        Label15.Text = ""
+    End Sub
+    Public Sub texto()
+        Label1.Text = "Código"
+        Label2.Text = "Descripción"
+        Label3.Text = "Dirección"
+        Label4.Text = "Teléfono"
+        Label5.Text = "Celular"
+        Label6.Text = "Tipo de Vendedor"
+        Label7.Text = "Sucursal"
+        Label8.Text = "Sucursal Productos"
+        Label9.Text = "Usuario"
+        Label10.Text = "Supervisor"
+        cmdNuevo.Text = "&Nuevo"
+        cmdModificar.Text = "&Modificar"
+        cmdGrabar.Text = "&Grabar"
+        cmdCancelar.Text = "&Cancelar"
+        cmdEliminar.Text = "&Eliminar"
+        cmdBuscar.Text = "&Buscar"
+        cmdPrimero.Text = "&Primero"
+        cmdAnterior.Text = "&Anterior"
+        cmdSiguiente.Text = "&Siguiente"
+        cmdUltimo.Text = "&Ultimo"
+
+        Tool.SetToolTip(cmdNuevo, "Crea un registro nuevo")
+        Tool.SetToolTip(cmdModificar, "Modifica un registro")
+        Tool.SetToolTip(cmdGrabar, "Graba los datos introducidos")
+        Tool.SetToolTip(cmdCancelar, "Cancela la acción actual")
+        Tool.SetToolTip(cmdEliminar, "Elimina un registro")
+        Tool.SetToolTip(cmdPrimero, "Se ubica en el primer registro")
+        Tool.SetToolTip(cmdAnterior, "Se ubica en el registro anterior al actual")
+        Tool.SetToolTip(cmdSiguiente, "Se ubica en el siguiente registro al actual")
+        Tool.SetToolTip(cmdUltimo, "Se ubica en el último registro")
+        Tool.SetToolTip(cmdBuscar, "Busca registros")
+
+        TextBox1.Visible = False
+    End Sub
+    Private Sub Vendedor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AsignarEventos(Me)
+        Limpiar()
+        texto()
+        Configuraciones()
+        HabilitarBotones()
+        VerificarDatos()
+        cmdNuevo.Focus()
+    End Sub
+#End Region
+
+    Private Sub cmdNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
+        Nuevo()
+    End Sub
+
+    Private Sub cmdModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificar.Click
+        Modificar()
+    End Sub
+
+    Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+        Grabar()
+    End Sub
+
+    Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        Cancelar()
+    End Sub
+
+    Private Sub cmdEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEliminar.Click
+        Eliminar()
+    End Sub
+
+    Private Sub cmdPrimero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrimero.Click
+        Primero()
+    End Sub
+
+    Private Sub cmdAnterior_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAnterior.Click
+        Anterior()
+    End Sub
+
+    Private Sub cmdSiguiente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSiguiente.Click
+        Siguiente()
+    End Sub
+
+    Private Sub cmdUltimo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUltimo.Click
+        Ultimo()
+    End Sub
+
+    Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
+        Buscar()
+    End Sub
+
+    Public Sub Nuevo()
+        Try
+            DeshabilitarBotones()
+            Limpiar()
+            TextBox2.Focus()
+        Catch Ex As Exception
+            Mensaje("Ha ocurrido un error grave!!")
+        Finally
+        End Try
+    End Sub
+    Public Sub Modificar()
+        If (TextBox1.Text.Trim = "") Then Exit Sub
+        Try
+            TextBox2.ReadOnly = True
+            DeshabilitarBotones()
+            cmdGrabar.Text = "&Grabar Mod."
+            TextBox3.Focus()
+        Catch
+        Finally
+        End Try
+    End Sub
+    Public Sub Grabar()
+        If TextBox2.Text.Trim = "" Then
+            Mensaje("Ingrese un Código")
+            TextBox2.Focus()
+            Exit Sub
+        Else
+            If TextBox3.Text.Trim = "" Then
+                Mensaje("Ingrese una descripción")
+                TextBox3.Focus()
+                Exit Sub
+            End If
+            If cmdGrabar.Text = "&Grabar" Then
+                If sentVendedor.Insertar(TextBox2.Text.Trim, TextBox3.Text.Trim, TextBox4.Text.Trim, TextBox5.Text.Trim, TextBox6.Text.Trim, Val(TextBox7.Tag), Val(TextBox8.Tag), Val(TextBox9.Tag), CStr(Val(TextBox10.Tag)), Val(TextBox11.Tag), Principal.UsuCodigo, Principal.EmpCodigo) Then
+                    Mensaje("Registro guardado correctamente")
+                Else
+                    Mensaje("El registro no se ha guardado")
+                    Exit Sub
+                End If
+            Else
+                If sentVendedor.Modificar(Val(TextBox1.Text), TextBox2.Text.Trim, TextBox3.Text.Trim, TextBox4.Text.Trim, TextBox5.Text.Trim, TextBox6.Text.Trim, Val(TextBox7.Tag), Val(TextBox8.Tag), Val(TextBox9.Tag), CStr(Val(TextBox10.Tag)), Val(TextBox11.Tag), Principal.UsuCodigo, Principal.EmpCodigo) Then
+                    Mensaje("Registro Modificado")
+                Else
+                    Mensaje("Registro No se Modifico")
+                    Exit Sub
+                End If
+            End If
+            TextBox2.ReadOnly = False
+            HabilitarBotones()
+            cmdNuevo.Focus()
+            CargarDatos = True
+            If (cmdGrabar.Text = "&Grabar Mod.") Then
+                cmdGrabar.Text = "&Grabar"
+            Else
+                Limpiar()
+                VerificarDatos()
+                Me.BindingContext(ds).Position = Me.BindingContext(ds).Count - 1
+                AsignarDataBinds(ds)
+            End If
+        End If
+    End Sub
+
+    Public Sub Cancelar()
+        TextBox2.ReadOnly = False
+        HabilitarBotones()
+        cmdNuevo.Focus()
+        CargarDatos = True
+        If (cmdGrabar.Text = "&Grabar Mod.") Then
+            cmdGrabar.Text = "&Grabar"
+        Else
+            Limpiar()
+            VerificarDatos()
+        End If
+    End Sub
+
+    Public Sub Eliminar()
+        If Val(TextBox1.Text) <> 0 Then
+            Dim dlg As New frmMensaje
+            dlg.lblMensaje.Text = "Esta seguro de eliminar el registro?"
+            dlg.ShowDialog()
+            If dlg.DialogResult = Windows.Forms.DialogResult.Yes Then
+                If sentVendedor.Eliminar(Val(TextBox1.Text), TextBox2.Text.Trim, TextBox3.Text.Trim, Principal.UsuCodigo, Principal.EmpCodigo) Then
+                    Limpiar()
+                    CargarDatos = True
+                    VerificarDatos()
+                    Mensaje("Registro Eliminado")
+                Else
+                    Mensaje("Registro no fue Eliminado")
+                End If
+            End If
+        End If
+        cmdNuevo.Focus()
+    End Sub
+
+    Public Sub Primero()
+        VerificarDatos()
+        Me.BindingContext(ds).Position = 0
+        AsignarDataBinds(ds)
+    End Sub
+
+    Public Sub Anterior()
+        VerificarDatos()
+        Me.BindingContext(ds).Position -= 1
+        AsignarDataBinds(ds)
+    End Sub
+
+    Public Sub Siguiente()
+        VerificarDatos()
+        Me.BindingContext(ds).Position += 1
+        AsignarDataBinds(ds)
+    End Sub
+
+    Public Sub Ultimo()
+        VerificarDatos()
+        Me.BindingContext(ds).Position = Me.BindingContext(ds).Count - 1
+        AsignarDataBinds(ds)
+    End Sub
+
+    Public Sub Buscar()
+        MdBuscador.Buscar_Tabla("VENDEDOR", "DESVENDEDOR", "CODVENDEDOR", "NUMVENDEDOR", "Buscar Vendedor", "", "", "", "", "", "", "", "", "", "", "", "")
+        If MdBuscador.Campo_clave_tablas <> 0 Then
+            TextBox1.Text = MdBuscador.Campo_clave_tablas
+            AsignarDataBindsBuscarCodigo(MdBuscador.Campo_clave_tablas)
+        End If
+    End Sub
+
+    Private Sub AsignarDataBinds(ByVal ds As DataTable)
+        Me.TextBox1.DataBindings.Clear()
+        TextBox1.DataBindings.Add(New Binding("Text", ds, "CODVENDEDOR"))
+        TextBox1.DataBindings.Clear()
+        AsignarDataBindsBuscarCodigo(Val(TextBox1.Text))
+    End Sub
+
+    Private Sub AsignarDataBindsBuscarCodigo(ByVal parametro_busqueda As Long)
+        Me.TextBox2.DataBindings.Clear()
+        Me.TextBox3.DataBindings.Clear()
+        Me.TextBox4.DataBindings.Clear()
+        Me.TextBox5.DataBindings.Clear()
+        Me.TextBox6.DataBindings.Clear()
+        Me.TextBox7.DataBindings.Clear()
+        Me.TextBox8.DataBindings.Clear()
+        Me.TextBox9.DataBindings.Clear()
+        Me.TextBox10.DataBindings.Clear()
+        Me.TextBox11.DataBindings.Clear()
+
+        DsMover.Clear()
+        DsMover = sentVendedor.DsRecorrerDescripcion(parametro_busqueda)
+        TextBox2.DataBindings.Add(New Binding("Text", DsMover, "NUMVENDEDOR"))
+        TextBox3.DataBindings.Add(New Binding("Text", DsMover, "DESVENDEDOR"))
+        TextBox4.DataBindings.Add(New Binding("Text", DsMover, "DIRECCION"))
+        TextBox5.DataBindings.Add(New Binding("Text", DsMover, "TELEFONO"))
+        TextBox6.DataBindings.Add(New Binding("Text", DsMover, "CELULAR"))
+        TextBox7.DataBindings.Add(New Binding("Text", DsMover, "NUMTIPOVENDEDOR"))
+        TextBox8.DataBindings.Add(New Binding("Text", DsMover, "NUMSUCURSALPERTENECE"))
+        TextBox9.DataBindings.Add(New Binding("Text", DsMover, "NUMSUCURSALPRODUCTO"))
+        TextBox10.DataBindings.Add(New Binding("Text", DsMover, "USUARIO"))
+        TextBox11.DataBindings.Add(New Binding("Text", DsMover, "NUMSUPERVISOR"))
+        TextBox2.DataBindings.Clear()
+        TextBox3.DataBindings.Clear()
+        TextBox4.DataBindings.Clear()
+        TextBox5.DataBindings.Clear()
+        TextBox6.DataBindings.Clear()
+        TextBox7.DataBindings.Clear()
+        TextBox8.DataBindings.Clear()
+        TextBox9.DataBindings.Clear()
+        TextBox10.DataBindings.Clear()
+        TextBox11.DataBindings.Clear()
+        ' Sin usuario la consulta devuelve 0
+        If TextBox10.Text.Trim = "0" Then TextBox10.Text = ""
+        ValidarTipoVendedor()
+        ValidarSucursalPertenece()
+        ValidarSucursalProducto()
+        ValidarUsuario()
+        ValidarSupervisor()
+    End Sub
+
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
+        Dim tecla As New System.Int16
+        tecla = Asc(e.KeyChar)
+        Dim texto_permitido As Object = "abcdefghijklmnñopqrstuvwxyzABCDEFGHIJKLMNÑOPQRSTUVWXYZáéíóúÁÉÍÓÚ/&#@0123456789" & Chr(Keys.Back) & Chr(Keys.Enter) & " "
+        If InStr(texto_permitido, Chr(tecla)) = 0 Then
+            tecla = 0
+        Else
+            If tecla = Keys.Enter Then TextBox3.Focus()
+        End If
+        If tecla = 0 Then e.Handled = True
+    End Sub
+
+    Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
+        Dim tecla As New System.Int16
+        tecla = Asc(e.KeyChar)
+        Dim texto_permitido As Object = "abcdefghijklmnñopqrstuvwxyzABCDEFGHIJKLMNÑOPQRSTUVWXYZáéíóúÁÉÍÓÚ/&#@0123456789" & Chr(Keys.Back) & Chr(Keys.Enter) & " "
+        If InStr(texto_permitido, Chr(tecla)) = 0 Then
+            tecla = 0
+        Else
+            If tecla = Keys.Enter Then TextBox4.Focus()
+        End If
+        If tecla = 0 Then e.Handled = True
+    End Sub
+
+    Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox4.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            TextBox5.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox5.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            TextBox6.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox6.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            TextBox7.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox7.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            TextBox8.Focus()
+        End If
+        ' El asterisco abre el buscador en lugar de escribirse.
+        If tecla = 42 Then
+            MdBuscador.Buscar_Tabla("TIPOVENDEDOR", "DESTIPOVENDEDOR", "CODTIPOVENDEDOR", "NUMTIPOVENDEDOR", "Buscar Tipo de Vendedor", "", "", "", "", "", "", "", "", "", "", "", "")
+            If MdBuscador.Campo_clave_tablas <> 0 Then
+                TextBox7.Tag = MdBuscador.Campo_clave_tablas
+                TextBox7.Text = MdBuscador.Campo_numero_tablas
+                Label11.Text = MdBuscador.Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox8.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            TextBox9.Focus()
+        End If
+        ' El asterisco abre el buscador en lugar de escribirse.
+        If tecla = 42 Then
+            MdBuscador.Buscar_Tabla("SUCURSAL", "DESSUCURSAL", "CODSUCURSAL", "NUMSUCURSAL", "Buscar Sucursal", "", "", "", "", "", "", "", "", "", "", "", "")
+            If MdBuscador.Campo_clave_tablas <> 0 Then
+                TextBox8.Tag = MdBuscador.Campo_clave_tablas
+                TextBox8.Text = MdBuscador.Campo_numero_tablas
+                Label12.Text = MdBuscador.Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox9.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            TextBox10.Focus()
+        End If
+        ' El asterisco abre el buscador en lugar de escribirse.
+        If tecla = 42 Then
+            MdBuscador.Buscar_Tabla("SUCURSAL", "DESSUCURSAL", "CODSUCURSAL", "NUMSUCURSAL", "Buscar Sucursal", "", "", "", "", "", "", "", "", "", "", "", "")
+            If MdBuscador.Campo_clave_tablas <> 0 Then
+                TextBox9.Tag = MdBuscador.Campo_clave_tablas
+                TextBox9.Text = MdBuscador.Campo_numero_tablas
+                Label13.Text = MdBuscador.Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox10.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            TextBox11.Focus()
+        End If
+        ' El asterisco abre el buscador en lugar de escribirse.
+        If tecla = 42 Then
+            MdBuscador.Buscar_Tabla("USUARIO", "DESUSUARIO", "CODUSUARIO", "CODUSUARIO", "Buscar Usuario", "", "", "", "", "", "", "", "", "", "", "", "")
+            If MdBuscador.Campo_clave_tablas <> 0 Then
+                TextBox10.Tag = MdBuscador.Campo_clave_tablas
+                TextBox10.Text = MdBuscador.Campo_numero_tablas
+                Label14.Text = MdBuscador.Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox11.KeyPress
+        Dim tecla As System.Int16 = Asc(e.KeyChar)
+        If tecla = Keys.Enter Then
+            If cmdGrabar.Enabled = True Then
+                cmdGrabar.Focus()
+            Else
+                cmdNuevo.Focus()
+            End If
+        End If
+        ' El asterisco abre el buscador en lugar de escribirse.
+        If tecla = 42 Then
+            MdBuscador.Buscar_Tabla("SUPERVISORVENTA", "DESCRIPCION", "CODSUPERVISOR", "NUMSUPERVISOR", "Buscar Supervisor", "", "", "", "", "", "", "", "", "", "", "", "")
+            If MdBuscador.Campo_clave_tablas <> 0 Then
+                TextBox11.Tag = MdBuscador.Campo_clave_tablas
+                TextBox11.Text = MdBuscador.Campo_numero_tablas
+                Label15.Text = MdBuscador.Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox11.Focus()
+            Case Keys.Down
+                TextBox3.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox2.Focus()
+            Case Keys.Down
+                TextBox4.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox4_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox4.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox3.Focus()
+            Case Keys.Down
+                TextBox5.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox5_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox5.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox4.Focus()
+            Case Keys.Down
+                TextBox6.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox6_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox6.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox5.Focus()
+            Case Keys.Down
+                TextBox7.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox7_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox7.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox6.Focus()
+            Case Keys.Down
+                TextBox8.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox8_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox8.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox7.Focus()
+            Case Keys.Down
+                TextBox9.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox9_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox9.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox8.Focus()
+            Case Keys.Down
+                TextBox10.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox10_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox10.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox9.Focus()
+            Case Keys.Down
+                TextBox11.Focus()
+        End Select
+    End Sub
+    Private Sub TextBox11_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox11.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Up
+                TextBox10.Focus()
+            Case Keys.Down
+                TextBox2.Focus()
+        End Select
+    End Sub
+
+    Private Sub TextBox2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Validated
+        If cmdGrabar.Enabled = True And cmdGrabar.Text = "&Grabar" And TextBox2.Text.Trim <> "" Then
+            If sentfuncion.Validar_Tabla("CODVENDEDOR", "VENDEDOR", _
+                                         "NUMVENDEDOR", TextBox2.Text.Trim, _
+                                         Principal.EmpCodigo) = 0 Then
+                Mensaje("Código Nuevo!!!")
+                TextBox3.Focus()
+            Else
+                Mensaje("Código Existe..!!!")
+                Limpiar()
+                TextBox2.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Sub TextBox7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox7.Validated
+        If cmdGrabar.Enabled = True And TextBox7.Text.Trim <> "" Then
+            If Not ValidarTipoVendedor() Then
+                Mensaje("El tipo de vendedor no existe, ingrese otro")
+                TextBox7.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Function ValidarTipoVendedor() As Boolean
+        TextBox7.Tag = 0
+        Label11.Text = ""
+        If TextBox7.Text.Trim = "" Then Return False
+        TextBox7.Tag = sentfuncion.Validar_Tabla("CODTIPOVENDEDOR", "TIPOVENDEDOR", "NUMTIPOVENDEDOR", TextBox7.Text.Trim, Principal.EmpCodigo)
+        If Val(TextBox7.Tag) = 0 Then Return False
+        Label11.Text = sentfuncion.Descripcion_Tabla("DESTIPOVENDEDOR", "TIPOVENDEDOR", "CODTIPOVENDEDOR", TextBox7.Tag.ToString, Principal.EmpCodigo)
+        Return True
+    End Function
+
+    Private Sub TextBox8_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox8.Validated
+        If cmdGrabar.Enabled = True And TextBox8.Text.Trim <> "" Then
+            If Not ValidarSucursalPertenece() Then
+                Mensaje("La sucursal no existe, ingrese otra")
+                TextBox8.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Function ValidarSucursalPertenece() As Boolean
+        TextBox8.Tag = 0
+        Label12.Text = ""
+        If TextBox8.Text.Trim = "" Then Return False
+        TextBox8.Tag = sentfuncion.Validar_Tabla("CODSUCURSAL", "SUCURSAL", "NUMSUCURSAL", TextBox8.Text.Trim, Principal.EmpCodigo)
+        If Val(TextBox8.Tag) = 0 Then Return False
+        Label12.Text = sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", TextBox8.Tag.ToString, Principal.EmpCodigo)
+        Return True
+    End Function
+
+    Private Sub TextBox9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox9.Validated
+        If cmdGrabar.Enabled = True And TextBox9.Text.Trim <> "" Then
+            If Not ValidarSucursalProducto() Then
+                Mensaje("La sucursal no existe, ingrese otra")
+                TextBox9.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Function ValidarSucursalProducto() As Boolean
+        TextBox9.Tag = 0
+        Label13.Text = ""
+        If TextBox9.Text.Trim = "" Then Return False
+        TextBox9.Tag = sentfuncion.Validar_Tabla("CODSUCURSAL", "SUCURSAL", "NUMSUCURSAL", TextBox9.Text.Trim, Principal.EmpCodigo)
+        If Val(TextBox9.Tag) = 0 Then Return False
+        Label13.Text = sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", TextBox9.Tag.ToString, Principal.EmpCodigo)
+        Return True
+    End Function
+
+    Private Sub TextBox10_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox10.Validated
+        If cmdGrabar.Enabled = True And TextBox10.Text.Trim <> "" Then
+            If Not ValidarUsuario() Then
+                Mensaje("El usuario no existe, ingrese otro")
+                TextBox10.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Function ValidarUsuario() As Boolean
+        TextBox10.Tag = 0
+        Label14.Text = ""
+        If TextBox10.Text.Trim = "" Then Return False
+        TextBox10.Tag = sentfuncion.Validar_Tabla("CODUSUARIO", "USUARIO", "CODUSUARIO", TextBox10.Text.Trim, Principal.EmpCodigo)
+        If Val(TextBox10.Tag) = 0 Then Return False
+        Label14.Text = sentfuncion.Descripcion_Tabla("DESUSUARIO", "USUARIO", "CODUSUARIO", TextBox10.Tag.ToString, Principal.EmpCodigo)
+        Return True
+    End Function
+
+    Private Sub TextBox11_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox11.Validated
+        If cmdGrabar.Enabled = True And TextBox11.Text.Trim <> "" Then
+            If Not ValidarSupervisor() Then
+                Mensaje("El supervisor no existe, ingrese otro")
+                TextBox11.Focus()
+            End If
+        End If
+    End Sub
+
+    Private Function ValidarSupervisor() As Boolean
+        TextBox11.Tag = 0
+        Label15.Text = ""
+        If TextBox11.Text.Trim = "" Then Return False
+        TextBox11.Tag = sentfuncion.Validar_Tabla("CODSUPERVISOR", "SUPERVISORVENTA", "NUMSUPERVISOR", TextBox11.Text.Trim, Principal.EmpCodigo)
+        If Val(TextBox11.Tag) = 0 Then Return False
+        Label15.Text = sentfuncion.Descripcion_Tabla("DESCRIPCION", "SUPERVISORVENTA", "CODSUPERVISOR", TextBox11.Tag.ToString, Principal.EmpCodigo)
+        Return True
+    End Function
+
+End Class
