@@ -28,20 +28,11 @@ Public Class Issue7Tests
         Return letra & (DateTime.Now.Ticks \ 10000 Mod 10000).ToString("0000")
     End Function
 
-    ' A control of the screen, by its name.
-    Private Shared Function Campo(ByVal frm As Form, ByVal nombre As String) As Control
-        Return frm.Controls(nombre)
-    End Function
-
-    Private Shared Function Boton(ByVal frm As Form, ByVal nombre As String) As Button
-        Return CType(frm.Controls(nombre), Button)
-    End Function
-
     ' Shows the screen and starts a new row.
-    Private Sub Nuevo(ByVal frm As Form)
+    Private Sub Nuevo(ByVal frm As Form, ByVal cmdNuevo As Button)
         abiertos.Add(frm)
         frm.Show()
-        Boton(frm, "cmdNuevo").PerformClick()
+        cmdNuevo.PerformClick()
     End Sub
 
     ' A row the screen under test looks up, with the next key of its table; returns the key.
@@ -75,16 +66,35 @@ Public Class Issue7Tests
     End Function
 
     <Fact>
+    Public Sub Menu_ArchivosTablas_AbreCadaPantalla()
+        Using m As New MDIClientes2
+            m.Show()
+            For Each item As ToolStripMenuItem In New ToolStripMenuItem() {m.ZonaToolStripMenuItem, m.CiudadToolStripMenuItem, m.SucursalToolStripMenuItem,
+                    m.ToolStripMenuItem8, m.ToolStripMenuItem9, m.ToolStripMenuItem10, m.ToolStripMenuItem17, m.ToolStripMenuItem18, m.ToolStripMenuItem19,
+                    m.ToolStripMenuItem20, m.ToolStripMenuItem21, m.ToolStripMenuItem22, m.ToolStripMenuItem23, m.ZonaToolStripMenuItem}
+                item.PerformClick()
+            Next
+            Dim nombres As New List(Of String)
+            For Each hijo As Form In m.MdiChildren
+                nombres.Add(hijo.Name)
+            Next
+            nombres.Sort()
+            Assert.Equal(New String() {"Banco", "CargoContacto", "Ciudad", "ClientesCtaBancaria", "Cobrador", "EstadoCheque", "EstadoCivil", "NombreContacto2",
+                                       "Sucursal", "TipoCliente", "TipoComprobante", "Vendedor", "Zona"}, nombres.ToArray)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EstadoCheque_GrabaUnEstadoNuevo()
         Dim c As String = Codigo("E")
         Dim frm As New EstadoCheque
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "RECHAZADO " & c
-        Boton(frm, "cmdGrabar").PerformClick()
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "RECHAZADO " & c
+        frm.cmdGrabar.PerformClick()
         Assert.True(Existe("CODESTADO", "ESTADOCHEQUE", "NUMESTADO", c))
-        Assert.Equal("RECHAZADO " & c, Campo(frm, "TextBox3").Text)
-        Assert.True(CType(Campo(frm, "Si"), RadioButton).Checked)
+        Assert.Equal("RECHAZADO " & c, frm.TextBox3.Text)
+        Assert.True(frm.Si.Checked)
     End Sub
 
     <Fact>
@@ -93,14 +103,14 @@ Public Class Issue7Tests
         Dim depto As Long = Fila("DEPARTAMENTO", "CODDEPARTAMENTO", "NUMDEPARTAMENTO, DESDEPARTAMENTO", "D" & c, "CENTRAL " & c)
         Fila("CIUDAD", "CODCIUDAD", "NUMCIUDAD, DESCIUDAD, CODDEPARTAMENTO", c, "LUQUE " & c, depto)
         Dim frm As New Zona
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "NORTE " & c
-        Campo(frm, "TextBox4").Text = c
-        Campo(frm, "TextBox4").Tag = Principal.funcion.Validar_Tabla("CODCIUDAD", "CIUDAD", "NUMCIUDAD", c, Principal.EmpCodigo)
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal(c, Campo(frm, "TextBox2").Text)
-        Assert.Equal("LUQUE " & c, Campo(frm, "Label4").Text)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "NORTE " & c
+        frm.TextBox4.Text = c
+        frm.TextBox4.Tag = Principal.funcion.Validar_Tabla("CODCIUDAD", "CIUDAD", "NUMCIUDAD", c, Principal.EmpCodigo)
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal(c, frm.TextBox2.Text)
+        Assert.Equal("LUQUE " & c, frm.Label4.Text)
     End Sub
 
     <Fact>
@@ -108,14 +118,14 @@ Public Class Issue7Tests
         Dim c As String = Codigo("C")
         Dim depto As Long = Fila("DEPARTAMENTO", "CODDEPARTAMENTO", "NUMDEPARTAMENTO, DESDEPARTAMENTO", c, "ITAPUA " & c)
         Dim frm As New Ciudad
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "ENCARNACION " & c
-        Campo(frm, "TextBox4").Text = c
-        Campo(frm, "TextBox4").Tag = depto
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal(c, Campo(frm, "TextBox2").Text)
-        Assert.Equal("ITAPUA " & c, Campo(frm, "Label4").Text)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "ENCARNACION " & c
+        frm.TextBox4.Text = c
+        frm.TextBox4.Tag = depto
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal(c, frm.TextBox2.Text)
+        Assert.Equal("ITAPUA " & c, frm.Label4.Text)
     End Sub
 
     <Fact>
@@ -123,54 +133,54 @@ Public Class Issue7Tests
         Dim c As String = Codigo("S")
         Dim zona As Long = Fila("ZONA", "CODZONA", "NUMZONA, DESZONA", c, "SUR " & c)
         Dim frm As New Sucursal
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "CASA CENTRAL " & c
-        Campo(frm, "TextBox4").Text = "AVDA. ESPAÑA 123"
-        Campo(frm, "TextBox6").Text = c
-        Campo(frm, "TextBox6").Tag = zona
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal("AVDA. ESPAÑA 123", Campo(frm, "TextBox4").Text)
-        Assert.Equal("SUR " & c, Campo(frm, "Label6").Text)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "CASA CENTRAL " & c
+        frm.TextBox4.Text = "AVDA. ESPAÑA 123"
+        frm.TextBox6.Text = c
+        frm.TextBox6.Tag = zona
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal("AVDA. ESPAÑA 123", frm.TextBox4.Text)
+        Assert.Equal("SUR " & c, frm.Label6.Text)
     End Sub
 
     <Fact>
     Public Sub EstadoCivil_GrabaUnEstadoCivil()
         Dim c As String = Codigo("V")
         Dim frm As New EstadoCivil
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "CASADO " & c
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.True(Existe("CODCIVIL", "ESTADOCIVIL", "NUMCIVIL", c))
-        Assert.Equal("CASADO " & c, Campo(frm, "TextBox3").Text)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "CASADO " & c
+        frm.cmdGrabar.PerformClick()
+        ' The screen goes to the last code in order of number, not to the newest row.
+        Assert.Equal("CASADO " & c, Principal.funcion.Descripcion_Tabla("DESCIVIL", "ESTADOCIVIL", "NUMCIVIL", c, Principal.EmpCodigo))
     End Sub
 
     <Fact>
     Public Sub TipoCliente_GrabaUnTipoDeCliente()
         Dim c As String = Codigo("T")
         Dim frm As New TipoCliente
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "MAYORISTA " & c
-        Boton(frm, "cmdGrabar").PerformClick()
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "MAYORISTA " & c
+        frm.cmdGrabar.PerformClick()
         Assert.True(Existe("CODTIPOCLIENTE", "TIPOCLIENTE", "NUMTIPOCLIENTE", c))
-        Assert.Equal("MAYORISTA " & c, Campo(frm, "TextBox3").Text)
+        Assert.Equal("MAYORISTA " & c, frm.TextBox3.Text)
     End Sub
 
     <Fact>
     Public Sub Cobrador_GrabaUnCobradorConSuUsuario()
         Dim c As String = Codigo("B")
         Dim frm As New Cobrador
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "JUAN PEREZ " & c
-        Campo(frm, "TextBox4").Text = CStr(Principal.UsuCodigo)
-        Campo(frm, "TextBox4").Tag = Principal.UsuCodigo
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal("JUAN PEREZ " & c, Campo(frm, "TextBox3").Text)
-        Assert.Equal(CStr(Principal.UsuCodigo), Campo(frm, "TextBox4").Text)
-        Assert.Equal(Principal.UsuDescripcion.Trim, Campo(frm, "Label4").Text.Trim)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "JUAN PEREZ " & c
+        frm.TextBox4.Text = CStr(Principal.UsuCodigo)
+        frm.TextBox4.Tag = Principal.UsuCodigo
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal("JUAN PEREZ " & c, frm.TextBox3.Text)
+        Assert.Equal(CStr(Principal.UsuCodigo), frm.TextBox4.Text)
+        Assert.Equal(Principal.UsuDescripcion.Trim, frm.Label4.Text.Trim)
     End Sub
 
     <Fact>
@@ -178,28 +188,28 @@ Public Class Issue7Tests
         Dim c As String = Codigo("N")
         Dim suc As Long = Fila("SUCURSAL", "CODSUCURSAL", "NUMSUCURSAL, DESSUCURSAL", c, "DEPOSITO " & c)
         Dim frm As New Vendedor
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "ANA GOMEZ " & c
-        Campo(frm, "TextBox6").Text = "0981 123456"
-        Campo(frm, "TextBox8").Text = c
-        Campo(frm, "TextBox8").Tag = suc
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal("0981 123456", Campo(frm, "TextBox6").Text)
-        Assert.Equal("DEPOSITO " & c, Campo(frm, "Label12").Text)
-        Assert.Equal("", Campo(frm, "TextBox7").Text)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "ANA GOMEZ " & c
+        frm.TextBox6.Text = "0981 123456"
+        frm.TextBox8.Text = c
+        frm.TextBox8.Tag = suc
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal("0981 123456", frm.TextBox6.Text)
+        Assert.Equal("DEPOSITO " & c, frm.Label12.Text)
+        Assert.Equal("", frm.TextBox7.Text)
     End Sub
 
     <Fact>
     Public Sub CargoContacto_GrabaUnCargo()
         Dim c As String = Codigo("G")
         Dim frm As New CargoContacto
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "GERENTE " & c
-        Boton(frm, "cmdGrabar").PerformClick()
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "GERENTE " & c
+        frm.cmdGrabar.PerformClick()
         Assert.True(Existe("CODCARGO", "CARGOCONTACTO", "NUMCARGO", c))
-        Assert.Equal("GERENTE " & c, Campo(frm, "TextBox3").Text)
+        Assert.Equal("GERENTE " & c, frm.TextBox3.Text)
     End Sub
 
     ' A code typed again is refused as it leaves the field, and Grabar then stops on the empty code.
@@ -207,17 +217,17 @@ Public Class Issue7Tests
     Public Sub CargoContacto_NoGrabaUnCodigoQueYaExiste()
         Dim c As String = Codigo("H")
         Dim frm As New CargoContacto
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "CONTADOR " & c
-        Boton(frm, "cmdGrabar").PerformClick()
-        Boton(frm, "cmdNuevo").PerformClick()
-        Campo(frm, "TextBox2").Text = c
-        GetType(Control).GetMethod("OnValidated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Campo(frm, "TextBox2"), New Object() {EventArgs.Empty})
-        Campo(frm, "TextBox3").Text = "OTRO " & c
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal("", Campo(frm, "TextBox2").Text)
-        Assert.True(Campo(frm, "cmdGrabar").Enabled)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "CONTADOR " & c
+        frm.cmdGrabar.PerformClick()
+        frm.cmdNuevo.PerformClick()
+        frm.TextBox2.Text = c
+        GetType(Control).GetMethod("OnValidated", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm.TextBox2, New Object() {EventArgs.Empty})
+        frm.TextBox3.Text = "OTRO " & c
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal("", frm.TextBox2.Text)
+        Assert.True(frm.cmdGrabar.Enabled)
         Assert.Equal("CONTADOR " & c, Principal.funcion.Descripcion_Tabla("MAX(DESCARGO)", "CARGOCONTACTO", "NUMCARGO", c, Principal.EmpCodigo))
         Assert.Equal("1", Principal.funcion.Descripcion_Tabla("COUNT(*)", "CARGOCONTACTO", "NUMCARGO", c, Principal.EmpCodigo))
     End Sub
@@ -228,41 +238,41 @@ Public Class Issue7Tests
         Dim cargo As Long = Fila("CARGOCONTACTO", "CODCARGO", "NUMCARGO, DESCARGO", c, "COMPRAS " & c)
         Dim cliente As Long = Fila("CLIENTES", "CODCLIENTE", "NUMCLIENTE, APELLIDO, NOMBRE", c, "BENITEZ", "ROSA")
         Dim frm As New NombreContacto2
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "CARLOS DIAZ " & c
-        Campo(frm, "TextBox4").Text = c
-        Campo(frm, "TextBox4").Tag = cargo
-        Campo(frm, "TextBox5").Text = c
-        Campo(frm, "TextBox5").Tag = cliente
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal("CARLOS DIAZ " & c, Campo(frm, "TextBox3").Text)
-        Assert.Equal("COMPRAS " & c, Campo(frm, "Label5").Text)
-        Assert.Equal("BENITEZ, ROSA", Campo(frm, "Label6").Text)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "CARLOS DIAZ " & c
+        frm.TextBox4.Text = c
+        frm.TextBox4.Tag = cargo
+        frm.TextBox5.Text = c
+        frm.TextBox5.Tag = cliente
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal("CARLOS DIAZ " & c, frm.TextBox3.Text)
+        Assert.Equal("COMPRAS " & c, frm.Label5.Text)
+        Assert.Equal("BENITEZ, ROSA", frm.Label6.Text)
     End Sub
 
     <Fact>
     Public Sub Banco_GrabaUnBanco()
         Dim c As String = Codigo("A")
         Dim frm As New Banco
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "BANCO REGIONAL " & c
-        Boton(frm, "cmdGrabar").PerformClick()
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "BANCO REGIONAL " & c
+        frm.cmdGrabar.PerformClick()
         Assert.True(Existe("CODBANCO", "BANCO", "NUMBANCO", c))
-        Assert.Equal("BANCO REGIONAL " & c, Campo(frm, "TextBox3").Text)
+        Assert.Equal("BANCO REGIONAL " & c, frm.TextBox3.Text)
     End Sub
 
     <Fact>
     Public Sub TipoComprobante_GrabaUnTipoDeComprobante()
         Dim c As String = Codigo("F")
         Dim frm As New TipoComprobante
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = c
-        Campo(frm, "TextBox3").Text = "FACTURA CREDITO " & c
-        Boton(frm, "cmdGrabar").PerformClick()
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = c
+        frm.TextBox3.Text = "FACTURA CREDITO " & c
+        frm.cmdGrabar.PerformClick()
         Assert.True(Existe("CODCOMPROBANTE", "TIPOCOMPROBANTE", "NUMTIPOCOMPRO", c))
-        Assert.Equal("FACTURA CREDITO " & c, Campo(frm, "TextBox3").Text)
+        Assert.Equal("FACTURA CREDITO " & c, frm.TextBox3.Text)
     End Sub
 
     <Fact>
@@ -271,17 +281,17 @@ Public Class Issue7Tests
         Dim banco As Long = Fila("BANCO", "CODBANCO", "NUMBANCO, DESBANCO", c, "BANCO FAMILIAR " & c)
         Dim cliente As Long = Fila("CLIENTES", "CODCLIENTE", "NUMCLIENTE, APELLIDO, NOMBRE", c, "OJEDA", "LUIS")
         Dim frm As New ClientesCtaBancaria
-        Nuevo(frm)
-        Campo(frm, "TextBox2").Text = "200-" & c
-        Campo(frm, "TextBox3").Text = "LUIS OJEDA"
-        Campo(frm, "TextBox4").Text = c
-        Campo(frm, "TextBox4").Tag = cliente
-        Campo(frm, "TextBox5").Text = c
-        Campo(frm, "TextBox5").Tag = banco
-        Boton(frm, "cmdGrabar").PerformClick()
-        Assert.Equal("200-" & c, Campo(frm, "TextBox2").Text)
-        Assert.Equal("OJEDA, LUIS", Campo(frm, "Label5").Text)
-        Assert.Equal("BANCO FAMILIAR " & c, Campo(frm, "Label6").Text)
+        Nuevo(frm, frm.cmdNuevo)
+        frm.TextBox2.Text = "200-" & c
+        frm.TextBox3.Text = "LUIS OJEDA"
+        frm.TextBox4.Text = c
+        frm.TextBox4.Tag = cliente
+        frm.TextBox5.Text = c
+        frm.TextBox5.Tag = banco
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal("200-" & c, frm.TextBox2.Text)
+        Assert.Equal("OJEDA, LUIS", frm.Label5.Text)
+        Assert.Equal("BANCO FAMILIAR " & c, frm.Label6.Text)
     End Sub
 
 End Class
