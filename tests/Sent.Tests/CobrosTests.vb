@@ -1,11 +1,12 @@
 'Client debts and their collection: DebitosCliente (a debit with its instalments), CobroRetencion (a collection
 'that pays instalments) and Pagare (a promissory note that takes over an invoice's instalments), insert, read,
-'change, read, delete through each library's own class, in company 9816
+'change, read, delete through each library's own class, and SentDocumentosEntregados (documents handed to a collector
+'for collection, with the promissory note it makes), in company 9816
 'with its client, currency, branch, voucher type, collector, form of payment and seller.
 Public Class CobrosTests
 
     Private Const Emp As Integer = 9816
-    Private Shared ReadOnly Tablas() As String = {"PAGAREFACTURA", "PAGAREDEUDORES", "PAGARE", "FACTURAAFECTADA", "FACTURACOBRAR", "COBRANZAS", "VENTAS", "CLIENTES", "MONEDA", "SUCURSAL",
+    Private Shared ReadOnly Tablas() As String = {"DOCUMENTOSENTREGADOS", "DETPC", "PAGAREFACTURA", "PAGAREDEUDORES", "PAGARE", "FACTURAAFECTADA", "FACTURACOBRAR", "COBRANZAS", "VENTAS", "CLIENTES", "MONEDA", "SUCURSAL",
                                                   "COBRADOR", "TIPOFORMACOBRO", "VENDEDOR"}
 
     Public Sub New()
@@ -13,7 +14,7 @@ Public Class CobrosTests
         Ejecutar("INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98161, " & Emp & ", 'C1', 'Ana', 'Vera')",
                  "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98161, " & Emp & ", 'GS', 'Guaraníes', 0, 1)",
                  "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98161, " & Emp & ", '1', 'Casa central')",
-                 "INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98161, 'ND', 'Nota de débito')",
+                 "INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98161, " & Emp & ", 'ND', 'Nota de débito')",
                  "INSERT INTO COBRADOR(CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES(98161, " & Emp & ", 'K1', 'Juan Cobrador')",
                  "INSERT INTO TIPOFORMACOBRO(CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD) VALUES(98161, " & Emp & ", 'EF', 'Efectivo', '1')",
                  "INSERT INTO VENDEDOR(CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES(98161, " & Emp & ", 'V1', 'Carlos Ruiz')")
@@ -21,7 +22,7 @@ Public Class CobrosTests
 
     Private Shared Sub Terminar()
         Ejecutar("DELETE FROM PAGARECUOTAS WHERE CODPAGARE IN (SELECT CODPAGARE FROM PAGARE WHERE CODEMPRESA = " & Emp & ")",
-                 "DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE = 98161")
+                 "DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE IN (98161, 98162)", "DELETE FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp)
         Limpiar(Emp, Tablas)
     End Sub
 
@@ -132,6 +133,42 @@ Public Class CobrosTests
             Assert.True(p.Eliminar(operacion, Emp))
             Assert.Equal(0, p.DsRecorrerDescripcion(operacion, Emp).Tables(0).Rows.Count)
             Assert.Equal(300000D, Saldo(98161, 1))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DocumentosEntregados_InsertReadChangeDelete()
+        Dim d As New SentDocumentosEntregados.SentDocumentosEntregados
+        Ejecutar("INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98162, " & Emp & ", 'PAG', 'Pagaré')",
+                 "INSERT INTO DETPC(CODEMPRESA, CODSUCURSAL, IP, CODCOMPROBANTE, ULTIMO) VALUES(" & Emp & ", 98161, '127.0.0.1', 98161, 6)")
+        Dim detalle As New DataTable
+        For Each c As String In {"CodVenta", "NUMEROCUOTA", "Importe", "OBSERVACION"}
+            detalle.Columns.Add(c)
+        Next
+        detalle.Rows.Add(98161, 1, "150.000", "")
+        Try
+            Assert.True(d.Insertar(CStr(Emp), "1", "98161", "98161", "15/03/2024", "7", "98161", "98161", "127.0.0.1", 2, "Ruta centro", detalle, "1",
+                                   98161, "P-7", "15/04/2024", "150.000", "98161"))
+            Dim clave As DataRow = d.DsRecorrerCodigo(Emp).Rows(0)
+            Assert.Equal("7", CStr(clave("NUMERO")).Trim)
+            Dim fila As DataRow = d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows(0)
+            Assert.Equal("Juan Cobrador", fila("DESREPARTIDOR"))
+            Assert.Equal("15/03/2024", fila("FECHAPLANILLA"))
+            Assert.Equal(7D, CDec(Valor("SELECT ULTIMO FROM DETPC WHERE CODEMPRESA = " & Emp)))
+            Dim pagare As Long = CLng(Valor("SELECT CODPAGARE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA = " & Emp))
+            Assert.Equal("P-7", CStr(Valor("SELECT NUMPAGARE FROM PAGARE WHERE CODPAGARE = " & pagare)).Trim)
+            detalle.Rows.Add(98161, 2, "50.000", "")
+            Assert.True(d.Modificar(CStr(Emp), "1", "98161", "98161", "7", "98161", 2, "Ruta centro", "", "", detalle, "1", "16/03/2024",
+                                    98161, "P-7", "30/04/2024", "200.000", "98161", "98161", pagare))
+            Assert.Equal(2, d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows.Count)
+            Assert.Equal("16/03/2024", d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows(0)("FECHAPLANILLA"))
+            Assert.Equal(200000D, CDec(Valor("SELECT SALDOPAGARE FROM PAGARE WHERE CODPAGARE = " & pagare)))
+            Assert.True(d.Eliminar("98161", "7", Emp, 98161, 1, 98161, "16/03/2024", detalle))
+            Assert.Equal(0, d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows.Count)
+            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp & " AND SUCURSAL = 'Casa central' " &
+                                       "AND COMPROBANTE = 'Nota de débito Cobrador = Juan Cobrador'")))
         Finally
             Terminar()
         End Try
