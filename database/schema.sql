@@ -252,6 +252,7 @@ CREATE TABLE circuito (
 );
 CREATE TABLE circuitodias (
   coddias numeric(18),
+  desdias citext,
   numdias citext
 );
 CREATE TABLE circuitovisitas (

@@ -1,9 +1,9 @@
 'Clientes, their contacts (ContactoC) and co-debtors (SentCodeudores): insert, read, change, read, delete through
-'each library's own class. Every test works in company 9814 and removes its rows before and after.
+'each library's own class; the visit days of a route (sentCircuitoVisitas). Every test works in company 9814 and removes its rows before and after.
 Public Class ClientesTests
 
     Private Const Emp As Integer = 9814
-    Private Shared ReadOnly Tablas() As String = {"NOMBRECONTACTO2", "CARGOCONTACTO", "CLIENTES", "ZONA", "CODEUDORES", "ESTADOCIVIL"}
+    Private Shared ReadOnly Tablas() As String = {"NOMBRECONTACTO2", "CARGOCONTACTO", "CLIENTES", "ZONA", "CODEUDORES", "ESTADOCIVIL", "CIRCUITOVISITAS", "CIRCUITO"}
 
     Public Sub New()
         Limpiar(Emp, Tablas)
@@ -80,6 +80,25 @@ Public Class ClientesTests
             Assert.Equal(0, c.DsRecorrerDescripcion("3456789", Emp).Tables(0).Rows.Count)
         Finally
             Limpiar(Emp, Tablas)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CircuitoVisitas_ReadsTheRouteAndItsVisitDays()
+        Dim c As New sentCircuitoVisitas.sentCircuitoVisitas
+        Ejecutar("INSERT INTO CIRCUITO(CODCIRCUITO, CODEMPRESA, NUMCIRCUITO, DESCIRCUITO) VALUES(98141, " & Emp & ", 'R1', 'Ruta norte')",
+                 "INSERT INTO CIRCUITODIAS(CODDIAS, NUMDIAS, DESDIAS) VALUES(98141, 'LU', 'Lunes')")
+        Try
+            Assert.Equal(98141L, CLng(c.DsRecorrerCodigo(Emp).Rows(0)("CODCIRCUITO")))
+            Assert.Equal("Ruta norte", c.DsRecorrerDescripcion(98141, Emp).Rows(0)("DESCIRCUITO"))
+            Assert.False(c.ExisteVisitas(98141, Emp))
+            Ejecutar("INSERT INTO CIRCUITOVISITAS(CODCIRCUITO, CODDIAS, CODEMPRESA) VALUES(98141, 98141, " & Emp & ")")
+            Assert.True(c.ExisteVisitas(98141, Emp))
+            Assert.True(c.ExisteDetalleVisitas(98141, 98141, Emp))
+            Assert.Equal("Lunes", c.CargarVisitas(98141, Emp).Rows(0)("DESDIAS"))
+        Finally
+            Limpiar(Emp, Tablas)
+            Ejecutar("DELETE FROM CIRCUITODIAS WHERE CODDIAS = 98141")
         End Try
     End Sub
 

@@ -1,7 +1,7 @@
 'Client debts and their collection: DebitosCliente (a debit with its instalments), CobroRetencion (a collection
 'that pays instalments) and Pagare (a promissory note that takes over an invoice's instalments), insert, read,
 'change, read, delete through each library's own class, and SentDocumentosEntregados (documents handed to a collector
-'for collection, with the promissory note it makes), in company 9816
+'for collection, with the promissory note it makes), and SaldoCliente's open balances, in company 9816
 'with its client, currency, branch, voucher type, collector, form of payment and seller.
 Public Class CobrosTests
 
@@ -170,6 +170,24 @@ Public Class CobrosTests
             Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp & " AND SUCURSAL = 'Casa central' " &
                                        "AND COMPROBANTE = 'Nota de débito Cobrador = Juan Cobrador'")))
         Finally
+            Terminar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaldoCliente_SaldoFactura_ListsOnlyTheClientsOpenInstalments()
+        Ejecutar("INSERT INTO VENTAS(CODVENTA, CODEMPRESA, CODCLIENTE, CODMONEDA, CODCOMPROBANTE, NUMVENTA, COTIZACION1, COTIZACION2) VALUES(98161, " & Emp & ", 98161, 98161, 98161, '77', 1, 1)",
+                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES(98161, 1, " & Emp & ", 100000, 0, '2024-04-15')",
+                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES(98161, 2, " & Emp & ", 100000, 60000, '2024-05-15')")
+        Dim dr As SqlDataReader = New SentSaldoCliente.SaldoCliente().SaldoFactura(98161, Emp)
+        Try
+            Assert.True(dr.Read())
+            Assert.Equal(2, CInt(dr("CUOTA")))
+            Assert.Equal(60000D, CDec(dr("SALDO")))
+            Assert.Equal("Guaraníes", dr("DESMONEDA"))
+            Assert.False(dr.Read())
+        Finally
+            dr.Close()
             Terminar()
         End Try
     End Sub
