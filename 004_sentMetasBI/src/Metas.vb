@@ -42,7 +42,6 @@ Public Class Metas
         Try
             For contador As Integer = 0 To detalles.Rows.Count - 1
                 MaximoCodigo = detalles.Rows(contador).Item("CodAnho")
-                codcentro = detalles.Rows(contador).Item("CODCENTRO")
                 maximoAnho = funcion.textomes(detalles.Rows(contador).Item("Mes"))
 
                 ' MODIFICAR EN ORDEN DESCENDENTE LOS DECIMALES
@@ -115,7 +114,6 @@ Public Class Metas
 
 
             For contador As Integer = 0 To detalles.Rows.Count - 1
-                codcentro = funcion.ExecuteScalar("SELECT CODCOMISIONADMINISTRATIVA FROM COMISIONADMINISTRATIVA ")
                 codAnho = detalles.Rows(contador).Item("CodAnho")
                 numCentro = detalles.Rows(contador).Item("CODCENTRO")
                 DesCentro = funcion.ExecuteScalar("SELECT DESCOMISIONADMINISTRATIVA FROM COMISIONADMINISTRATIVA WHERE NUMCOMISIONADMINISTRATIVA = '" & numCentro.Replace("'", "''") & "' ")
