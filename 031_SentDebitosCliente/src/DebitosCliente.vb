@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 ''' Data access for sales and their instalments receivable. Every method opens its own connection
 ''' through ser and closes it before returning.
 ''' </summary>
-Public Class DebitosCliente
+Partial Public Class DebitosCliente
 
     Dim sql As String
     Dim cmd As SqlCommand

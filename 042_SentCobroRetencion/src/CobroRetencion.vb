@@ -1,5 +1,5 @@
 Imports BD
-Public Class CobroRetencion
+Partial Public Class CobroRetencion
     Dim sentfuncion As New Funcion.Funcion
     Dim sql As String
     Dim cmd As SqlClient.SqlCommand
