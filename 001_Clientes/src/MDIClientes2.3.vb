@@ -1,4 +1,5 @@
 Imports MetroFormCustomControls
+Imports Clientes.Tablas
 Partial Public Class MDIClientes2
     Inherits MetroFramework.Forms.MetroForm
 

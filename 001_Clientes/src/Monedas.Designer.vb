@@ -1,343 +1,347 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Monedas
-    Inherits System.Windows.Forms.Form
+Namespace Tablas
 
-    'Form reemplaza a Dispose para limpiar la lista de componentes.
-    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing Then
-            If Not (components Is Nothing) Then
-                components.Dispose()
+    <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+    Partial Class Monedas
+        Inherits System.Windows.Forms.Form
+
+        'Form reemplaza a Dispose para limpiar la lista de componentes.
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then
+                If Not (components Is Nothing) Then
+                    components.Dispose()
+                End If
             End If
-        End If
-        MyBase.Dispose(disposing)
-    End Sub
+            MyBase.Dispose(disposing)
+        End Sub
 
-    'Requerido por el Diseñador de Windows Forms
-    Private components As System.ComponentModel.IContainer
+        'Requerido por el Diseñador de Windows Forms
+        Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents Tool As System.Windows.Forms.ToolTip
-    Friend WithEvents WinPopup1 As WinPopup.WinPopup
-    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.components = New System.ComponentModel.Container()
-        Me.Tool = New System.Windows.Forms.ToolTip(Me.components)
-        Me.cmdNuevo = New System.Windows.Forms.Button()
-        Me.cmdModificar = New System.Windows.Forms.Button()
-        Me.cmdGrabar = New System.Windows.Forms.Button()
-        Me.cmdCancelar = New System.Windows.Forms.Button()
-        Me.cmdEliminar = New System.Windows.Forms.Button()
-        Me.cmdPrimero = New System.Windows.Forms.Button()
-        Me.cmdAnterior = New System.Windows.Forms.Button()
-        Me.cmdSiguiente = New System.Windows.Forms.Button()
-        Me.cmdUltimo = New System.Windows.Forms.Button()
-        Me.cmdBuscar = New System.Windows.Forms.Button()
-        Me.WinPopup1 = New WinPopup.WinPopup()
-        Me.TextBox1 = New System.Windows.Forms.TextBox()
-        Me.Label1 = New System.Windows.Forms.Label()
-        Me.TextBox2 = New System.Windows.Forms.TextBox()
-        Me.Label2 = New System.Windows.Forms.Label()
-        Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.Label3 = New System.Windows.Forms.Label()
-        Me.TextBox4 = New System.Windows.Forms.TextBox()
-        Me.Label4 = New System.Windows.Forms.Label()
-        Me.Si = New System.Windows.Forms.RadioButton()
-        Me.No = New System.Windows.Forms.RadioButton()
-        Me.SuspendLayout()
-        '
-        'cmdNuevo
-        '
-        Me.cmdNuevo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdNuevo.BackColor = System.Drawing.Color.Transparent
-        Me.cmdNuevo.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdNuevo.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdNuevo.Location = New System.Drawing.Point(538, 24)
-        Me.cmdNuevo.Name = "cmdNuevo"
-        Me.cmdNuevo.Size = New System.Drawing.Size(96, 23)
-        Me.cmdNuevo.TabIndex = 25
-        Me.cmdNuevo.Text = "&Nuevo"
-        Me.Tool.SetToolTip(Me.cmdNuevo, "Crea un registro nuevo")
-        '
-        'cmdModificar
-        '
-        Me.cmdModificar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdModificar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdModificar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdModificar.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdModificar.Location = New System.Drawing.Point(538, 48)
-        Me.cmdModificar.Name = "cmdModificar"
-        Me.cmdModificar.Size = New System.Drawing.Size(96, 23)
-        Me.cmdModificar.TabIndex = 26
-        Me.cmdModificar.Text = "&Modificar"
-        Me.Tool.SetToolTip(Me.cmdModificar, "Modifica un registro")
-        '
-        'cmdGrabar
-        '
-        Me.cmdGrabar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdGrabar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdGrabar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdGrabar.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdGrabar.Location = New System.Drawing.Point(538, 72)
-        Me.cmdGrabar.Name = "cmdGrabar"
-        Me.cmdGrabar.Size = New System.Drawing.Size(96, 23)
-        Me.cmdGrabar.TabIndex = 27
-        Me.cmdGrabar.Text = "&Grabar"
-        Me.Tool.SetToolTip(Me.cmdGrabar, "Graba los datos ingresados")
-        '
-        'cmdCancelar
-        '
-        Me.cmdCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdCancelar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdCancelar.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdCancelar.Location = New System.Drawing.Point(538, 96)
-        Me.cmdCancelar.Name = "cmdCancelar"
-        Me.cmdCancelar.Size = New System.Drawing.Size(96, 23)
-        Me.cmdCancelar.TabIndex = 28
-        Me.cmdCancelar.Text = "&Cancelar"
-        Me.Tool.SetToolTip(Me.cmdCancelar, "Cancela la acción actual")
-        '
-        'cmdEliminar
-        '
-        Me.cmdEliminar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdEliminar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdEliminar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdEliminar.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdEliminar.Location = New System.Drawing.Point(538, 120)
-        Me.cmdEliminar.Name = "cmdEliminar"
-        Me.cmdEliminar.Size = New System.Drawing.Size(96, 23)
-        Me.cmdEliminar.TabIndex = 29
-        Me.cmdEliminar.Text = "&Eliminar"
-        Me.Tool.SetToolTip(Me.cmdEliminar, "Elimina un registro")
-        '
-        'cmdPrimero
-        '
-        Me.cmdPrimero.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdPrimero.BackColor = System.Drawing.Color.Transparent
-        Me.cmdPrimero.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdPrimero.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdPrimero.Location = New System.Drawing.Point(633, 24)
-        Me.cmdPrimero.Name = "cmdPrimero"
-        Me.cmdPrimero.Size = New System.Drawing.Size(96, 23)
-        Me.cmdPrimero.TabIndex = 30
-        Me.cmdPrimero.Text = "&Primero"
-        Me.Tool.SetToolTip(Me.cmdPrimero, "Se ubica en el primer registro")
-        '
-        'cmdAnterior
-        '
-        Me.cmdAnterior.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdAnterior.BackColor = System.Drawing.Color.Transparent
-        Me.cmdAnterior.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdAnterior.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdAnterior.Location = New System.Drawing.Point(633, 48)
-        Me.cmdAnterior.Name = "cmdAnterior"
-        Me.cmdAnterior.Size = New System.Drawing.Size(96, 23)
-        Me.cmdAnterior.TabIndex = 31
-        Me.cmdAnterior.Text = "&Anterior"
-        Me.Tool.SetToolTip(Me.cmdAnterior, "Se ubica en el anterior registro al actual")
-        '
-        'cmdSiguiente
-        '
-        Me.cmdSiguiente.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdSiguiente.BackColor = System.Drawing.Color.Transparent
-        Me.cmdSiguiente.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdSiguiente.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdSiguiente.Location = New System.Drawing.Point(633, 72)
-        Me.cmdSiguiente.Name = "cmdSiguiente"
-        Me.cmdSiguiente.Size = New System.Drawing.Size(96, 23)
-        Me.cmdSiguiente.TabIndex = 32
-        Me.cmdSiguiente.Text = "&Siguiente"
-        Me.Tool.SetToolTip(Me.cmdSiguiente, "Se ubica en el siguiente registro al actual")
-        '
-        'cmdUltimo
-        '
-        Me.cmdUltimo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdUltimo.BackColor = System.Drawing.Color.Transparent
-        Me.cmdUltimo.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdUltimo.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdUltimo.Location = New System.Drawing.Point(633, 96)
-        Me.cmdUltimo.Name = "cmdUltimo"
-        Me.cmdUltimo.Size = New System.Drawing.Size(96, 23)
-        Me.cmdUltimo.TabIndex = 33
-        Me.cmdUltimo.Text = "&Ultimo"
-        Me.Tool.SetToolTip(Me.cmdUltimo, "Se ubica en el último registro")
-        '
-        'cmdBuscar
-        '
-        Me.cmdBuscar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdBuscar.BackColor = System.Drawing.Color.Transparent
-        Me.cmdBuscar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.cmdBuscar.ForeColor = System.Drawing.Color.SteelBlue
-        Me.cmdBuscar.Location = New System.Drawing.Point(633, 120)
-        Me.cmdBuscar.Name = "cmdBuscar"
-        Me.cmdBuscar.Size = New System.Drawing.Size(96, 23)
-        Me.cmdBuscar.TabIndex = 34
-        Me.cmdBuscar.Text = "&Buscar"
-        Me.Tool.SetToolTip(Me.cmdBuscar, "Busca registros")
-        '
-        'WinPopup1
-        '
-        Me.WinPopup1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.WinPopup1.BackColor = System.Drawing.SystemColors.ActiveCaption
-        Me.WinPopup1.Location = New System.Drawing.Point(499, 165)
-        Me.WinPopup1.Name = "WinPopup1"
-        Me.WinPopup1.Size = New System.Drawing.Size(230, 100)
-        Me.WinPopup1.TabIndex = 135
-        Me.WinPopup1.Visible = False
-        Me.WinPopup1.WinPopupAutoHide = False
-        Me.WinPopup1.WinPopupAutoShow = False
-        Me.WinPopup1.WinPopupGosth = False
-        Me.WinPopup1.WinPopupGosthSpeed = 25
-        '
-        'TextBox1
-        '
-        Me.TextBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TextBox1.Location = New System.Drawing.Point(256, 24)
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(96, 20)
-        Me.TextBox1.TabIndex = 145
-        Me.TextBox1.Visible = False
-        '
-        'Label1
-        '
-        Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Location = New System.Drawing.Point(8, 24)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(120, 23)
-        Me.Label1.TabIndex = 138
-        Me.Label1.Text = "Código"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'TextBox2
-        '
-        Me.TextBox2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TextBox2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TextBox2.Location = New System.Drawing.Point(136, 24)
-        Me.TextBox2.MaxLength = 5
-        Me.TextBox2.Name = "TextBox2"
-        Me.TextBox2.Size = New System.Drawing.Size(112, 20)
-        Me.TextBox2.TabIndex = 0
-        '
-        'Label2
-        '
-        Me.Label2.BackColor = System.Drawing.Color.Transparent
-        Me.Label2.Location = New System.Drawing.Point(8, 48)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(120, 23)
-        Me.Label2.TabIndex = 139
-        Me.Label2.Text = "Descripción"
-        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'TextBox3
-        '
-        Me.TextBox3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TextBox3.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.TextBox3.Location = New System.Drawing.Point(136, 48)
-        Me.TextBox3.MaxLength = 40
-        Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(320, 20)
-        Me.TextBox3.TabIndex = 1
-        '
-        'Label3
-        '
-        Me.Label3.BackColor = System.Drawing.Color.Transparent
-        Me.Label3.Location = New System.Drawing.Point(8, 72)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(120, 23)
-        Me.Label3.TabIndex = 140
-        Me.Label3.Text = "Decimales"
-        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'TextBox4
-        '
-        Me.TextBox4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TextBox4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.TextBox4.Location = New System.Drawing.Point(136, 72)
-        Me.TextBox4.MaxLength = 1
-        Me.TextBox4.Name = "TextBox4"
-        Me.TextBox4.Size = New System.Drawing.Size(112, 20)
-        Me.TextBox4.TabIndex = 2
-        '
-        'Label4
-        '
-        Me.Label4.BackColor = System.Drawing.Color.Transparent
-        Me.Label4.Location = New System.Drawing.Point(8, 96)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(120, 23)
-        Me.Label4.TabIndex = 141
-        Me.Label4.Text = "Predeterminada"
-        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'Si
-        '
-        Me.Si.BackColor = System.Drawing.Color.Transparent
-        Me.Si.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Si.Location = New System.Drawing.Point(136, 96)
-        Me.Si.Name = "Si"
-        Me.Si.Size = New System.Drawing.Size(48, 24)
-        Me.Si.TabIndex = 3
-        Me.Si.Text = "Si"
-        '
-        'No
-        '
-        Me.No.BackColor = System.Drawing.Color.Transparent
-        Me.No.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.No.Location = New System.Drawing.Point(184, 96)
-        Me.No.Name = "No"
-        Me.No.Size = New System.Drawing.Size(48, 24)
-        Me.No.TabIndex = 4
-        Me.No.Text = "No"
-        '
-        'Monedas
-        '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(744, 278)
-        Me.Controls.Add(Me.TextBox1)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.TextBox2)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.TextBox3)
-        Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.TextBox4)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.Si)
-        Me.Controls.Add(Me.No)
-        Me.Controls.Add(Me.cmdNuevo)
-        Me.Controls.Add(Me.cmdModificar)
-        Me.Controls.Add(Me.cmdGrabar)
-        Me.Controls.Add(Me.cmdCancelar)
-        Me.Controls.Add(Me.cmdEliminar)
-        Me.Controls.Add(Me.cmdPrimero)
-        Me.Controls.Add(Me.cmdAnterior)
-        Me.Controls.Add(Me.cmdSiguiente)
-        Me.Controls.Add(Me.cmdUltimo)
-        Me.Controls.Add(Me.cmdBuscar)
-        Me.Controls.Add(Me.WinPopup1)
-        Me.KeyPreview = True
-        Me.Name = "Monedas"
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "Monedas"
-        Me.ResumeLayout(False)
-        Me.PerformLayout()
+        Friend WithEvents Tool As System.Windows.Forms.ToolTip
+        Friend WithEvents WinPopup1 As WinPopup.WinPopup
+        <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+            Me.components = New System.ComponentModel.Container()
+            Me.Tool = New System.Windows.Forms.ToolTip(Me.components)
+            Me.cmdNuevo = New System.Windows.Forms.Button()
+            Me.cmdModificar = New System.Windows.Forms.Button()
+            Me.cmdGrabar = New System.Windows.Forms.Button()
+            Me.cmdCancelar = New System.Windows.Forms.Button()
+            Me.cmdEliminar = New System.Windows.Forms.Button()
+            Me.cmdPrimero = New System.Windows.Forms.Button()
+            Me.cmdAnterior = New System.Windows.Forms.Button()
+            Me.cmdSiguiente = New System.Windows.Forms.Button()
+            Me.cmdUltimo = New System.Windows.Forms.Button()
+            Me.cmdBuscar = New System.Windows.Forms.Button()
+            Me.WinPopup1 = New WinPopup.WinPopup()
+            Me.TextBox1 = New System.Windows.Forms.TextBox()
+            Me.Label1 = New System.Windows.Forms.Label()
+            Me.TextBox2 = New System.Windows.Forms.TextBox()
+            Me.Label2 = New System.Windows.Forms.Label()
+            Me.TextBox3 = New System.Windows.Forms.TextBox()
+            Me.Label3 = New System.Windows.Forms.Label()
+            Me.TextBox4 = New System.Windows.Forms.TextBox()
+            Me.Label4 = New System.Windows.Forms.Label()
+            Me.Si = New System.Windows.Forms.RadioButton()
+            Me.No = New System.Windows.Forms.RadioButton()
+            Me.SuspendLayout()
+            '
+            'cmdNuevo
+            '
+            Me.cmdNuevo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdNuevo.BackColor = System.Drawing.Color.Transparent
+            Me.cmdNuevo.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdNuevo.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdNuevo.Location = New System.Drawing.Point(538, 24)
+            Me.cmdNuevo.Name = "cmdNuevo"
+            Me.cmdNuevo.Size = New System.Drawing.Size(96, 23)
+            Me.cmdNuevo.TabIndex = 25
+            Me.cmdNuevo.Text = "&Nuevo"
+            Me.Tool.SetToolTip(Me.cmdNuevo, "Crea un registro nuevo")
+            '
+            'cmdModificar
+            '
+            Me.cmdModificar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdModificar.BackColor = System.Drawing.Color.Transparent
+            Me.cmdModificar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdModificar.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdModificar.Location = New System.Drawing.Point(538, 48)
+            Me.cmdModificar.Name = "cmdModificar"
+            Me.cmdModificar.Size = New System.Drawing.Size(96, 23)
+            Me.cmdModificar.TabIndex = 26
+            Me.cmdModificar.Text = "&Modificar"
+            Me.Tool.SetToolTip(Me.cmdModificar, "Modifica un registro")
+            '
+            'cmdGrabar
+            '
+            Me.cmdGrabar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdGrabar.BackColor = System.Drawing.Color.Transparent
+            Me.cmdGrabar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdGrabar.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdGrabar.Location = New System.Drawing.Point(538, 72)
+            Me.cmdGrabar.Name = "cmdGrabar"
+            Me.cmdGrabar.Size = New System.Drawing.Size(96, 23)
+            Me.cmdGrabar.TabIndex = 27
+            Me.cmdGrabar.Text = "&Grabar"
+            Me.Tool.SetToolTip(Me.cmdGrabar, "Graba los datos ingresados")
+            '
+            'cmdCancelar
+            '
+            Me.cmdCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdCancelar.BackColor = System.Drawing.Color.Transparent
+            Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdCancelar.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdCancelar.Location = New System.Drawing.Point(538, 96)
+            Me.cmdCancelar.Name = "cmdCancelar"
+            Me.cmdCancelar.Size = New System.Drawing.Size(96, 23)
+            Me.cmdCancelar.TabIndex = 28
+            Me.cmdCancelar.Text = "&Cancelar"
+            Me.Tool.SetToolTip(Me.cmdCancelar, "Cancela la acción actual")
+            '
+            'cmdEliminar
+            '
+            Me.cmdEliminar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdEliminar.BackColor = System.Drawing.Color.Transparent
+            Me.cmdEliminar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdEliminar.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdEliminar.Location = New System.Drawing.Point(538, 120)
+            Me.cmdEliminar.Name = "cmdEliminar"
+            Me.cmdEliminar.Size = New System.Drawing.Size(96, 23)
+            Me.cmdEliminar.TabIndex = 29
+            Me.cmdEliminar.Text = "&Eliminar"
+            Me.Tool.SetToolTip(Me.cmdEliminar, "Elimina un registro")
+            '
+            'cmdPrimero
+            '
+            Me.cmdPrimero.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdPrimero.BackColor = System.Drawing.Color.Transparent
+            Me.cmdPrimero.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdPrimero.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdPrimero.Location = New System.Drawing.Point(633, 24)
+            Me.cmdPrimero.Name = "cmdPrimero"
+            Me.cmdPrimero.Size = New System.Drawing.Size(96, 23)
+            Me.cmdPrimero.TabIndex = 30
+            Me.cmdPrimero.Text = "&Primero"
+            Me.Tool.SetToolTip(Me.cmdPrimero, "Se ubica en el primer registro")
+            '
+            'cmdAnterior
+            '
+            Me.cmdAnterior.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdAnterior.BackColor = System.Drawing.Color.Transparent
+            Me.cmdAnterior.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdAnterior.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdAnterior.Location = New System.Drawing.Point(633, 48)
+            Me.cmdAnterior.Name = "cmdAnterior"
+            Me.cmdAnterior.Size = New System.Drawing.Size(96, 23)
+            Me.cmdAnterior.TabIndex = 31
+            Me.cmdAnterior.Text = "&Anterior"
+            Me.Tool.SetToolTip(Me.cmdAnterior, "Se ubica en el anterior registro al actual")
+            '
+            'cmdSiguiente
+            '
+            Me.cmdSiguiente.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdSiguiente.BackColor = System.Drawing.Color.Transparent
+            Me.cmdSiguiente.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdSiguiente.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdSiguiente.Location = New System.Drawing.Point(633, 72)
+            Me.cmdSiguiente.Name = "cmdSiguiente"
+            Me.cmdSiguiente.Size = New System.Drawing.Size(96, 23)
+            Me.cmdSiguiente.TabIndex = 32
+            Me.cmdSiguiente.Text = "&Siguiente"
+            Me.Tool.SetToolTip(Me.cmdSiguiente, "Se ubica en el siguiente registro al actual")
+            '
+            'cmdUltimo
+            '
+            Me.cmdUltimo.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdUltimo.BackColor = System.Drawing.Color.Transparent
+            Me.cmdUltimo.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdUltimo.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdUltimo.Location = New System.Drawing.Point(633, 96)
+            Me.cmdUltimo.Name = "cmdUltimo"
+            Me.cmdUltimo.Size = New System.Drawing.Size(96, 23)
+            Me.cmdUltimo.TabIndex = 33
+            Me.cmdUltimo.Text = "&Ultimo"
+            Me.Tool.SetToolTip(Me.cmdUltimo, "Se ubica en el último registro")
+            '
+            'cmdBuscar
+            '
+            Me.cmdBuscar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.cmdBuscar.BackColor = System.Drawing.Color.Transparent
+            Me.cmdBuscar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+            Me.cmdBuscar.ForeColor = System.Drawing.Color.SteelBlue
+            Me.cmdBuscar.Location = New System.Drawing.Point(633, 120)
+            Me.cmdBuscar.Name = "cmdBuscar"
+            Me.cmdBuscar.Size = New System.Drawing.Size(96, 23)
+            Me.cmdBuscar.TabIndex = 34
+            Me.cmdBuscar.Text = "&Buscar"
+            Me.Tool.SetToolTip(Me.cmdBuscar, "Busca registros")
+            '
+            'WinPopup1
+            '
+            Me.WinPopup1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+            Me.WinPopup1.BackColor = System.Drawing.SystemColors.ActiveCaption
+            Me.WinPopup1.Location = New System.Drawing.Point(499, 165)
+            Me.WinPopup1.Name = "WinPopup1"
+            Me.WinPopup1.Size = New System.Drawing.Size(230, 100)
+            Me.WinPopup1.TabIndex = 135
+            Me.WinPopup1.Visible = False
+            Me.WinPopup1.WinPopupAutoHide = False
+            Me.WinPopup1.WinPopupAutoShow = False
+            Me.WinPopup1.WinPopupGosth = False
+            Me.WinPopup1.WinPopupGosthSpeed = 25
+            '
+            'TextBox1
+            '
+            Me.TextBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+            Me.TextBox1.Location = New System.Drawing.Point(256, 24)
+            Me.TextBox1.Name = "TextBox1"
+            Me.TextBox1.Size = New System.Drawing.Size(96, 20)
+            Me.TextBox1.TabIndex = 145
+            Me.TextBox1.Visible = False
+            '
+            'Label1
+            '
+            Me.Label1.BackColor = System.Drawing.Color.Transparent
+            Me.Label1.Location = New System.Drawing.Point(8, 24)
+            Me.Label1.Name = "Label1"
+            Me.Label1.Size = New System.Drawing.Size(120, 23)
+            Me.Label1.TabIndex = 138
+            Me.Label1.Text = "Código"
+            Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'TextBox2
+            '
+            Me.TextBox2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+            Me.TextBox2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+            Me.TextBox2.Location = New System.Drawing.Point(136, 24)
+            Me.TextBox2.MaxLength = 5
+            Me.TextBox2.Name = "TextBox2"
+            Me.TextBox2.Size = New System.Drawing.Size(112, 20)
+            Me.TextBox2.TabIndex = 0
+            '
+            'Label2
+            '
+            Me.Label2.BackColor = System.Drawing.Color.Transparent
+            Me.Label2.Location = New System.Drawing.Point(8, 48)
+            Me.Label2.Name = "Label2"
+            Me.Label2.Size = New System.Drawing.Size(120, 23)
+            Me.Label2.TabIndex = 139
+            Me.Label2.Text = "Descripción"
+            Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'TextBox3
+            '
+            Me.TextBox3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+            Me.TextBox3.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+            Me.TextBox3.Location = New System.Drawing.Point(136, 48)
+            Me.TextBox3.MaxLength = 40
+            Me.TextBox3.Name = "TextBox3"
+            Me.TextBox3.Size = New System.Drawing.Size(320, 20)
+            Me.TextBox3.TabIndex = 1
+            '
+            'Label3
+            '
+            Me.Label3.BackColor = System.Drawing.Color.Transparent
+            Me.Label3.Location = New System.Drawing.Point(8, 72)
+            Me.Label3.Name = "Label3"
+            Me.Label3.Size = New System.Drawing.Size(120, 23)
+            Me.Label3.TabIndex = 140
+            Me.Label3.Text = "Decimales"
+            Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'TextBox4
+            '
+            Me.TextBox4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+            Me.TextBox4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+            Me.TextBox4.Location = New System.Drawing.Point(136, 72)
+            Me.TextBox4.MaxLength = 1
+            Me.TextBox4.Name = "TextBox4"
+            Me.TextBox4.Size = New System.Drawing.Size(112, 20)
+            Me.TextBox4.TabIndex = 2
+            '
+            'Label4
+            '
+            Me.Label4.BackColor = System.Drawing.Color.Transparent
+            Me.Label4.Location = New System.Drawing.Point(8, 96)
+            Me.Label4.Name = "Label4"
+            Me.Label4.Size = New System.Drawing.Size(120, 23)
+            Me.Label4.TabIndex = 141
+            Me.Label4.Text = "Predeterminada"
+            Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+            '
+            'Si
+            '
+            Me.Si.BackColor = System.Drawing.Color.Transparent
+            Me.Si.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+            Me.Si.Location = New System.Drawing.Point(136, 96)
+            Me.Si.Name = "Si"
+            Me.Si.Size = New System.Drawing.Size(48, 24)
+            Me.Si.TabIndex = 3
+            Me.Si.Text = "Si"
+            '
+            'No
+            '
+            Me.No.BackColor = System.Drawing.Color.Transparent
+            Me.No.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+            Me.No.Location = New System.Drawing.Point(184, 96)
+            Me.No.Name = "No"
+            Me.No.Size = New System.Drawing.Size(48, 24)
+            Me.No.TabIndex = 4
+            Me.No.Text = "No"
+            '
+            'Monedas
+            '
+            Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+            Me.ClientSize = New System.Drawing.Size(744, 278)
+            Me.Controls.Add(Me.TextBox1)
+            Me.Controls.Add(Me.Label1)
+            Me.Controls.Add(Me.TextBox2)
+            Me.Controls.Add(Me.Label2)
+            Me.Controls.Add(Me.TextBox3)
+            Me.Controls.Add(Me.Label3)
+            Me.Controls.Add(Me.TextBox4)
+            Me.Controls.Add(Me.Label4)
+            Me.Controls.Add(Me.Si)
+            Me.Controls.Add(Me.No)
+            Me.Controls.Add(Me.cmdNuevo)
+            Me.Controls.Add(Me.cmdModificar)
+            Me.Controls.Add(Me.cmdGrabar)
+            Me.Controls.Add(Me.cmdCancelar)
+            Me.Controls.Add(Me.cmdEliminar)
+            Me.Controls.Add(Me.cmdPrimero)
+            Me.Controls.Add(Me.cmdAnterior)
+            Me.Controls.Add(Me.cmdSiguiente)
+            Me.Controls.Add(Me.cmdUltimo)
+            Me.Controls.Add(Me.cmdBuscar)
+            Me.Controls.Add(Me.WinPopup1)
+            Me.KeyPreview = True
+            Me.Name = "Monedas"
+            Me.ShowInTaskbar = False
+            Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+            Me.Text = "Monedas"
+            Me.ResumeLayout(False)
+            Me.PerformLayout()
 
-    End Sub
-    Friend WithEvents cmdNuevo As System.Windows.Forms.Button
-    Friend WithEvents cmdModificar As System.Windows.Forms.Button
-    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
-    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
-    Friend WithEvents cmdEliminar As System.Windows.Forms.Button
-    Friend WithEvents cmdPrimero As System.Windows.Forms.Button
-    Friend WithEvents cmdAnterior As System.Windows.Forms.Button
-    Friend WithEvents cmdSiguiente As System.Windows.Forms.Button
-    Friend WithEvents cmdUltimo As System.Windows.Forms.Button
-    Friend WithEvents cmdBuscar As System.Windows.Forms.Button
-    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
-    Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents Si As System.Windows.Forms.RadioButton
-    Friend WithEvents No As System.Windows.Forms.RadioButton
-End Class
+        End Sub
+        Friend WithEvents cmdNuevo As System.Windows.Forms.Button
+        Friend WithEvents cmdModificar As System.Windows.Forms.Button
+        Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+        Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+        Friend WithEvents cmdEliminar As System.Windows.Forms.Button
+        Friend WithEvents cmdPrimero As System.Windows.Forms.Button
+        Friend WithEvents cmdAnterior As System.Windows.Forms.Button
+        Friend WithEvents cmdSiguiente As System.Windows.Forms.Button
+        Friend WithEvents cmdUltimo As System.Windows.Forms.Button
+        Friend WithEvents cmdBuscar As System.Windows.Forms.Button
+        Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+        Friend WithEvents Label1 As System.Windows.Forms.Label
+        Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+        Friend WithEvents Label2 As System.Windows.Forms.Label
+        Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+        Friend WithEvents Label3 As System.Windows.Forms.Label
+        Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+        Friend WithEvents Label4 As System.Windows.Forms.Label
+        Friend WithEvents Si As System.Windows.Forms.RadioButton
+        Friend WithEvents No As System.Windows.Forms.RadioButton
+    End Class
+
+End Namespace

@@ -1,391 +1,396 @@
-''' <summary>
-''' Monedas de la empresa (tabla MONEDA). DECIMALES = 0 indica importes sin decimales y la
-''' moneda con PRIORIDAD = 1 es la predeterminada; marcar una quita la marca a las demás.
-''' </summary>
-Partial Public Class Monedas
-    Inherits System.Windows.Forms.Form
-    Dim sentfuncion As New Funcion.Funcion
-    Dim CargarDatos As Boolean = True
-    Dim ds As New DataSet
-    Dim DsMover As New DataSet
+' En el espacio Tablas: como Clientes.Monedas, este formulario taparía la clase sentMonedas.Monedas que RangoUsoNCE usa por su Imports.
+Namespace Tablas
 
-#Region "Procedimientos para manipular el formulario"
-    Private Sub Salir(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        Dim tecla As System.Int16 = Asc(e.KeyChar)
-        If tecla = 27 Then Me.Close()
-    End Sub
-    Public Sub HabilitarBotones()
-        cmdNuevo.Enabled = True
-        cmdModificar.Enabled = True
-        cmdGrabar.Enabled = False
-        cmdCancelar.Enabled = False
-        cmdEliminar.Enabled = True
-        cmdBuscar.Enabled = True
-        cmdPrimero.Enabled = True
-        cmdAnterior.Enabled = True
-        cmdSiguiente.Enabled = True
-        cmdUltimo.Enabled = True
-    End Sub
+    ''' <summary>
+    ''' Monedas de la empresa (tabla MONEDA). DECIMALES = 0 indica importes sin decimales y la
+    ''' moneda con PRIORIDAD = 1 es la predeterminada; marcar una quita la marca a las demás.
+    ''' </summary>
+    Partial Public Class Monedas
+        Inherits System.Windows.Forms.Form
+        Dim sentfuncion As New Funcion.Funcion
+        Dim CargarDatos As Boolean = True
+        Dim ds As New DataSet
+        Dim DsMover As New DataSet
 
-    Public Sub DeshabilitarBotones()
-        cmdNuevo.Enabled = False
-        cmdModificar.Enabled = False
-        cmdGrabar.Enabled = True
-        cmdCancelar.Enabled = True
-        cmdEliminar.Enabled = False
-        cmdBuscar.Enabled = False
-        cmdPrimero.Enabled = False
-        cmdAnterior.Enabled = False
-        cmdSiguiente.Enabled = False
-        cmdUltimo.Enabled = False
-    End Sub
-    Public Sub Mensaje(ByVal mensaje_desplegar As String)
-        If (mensaje_desplegar <> "0") Then
-            WinPopup1.WinPopupTitulo = "ElriVo"
-            WinPopup1.WinPopupMensaje = mensaje_desplegar
-            WinPopup1.WinPopupAutoHide = True
-            WinPopup1.WinPopupGosthSpeed = 25
-            WinPopup1.WinPopupAutoShow = True
-            WinPopup1.WinPopupGosth = True
-        End If
-    End Sub
-    Public Sub VerificarDatos()
-        If CargarDatos Then
-            ds.Clear()
-            ds = DsRecorrerCodigo(Principal.EmpCodigo)
-            AsignarDataBinds(ds)
-            CargarDatos = False
-        End If
-    End Sub
-    Public Sub Limpiar()
-        TextBox1.Text = ""
-        TextBox2.Text = ""
-        TextBox3.Text = ""
-        TextBox4.Text = ""
-        No.Checked = True
-    End Sub
-    Public Sub texto()
-        Label1.Text = "Código"
-        Label2.Text = "Descripción"
-        Label3.Text = "Decimales"
-        Label4.Text = "Predeterminada"
-        cmdNuevo.Text = "&Nuevo"
-        cmdModificar.Text = "&Modificar"
-        cmdGrabar.Text = "&Grabar"
-        cmdCancelar.Text = "&Cancelar"
-        cmdEliminar.Text = "&Eliminar"
-        cmdBuscar.Text = "&Buscar"
-        cmdPrimero.Text = "&Primero"
-        cmdAnterior.Text = "&Anterior"
-        cmdSiguiente.Text = "&Siguiente"
-        cmdUltimo.Text = "&Ultimo"
+    #Region "Procedimientos para manipular el formulario"
+        Private Sub Salir(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+            Dim tecla As System.Int16 = Asc(e.KeyChar)
+            If tecla = 27 Then Me.Close()
+        End Sub
+        Public Sub HabilitarBotones()
+            cmdNuevo.Enabled = True
+            cmdModificar.Enabled = True
+            cmdGrabar.Enabled = False
+            cmdCancelar.Enabled = False
+            cmdEliminar.Enabled = True
+            cmdBuscar.Enabled = True
+            cmdPrimero.Enabled = True
+            cmdAnterior.Enabled = True
+            cmdSiguiente.Enabled = True
+            cmdUltimo.Enabled = True
+        End Sub
 
-        Tool.SetToolTip(cmdNuevo, "Crea un registro nuevo")
-        Tool.SetToolTip(cmdModificar, "Modifica un registro")
-        Tool.SetToolTip(cmdGrabar, "Graba los datos introducidos")
-        Tool.SetToolTip(cmdCancelar, "Cancela la acción actual")
-        Tool.SetToolTip(cmdEliminar, "Elimina un registro")
-        Tool.SetToolTip(cmdPrimero, "Se ubica en el primer registro")
-        Tool.SetToolTip(cmdAnterior, "Se ubica en el registro anterior al actual")
-        Tool.SetToolTip(cmdSiguiente, "Se ubica en el siguiente registro al actual")
-        Tool.SetToolTip(cmdUltimo, "Se ubica en el último registro")
-        Tool.SetToolTip(cmdBuscar, "Busca registros")
-
-        TextBox1.Visible = False
-    End Sub
-    Private Sub Monedas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Limpiar()
-        texto()
-        HabilitarBotones()
-        VerificarDatos()
-        cmdNuevo.Focus()
-    End Sub
-#End Region
-
-    Private Sub cmdNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
-        Nuevo()
-    End Sub
-
-    Private Sub cmdModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificar.Click
-        Modificar()
-    End Sub
-
-    Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
-        Grabar()
-    End Sub
-
-    Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
-        Cancelar()
-    End Sub
-
-    Private Sub cmdEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEliminar.Click
-        Eliminar()
-    End Sub
-
-    Private Sub cmdPrimero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrimero.Click
-        Primero()
-    End Sub
-
-    Private Sub cmdAnterior_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAnterior.Click
-        Anterior()
-    End Sub
-
-    Private Sub cmdSiguiente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSiguiente.Click
-        Siguiente()
-    End Sub
-
-    Private Sub cmdUltimo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUltimo.Click
-        Ultimo()
-    End Sub
-
-    Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
-        Buscar()
-    End Sub
-
-    Public Sub Nuevo()
-        Try
-            DeshabilitarBotones()
-            Limpiar()
-            TextBox2.Focus()
-        Catch Ex As Exception
-            Mensaje("Ha ocurrido un error grave!!")
-        End Try
-    End Sub
-    Public Sub Modificar()
-        If (TextBox1.Text.Trim = "") Then Exit Sub
-        TextBox2.ReadOnly = True
-        DeshabilitarBotones()
-        cmdGrabar.Text = "&Grabar Mod."
-        TextBox3.Focus()
-    End Sub
-    Public Sub Grabar()
-        If TextBox2.Text.Trim = "" Then
-            Mensaje("Ingrese un Código")
-            TextBox2.Focus()
-            Exit Sub
-        End If
-        If TextBox3.Text.Trim = "" Then
-            Mensaje("Ingrese una descripción")
-            TextBox3.Focus()
-            Exit Sub
-        End If
-        If cmdGrabar.Text = "&Grabar" Then
-            If Insertar(TextBox2.Text.Trim, TextBox3.Text.Trim, Val(TextBox4.Text), IIf(Si.Checked, 1, 0), Principal.UsuCodigo, Principal.EmpCodigo) Then
-                Mensaje("Registro guardado correctamente")
-            Else
-                Mensaje("El registro no se ha guardado")
-                Exit Sub
+        Public Sub DeshabilitarBotones()
+            cmdNuevo.Enabled = False
+            cmdModificar.Enabled = False
+            cmdGrabar.Enabled = True
+            cmdCancelar.Enabled = True
+            cmdEliminar.Enabled = False
+            cmdBuscar.Enabled = False
+            cmdPrimero.Enabled = False
+            cmdAnterior.Enabled = False
+            cmdSiguiente.Enabled = False
+            cmdUltimo.Enabled = False
+        End Sub
+        Public Sub Mensaje(ByVal mensaje_desplegar As String)
+            If (mensaje_desplegar <> "0") Then
+                WinPopup1.WinPopupTitulo = "ElriVo"
+                WinPopup1.WinPopupMensaje = mensaje_desplegar
+                WinPopup1.WinPopupAutoHide = True
+                WinPopup1.WinPopupGosthSpeed = 25
+                WinPopup1.WinPopupAutoShow = True
+                WinPopup1.WinPopupGosth = True
             End If
-        Else
-            If Modificar(Val(TextBox1.Text), TextBox3.Text.Trim, Val(TextBox4.Text), IIf(Si.Checked, 1, 0), Principal.UsuCodigo, Principal.EmpCodigo) Then
-                Mensaje("Registro Modificado")
-            Else
-                Mensaje("Registro No se Modifico")
-                Exit Sub
+        End Sub
+        Public Sub VerificarDatos()
+            If CargarDatos Then
+                ds.Clear()
+                ds = DsRecorrerCodigo(Principal.EmpCodigo)
+                AsignarDataBinds(ds)
+                CargarDatos = False
             End If
-        End If
-        TextBox2.ReadOnly = False
-        HabilitarBotones()
-        cmdNuevo.Focus()
-        CargarDatos = True
-        If (cmdGrabar.Text = "&Grabar Mod.") Then
+        End Sub
+        Public Sub Limpiar()
+            TextBox1.Text = ""
+            TextBox2.Text = ""
+            TextBox3.Text = ""
+            TextBox4.Text = ""
+            No.Checked = True
+        End Sub
+        Public Sub texto()
+            Label1.Text = "Código"
+            Label2.Text = "Descripción"
+            Label3.Text = "Decimales"
+            Label4.Text = "Predeterminada"
+            cmdNuevo.Text = "&Nuevo"
+            cmdModificar.Text = "&Modificar"
             cmdGrabar.Text = "&Grabar"
-        Else
+            cmdCancelar.Text = "&Cancelar"
+            cmdEliminar.Text = "&Eliminar"
+            cmdBuscar.Text = "&Buscar"
+            cmdPrimero.Text = "&Primero"
+            cmdAnterior.Text = "&Anterior"
+            cmdSiguiente.Text = "&Siguiente"
+            cmdUltimo.Text = "&Ultimo"
+
+            Tool.SetToolTip(cmdNuevo, "Crea un registro nuevo")
+            Tool.SetToolTip(cmdModificar, "Modifica un registro")
+            Tool.SetToolTip(cmdGrabar, "Graba los datos introducidos")
+            Tool.SetToolTip(cmdCancelar, "Cancela la acción actual")
+            Tool.SetToolTip(cmdEliminar, "Elimina un registro")
+            Tool.SetToolTip(cmdPrimero, "Se ubica en el primer registro")
+            Tool.SetToolTip(cmdAnterior, "Se ubica en el registro anterior al actual")
+            Tool.SetToolTip(cmdSiguiente, "Se ubica en el siguiente registro al actual")
+            Tool.SetToolTip(cmdUltimo, "Se ubica en el último registro")
+            Tool.SetToolTip(cmdBuscar, "Busca registros")
+
+            TextBox1.Visible = False
+        End Sub
+        Private Sub Monedas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
             Limpiar()
+            texto()
+            HabilitarBotones()
+            VerificarDatos()
+            cmdNuevo.Focus()
+        End Sub
+    #End Region
+
+        Private Sub cmdNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
+            Nuevo()
+        End Sub
+
+        Private Sub cmdModificar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificar.Click
+            Modificar()
+        End Sub
+
+        Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+            Grabar()
+        End Sub
+
+        Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+            Cancelar()
+        End Sub
+
+        Private Sub cmdEliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEliminar.Click
+            Eliminar()
+        End Sub
+
+        Private Sub cmdPrimero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrimero.Click
+            Primero()
+        End Sub
+
+        Private Sub cmdAnterior_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAnterior.Click
+            Anterior()
+        End Sub
+
+        Private Sub cmdSiguiente_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSiguiente.Click
+            Siguiente()
+        End Sub
+
+        Private Sub cmdUltimo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUltimo.Click
+            Ultimo()
+        End Sub
+
+        Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
+            Buscar()
+        End Sub
+
+        Public Sub Nuevo()
+            Try
+                DeshabilitarBotones()
+                Limpiar()
+                TextBox2.Focus()
+            Catch Ex As Exception
+                Mensaje("Ha ocurrido un error grave!!")
+            End Try
+        End Sub
+        Public Sub Modificar()
+            If (TextBox1.Text.Trim = "") Then Exit Sub
+            TextBox2.ReadOnly = True
+            DeshabilitarBotones()
+            cmdGrabar.Text = "&Grabar Mod."
+            TextBox3.Focus()
+        End Sub
+        Public Sub Grabar()
+            If TextBox2.Text.Trim = "" Then
+                Mensaje("Ingrese un Código")
+                TextBox2.Focus()
+                Exit Sub
+            End If
+            If TextBox3.Text.Trim = "" Then
+                Mensaje("Ingrese una descripción")
+                TextBox3.Focus()
+                Exit Sub
+            End If
+            If cmdGrabar.Text = "&Grabar" Then
+                If Insertar(TextBox2.Text.Trim, TextBox3.Text.Trim, Val(TextBox4.Text), IIf(Si.Checked, 1, 0), Principal.UsuCodigo, Principal.EmpCodigo) Then
+                    Mensaje("Registro guardado correctamente")
+                Else
+                    Mensaje("El registro no se ha guardado")
+                    Exit Sub
+                End If
+            Else
+                If Modificar(Val(TextBox1.Text), TextBox3.Text.Trim, Val(TextBox4.Text), IIf(Si.Checked, 1, 0), Principal.UsuCodigo, Principal.EmpCodigo) Then
+                    Mensaje("Registro Modificado")
+                Else
+                    Mensaje("Registro No se Modifico")
+                    Exit Sub
+                End If
+            End If
+            TextBox2.ReadOnly = False
+            HabilitarBotones()
+            cmdNuevo.Focus()
+            CargarDatos = True
+            If (cmdGrabar.Text = "&Grabar Mod.") Then
+                cmdGrabar.Text = "&Grabar"
+            Else
+                Limpiar()
+                VerificarDatos()
+                Me.BindingContext(ds, "Table").Position = Me.BindingContext(ds, "Table").Count - 1
+                AsignarDataBinds(ds)
+            End If
+        End Sub
+
+        Public Sub Cancelar()
+            TextBox2.ReadOnly = False
+            HabilitarBotones()
+            cmdNuevo.Focus()
+            CargarDatos = True
+            If (cmdGrabar.Text = "&Grabar Mod.") Then
+                cmdGrabar.Text = "&Grabar"
+            End If
+            Limpiar()
+            VerificarDatos()
+        End Sub
+
+        Public Sub Eliminar()
+            If Val(TextBox1.Text) <> 0 Then
+                Dim dlg As New frmMensaje
+                dlg.lblMensaje.Text = "Esta seguro de eliminar el registro?"
+                dlg.ShowDialog()
+                If dlg.DialogResult = Windows.Forms.DialogResult.Yes Then
+                    If EliminarRegistro(Val(TextBox1.Text), Principal.EmpCodigo) Then
+                        Limpiar()
+                        CargarDatos = True
+                        VerificarDatos()
+                        Mensaje("Registro Eliminado")
+                    Else
+                        Mensaje("Registro no fue Eliminado")
+                    End If
+                End If
+            End If
+            cmdNuevo.Focus()
+        End Sub
+
+        Public Sub Primero()
+            VerificarDatos()
+            Me.BindingContext(ds, "Table").Position = 0
+            AsignarDataBinds(ds)
+        End Sub
+
+        Public Sub Anterior()
+            VerificarDatos()
+            Me.BindingContext(ds, "Table").Position -= 1
+            AsignarDataBinds(ds)
+        End Sub
+
+        Public Sub Siguiente()
+            VerificarDatos()
+            Me.BindingContext(ds, "Table").Position += 1
+            AsignarDataBinds(ds)
+        End Sub
+
+        Public Sub Ultimo()
             VerificarDatos()
             Me.BindingContext(ds, "Table").Position = Me.BindingContext(ds, "Table").Count - 1
             AsignarDataBinds(ds)
-        End If
-    End Sub
+        End Sub
 
-    Public Sub Cancelar()
-        TextBox2.ReadOnly = False
-        HabilitarBotones()
-        cmdNuevo.Focus()
-        CargarDatos = True
-        If (cmdGrabar.Text = "&Grabar Mod.") Then
-            cmdGrabar.Text = "&Grabar"
-        End If
-        Limpiar()
-        VerificarDatos()
-    End Sub
+        Public Sub Buscar()
+            MdBuscador.Buscar_Tabla("MONEDA", "DESMONEDA", "CODMONEDA", "NUMMONEDA", "Buscar Moneda", "", "", "", "", "", "", "", "", "", "", "", "")
+            If MdBuscador.Campo_clave_tablas <> 0 Then
+                TextBox1.Text = MdBuscador.Campo_clave_tablas
+                AsignarDataBindsBuscarCodigo(MdBuscador.Campo_clave_tablas)
+            End If
+        End Sub
 
-    Public Sub Eliminar()
-        If Val(TextBox1.Text) <> 0 Then
-            Dim dlg As New frmMensaje
-            dlg.lblMensaje.Text = "Esta seguro de eliminar el registro?"
-            dlg.ShowDialog()
-            If dlg.DialogResult = Windows.Forms.DialogResult.Yes Then
-                If EliminarRegistro(Val(TextBox1.Text), Principal.EmpCodigo) Then
-                    Limpiar()
-                    CargarDatos = True
-                    VerificarDatos()
-                    Mensaje("Registro Eliminado")
+        Private Sub AsignarDataBinds(ByVal ds As DataSet)
+            TextBox1.DataBindings.Clear()
+            TextBox1.DataBindings.Add(New Binding("Text", ds, "Table.CODMONEDA"))
+            TextBox1.DataBindings.Clear()
+            AsignarDataBindsBuscarCodigo(Val(TextBox1.Text))
+        End Sub
+
+        Private Sub AsignarDataBindsBuscarCodigo(ByVal parametro_busqueda As Long)
+            Limpiar()
+            TextBox1.Text = IIf(parametro_busqueda = 0, "", parametro_busqueda)
+            DsMover = DsRecorrerDescripcion(parametro_busqueda, Principal.EmpCodigo)
+            TextBox2.DataBindings.Add(New Binding("Text", DsMover, "Table.NUMMONEDA"))
+            TextBox3.DataBindings.Add(New Binding("Text", DsMover, "Table.DESMONEDA"))
+            TextBox4.DataBindings.Add(New Binding("Text", DsMover, "Table.DECIMALES"))
+            TextBox2.DataBindings.Clear()
+            TextBox3.DataBindings.Clear()
+            TextBox4.DataBindings.Clear()
+            If DsMover.Tables(0).Rows.Count > 0 AndAlso Val(DsMover.Tables(0).Rows(0).Item("PRIORIDAD") & "") = 1 Then
+                Si.Checked = True
+            Else
+                No.Checked = True
+            End If
+        End Sub
+
+        Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress
+            If Asc(e.KeyChar) = Keys.Enter Then
+                Me.SelectNextControl(sender, True, True, True, True)
+                e.Handled = True
+            End If
+        End Sub
+
+        Private Sub TextBox2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Validated
+            If cmdGrabar.Enabled = True And cmdGrabar.Text = "&Grabar" And TextBox2.Text.Trim <> "" Then
+                If sentfuncion.Validar_Tabla("CODMONEDA", "MONEDA", "NUMMONEDA", TextBox2.Text.Trim, Principal.EmpCodigo) = 0 Then
+                    Mensaje("Código Nuevo!!!")
+                    TextBox3.Focus()
                 Else
-                    Mensaje("Registro no fue Eliminado")
+                    Mensaje("Código Existe..!!!")
+                    Limpiar()
+                    TextBox2.Focus()
                 End If
             End If
-        End If
-        cmdNuevo.Focus()
-    End Sub
+        End Sub
 
-    Public Sub Primero()
-        VerificarDatos()
-        Me.BindingContext(ds, "Table").Position = 0
-        AsignarDataBinds(ds)
-    End Sub
+    #Region "Acceso a datos de MONEDA"
+        Private Const QuitarPrioridad As String = "UPDATE MONEDA SET PRIORIDAD = 0 WHERE CODEMPRESA = @CODEMPRESA"
 
-    Public Sub Anterior()
-        VerificarDatos()
-        Me.BindingContext(ds, "Table").Position -= 1
-        AsignarDataBinds(ds)
-    End Sub
+        Private Function Insertar(ByVal nummoneda As String, ByVal desmoneda As String, ByVal decimales As Integer, ByVal prioridad As Integer, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
+            Dim codigo As Long = sentfuncion.Maximo("CODMONEDA", "MONEDA") + 1
+            Dim sentencias As New List(Of String)
+            If prioridad = 1 Then sentencias.Add(QuitarPrioridad)
+            sentencias.Add("INSERT INTO MONEDA(CODMONEDA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD, CODUSUARIO, CODEMPRESA, FECGRA) " &
+                           "VALUES (@CODMONEDA, @NUMMONEDA, @DESMONEDA, @DECIMALES, @PRIORIDAD, @CODUSUARIO, @CODEMPRESA, GETDATE())")
+            Return Ejecutar(sentencias.ToArray, "@CODMONEDA", codigo, "@NUMMONEDA", nummoneda, "@DESMONEDA", desmoneda, "@DECIMALES", decimales,
+                            "@PRIORIDAD", prioridad, "@CODUSUARIO", codUsuario, "@CODEMPRESA", codEmpresa)
+        End Function
 
-    Public Sub Siguiente()
-        VerificarDatos()
-        Me.BindingContext(ds, "Table").Position += 1
-        AsignarDataBinds(ds)
-    End Sub
+        Private Function Modificar(ByVal codmoneda As Long, ByVal desmoneda As String, ByVal decimales As Integer, ByVal prioridad As Integer, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
+            Dim sentencias As New List(Of String)
+            If prioridad = 1 Then sentencias.Add(QuitarPrioridad)
+            sentencias.Add("UPDATE MONEDA SET DESMONEDA = @DESMONEDA, DECIMALES = @DECIMALES, PRIORIDAD = @PRIORIDAD, CODUSUARIO = @CODUSUARIO, FECGRA = GETDATE() " &
+                           "WHERE CODMONEDA = @CODMONEDA AND CODEMPRESA = @CODEMPRESA")
+            Return Ejecutar(sentencias.ToArray, "@CODMONEDA", codmoneda, "@DESMONEDA", desmoneda, "@DECIMALES", decimales,
+                            "@PRIORIDAD", prioridad, "@CODUSUARIO", codUsuario, "@CODEMPRESA", codEmpresa)
+        End Function
 
-    Public Sub Ultimo()
-        VerificarDatos()
-        Me.BindingContext(ds, "Table").Position = Me.BindingContext(ds, "Table").Count - 1
-        AsignarDataBinds(ds)
-    End Sub
+        Private Function EliminarRegistro(ByVal codmoneda As Long, ByVal codEmpresa As Long) As Boolean
+            Return Ejecutar(New String() {"DELETE FROM MONEDA WHERE CODMONEDA = @CODMONEDA AND CODEMPRESA = @CODEMPRESA"},
+                            "@CODMONEDA", codmoneda, "@CODEMPRESA", codEmpresa)
+        End Function
 
-    Public Sub Buscar()
-        MdBuscador.Buscar_Tabla("MONEDA", "DESMONEDA", "CODMONEDA", "NUMMONEDA", "Buscar Moneda", "", "", "", "", "", "", "", "", "", "", "", "")
-        If MdBuscador.Campo_clave_tablas <> 0 Then
-            TextBox1.Text = MdBuscador.Campo_clave_tablas
-            AsignarDataBindsBuscarCodigo(MdBuscador.Campo_clave_tablas)
-        End If
-    End Sub
+        Private Function DsRecorrerCodigo(ByVal codEmpresa As Long) As DataSet
+            Return Consultar("SELECT CODMONEDA FROM MONEDA WHERE CODEMPRESA = @CODEMPRESA ORDER BY CODMONEDA", 0, codEmpresa)
+        End Function
 
-    Private Sub AsignarDataBinds(ByVal ds As DataSet)
-        TextBox1.DataBindings.Clear()
-        TextBox1.DataBindings.Add(New Binding("Text", ds, "Table.CODMONEDA"))
-        TextBox1.DataBindings.Clear()
-        AsignarDataBindsBuscarCodigo(Val(TextBox1.Text))
-    End Sub
+        Private Function DsRecorrerDescripcion(ByVal codmoneda As Long, ByVal codEmpresa As Long) As DataSet
+            Return Consultar("SELECT RTRIM(NUMMONEDA) AS NUMMONEDA, RTRIM(DESMONEDA) AS DESMONEDA, ISNULL(DECIMALES, 0) AS DECIMALES, " &
+                             "ISNULL(PRIORIDAD, 0) AS PRIORIDAD FROM MONEDA WHERE CODMONEDA = @CODIGO AND CODEMPRESA = @CODEMPRESA", codmoneda, codEmpresa)
+        End Function
 
-    Private Sub AsignarDataBindsBuscarCodigo(ByVal parametro_busqueda As Long)
-        Limpiar()
-        TextBox1.Text = IIf(parametro_busqueda = 0, "", parametro_busqueda)
-        DsMover = DsRecorrerDescripcion(parametro_busqueda, Principal.EmpCodigo)
-        TextBox2.DataBindings.Add(New Binding("Text", DsMover, "Table.NUMMONEDA"))
-        TextBox3.DataBindings.Add(New Binding("Text", DsMover, "Table.DESMONEDA"))
-        TextBox4.DataBindings.Add(New Binding("Text", DsMover, "Table.DECIMALES"))
-        TextBox2.DataBindings.Clear()
-        TextBox3.DataBindings.Clear()
-        TextBox4.DataBindings.Clear()
-        If DsMover.Tables(0).Rows.Count > 0 AndAlso Val(DsMover.Tables(0).Rows(0).Item("PRIORIDAD") & "") = 1 Then
-            Si.Checked = True
-        Else
-            No.Checked = True
-        End If
-    End Sub
-
-    Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress, TextBox3.KeyPress, TextBox4.KeyPress
-        If Asc(e.KeyChar) = Keys.Enter Then
-            Me.SelectNextControl(sender, True, True, True, True)
-            e.Handled = True
-        End If
-    End Sub
-
-    Private Sub TextBox2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Validated
-        If cmdGrabar.Enabled = True And cmdGrabar.Text = "&Grabar" And TextBox2.Text.Trim <> "" Then
-            If sentfuncion.Validar_Tabla("CODMONEDA", "MONEDA", "NUMMONEDA", TextBox2.Text.Trim, Principal.EmpCodigo) = 0 Then
-                Mensaje("Código Nuevo!!!")
-                TextBox3.Focus()
-            Else
-                Mensaje("Código Existe..!!!")
-                Limpiar()
-                TextBox2.Focus()
-            End If
-        End If
-    End Sub
-
-#Region "Acceso a datos de MONEDA"
-    Private Const QuitarPrioridad As String = "UPDATE MONEDA SET PRIORIDAD = 0 WHERE CODEMPRESA = @CODEMPRESA"
-
-    Private Function Insertar(ByVal nummoneda As String, ByVal desmoneda As String, ByVal decimales As Integer, ByVal prioridad As Integer, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
-        Dim codigo As Long = sentfuncion.Maximo("CODMONEDA", "MONEDA") + 1
-        Dim sentencias As New List(Of String)
-        If prioridad = 1 Then sentencias.Add(QuitarPrioridad)
-        sentencias.Add("INSERT INTO MONEDA(CODMONEDA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD, CODUSUARIO, CODEMPRESA, FECGRA) " &
-                       "VALUES (@CODMONEDA, @NUMMONEDA, @DESMONEDA, @DECIMALES, @PRIORIDAD, @CODUSUARIO, @CODEMPRESA, GETDATE())")
-        Return Ejecutar(sentencias.ToArray, "@CODMONEDA", codigo, "@NUMMONEDA", nummoneda, "@DESMONEDA", desmoneda, "@DECIMALES", decimales,
-                        "@PRIORIDAD", prioridad, "@CODUSUARIO", codUsuario, "@CODEMPRESA", codEmpresa)
-    End Function
-
-    Private Function Modificar(ByVal codmoneda As Long, ByVal desmoneda As String, ByVal decimales As Integer, ByVal prioridad As Integer, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
-        Dim sentencias As New List(Of String)
-        If prioridad = 1 Then sentencias.Add(QuitarPrioridad)
-        sentencias.Add("UPDATE MONEDA SET DESMONEDA = @DESMONEDA, DECIMALES = @DECIMALES, PRIORIDAD = @PRIORIDAD, CODUSUARIO = @CODUSUARIO, FECGRA = GETDATE() " &
-                       "WHERE CODMONEDA = @CODMONEDA AND CODEMPRESA = @CODEMPRESA")
-        Return Ejecutar(sentencias.ToArray, "@CODMONEDA", codmoneda, "@DESMONEDA", desmoneda, "@DECIMALES", decimales,
-                        "@PRIORIDAD", prioridad, "@CODUSUARIO", codUsuario, "@CODEMPRESA", codEmpresa)
-    End Function
-
-    Private Function EliminarRegistro(ByVal codmoneda As Long, ByVal codEmpresa As Long) As Boolean
-        Return Ejecutar(New String() {"DELETE FROM MONEDA WHERE CODMONEDA = @CODMONEDA AND CODEMPRESA = @CODEMPRESA"},
-                        "@CODMONEDA", codmoneda, "@CODEMPRESA", codEmpresa)
-    End Function
-
-    Private Function DsRecorrerCodigo(ByVal codEmpresa As Long) As DataSet
-        Return Consultar("SELECT CODMONEDA FROM MONEDA WHERE CODEMPRESA = @CODEMPRESA ORDER BY CODMONEDA", 0, codEmpresa)
-    End Function
-
-    Private Function DsRecorrerDescripcion(ByVal codmoneda As Long, ByVal codEmpresa As Long) As DataSet
-        Return Consultar("SELECT RTRIM(NUMMONEDA) AS NUMMONEDA, RTRIM(DESMONEDA) AS DESMONEDA, ISNULL(DECIMALES, 0) AS DECIMALES, " &
-                         "ISNULL(PRIORIDAD, 0) AS PRIORIDAD FROM MONEDA WHERE CODMONEDA = @CODIGO AND CODEMPRESA = @CODEMPRESA", codmoneda, codEmpresa)
-    End Function
-
-    ' Ejecuta las sentencias en una sola transacción. Cada sentencia recibe solo los
-    ' parámetros (pares nombre, valor) cuyo nombre aparece en su texto.
-    Private Function Ejecutar(ByVal sentencias() As String, ByVal ParamArray parametros() As Object) As Boolean
-        Dim ser As New BD.ABD
-        Dim cnn As SqlClient.SqlConnection = ser.Abrir
-        Dim myTrans As SqlClient.SqlTransaction = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "MONEDA")
-        Dim cmd As SqlClient.SqlCommand = cnn.CreateCommand
-        cmd.Transaction = myTrans
-        Try
-            For Each sentencia As String In sentencias
-                cmd.CommandText = sentencia
-                cmd.Parameters.Clear()
-                For i As Integer = 0 To parametros.Length - 2 Step 2
-                    If InStr(sentencia, parametros(i), CompareMethod.Text) > 0 Then
-                        cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
-                    End If
-                Next
-                cmd.ExecuteNonQuery()
-            Next
-            myTrans.Commit()
-            Return True
-        Catch ex As Exception
+        ' Ejecuta las sentencias en una sola transacción. Cada sentencia recibe solo los
+        ' parámetros (pares nombre, valor) cuyo nombre aparece en su texto.
+        Private Function Ejecutar(ByVal sentencias() As String, ByVal ParamArray parametros() As Object) As Boolean
+            Dim ser As New BD.ABD
+            Dim cnn As SqlClient.SqlConnection = ser.Abrir
+            Dim myTrans As SqlClient.SqlTransaction = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "MONEDA")
+            Dim cmd As SqlClient.SqlCommand = cnn.CreateCommand
+            cmd.Transaction = myTrans
             Try
-                myTrans.Rollback("MONEDA")
-            Catch
+                For Each sentencia As String In sentencias
+                    cmd.CommandText = sentencia
+                    cmd.Parameters.Clear()
+                    For i As Integer = 0 To parametros.Length - 2 Step 2
+                        If InStr(sentencia, parametros(i), CompareMethod.Text) > 0 Then
+                            cmd.Parameters.AddWithValue(parametros(i), parametros(i + 1))
+                        End If
+                    Next
+                    cmd.ExecuteNonQuery()
+                Next
+                myTrans.Commit()
+                Return True
+            Catch ex As Exception
+                Try
+                    myTrans.Rollback("MONEDA")
+                Catch
+                End Try
+                Return False
+            Finally
+                ser.Cerrar(cnn)
             End Try
-            Return False
-        Finally
-            ser.Cerrar(cnn)
-        End Try
-    End Function
+        End Function
 
-    Private Function Consultar(ByVal sql As String, ByVal codigo As Long, ByVal codEmpresa As Long) As DataSet
-        Dim ser As New BD.ABD
-        Dim cnn As SqlClient.SqlConnection = ser.Abrir
-        Dim da As New SqlClient.SqlDataAdapter(sql, cnn)
-        Dim dsConsulta As New DataSet
-        If InStr(sql, "@CODIGO") > 0 Then da.SelectCommand.Parameters.AddWithValue("@CODIGO", codigo)
-        da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", codEmpresa)
-        Try
-            da.Fill(dsConsulta)
-        Finally
-            ser.Cerrar(cnn)
-        End Try
-        Return dsConsulta
-    End Function
-#End Region
-End Class
+        Private Function Consultar(ByVal sql As String, ByVal codigo As Long, ByVal codEmpresa As Long) As DataSet
+            Dim ser As New BD.ABD
+            Dim cnn As SqlClient.SqlConnection = ser.Abrir
+            Dim da As New SqlClient.SqlDataAdapter(sql, cnn)
+            Dim dsConsulta As New DataSet
+            If InStr(sql, "@CODIGO") > 0 Then da.SelectCommand.Parameters.AddWithValue("@CODIGO", codigo)
+            da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", codEmpresa)
+            Try
+                da.Fill(dsConsulta)
+            Finally
+                ser.Cerrar(cnn)
+            End Try
+            Return dsConsulta
+        End Function
+    #End Region
+    End Class
+
+End Namespace

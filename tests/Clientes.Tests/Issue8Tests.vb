@@ -143,7 +143,7 @@ Public Class Issue8Tests
         Ejecutar("DELETE FROM MONEDA WHERE NUMMONEDA IN ('T8U', 'T8E')")
         Dim predeterminada As Object = Escalar("SELECT MAX(CODMONEDA) FROM MONEDA WHERE PRIORIDAD = 1 AND CODEMPRESA = 1")
         Try
-            Using f As New Clientes.Monedas
+            Using f As New Clientes.Tablas.Monedas
                 f.Show()
                 For Each moneda As String In New String() {"T8U", "T8E"}
                     Pulsar(f, "cmdNuevo")
@@ -237,7 +237,19 @@ Public Class Issue8Tests
         Assert.Equal(12.5D, CDec(Escalar("SELECT PORCENTAJE FROM TIPOLISTA WHERE NUMLISTA = 'T8L'")))
     End Sub
 
-    'TMP8NOTIF
+    <Fact>
+    Public Sub TipoNotificaciones_GrabaUnTipo()
+        Ejecutar("DELETE FROM TIPONOTIFICACION WHERE NUMTIPONOTIFICACION = 'T8N'")
+        Using f As New Clientes.TipoNotificaciones
+            f.Show()
+            Pulsar(f, "cmdNuevo")
+            Escribir(f, "TextBox2", "T8N")
+            Escribir(f, "TextBox3", "AVISO DE VENCIMIENTO")
+            Pulsar(f, "cmdGrabar")
+            Assert.True(Ubicar(f, "TextBox2", "T8N"))
+            Assert.Equal("AVISO DE VENCIMIENTO", Ctl(f, "TextBox3").Text)
+        End Using
+    End Sub
 #End Region
 
 #Region "Movimientos"
@@ -366,6 +378,45 @@ Public Class Issue8Tests
         Assert.Equal(0D, Saldo(venta1, 1))
         Assert.Equal(20000D, Saldo(venta1, 2))
         Assert.Equal(0D, CDec(Escalar("SELECT SALDOCOBRO FROM COBRANZAS WHERE CODCOBRANZA = " & anticipo)))
+    End Sub
+#End Region
+
+#Region "Menú"
+    <Fact>
+    Public Sub Menu_AbreCadaPantallaDeTablasYMovimientos()
+        Clientes.Principal.NumSistemas = 1
+        Using m As New Clientes.MDIClientes2
+            m.Show()
+            For Each item As ToolStripMenuItem In New ToolStripMenuItem() {m.ToolStripMenuItem24, m.ToolStripMenuItem25, m.ToolStripMenuItem26, m.ToolStripMenuItem27,
+                    m.ToolStripMenuItem28, m.ToolStripMenuItem29, m.ToolStripMenuItem30, m.ToolStripMenuItem31, m.ToolStripMenuItem38}
+                item.PerformClick()
+            Next
+            Dim nombres As New List(Of String)
+            For Each hijo As Form In m.MdiChildren
+                nombres.Add(hijo.Name)
+            Next
+            Assert.Equal(New String() {"TipoFormaCobro", "tipotarjeta", "Monedas", "Cotizacion", "formChoferes", "TipoListaPrecio", "frmRutas", "TipoNotificaciones",
+                                       "CambioEstadoChequeRecibido"}, nombres.ToArray)
+            m.ToolStripMenuItem11.PerformClick()
+
+            ' The movement screens open modal: a timer closes each one once it is up.
+            Dim modales As New List(Of String)
+            Using reloj As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler reloj.Tick, Sub()
+                                           For Each abierta As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                               If abierta.Modal Then
+                                                   modales.Add(abierta.Name)
+                                                   abierta.Close()
+                                               End If
+                                           Next
+                                       End Sub
+                reloj.Start()
+                For Each item As ToolStripMenuItem In New ToolStripMenuItem() {m.ToolStripMenuItem33, m.ToolStripMenuItem34, m.ToolStripMenuItem35, m.ToolStripMenuItem36}
+                    item.PerformClick()
+                Next
+            End Using
+            Assert.Equal(New String() {"DebitosClientes", "AplicarReciboCliente", "CobroAutomaticoCliente", "CobroCliente"}, modales.ToArray)
+        End Using
     End Sub
 #End Region
 
