@@ -273,7 +273,7 @@ Partial Class AplicarReciboCliente
         Me.cmdGrabar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.cmdGrabar.ForeColor = System.Drawing.Color.SteelBlue
         Me.cmdGrabar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdGrabar.Location = New System.Drawing.Point(536, 72)
+        Me.cmdGrabar.Location = New System.Drawing.Point(536, 48)
         Me.cmdGrabar.Name = "cmdGrabar"
         Me.cmdGrabar.Size = New System.Drawing.Size(96, 23)
         Me.cmdGrabar.TabIndex = 21
@@ -286,7 +286,7 @@ Partial Class AplicarReciboCliente
         Me.cmdCancelar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.cmdCancelar.ForeColor = System.Drawing.Color.SteelBlue
         Me.cmdCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdCancelar.Location = New System.Drawing.Point(536, 96)
+        Me.cmdCancelar.Location = New System.Drawing.Point(536, 72)
         Me.cmdCancelar.Name = "cmdCancelar"
         Me.cmdCancelar.Size = New System.Drawing.Size(96, 23)
         Me.cmdCancelar.TabIndex = 22
@@ -299,7 +299,7 @@ Partial Class AplicarReciboCliente
         Me.cmdEliminar.FlatStyle = System.Windows.Forms.FlatStyle.Popup
         Me.cmdEliminar.ForeColor = System.Drawing.Color.SteelBlue
         Me.cmdEliminar.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.cmdEliminar.Location = New System.Drawing.Point(536, 120)
+        Me.cmdEliminar.Location = New System.Drawing.Point(536, 96)
         Me.cmdEliminar.Name = "cmdEliminar"
         Me.cmdEliminar.Size = New System.Drawing.Size(96, 23)
         Me.cmdEliminar.TabIndex = 23

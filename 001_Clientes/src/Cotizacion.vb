@@ -171,6 +171,7 @@ Partial Public Class Cotizacion
         Dim fecha As Date
         ' Los códigos se leen de nuevo de lo escrito, como al salir de cada campo.
         TextBox2_Validated(Nothing, Nothing)
+        If TextBox2.Text.Trim <> "" And Val(TextBox2.Tag & "") = 0 Then Exit Sub
         If TextBox2.Text.Trim = "" Then
             Mensaje("Ingrese una Moneda")
             TextBox2.Focus()

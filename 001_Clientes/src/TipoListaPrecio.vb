@@ -167,6 +167,8 @@ Partial Public Class TipoListaPrecio
         ' Los códigos se leen de nuevo de lo escrito, como al salir de cada campo.
         TextBox4_Validated(Nothing, Nothing)
         TextBox5_Validated(Nothing, Nothing)
+        If TextBox4.Text.Trim <> "" And Val(TextBox4.Tag & "") = 0 Then Exit Sub
+        If TextBox5.Text.Trim <> "" And Val(TextBox5.Tag & "") = 0 Then Exit Sub
         If TextBox2.Text.Trim = "" Then
             Mensaje("Ingrese un Código")
             TextBox2.Focus()

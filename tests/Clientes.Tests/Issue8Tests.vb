@@ -49,17 +49,30 @@ Public Class Issue8Tests
         CType(f.Controls(nombre), Button).PerformClick()
     End Sub
 
-    ' Walks the screen's records with its own buttons until the field shows the value.
-    Private Shared Function Ubicar(ByVal f As Form, ByVal campo As String, ByVal valor As String) As Boolean
+    ' Walks the screen's records with its own buttons, at most once over the rows of tabla, until
+    ' the field shows the value.
+    Private Shared Function Ubicar(ByVal f As Form, ByVal tabla As String, ByVal campo As String, ByVal valor As String) As Boolean
+        Dim filas As Long = CLng(Escalar("SELECT COUNT(*) FROM " & tabla & " WHERE CODEMPRESA = 1"))
         Pulsar(f, "cmdPrimero")
-        For i As Integer = 0 To 500
+        For i As Long = 0 To filas
             If Ctl(f, campo).Text = valor Then Return True
-            Dim antes As String = Ctl(f, "TextBox1").Text
             Pulsar(f, "cmdSiguiente")
-            If Ctl(f, "TextBox1").Text = antes Then Return False
         Next
         Return False
     End Function
+
+    ' Runs accion answering Yes to the confirmation (frmMensaje) it shows.
+    Private Shared Sub ConfirmandoSi(ByVal accion As Action)
+        Using reloj As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler reloj.Tick, Sub()
+                                       For Each abierta As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                           If TypeOf abierta Is Clientes.frmMensaje Then CType(abierta, Clientes.frmMensaje).cmdSi.PerformClick()
+                                       Next
+                                   End Sub
+            reloj.Start()
+            accion()
+        End Using
+    End Sub
 
     ' Customer T81 (two debits of 300.000 and 200.000 in currency T8G, three and one instalments)
     ' and everything around it: voucher type, seller, collector, form of collection, branch.
@@ -114,7 +127,7 @@ Public Class Issue8Tests
             Escribir(f, "TextBox3", "TRANSFERENCIA")
             CType(Ctl(f, "CheckBox1"), CheckBox).Checked = True
             Pulsar(f, "cmdGrabar")
-            Assert.True(Ubicar(f, "TextBox2", "T8A"))
+            Assert.True(Ubicar(f, "TIPOFORMACOBRO", "TextBox2", "T8A"))
             Assert.Equal("TRANSFERENCIA", Ctl(f, "TextBox3").Text)
             Assert.True(CType(Ctl(f, "CheckBox1"), CheckBox).Checked)
             Assert.False(CType(Ctl(f, "CheckBox2"), CheckBox).Checked)
@@ -130,7 +143,7 @@ Public Class Issue8Tests
             Escribir(f, "TextBox2", "T8T")
             Escribir(f, "TextBox3", "VISA")
             Pulsar(f, "cmdGrabar")
-            Assert.True(Ubicar(f, "TextBox2", "T8T"))
+            Assert.True(Ubicar(f, "TIPOTARJETA", "TextBox2", "T8T"))
             Pulsar(f, "cmdModificar")
             Escribir(f, "TextBox3", "VISA CREDITO")
             Pulsar(f, "cmdGrabar")
@@ -153,9 +166,9 @@ Public Class Issue8Tests
                     CType(Ctl(f, "Si"), RadioButton).Checked = True
                     Pulsar(f, "cmdGrabar")
                 Next
-                Assert.True(Ubicar(f, "TextBox2", "T8U"))
+                Assert.True(Ubicar(f, "MONEDA", "TextBox2", "T8U"))
                 Assert.True(CType(Ctl(f, "No"), RadioButton).Checked)
-                Assert.True(Ubicar(f, "TextBox2", "T8E"))
+                Assert.True(Ubicar(f, "MONEDA", "TextBox2", "T8E"))
                 Assert.True(CType(Ctl(f, "Si"), RadioButton).Checked)
             End Using
             Assert.Equal(1L, CLng(Escalar("SELECT COUNT(*) FROM MONEDA WHERE PRIORIDAD = 1 AND CODEMPRESA = 1")))
@@ -193,7 +206,7 @@ Public Class Issue8Tests
             Escribir(f, "TextBox4", "1234567")
             Escribir(f, "TextBox5", "RUTA 2 KM 20")
             Pulsar(f, "cmdGrabar")
-            Assert.True(Ubicar(f, "TextBox2", "T8H"))
+            Assert.True(Ubicar(f, "CHOFERES", "TextBox2", "T8H"))
             Assert.Equal("1234567", Ctl(f, "TextBox4").Text)
             Assert.Equal("RUTA 2 KM 20", Ctl(f, "TextBox5").Text)
         End Using
@@ -208,7 +221,7 @@ Public Class Issue8Tests
             Escribir(f, "TextBox2", "T8R")
             Escribir(f, "TextBox3", "ZONA NORTE")
             Pulsar(f, "cmdGrabar")
-            Assert.True(Ubicar(f, "TextBox2", "T8R"))
+            Assert.True(Ubicar(f, "RUTAS", "TextBox2", "T8R"))
             Assert.Equal("ZONA NORTE", Ctl(f, "TextBox3").Text)
         End Using
     End Sub
@@ -230,7 +243,7 @@ Public Class Issue8Tests
             Escribir(f, "TextBox5", "T8B")
             Escribir(f, "TextBox6", "12,5")
             Pulsar(f, "cmdGrabar")
-            Assert.True(Ubicar(f, "TextBox2", "T8L"))
+            Assert.True(Ubicar(f, "TIPOLISTA", "TextBox2", "T8L"))
             Assert.Equal("GUARANI PRUEBA", Ctl(f, "Label7").Text)
             Assert.Equal("LISTA BASE", Ctl(f, "Label8").Text)
         End Using
@@ -246,7 +259,7 @@ Public Class Issue8Tests
             Escribir(f, "TextBox2", "T8N")
             Escribir(f, "TextBox3", "AVISO DE VENCIMIENTO")
             Pulsar(f, "cmdGrabar")
-            Assert.True(Ubicar(f, "TextBox2", "T8N"))
+            Assert.True(Ubicar(f, "TIPONOTIFICACION", "TextBox2", "T8N"))
             Assert.Equal("AVISO DE VENCIMIENTO", Ctl(f, "TextBox3").Text)
         End Using
     End Sub
@@ -266,7 +279,7 @@ Public Class Issue8Tests
                  "INSERT INTO CHEQUERECIBIDO (NUMCHEQUE, CODBANCO, CODCOBRANZA, CODMONEDA, CODESTADO, CODEMPRESA, IMPORTE, LIBRADOR, FECHAVCTO) VALUES ('T8-0001', 8801, 88801, 8801, 8801, 1, 100000, 'LIBRADOR PRUEBA', '20/12/2026')")
         Using f As New Clientes.CambioEstadoChequeRecibido
             f.Show()
-            Assert.True(Ubicar(f, "TextBox2", "T8-0001"))
+            Assert.True(Ubicar(f, "CHEQUERECIBIDO", "TextBox2", "T8-0001"))
             Assert.Equal("EN CARTERA", Ctl(f, "Label13").Text)
             Pulsar(f, "cmdModificar")
             Escribir(f, "TextBox8", "T8D")
@@ -343,6 +356,24 @@ Public Class Issue8Tests
     End Sub
 
     <Fact>
+    Public Sub CobroCliente_EliminarDevuelveElSaldoALasCuotas()
+        DatosDeCliente()
+        Dim venta1 As Long = Debito("T8-4", "100.000")
+        Dim pendientes As DataTable = New SentCobroRetencion.CobroRetencion().DsFacturasPendientes(8801, 8801, 1)
+        pendientes.Rows(0)("apagar") = 60000
+        Call New SentCobroRetencion.CobroRetencion().Insertar("REC-0004", 1, 1, 1, 8801, 8801, 8801, 8801, 8801, "1", 60000, 0, 0, 1, 1, "01/12/2026", pendientes)
+        Assert.Equal(40000D, Saldo(venta1, 1))
+        Using f As New Clientes.CobroCliente
+            f.Show()
+            Assert.True(Ubicar(f, "COBRANZAS", "TextBox3", "REC-0004"))
+            ConfirmandoSi(Sub() Pulsar(f, "cmdEliminar"))
+        End Using
+        Assert.Equal(100000D, Saldo(venta1, 1))
+        Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM FACTURAAFECTADA WHERE CODVENTA = " & venta1)))
+        Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM COBRANZAS WHERE NUMCOMPROBANTE = 'REC-0004'")))
+    End Sub
+
+    <Fact>
     Public Sub CobroAutomatico_LoQueSobraQuedaComoAnticipo()
         DatosDeCliente()
         Dim venta1 As Long = Debito("T8-2", "100.000", "100.000")
@@ -370,7 +401,7 @@ Public Class Issue8Tests
         Dim venta1 As Long = Debito("T8-3", "50.000", "50.000")
         Using f As New Clientes.AplicarReciboCliente
             f.Show()
-            Assert.True(Ubicar(f, "TextBox3", "REC-0003"))
+            Assert.True(Ubicar(f, "COBRANZAS", "TextBox3", "REC-0003"))
             Pulsar(f, "cmdNuevo")
             Pulsar(f, "cmdGrabar")
             Assert.Equal("0", CType(Ctl(f, "TxtMoneda2"), TxtMoneda.TxtMoneda).TxtMonedaBase)
