@@ -371,10 +371,18 @@ Partial Public Class Cotizacion
 
     Private Function Insertar(ByVal codmoneda As Long, ByVal fecha As Date, ByVal venta1 As Decimal, ByVal compra1 As Decimal, ByVal venta2 As Decimal, ByVal compra2 As Decimal, ByVal factor As Decimal, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
         Dim codigo As Long = sentfuncion.Maximo("CODCOTIZACION", "COTIZACION") + 1
-        Return Ejecutar(New String() {"INSERT INTO COTIZACION(CODCOTIZACION, CODMONEDA, FECHAMOVIMIENTO, COTIZACION1VENTA, COTIZACION1COMPRA, COTIZACION2VENTA, COTIZACION2COMPRA, FACTORCOBRO, CODUSUARIO, CODEMPRESA, FECGRA) " &
-                                      "VALUES (@CODCOTIZACION, @CODMONEDA, @FECHA, @VENTA1, @COMPRA1, @VENTA2, @COMPRA2, @FACTOR, @CODUSUARIO, @CODEMPRESA, GETDATE())"},
+        ' MONEDA1 y MONEDA2: las monedas a las que llevan las cotizaciones 1 y 2 (las de OndaNet.xml).
+        Return Ejecutar(New String() {"INSERT INTO COTIZACION(CODCOTIZACION, CODMONEDA, FECHAMOVIMIENTO, COTIZACION1VENTA, COTIZACION1COMPRA, COTIZACION2VENTA, COTIZACION2COMPRA, FACTORCOBRO, MONEDA1, MONEDA2, CODUSUARIO, CODEMPRESA, FECGRA) " &
+                                      "VALUES (@CODCOTIZACION, @CODMONEDA, @FECHA, @VENTA1, @COMPRA1, @VENTA2, @COMPRA2, @FACTOR, @MONEDA1, @MONEDA2, @CODUSUARIO, @CODEMPRESA, GETDATE())"},
                         "@CODCOTIZACION", codigo, "@CODMONEDA", codmoneda, "@FECHA", fecha, "@VENTA1", venta1, "@COMPRA1", compra1,
-                        "@VENTA2", venta2, "@COMPRA2", compra2, "@FACTOR", factor, "@CODUSUARIO", codUsuario, "@CODEMPRESA", codEmpresa)
+                        "@VENTA2", venta2, "@COMPRA2", compra2, "@FACTOR", factor, "@MONEDA1", CodigoMoneda(Principal.MONEDA1, codEmpresa),
+                        "@MONEDA2", CodigoMoneda(Principal.MONEDA2, codEmpresa), "@CODUSUARIO", codUsuario, "@CODEMPRESA", codEmpresa)
+    End Function
+
+    Private Function CodigoMoneda(ByVal nummoneda As String, ByVal codEmpresa As Long) As Object
+        Dim codigo As Long = Val(sentfuncion.Validar_Tabla("CODMONEDA", "MONEDA", "NUMMONEDA", nummoneda, codEmpresa) & "")
+        If codigo = 0 Then Return DBNull.Value
+        Return codigo
     End Function
 
     Private Function Modificar(ByVal codcotizacion As Long, ByVal fecha As Date, ByVal venta1 As Decimal, ByVal compra1 As Decimal, ByVal venta2 As Decimal, ByVal compra2 As Decimal, ByVal factor As Decimal, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
