@@ -74,8 +74,8 @@ Public Class Issue8Tests
         End Using
     End Sub
 
-    ' Customer T81 (two debits of 300.000 and 200.000 in currency T8G, three and one instalments)
-    ' and everything around it: voucher type, seller, collector, form of collection, branch.
+    ' Customer T81 with no debits or payments yet, and what its movements name: currency T8G
+    ' (no decimals), voucher type T8F, seller T8V, collector T8C, form of collection T8E, branch 1.
     Private Shared Sub DatosDeCliente()
         Ejecutar("DELETE FROM FACTURAAFECTADA WHERE CODVENTA IN (SELECT CODVENTA FROM VENTAS WHERE CODCLIENTE = 8801)",
                  "DELETE FROM COBRANZAS WHERE CODCLIENTE = 8801",
