@@ -15,6 +15,3 @@ CREATE TABLE IF NOT EXISTS tipotarjeta (
 ALTER TABLE moneda ADD COLUMN IF NOT EXISTS codusuario numeric(18);
 ALTER TABLE moneda ADD COLUMN IF NOT EXISTS fecgra timestamp(3);
 
--- Funcion.Validar_Tabla and Descripcion_Tabla filter every table by company, also the voucher
--- types the debit and collection screens look up.
-ALTER TABLE tipocomprobante ADD COLUMN IF NOT EXISTS codempresa numeric(18);
