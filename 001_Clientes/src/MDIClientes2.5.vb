@@ -17,7 +17,7 @@ Partial Public Class MDIClientes2
     Private Sub ProyecciónDeAntigüedadDeSaldoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProyecciónDeAntigüedadDeSaldoToolStripMenuItem.Click
         ' The form is built before the access check, so its constructor runs even when access is
         ' denied. In that case the instance is dropped without AbreForm being called.
-        Dim frm As New Reportes.Facturacion.RangoFacturasAcobrar
+        Dim frm As New RangoFacturasAcobrar
 
         ' ModuloCodigo is not declared in this handler, so the value set here stays after the
         ' click returns. It is the key passed to both permission calls, so changing this text
@@ -44,7 +44,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub RangoDeAntigüedadDeSaldoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RangoDeAntigüedadDeSaldoToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoAntiguedadSaldo
+        Dim frm As New RangoAntiguedadSaldo
 
         ' Here the key equals the form's class name, while other handlers use descriptive text.
         ' Because of that, the key cannot be derived from the form type.
@@ -60,7 +60,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub PorFechaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorFechaToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoPagareporFecha
+        Dim frm As New RangoPagareporFecha
 
         ' This key contains spaces and an accented letter and is passed unchanged. Any change in
         ' spelling, accent or spacing produces a different key.
@@ -76,7 +76,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub FormaDeCobroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FormaDeCobroToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.RangoCobrosRealizados
+        Dim frm As New RangoCobrosRealizados
 
         ' The Retenciones item below uses this same key, so granting or revoking it affects both
         ' reports together.
@@ -92,7 +92,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub RetencionesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RetencionesToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.RangoCobrosRetenciones
+        Dim frm As New RangoCobrosRetenciones
 
         ' This is the same key as the Forma de Cobro item above, even though it opens
         ' RangoCobrosRetenciones. Access to the two reports cannot differ.
@@ -108,7 +108,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub EstadísticoDeCobrosAClientesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EstadísticoDeCobrosAClientesToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoEstadisticoPagosClientes
+        Dim frm As New RangoEstadisticoPagosClientes
 
         ModuloCodigo = "Estadístico de Pagos por Cliente"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -122,7 +122,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub EstadísticosDeRecibosPorClientesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EstadísticosDeRecibosPorClientesToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoEstadisticoRecibosClientes
+        Dim frm As New RangoEstadisticoRecibosClientes
 
         ModuloCodigo = "Estadistico de Recibos por Cliente"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -138,7 +138,7 @@ Partial Public Class MDIClientes2
 
 #Region "MENU_COBRANZAS"
     Private Sub PorFechaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PorFechaToolStripMenuItem1.Click
-        Dim frm As New Reportes.Cobranzas.RangoCobroFecha
+        Dim frm As New RangoCobroFecha
 
         ModuloCodigo = "Rango de Cobros por Fecha"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -152,7 +152,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub PorCobradorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorCobradorToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.MontoCobranzas
+        Dim frm As New MontoCobranzas
 
         ' The key names a cobrador range while the form is MontoCobranzas. Search by this text,
         ' not by the form name, when tracing its permission.
@@ -168,9 +168,8 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub RendiciónDeCobranzasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RendiciónDeCobranzasToolStripMenuItem.Click
-        ' This form comes from Reportes.Facturacion although the item sits in the Cobranzas menu.
-        ' The key still matches the form's class name.
-        Dim frm As New Reportes.Facturacion.RangoRendicionCobranzas
+        ' The key matches the form's class name.
+        Dim frm As New RangoRendicionCobranzas
 
         ModuloCodigo = "RangoRendicionCobranzas"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -185,7 +184,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub AnticiposPendientesDeAplicaciónToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnticiposPendientesDeAplicaciónToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.RangoCobroAdelantadoNoAplicados
+        Dim frm As New RangoCobroAdelantadoNoAplicados
 
         ' The Anticipos Aplicados item below reuses this key, so one permission covers both
         ' pending and applied advances.
@@ -201,7 +200,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub AnticiposAplicadosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnticiposAplicadosToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.RangoAnticiposAplicados
+        Dim frm As New RangoAnticiposAplicados
 
         ' This is the same key as the pending-advances item, even though it opens
         ' RangoAnticiposAplicados. Both reports are granted or denied together.
@@ -217,7 +216,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub DiferenciaDeCambioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DiferenciaDeCambioToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.RangoCobroClienteDifCam
+        Dim frm As New RangoCobroClienteDifCam
 
         ModuloCodigo = "Diferencia de Cambio"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -233,7 +232,7 @@ Partial Public Class MDIClientes2
 
 #Region "MENU_DOCUMENTOS"
     Private Sub ControlDeDocumentosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ControlDeDocumentosToolStripMenuItem1.Click
-        Dim frm As New Reportes.Cobranzas.RangoControlDocumentos
+        Dim frm As New RangoControlDocumentos
 
         ModuloCodigo = "Rango Control de Documentos"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -247,7 +246,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub MovimientosRegistradosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MovimientosRegistradosToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.RangoMovimientosRegistrados
+        Dim frm As New RangoMovimientosRegistrados
 
         ModuloCodigo = "Movimientos Registrados"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -263,7 +262,7 @@ Partial Public Class MDIClientes2
 
 #Region "MENU_CHEQUES"
     Private Sub DiferidosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DiferidosToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoChequesDiferidos
+        Dim frm As New RangoChequesDiferidos
 
         ' This key is shared by three cheque reports: Diferidos, Detalle de Cheques and
         ' Disponibles.
@@ -279,7 +278,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub PorFechaDeIngresToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorFechaDeIngresToolStripMenuItem.Click
-        Dim frm As New Reportes.Cobranzas.RangoChequeRecibido
+        Dim frm As New RangoChequeRecibido
 
         ' This key and the one at the Por Estado item are the only cheque keys not shared with
         ' another handler.
@@ -295,7 +294,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub PorEstadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PorEstadoToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoEstadoChequeClientes
+        Dim frm As New RangoEstadoChequeClientes
 
         ModuloCodigo = "Rango de Cheques por Estado"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -309,7 +308,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub DetalleDeChequesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DetalleDeChequesToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoChequesaEnviar
+        Dim frm As New RangoChequesaEnviar
 
         ' This reuses the Diferidos key for RangoChequesaEnviar. Any change to that entry also
         ' changes access here.
@@ -325,7 +324,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub DisponiblesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DisponiblesToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoChequesDisponibles
+        Dim frm As New RangoChequesDisponibles
 
         ' This is the third report under the Diferidos key. Separating its access would require a
         ' key of its own, both here and wherever the permissions are stored.
@@ -343,7 +342,7 @@ Partial Public Class MDIClientes2
 
 #Region "MENU_EXTRACTO_CUENTA_CLIENTES"
     Private Sub ControlDeMovimientosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ControlDeMovimientosToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoMovimientosClientes
+        Dim frm As New RangoMovimientosClientes
 
         ' This key is distinct from the per-cliente key below, so the two movement reports are
         ' controlled separately.
@@ -359,7 +358,7 @@ Partial Public Class MDIClientes2
     End Sub
 
     Private Sub MovimientosPorClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MovimientosPorClienteToolStripMenuItem.Click
-        Dim frm As New Reportes.Facturacion.RangoMovimientoExtractoClientes
+        Dim frm As New RangoMovimientoExtractoClientes
 
         ' This is the only handler using this key. Removing or renaming the stored entry affects
         ' just this menu item.

@@ -320,6 +320,24 @@ Public Class RangoAnticiposAplicados
     Private Sub cmdlimpiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLimpiar.Click
         limpiar()
     End Sub
+
+    ''' <summary>
+    ''' Shows the applied advances that condiciones and orden select. DsBalance.xsd, the layout of
+    ''' the report's data, is looked for beside the program, or in the folder above a bin folder.
+    ''' </summary>
+    Sub InformeCobroAdelantado()
+        Dim Archivo As New Funcion.Sistema
+        Dim RutaFuente As String = Archivo.AppPath(False)
+        If RutaFuente.EndsWith("bin") Then RutaFuente = RutaFuente.Substring(0, RutaFuente.Length - 4)
+        RutaFuente = System.IO.Path.Combine(RutaFuente, "DsBalance.xsd")
+
+        Dim Reporte As New Reportes.InfCobroAplicacion
+        Reporte.SetDataSource(SentInformes.InfAnticiposAplicados(RutaFuente, Principal.EmpCodigo, Principal.EmpDescripcion, condiciones, orden))
+        Dim verDialog As New VerInformes
+        verDialog.MyCrystalReportViewer1.ReportSource = Reporte
+        verDialog.WindowState = FormWindowState.Maximized
+        verDialog.Show()
+    End Sub
     ''' <summary>
     ''' Campo_clave_tablas is reset to 0 first, so a cancelled search leaves 0 instead of a previous
     ''' key.

@@ -327,6 +327,28 @@ Partial Public Class RangoAntiguedadSaldo
         limpiar()
     End Sub
 
+    ''' <summary>
+    ''' Shows the ageing at the date in Fecha1 for the conditions ArmarCondicion built, sorted by
+    ''' the ticked Código / Apellido boxes, descending when Descendente is chosen.
+    ''' </summary>
+    Private Sub infDocumentosCobrar()
+        Dim RutaFuente As String = ann.AppPath(False)
+        If RutaFuente.EndsWith("bin") Then RutaFuente = RutaFuente.Substring(0, RutaFuente.Length - 4)
+        RutaFuente = Path.Combine(RutaFuente, "DsBalance.xsd")
+
+        Dim orden As String = ""
+        Dim sentido As String = IIf(RadioButton2.Checked, " DESC", "")
+        If CheckBox1.Checked Then orden = "CL.NUMCLIENTE" & sentido
+        If CheckBox2.Checked Then orden = IIf(orden = "", "", orden & ", ") & "CL.APELLIDO" & sentido
+
+        Dim Reporte As New infAntiguedadSaldoCliente
+        Reporte.SetDataSource(SentInformes.InfAntiguedadSaldo(RutaFuente, EmpCodigo, EmpDescripcion, Fecha1.FechaCadena, condiciones1, condiciones2, condicionesCliente, orden))
+        Dim verDialog As New VerInformes
+        verDialog.MyCrystalReportViewer1.ReportSource = Reporte
+        verDialog.WindowState = FormWindowState.Maximized
+        verDialog.Show()
+    End Sub
+
     Private Sub TextBox17_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
 
