@@ -231,18 +231,18 @@ Public Class RangoChequesDiferidos
     ''' A range is checked only when both ends are typed; an empty end leaves that side open.
     ''' </summary>
     Public Function Validaciones() As Boolean
-        If Fecha1.FechaCadena <> "" And Not IsDate(Fecha1.FechaCadena) Then
-            Mensaje("La Fecha Desde esta mal escrita")
+        If Fecha1.Mensaje <> "0" Then
+            Mensaje(Fecha1.Mensaje)
             Fecha1.Focus()
             Return False
         End If
-        If Fecha2.FechaCadena <> "" And Not IsDate(Fecha2.FechaCadena) Then
-            Mensaje("La Fecha Hasta esta mal escrita")
+        If Fecha2.Mensaje <> "0" Then
+            Mensaje(Fecha2.Mensaje)
             Fecha2.Focus()
             Return False
         End If
-        If IsDate(Fecha1.FechaCadena) And IsDate(Fecha2.FechaCadena) Then
-            If CDate(Fecha2.FechaCadena) < CDate(Fecha1.FechaCadena) Then
+        If Fecha1.FechaCadena <> "" And Fecha2.FechaCadena <> "" Then
+            If Fecha2.FechaDate < Fecha1.FechaDate Then
                 Mensaje("La fecha desde debe ser Menor")
                 Fecha1.Focus()
                 Return False
