@@ -19,6 +19,9 @@ Public Class Issue10Tests
     Private Const Mayo As String = "01/05/2031"
     Private Const FinMayo As String = "31/05/2031"
 
+    Private ReadOnly empresa As Long = Principal.EmpCodigo
+    Private ReadOnly empresaDescripcion As String = Principal.EmpDescripcion
+
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-PY")
         Principal.EmpCodigo = 910
@@ -47,6 +50,8 @@ Public Class Issue10Tests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ejecutar(Borrado)
+        Principal.EmpCodigo = empresa
+        Principal.EmpDescripcion = empresaDescripcion
     End Sub
 
     Private ReadOnly Property Borrado As String()
@@ -105,6 +110,39 @@ Public Class Issue10Tests
 
     Private Shared Sub SinFilasEnMayo(ByVal pantalla As Func(Of Form))
         Assert.Equal(0, Mostrar(pantalla(), "Fecha1=" & Mayo, "Fecha2=" & FinMayo).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' From the program's start (the company, user and system of OndaNet.xml), each entry of
+    ''' Informes > Cobros, Cheques and Extracto de Cuenta opens its screen inside the main window. The
+    ''' ageing screen asks for the rate of the default currency as it opens: one is there.
+    ''' </summary>
+    <Fact>
+    Public Sub Menu_InformesCobrosChequesExtracto_OpensEachScreen()
+        Principal.Iniciar()
+        Ejecutar("INSERT INTO COTIZACION (CODCOTIZACION, CODEMPRESA, CODMONEDA, FECHAMOVIMIENTO, COTIZACION1VENTA, COTIZACION1COMPRA, COTIZACION2VENTA, COTIZACION2COMPRA) VALUES (9101, 1, 1, '2026-01-01', 1, 1, 1, 1)")
+        Try
+            Using m As New MDIClientes2
+                m.Show()
+                For Each item As ToolStripMenuItem In New ToolStripMenuItem() {m.ProyecciónDeAntigüedadDeSaldoToolStripMenuItem, m.RangoDeAntigüedadDeSaldoToolStripMenuItem,
+                        m.PorFechaToolStripMenuItem, m.FormaDeCobroToolStripMenuItem, m.RetencionesToolStripMenuItem, m.EstadísticoDeCobrosAClientesToolStripMenuItem,
+                        m.EstadísticosDeRecibosPorClientesToolStripMenuItem, m.PorFechaToolStripMenuItem1, m.PorCobradorToolStripMenuItem, m.RendiciónDeCobranzasToolStripMenuItem,
+                        m.AnticiposPendientesDeAplicaciónToolStripMenuItem, m.AnticiposAplicadosToolStripMenuItem, m.DiferenciaDeCambioToolStripMenuItem,
+                        m.ControlDeDocumentosToolStripMenuItem1, m.MovimientosRegistradosToolStripMenuItem, m.DiferidosToolStripMenuItem, m.PorFechaDeIngresToolStripMenuItem,
+                        m.PorEstadoToolStripMenuItem, m.DetalleDeChequesToolStripMenuItem, m.DisponiblesToolStripMenuItem, m.ControlDeMovimientosToolStripMenuItem,
+                        m.MovimientosPorClienteToolStripMenuItem}
+                    item.PerformClick()
+                Next
+                Dim nombres As String() = m.MdiChildren.Select(Function(f) f.Name).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray()
+                Assert.Equal(New String() {"MontoCobranzas", "RangoAnticiposAplicados", "RangoAntiguedadSaldo", "RangoChequeRecibido", "RangoChequesDiferidos",
+                    "RangoChequesDisponibles", "RangoChequesaEnviar", "RangoCobroAdelantadoNoAplicados", "RangoCobroClienteDifCam", "RangoCobroFecha",
+                    "RangoCobrosRealizados", "RangoCobrosRetenciones", "RangoControlDocumentos", "RangoEstadisticoPagosClientes", "RangoEstadisticoRecibosClientes",
+                    "RangoEstadoChequeClientes", "RangoFacturasAcobrar", "RangoMovimientoExtractoClientes", "RangoMovimientosClientes", "RangoMovimientosRegistrados",
+                    "RangoPagareporFecha", "RangoRendicionCobranzas"}, nombres)
+            End Using
+        Finally
+            Ejecutar("DELETE FROM COTIZACION WHERE CODCOTIZACION = 9101")
+        End Try
     End Sub
 
     <Fact>
