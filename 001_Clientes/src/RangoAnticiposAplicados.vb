@@ -323,13 +323,11 @@ Public Class RangoAnticiposAplicados
 
     ''' <summary>
     ''' Shows the applied advances that condiciones and orden select. DsBalance.xsd, the layout of
-    ''' the report's data, is looked for beside the program, or in the folder above a bin folder.
+    ''' the report's data, ships beside the program.
     ''' </summary>
     Sub InformeCobroAdelantado()
         Dim Archivo As New Funcion.Sistema
-        Dim RutaFuente As String = Archivo.AppPath(False)
-        If RutaFuente.EndsWith("bin") Then RutaFuente = RutaFuente.Substring(0, RutaFuente.Length - 4)
-        RutaFuente = System.IO.Path.Combine(RutaFuente, "DsBalance.xsd")
+        Dim RutaFuente As String = System.IO.Path.Combine(Archivo.AppPath(False), "DsBalance.xsd")
 
         Dim Reporte As New Reportes.InfCobroAplicacion
         Reporte.SetDataSource(SentInformes.InfAnticiposAplicados(RutaFuente, Principal.EmpCodigo, Principal.EmpDescripcion, condiciones, orden))
@@ -338,6 +336,7 @@ Public Class RangoAnticiposAplicados
         verDialog.WindowState = FormWindowState.Maximized
         verDialog.Show()
     End Sub
+
     ''' <summary>
     ''' Campo_clave_tablas is reset to 0 first, so a cancelled search leaves 0 instead of a previous
     ''' key.

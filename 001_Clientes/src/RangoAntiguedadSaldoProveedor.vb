@@ -329,12 +329,11 @@ Partial Public Class RangoAntiguedadSaldo
 
     ''' <summary>
     ''' Shows the ageing at the date in Fecha1 for the conditions ArmarCondicion built, sorted by
-    ''' the ticked Código / Apellido boxes, descending when Descendente is chosen.
+    ''' the ticked Código / Apellido boxes, descending when Descendente is chosen. DsBalance.xsd, the
+    ''' layout of the report's data, ships beside the program.
     ''' </summary>
     Private Sub infDocumentosCobrar()
-        Dim RutaFuente As String = ann.AppPath(False)
-        If RutaFuente.EndsWith("bin") Then RutaFuente = RutaFuente.Substring(0, RutaFuente.Length - 4)
-        RutaFuente = Path.Combine(RutaFuente, "DsBalance.xsd")
+        Dim RutaFuente As String = Path.Combine(ann.AppPath(False), "DsBalance.xsd")
 
         Dim orden As String = ""
         Dim sentido As String = IIf(RadioButton2.Checked, " DESC", "")

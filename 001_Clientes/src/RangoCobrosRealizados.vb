@@ -266,14 +266,11 @@ Public Class RangoCobrosRealizados
     End Function
 
     ''' <summary>
-    ''' DsBalance.xsd, the layout of the report's data, is looked for beside the program, or in the
-    ''' folder above when the program runs from a bin folder.
+    ''' DsBalance.xsd, the layout of the report's data, ships beside the program.
     ''' </summary>
     Public Sub InformeCobrosRealizados()
         Dim Archivo As New Funcion.Sistema
-        Dim RutaFuente As String = Archivo.AppPath(False)
-        If RutaFuente.EndsWith("bin") Then RutaFuente = RutaFuente.Substring(0, RutaFuente.Length - 4)
-        RutaFuente = Path.Combine(RutaFuente, "DsBalance.xsd")
+        Dim RutaFuente As String = Path.Combine(Archivo.AppPath(False), "DsBalance.xsd")
 
         Dim Reporte As New Reportes.InfCobrosRealizados
         Reporte.SetDataSource(SentInformes.InfCobrosRealizados(RutaFuente, EmpCodigo, EmpDescripcion, Fecha1.FechaCadena, Fecha2.FechaCadena, TextBox1.Text.Trim, TextBox2.Text.Trim, TextBox3.Text.Trim, TextBox4.Text.Trim))
