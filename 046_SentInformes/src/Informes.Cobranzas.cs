@@ -707,7 +707,7 @@ namespace SentInformes
             cnn = ser.Abrir();
             cmd = new SqlCommand("", cnn);
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT 'DEBITO' AS MOVIMIENTO, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, U.DESUSUARIO, V.TOTALEXENTA + V.TOTALGRAVADA AS IMPORTE" +
+            sql = "SELECT 'DEBITO' AS MOVIMIENTO, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, U.DESUSUARIO, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS IMPORTE" +
                   " FROM VENTAS V" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " LEFT JOIN USUARIO U ON U.CODUSUARIO = V.CODUSUARIO" +
@@ -1128,7 +1128,7 @@ namespace SentInformes
             cnn = ser.Abrir();
             cmd = new SqlCommand("", cnn);
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, V.TOTALEXENTA + V.TOTALGRAVADA AS DEBITO, 0 AS CREDITO" +
+            sql = "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS DEBITO, 0 AS CREDITO" +
                   " FROM VENTAS V" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo" +
@@ -1192,7 +1192,7 @@ namespace SentInformes
             cmd = new SqlCommand("", cnn);
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
             sql = "SELECT NUMCLIENTE, APELLIDO, NOMBRE, SUM(DEBITO) AS DEBITO, SUM(CREDITO) AS CREDITO FROM (" +
-                  "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.TOTALEXENTA + V.TOTALGRAVADA AS DEBITO, 0 AS CREDITO" +
+                  "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS DEBITO, 0 AS CREDITO" +
                   " FROM VENTAS V" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " LEFT JOIN TIPOCLIENTE TCL ON TCL.CODTIPOCLIENTE = CL.CODTIPOCLIENTE" +
