@@ -320,6 +320,23 @@ Public Class RangoAnticiposAplicados
     Private Sub cmdlimpiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLimpiar.Click
         limpiar()
     End Sub
+
+    ''' <summary>
+    ''' Shows the applied advances that condiciones and orden select. DsBalance.xsd, the layout of
+    ''' the report's data, ships beside the program.
+    ''' </summary>
+    Sub InformeCobroAdelantado()
+        Dim Archivo As New Funcion.Sistema
+        Dim RutaFuente As String = System.IO.Path.Combine(Archivo.AppPath(False), "DsBalance.xsd")
+
+        Dim Reporte As New Reportes.InfCobroAplicacion
+        Reporte.SetDataSource(SentInformes.InfAnticiposAplicados(RutaFuente, Principal.EmpCodigo, Principal.EmpDescripcion, condiciones, orden))
+        Dim verDialog As New VerInformes
+        verDialog.MyCrystalReportViewer1.ReportSource = Reporte
+        verDialog.WindowState = FormWindowState.Maximized
+        verDialog.Show()
+    End Sub
+
     ''' <summary>
     ''' Campo_clave_tablas is reset to 0 first, so a cancelled search leaves 0 instead of a previous
     ''' key.
