@@ -147,8 +147,8 @@ Partial Public Class DocumentosEntregados
                 Limpiar()
                 CargarDatos = True
                 VerificarDatos()
-                ' After a delete the position goes to the last row of the "Table" binding on ds.
-                Me.BindingContext(ds, "Table").Position = Me.BindingContext(ds, "Table").Count - 1
+                ' After a delete the position goes to the last sheet of the list.
+                Me.BindingContext(dtCodigo).Position = Me.BindingContext(dtCodigo).Count - 1
             Else
                 Mensaje("Registro No fue Eliminado")
             End If

@@ -12,8 +12,8 @@ Partial Public Class DocumentosEntregados
 	Inherits System.Windows.Forms.Form
 
 #Region " Declaraciones "
-    Private sentFuncion As Funcion.Funcion
-	Private myDataSet As DataSet
+    Private sentFuncion As New Funcion.Funcion
+	Private myDataSet As New DataSet
 	Private detDocumentosEntregados As DataTable
     Dim Color1, Color2 As String
     Private Estado As Integer

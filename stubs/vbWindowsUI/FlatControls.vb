@@ -26,14 +26,19 @@ Public Class FlatCheckBox
         FlatStyle = Windows.Forms.FlatStyle.Flat
     End Sub
 
-    ' Colour of the box's frame; Empty keeps the standard frame.
+    ' Colour of the box's frame; Empty keeps the standard frame, Transparent draws none (the flat
+    ' frame takes no see-through colour).
     Public Property BorderColor() As Color
         Get
             Return _borderColor
         End Get
         Set(ByVal value As Color)
             _borderColor = value
-            If Not value.IsEmpty Then FlatAppearance.BorderColor = value
+            If value.A = 0 And Not value.IsEmpty Then
+                FlatAppearance.BorderSize = 0
+            ElseIf Not value.IsEmpty Then
+                FlatAppearance.BorderColor = value
+            End If
             Invalidate()
         End Set
     End Property

@@ -1,0 +1,112 @@
+''' <summary>
+''' Listado de Clientes: the clients of a range of numbers with their identity, address, phone
+''' and seller.
+''' </summary>
+Public Class RangoClientes
+    Inherits System.Windows.Forms.Form
+    Private SentInformes As New SentInformes.Informes
+    Private sentFuncion As New Funcion.Funcion
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Public Sub Mensaje(ByVal mensaje_desplegar As String)
+        If mensaje_desplegar <> "0" Then
+            WinPopup1.WinPopupTitulo = "ElriVo"
+            WinPopup1.WinPopupMensaje = mensaje_desplegar
+            WinPopup1.WinPopupAutoHide = True
+            WinPopup1.WinPopupGosthSpeed = 25
+            WinPopup1.WinPopupAutoShow = True
+            WinPopup1.WinPopupGosth = True
+            WinPopup1.BringToFront()
+        End If
+    End Sub
+
+    Private Sub RangoClientes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AsignarEventos(Me)
+        Tool.SetToolTip(Me.cmdMostrar, "Muestra el informe")
+        Tool.SetToolTip(Me.cmdLimpiar, "Limpia los datos")
+        Limpiar()
+    End Sub
+
+    Public Sub Limpiar()
+        TextBox1.Text = "" : Label20.Text = ""
+        TextBox2.Text = "" : Label21.Text = ""
+        TextBox1.Focus()
+    End Sub
+
+    Private Sub cmdLimpiar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLimpiar.Click
+        Limpiar()
+    End Sub
+
+    Private Sub cmdMostrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMostrar.Click
+        If Validaciones() Then
+            InformeClientes()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Each range is checked only when both ends are typed; an empty end leaves that side open.
+    ''' </summary>
+    Public Function Validaciones() As Boolean
+        If Not sentFuncion.validated_rango_informe(TextBox1, TextBox2) Then
+            Mensaje(sentFuncion.validacion_rango_informe(TextBox1, TextBox2))
+            Return False
+        End If
+        Return True
+    End Function
+
+    Private Sub TextBox1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Validated
+        Me.Mensaje(sentFuncion.descripcion_rango(TextBox1, Label20, "NUMCLIENTE", "CLIENTES", "RTRIM(APELLIDO)+' '+RTRIM(NOMBRE)", EmpCodigo))
+    End Sub
+
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+        Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
+        If KeyAscii = 13 Then
+            Me.SelectNextControl(TextBox1, True, True, True, True)
+        End If
+        If KeyAscii = 42 Then
+            Buscar_Tabla_Complejo("CLIENTES", "(RTRIM(APELLIDO)+' '+ RTRIM(NOMBRE))", "CODCLIENTE", "NUMCLIENTE", "Buscar Clientes", "", "", "", "RUC", "Ruc", "NUMCEDULA", "Cédula", "", "", "", "", "")
+            If Campo_clave_tablas <> "0" Then
+                TextBox1.Text = Campo_numero_tablas
+                Label20.Text = Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Validated
+        Me.Mensaje(sentFuncion.descripcion_rango(TextBox2, Label21, "NUMCLIENTE", "CLIENTES", "RTRIM(APELLIDO)+' '+RTRIM(NOMBRE)", EmpCodigo))
+    End Sub
+
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
+        Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
+        If KeyAscii = 13 Then
+            Me.SelectNextControl(TextBox2, True, True, True, True)
+        End If
+        If KeyAscii = 42 Then
+            Buscar_Tabla_Complejo("CLIENTES", "(RTRIM(APELLIDO)+' '+ RTRIM(NOMBRE))", "CODCLIENTE", "NUMCLIENTE", "Buscar Clientes", "", "", "", "RUC", "Ruc", "NUMCEDULA", "Cédula", "", "", "", "", "")
+            If Campo_clave_tablas <> "0" Then
+                TextBox2.Text = Campo_numero_tablas
+                Label21.Text = Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The clients of the range, in the clients list.
+    ''' </summary>
+    Private Sub InformeClientes()
+        Dim Direccion As String = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location) & "\DsBalance.xsd"
+        Principal.Ver = New VerInformes
+        Principal.reporte = New infRangoClientes
+        Principal.reporte.SetDataSource(SentInformes.InfRangoClientes(Direccion, EmpCodigo, EmpDescripcion, TextBox1.Text.Trim, TextBox2.Text.Trim))
+        Principal.Ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        Principal.Ver.MyCrystalReportViewer1.ReportSource = Principal.reporte
+        Principal.Ver.Show()
+    End Sub
+
+End Class

@@ -1,0 +1,34 @@
+''' <summary>
+''' Report 'Documentos Vencidos': wraps the layout infRangoDocumentosVencidos.rpt, fed through SetDataSource.
+''' </summary>
+Public Class infRangoDocumentosVencidos
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "infRangoDocumentosVencidos.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "Clientes.infRangoDocumentosVencidos.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class
