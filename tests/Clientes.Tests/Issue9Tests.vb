@@ -412,4 +412,48 @@ Public Class Issue9Tests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' From the program's start (the company, user and system of OndaNet.xml), each entry of
+    ''' MDIClientes2.4.vb opens its screen: inside the main window, or as a dialog for the two sheets.
+    ''' </summary>
+    <Fact>
+    Public Sub Menu_MovimientosPlanillaInformesFacturas_OpensEachScreen()
+        Principal.Iniciar()
+        ' Sheet lines without a voucher type (written straight into the table by other tests) are no
+        ' sheet the Planilla screen can show.
+        Ejecutar("DELETE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA = 1 AND CODCOMPROBANTE IS NULL")
+        Dim dialogos As New List(Of String)
+        Dim reloj As New System.Windows.Forms.Timer
+        reloj.Interval = 50
+        AddHandler reloj.Tick, Sub()
+                                   For Each abierta As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If abierta.Modal AndAlso abierta.Visible AndAlso (abierta.Name = "DocumentosEntregados" Or abierta.Name = "DocumentosDevueltos") Then
+                                           If Not dialogos.Contains(abierta.Name) Then dialogos.Add(abierta.Name)
+                                           abierta.DialogResult = DialogResult.Cancel
+                                       End If
+                                   Next
+                               End Sub
+        Using m As New MDIClientes2
+            m.Show()
+            reloj.Start()
+            Try
+                For Each item As ToolStripMenuItem In New ToolStripMenuItem() {m.ToolStripMenuItem39, m.ToolStripMenuItem41, m.ToolStripMenuItem42, m.ClientesToolStripMenuItem1,
+                        m.CodeudoresToolStripMenuItem, m.CréditoAutomáticoToolStripMenuItem, m.AsignarPermisosToolStripMenuItem, m.MonitoreoDeSucesosToolStripMenuItem,
+                        m.CotizaciónDeMonedasToolStripMenuItem, m.ClientesToolStripMenuItem2, m.ControlDeDocumentosToolStripMenuItem, m.ResumenDeIVAToolStripMenuItem,
+                        m.DébitosPorTipoDeComprobanteToolStripMenuItem, m.DocumentosPendientesToolStripMenuItem, m.DocumentosPendientesNuevoToolStripMenuItem,
+                        m.DocumentosAVencerToolStripMenuItem, m.DocumentosVencidosToolStripMenuItem, m.AntigüedadDeSaldosToolStripMenuItem}
+                    item.PerformClick()
+                Next
+            Finally
+                reloj.Stop()
+                reloj.Dispose()
+            End Try
+            Assert.Equal(New String() {"DocumentosDevueltos", "DocumentosEntregados"}, dialogos.ToArray())
+            Dim esperadas As String() = {"ConsultaDebitoCliente", "ImpresionPagare", "IngresoCheques", "Pagare", "RangoAntiguedad", "RangoClientes", "RangoDebitoTipoComprobante",
+                "RangoDocumentosNoDevueltos", "RangoDocumentosPendientes", "RangoDocumentosPendientesCOPIA", "RangoDocumentosVencer", "RangoDocumentosVencidos",
+                "RangoFacturasaCobrarporFecha", "RangoMonedaCotizacion", "RangoResumenIVA", "RangodeComprobantes"}
+            Assert.Equal(esperadas.OrderBy(Function(n) n, StringComparer.Ordinal), m.MdiChildren.Select(Function(f) f.Name).OrderBy(Function(n) n, StringComparer.Ordinal))
+        End Using
+    End Sub
+
 End Class
