@@ -2,6 +2,12 @@ Imports Funcion.Funcion
 Partial Public Class MDIClientes2
     Inherits MetroFramework.Forms.MetroForm
 
+    ''' <summary>
+    ''' Must be assigned before any menu item is used; every handler below calls it first and would
+    ''' throw a NullReferenceException if it were Nothing.
+    ''' </summary>
+    Public sentFuncion As Funcion.Funcion
+
 #Region "CLIENTES"
     ''' <summary>
     ''' Each handler in this region follows the same order: create the form, set the module name,

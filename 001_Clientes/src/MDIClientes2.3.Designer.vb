@@ -42,30 +42,4 @@ Partial Class MDIClientes2
     Friend WithEvents DiferenciaDeCambioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ControlDeDocumentosToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DiferidosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PorFechaDeIngresToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PorEstadoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DetalleDeChequesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DisponiblesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ControlDeMovimientosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MovimientosPorClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PorClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ParaClienteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ALaFechaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ResumenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DébitosYCréditosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ControlDeCréditosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents InformeReciboMigradosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PaísToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DepartamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ZonaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CiudadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SucursalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RangoDeAntigüedadDeSaldoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NotifyPedido As System.Windows.Forms.NotifyIcon
-    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents NotificaciónToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UsoDeNotasDeCréditosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
 End Class

@@ -7,11 +7,6 @@ Partial Public Class MDIClientes2
 
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Every menu handler calls it first (Entrar_OpciondeMenu, Otorgarpermisos_*).
-    ''' </summary>
-    Public sentFuncion As Funcion.Funcion
-
     Public Sub New()
         InitializeComponent()
         sentFuncion = New Funcion.Funcion
