@@ -266,7 +266,7 @@ Partial Public Class DebitosClientes
 
     Public Sub Grabar()
         If Not DatosValidos() Then Exit Sub
-        If cmdGrabar.Text = "&Grabar" AndAlso sentfuncion.Validar_Tabla("CODVENTA", "VENTAS", "CODCOMPROBANTE = " & Val(TextBox2.Tag) & " AND NUMVENTA", TextBox3.Text.Trim, Principal.EmpCodigo) <> 0 Then
+        If cmdGrabar.Text = "&Grabar" AndAlso sentfuncion.DsRecorrerTabla("CODCOMPROBANTE", "VENTAS", "NUMVENTA", TextBox3.Text.Trim, Principal.EmpCodigo).Tables(0).Select("NUMCODIGO = '" & Val(TextBox2.Tag) & "'").Length > 0 Then
             Mensaje("Ya existe un débito con ese comprobante y número")
             TextBox3.Focus()
             Exit Sub
