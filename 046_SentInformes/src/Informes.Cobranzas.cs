@@ -82,10 +82,11 @@ namespace SentInformes
         }
 
         /// <summary>
-        /// Applications of collections to invoices (RangoAnticiposAplicados). condiciones and orden
-        /// come built by the screen over the aliases CO, CL, TCL and TC and the ...ORDEN columns.
+        /// Reads the layout from Direccion, runs the statement that sentencia builds on a command
+        /// holding @EmpCodigo (the ranges add their own parameters), and fills one Detalle row per
+        /// row read (fila leaves it out by returning false), then the Cabecera row with the count.
         /// </summary>
-        public DataSet InfAnticiposAplicados(string Direccion, long EmpCodigo, string EmpDescripcion, string condiciones, string orden)
+        private DataSet Detalle(string Direccion, long EmpCodigo, string EmpDescripcion, Func<SqlCommand, string> sentencia, Func<SqlDataReader, DataRow, bool> fila)
         {
             DataSet xDs = new DataSet();
             DataRow dr;
@@ -93,18 +94,7 @@ namespace SentInformes
             cnn = ser.Abrir();
             cmd = new SqlCommand("", cnn);
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            if (string.IsNullOrEmpty(orden))
-                orden = "FECHAORDEN";
-            sql = "SELECT CO.FECHACOBRO AS FECHAORDEN, TC.NUMTIPOCOMPRO AS NUMTIPOCOMPROORDEN, CO.NUMCOMPROBANTE AS NUMCOMPROBANTEORDEN," +
-                  " CL.NUMCLIENTE AS NUMCLIENTEORDEN, CL.APELLIDO AS CLIENTE, CL.APELLIDO, CL.NOMBRE, V.NUMVENTA, FA.CODNUMEROCUOTA, FA.IMPORTE, CO.IMPORTECOBRO" +
-                  " FROM FACTURAAFECTADA FA" +
-                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = FA.CODCOBRANZA" +
-                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
-                  " LEFT JOIN TIPOCLIENTE TCL ON TCL.CODTIPOCLIENTE = CL.CODTIPOCLIENTE" +
-                  " LEFT JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = CO.CODCOMPROBANTE" +
-                  " LEFT JOIN VENTAS V ON V.CODVENTA = FA.CODVENTA" +
-                  " WHERE CO.CODEMPRESA = @EmpCodigo " + condiciones +
-                  " ORDER BY " + orden;
+            sql = sentencia(cmd);
             try
             {
                 cmd.CommandText = sql;
@@ -113,15 +103,8 @@ namespace SentInformes
                 while (dar.Read())
                 {
                     dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHAORDEN"]);
-                    dr["Campo2"] = dar["NUMTIPOCOMPROORDEN"];
-                    dr["Campo3"] = dar["NUMCOMPROBANTEORDEN"];
-                    dr["Campo4"] = dar["NUMCLIENTEORDEN"];
-                    dr["Campo5"] = NombreCliente(dar);
-                    dr["Campo6"] = dar["NUMVENTA"];
-                    dr["Campo7"] = dar["CODNUMEROCUOTA"];
-                    dr["Campo8"] = dar["IMPORTE"];
-                    dr["Campo9"] = dar["IMPORTECOBRO"];
+                    if (!fila(dar, dr))
+                        continue;
                     xDs.Tables["Detalle"].Rows.Add(dr);
                     nuregistro += 1;
                 }
@@ -134,6 +117,66 @@ namespace SentInformes
                 ser.Cerrar(ref cnn);
             }
             return xDs;
+        }
+
+        /// <summary>
+        /// The received cheques of the company with the collection that brought each one in, its
+        /// client, bank and state: the statement the cheque reports add their conditions to.
+        /// </summary>
+        private const string Cheques = "SELECT CO.FECHACOBRO, CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE, CH.LIBRADOR, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, E.DESESTADO, CH.IMPORTE" +
+                  " FROM CHEQUERECIBIDO CH" +
+                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = CH.CODCOBRANZA" +
+                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
+                  " LEFT JOIN BANCO B ON B.CODBANCO = CH.CODBANCO" +
+                  " LEFT JOIN ESTADOCHEQUE E ON E.CODESTADO = CH.CODESTADO" +
+                  " WHERE CH.CODEMPRESA = @EmpCodigo";
+
+        private static bool FilaCheque(SqlDataReader lector, DataRow dr)
+        {
+            dr["Campo1"] = FechaInforme(lector["FECHACOBRO"]);
+            dr["Campo2"] = FechaInforme(lector["FECHAVCTO"]);
+            dr["Campo3"] = lector["DESBANCO"];
+            dr["Campo4"] = lector["NUMCHEQUE"];
+            dr["Campo5"] = lector["LIBRADOR"];
+            dr["Campo6"] = lector["NUMCLIENTE"];
+            dr["Campo7"] = NombreCliente(lector);
+            dr["Campo8"] = lector["DESESTADO"];
+            dr["Campo9"] = lector["IMPORTE"];
+            return true;
+        }
+
+        /// <summary>
+        /// Applications of collections to invoices (RangoAnticiposAplicados). condiciones and orden
+        /// come built by the screen over the aliases CO, CL, TCL and TC and the ...ORDEN columns.
+        /// </summary>
+        public DataSet InfAnticiposAplicados(string Direccion, long EmpCodigo, string EmpDescripcion, string condiciones, string orden)
+        {
+            if (string.IsNullOrEmpty(orden))
+                orden = "FECHAORDEN";
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CO.FECHACOBRO AS FECHAORDEN, TC.NUMTIPOCOMPRO AS NUMTIPOCOMPROORDEN, CO.NUMCOMPROBANTE AS NUMCOMPROBANTEORDEN," +
+                  " CL.NUMCLIENTE AS NUMCLIENTEORDEN, CL.APELLIDO AS CLIENTE, CL.APELLIDO, CL.NOMBRE, V.NUMVENTA, FA.CODNUMEROCUOTA, FA.IMPORTE, CO.IMPORTECOBRO" +
+                  " FROM FACTURAAFECTADA FA" +
+                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = FA.CODCOBRANZA" +
+                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
+                  " LEFT JOIN TIPOCLIENTE TCL ON TCL.CODTIPOCLIENTE = CL.CODTIPOCLIENTE" +
+                  " LEFT JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = CO.CODCOMPROBANTE" +
+                  " LEFT JOIN VENTAS V ON V.CODVENTA = FA.CODVENTA" +
+                  " WHERE CO.CODEMPRESA = @EmpCodigo " + condiciones +
+                  " ORDER BY " + orden,
+                (lector, dr) =>
+                {
+                    dr["Campo1"] = FechaInforme(lector["FECHAORDEN"]);
+                    dr["Campo2"] = lector["NUMTIPOCOMPROORDEN"];
+                    dr["Campo3"] = lector["NUMCOMPROBANTEORDEN"];
+                    dr["Campo4"] = lector["NUMCLIENTEORDEN"];
+                    dr["Campo5"] = NombreCliente(lector);
+                    dr["Campo6"] = lector["NUMVENTA"];
+                    dr["Campo7"] = lector["CODNUMEROCUOTA"];
+                    dr["Campo8"] = lector["IMPORTE"];
+                    dr["Campo9"] = lector["IMPORTECOBRO"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -144,14 +187,9 @@ namespace SentInformes
         /// </summary>
         public DataSet InfAntiguedadSaldo(string Direccion, long EmpCodigo, string EmpDescripcion, string fecha, string condiciones1, string condiciones2, string condicionesCliente, string orden)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
             DateTime corte = string.IsNullOrEmpty(fecha) ? DateTime.Today : FechaTexto(fecha);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, VN.DESVENDEDOR, M.DESMONEDA, V.NUMVENTA, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.IMPORTECUOTA," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, VN.DESVENDEDOR, M.DESMONEDA, V.NUMVENTA, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.IMPORTECUOTA," +
                   " (SELECT SUM(FA.IMPORTE) FROM FACTURAAFECTADA FA INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = FA.CODCOBRANZA" +
                   " WHERE FA.CODVENTA = FC.CODVENTA AND FA.CODNUMEROCUOTA = FC.CODNUMEROCUOTA " + condiciones2 + ") AS COBRADO" +
                   " FROM FACTURACOBRAR FC" +
@@ -160,46 +198,30 @@ namespace SentInformes
                   " LEFT JOIN VENDEDOR VN ON VN.CODVENDEDOR = V.CODVENDEDOR" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = V.CODMONEDA" +
                   " WHERE V.CODEMPRESA = @EmpCodigo " + condiciones1 + " " + condicionesCliente +
-                  " ORDER BY " + (string.IsNullOrEmpty(orden) ? "CL.NUMCLIENTE" : orden) + ", FC.FECHAVCTO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  " ORDER BY " + (string.IsNullOrEmpty(orden) ? "CL.NUMCLIENTE" : orden) + ", FC.FECHAVCTO",
+                (lector, dr) =>
                 {
-                    decimal saldo = Convert.ToDecimal(dar["IMPORTECUOTA"]);
-                    if (dar["COBRADO"] != DBNull.Value)
-                        saldo -= Convert.ToDecimal(dar["COBRADO"]);
+                    decimal saldo = Convert.ToDecimal(lector["IMPORTECUOTA"]);
+                    if (lector["COBRADO"] != DBNull.Value)
+                        saldo -= Convert.ToDecimal(lector["COBRADO"]);
                     if (saldo <= 0)
-                        continue;
+                        return false;
                     // Days past due at the cut-off date; 0 or less is not yet due.
-                    int dias = (corte - Convert.ToDateTime(dar["FECHAVCTO"]).Date).Days;
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMCLIENTE"];
-                    dr["Campo2"] = NombreCliente(dar);
-                    dr["Campo3"] = dar["DESVENDEDOR"];
-                    dr["Campo4"] = dar["DESMONEDA"];
-                    dr["Campo5"] = dar["NUMVENTA"];
-                    dr["Campo6"] = dar["CODNUMEROCUOTA"];
-                    dr["Campo7"] = FechaInforme(dar["FECHAVCTO"]);
+                    int dias = (corte - Convert.ToDateTime(lector["FECHAVCTO"]).Date).Days;
+                    dr["Campo1"] = lector["NUMCLIENTE"];
+                    dr["Campo2"] = NombreCliente(lector);
+                    dr["Campo3"] = lector["DESVENDEDOR"];
+                    dr["Campo4"] = lector["DESMONEDA"];
+                    dr["Campo5"] = lector["NUMVENTA"];
+                    dr["Campo6"] = lector["CODNUMEROCUOTA"];
+                    dr["Campo7"] = FechaInforme(lector["FECHAVCTO"]);
                     dr["Campo8"] = dias <= 0 ? saldo : 0;
                     dr["Campo9"] = dias > 0 && dias <= 30 ? saldo : 0;
                     dr["Campo10"] = dias > 30 && dias <= 60 ? saldo : 0;
                     dr["Campo11"] = dias > 60 && dias <= 90 ? saldo : 0;
                     dr["Campo12"] = dias > 90 ? saldo : 0;
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    return true;
+                });
         }
 
         /// <summary>
@@ -207,49 +229,28 @@ namespace SentInformes
         /// </summary>
         public DataSet InfCobroFecha(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente, string desdecobrador, string hastacobrador)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, CB.DESCOBRADOR, M.DESMONEDA, CO.IMPORTECOBRO" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, CB.DESCOBRADOR, M.DESMONEDA, CO.IMPORTECOBRO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = CO.CODMONEDA" +
                   " LEFT JOIN COBRADOR CB ON CB.CODCOBRADOR = CO.CODCOBRADOR" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  Rango(cmd, "CB.NUMCOBRADOR", "Cobrador", desdecobrador, hastacobrador) +
-                  " ORDER BY CO.FECHACOBRO, CO.NUMCOMPROBANTE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  Rango(comando, "CB.NUMCOBRADOR", "Cobrador", desdecobrador, hastacobrador) +
+                  " ORDER BY CO.FECHACOBRO, CO.NUMCOMPROBANTE",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = dar["NUMCOMPROBANTE"];
-                    dr["Campo3"] = dar["NUMCLIENTE"];
-                    dr["Campo4"] = NombreCliente(dar);
-                    dr["Campo5"] = dar["DESCOBRADOR"];
-                    dr["Campo6"] = dar["DESMONEDA"];
-                    dr["Campo7"] = dar["IMPORTECOBRO"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = FechaInforme(lector["FECHACOBRO"]);
+                    dr["Campo2"] = lector["NUMCOMPROBANTE"];
+                    dr["Campo3"] = lector["NUMCLIENTE"];
+                    dr["Campo4"] = NombreCliente(lector);
+                    dr["Campo5"] = lector["DESCOBRADOR"];
+                    dr["Campo6"] = lector["DESMONEDA"];
+                    dr["Campo7"] = lector["IMPORTECOBRO"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -257,45 +258,24 @@ namespace SentInformes
         /// </summary>
         public DataSet InfMontoCobranzas(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecobrador, string hastacobrador)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CB.NUMCOBRADOR, CB.DESCOBRADOR, M.DESMONEDA, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CB.NUMCOBRADOR, CB.DESCOBRADOR, M.DESMONEDA, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN COBRADOR CB ON CB.CODCOBRADOR = CO.CODCOBRADOR" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = CO.CODMONEDA" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CB.NUMCOBRADOR", "Cobrador", desdecobrador, hastacobrador) +
-                  " GROUP BY CB.NUMCOBRADOR, CB.DESCOBRADOR, M.DESMONEDA ORDER BY CB.NUMCOBRADOR";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CB.NUMCOBRADOR", "Cobrador", desdecobrador, hastacobrador) +
+                  " GROUP BY CB.NUMCOBRADOR, CB.DESCOBRADOR, M.DESMONEDA ORDER BY CB.NUMCOBRADOR",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMCOBRADOR"];
-                    dr["Campo2"] = dar["DESCOBRADOR"];
-                    dr["Campo3"] = dar["DESMONEDA"];
-                    dr["Campo4"] = dar["CANTIDAD"];
-                    dr["Campo5"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["NUMCOBRADOR"];
+                    dr["Campo2"] = lector["DESCOBRADOR"];
+                    dr["Campo3"] = lector["DESMONEDA"];
+                    dr["Campo4"] = lector["CANTIDAD"];
+                    dr["Campo5"] = lector["IMPORTE"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -303,50 +283,29 @@ namespace SentInformes
         /// </summary>
         public DataSet InfCobrosRealizados(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdeformacobro, string hastaformacobro, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT TF.NUMFORCOBRO, TF.DESFORCOBRO, CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA, CO.IMPORTECOBRO" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT TF.NUMFORCOBRO, TF.DESFORCOBRO, CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA, CO.IMPORTECOBRO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = CO.CODMONEDA" +
                   " INNER JOIN TIPOFORMACOBRO TF ON TF.CODFORCOBRO = CO.CODFORCOBRO" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "TF.NUMFORCOBRO", "FormaCobro", desdeformacobro, hastaformacobro) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY TF.NUMFORCOBRO, CO.FECHACOBRO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "TF.NUMFORCOBRO", "FormaCobro", desdeformacobro, hastaformacobro) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY TF.NUMFORCOBRO, CO.FECHACOBRO",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMFORCOBRO"];
-                    dr["Campo2"] = dar["DESFORCOBRO"];
-                    dr["Campo3"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo4"] = dar["NUMCOMPROBANTE"];
-                    dr["Campo5"] = dar["NUMCLIENTE"];
-                    dr["Campo6"] = NombreCliente(dar);
-                    dr["Campo7"] = dar["DESMONEDA"];
-                    dr["Campo8"] = dar["IMPORTECOBRO"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["NUMFORCOBRO"];
+                    dr["Campo2"] = lector["DESFORCOBRO"];
+                    dr["Campo3"] = FechaInforme(lector["FECHACOBRO"]);
+                    dr["Campo4"] = lector["NUMCOMPROBANTE"];
+                    dr["Campo5"] = lector["NUMCLIENTE"];
+                    dr["Campo6"] = NombreCliente(lector);
+                    dr["Campo7"] = lector["DESMONEDA"];
+                    dr["Campo8"] = lector["IMPORTECOBRO"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -354,51 +313,30 @@ namespace SentInformes
         /// </summary>
         public DataSet InfCobrosRetenciones(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdeformacobro, string hastaformacobro, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT TF.DESFORCOBRO, CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.NUMVENTA, FA.CODNUMEROCUOTA, FA.IMPORTE" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT TF.DESFORCOBRO, CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.NUMVENTA, FA.CODNUMEROCUOTA, FA.IMPORTE" +
                   " FROM FACTURAAFECTADA FA" +
                   " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = FA.CODCOBRANZA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FA.CODVENTA" +
                   " INNER JOIN TIPOFORMACOBRO TF ON TF.CODFORCOBRO = CO.CODFORCOBRO" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "TF.NUMFORCOBRO", "FormaCobro", desdeformacobro, hastaformacobro) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY CO.FECHACOBRO, CO.NUMCOMPROBANTE, V.NUMVENTA";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "TF.NUMFORCOBRO", "FormaCobro", desdeformacobro, hastaformacobro) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY CO.FECHACOBRO, CO.NUMCOMPROBANTE, V.NUMVENTA",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["DESFORCOBRO"];
-                    dr["Campo2"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo3"] = dar["NUMCOMPROBANTE"];
-                    dr["Campo4"] = dar["NUMCLIENTE"];
-                    dr["Campo5"] = NombreCliente(dar);
-                    dr["Campo6"] = dar["NUMVENTA"];
-                    dr["Campo7"] = dar["CODNUMEROCUOTA"];
-                    dr["Campo8"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["DESFORCOBRO"];
+                    dr["Campo2"] = FechaInforme(lector["FECHACOBRO"]);
+                    dr["Campo3"] = lector["NUMCOMPROBANTE"];
+                    dr["Campo4"] = lector["NUMCLIENTE"];
+                    dr["Campo5"] = NombreCliente(lector);
+                    dr["Campo6"] = lector["NUMVENTA"];
+                    dr["Campo7"] = lector["CODNUMEROCUOTA"];
+                    dr["Campo8"] = lector["IMPORTE"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -406,46 +344,25 @@ namespace SentInformes
         /// </summary>
         public DataSet InfEstadisticoPagosClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE, MIN(CO.FECHACOBRO) AS PRIMERO, MAX(CO.FECHACOBRO) AS ULTIMO" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE, MIN(CO.FECHACOBRO) AS PRIMERO, MAX(CO.FECHACOBRO) AS ULTIMO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE ORDER BY CL.NUMCLIENTE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE ORDER BY CL.NUMCLIENTE",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMCLIENTE"];
-                    dr["Campo2"] = NombreCliente(dar);
-                    dr["Campo3"] = dar["CANTIDAD"];
-                    dr["Campo4"] = dar["IMPORTE"];
-                    dr["Campo5"] = Convert.ToDecimal(dar["IMPORTE"]) / Convert.ToDecimal(dar["CANTIDAD"]);
-                    dr["Campo6"] = FechaInforme(dar["PRIMERO"]);
-                    dr["Campo7"] = FechaInforme(dar["ULTIMO"]);
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["NUMCLIENTE"];
+                    dr["Campo2"] = NombreCliente(lector);
+                    dr["Campo3"] = lector["CANTIDAD"];
+                    dr["Campo4"] = lector["IMPORTE"];
+                    dr["Campo5"] = Convert.ToDecimal(lector["IMPORTE"]) / Convert.ToDecimal(lector["CANTIDAD"]);
+                    dr["Campo6"] = FechaInforme(lector["PRIMERO"]);
+                    dr["Campo7"] = FechaInforme(lector["ULTIMO"]);
+                    return true;
+                });
         }
 
         /// <summary>
@@ -453,47 +370,26 @@ namespace SentInformes
         /// </summary>
         public DataSet InfEstadisticoRecibosClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente, string desdecomprobante, string hastacomprobante)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " LEFT JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = CO.CODCOMPROBANTE" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  Rango(cmd, "TC.NUMTIPOCOMPRO", "Comprobante", desdecomprobante, hastacomprobante) +
-                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE ORDER BY CL.NUMCLIENTE, TC.NUMTIPOCOMPRO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  Rango(comando, "TC.NUMTIPOCOMPRO", "Comprobante", desdecomprobante, hastacomprobante) +
+                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE ORDER BY CL.NUMCLIENTE, TC.NUMTIPOCOMPRO",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMCLIENTE"];
-                    dr["Campo2"] = NombreCliente(dar);
-                    dr["Campo3"] = dar["NUMTIPOCOMPRO"];
-                    dr["Campo4"] = dar["DESCOMPROBANTE"];
-                    dr["Campo5"] = dar["CANTIDAD"];
-                    dr["Campo6"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["NUMCLIENTE"];
+                    dr["Campo2"] = NombreCliente(lector);
+                    dr["Campo3"] = lector["NUMTIPOCOMPRO"];
+                    dr["Campo4"] = lector["DESCOMPROBANTE"];
+                    dr["Campo5"] = lector["CANTIDAD"];
+                    dr["Campo6"] = lector["IMPORTE"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -501,50 +397,29 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRendicionCobranzas(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecobrador, string hastacobrador)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CB.NUMCOBRADOR, CB.DESCOBRADOR, TF.DESFORCOBRO, CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA, CO.IMPORTECOBRO" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CB.NUMCOBRADOR, CB.DESCOBRADOR, TF.DESFORCOBRO, CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA, CO.IMPORTECOBRO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = CO.CODMONEDA" +
                   " INNER JOIN COBRADOR CB ON CB.CODCOBRADOR = CO.CODCOBRADOR" +
                   " LEFT JOIN TIPOFORMACOBRO TF ON TF.CODFORCOBRO = CO.CODFORCOBRO" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CB.NUMCOBRADOR", "Cobrador", desdecobrador, hastacobrador) +
-                  " ORDER BY CB.NUMCOBRADOR, TF.DESFORCOBRO, CO.FECHACOBRO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CB.NUMCOBRADOR", "Cobrador", desdecobrador, hastacobrador) +
+                  " ORDER BY CB.NUMCOBRADOR, TF.DESFORCOBRO, CO.FECHACOBRO",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMCOBRADOR"];
-                    dr["Campo2"] = dar["DESCOBRADOR"];
-                    dr["Campo3"] = dar["DESFORCOBRO"];
-                    dr["Campo4"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo5"] = dar["NUMCOMPROBANTE"];
-                    dr["Campo6"] = NombreCliente(dar);
-                    dr["Campo7"] = dar["DESMONEDA"];
-                    dr["Campo8"] = dar["IMPORTECOBRO"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["NUMCOBRADOR"];
+                    dr["Campo2"] = lector["DESCOBRADOR"];
+                    dr["Campo3"] = lector["DESFORCOBRO"];
+                    dr["Campo4"] = FechaInforme(lector["FECHACOBRO"]);
+                    dr["Campo5"] = lector["NUMCOMPROBANTE"];
+                    dr["Campo6"] = NombreCliente(lector);
+                    dr["Campo7"] = lector["DESMONEDA"];
+                    dr["Campo8"] = lector["IMPORTECOBRO"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -552,47 +427,26 @@ namespace SentInformes
         /// </summary>
         public DataSet InfCobroAdelantadoNoAplicados(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA, CO.IMPORTECOBRO, CO.SALDOCOBRO" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA, CO.IMPORTECOBRO, CO.SALDOCOBRO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = CO.CODMONEDA" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo AND CO.SALDOCOBRO > 0" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY CL.NUMCLIENTE, CO.FECHACOBRO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY CL.NUMCLIENTE, CO.FECHACOBRO",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = dar["NUMCOMPROBANTE"];
-                    dr["Campo3"] = dar["NUMCLIENTE"];
-                    dr["Campo4"] = NombreCliente(dar);
-                    dr["Campo5"] = dar["DESMONEDA"];
-                    dr["Campo6"] = dar["IMPORTECOBRO"];
-                    dr["Campo7"] = dar["SALDOCOBRO"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = FechaInforme(lector["FECHACOBRO"]);
+                    dr["Campo2"] = lector["NUMCOMPROBANTE"];
+                    dr["Campo3"] = lector["NUMCLIENTE"];
+                    dr["Campo4"] = NombreCliente(lector);
+                    dr["Campo5"] = lector["DESMONEDA"];
+                    dr["Campo6"] = lector["IMPORTECOBRO"];
+                    dr["Campo7"] = lector["SALDOCOBRO"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -600,50 +454,29 @@ namespace SentInformes
         /// </summary>
         public DataSet InfCobroClienteDifCam(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.NUMVENTA, FA.IMPORTE, V.COTIZACION1 AS COTIZACIONVENTA, CO.COTIZACION1 AS COTIZACIONCOBRO" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CO.FECHACOBRO, CO.NUMCOMPROBANTE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.NUMVENTA, FA.IMPORTE, V.COTIZACION1 AS COTIZACIONVENTA, CO.COTIZACION1 AS COTIZACIONCOBRO" +
                   " FROM FACTURAAFECTADA FA" +
                   " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = FA.CODCOBRANZA" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FA.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo AND CO.COTIZACION1 <> V.COTIZACION1" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY CO.FECHACOBRO, CO.NUMCOMPROBANTE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY CO.FECHACOBRO, CO.NUMCOMPROBANTE",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = dar["NUMCOMPROBANTE"];
-                    dr["Campo3"] = dar["NUMCLIENTE"];
-                    dr["Campo4"] = NombreCliente(dar);
-                    dr["Campo5"] = dar["NUMVENTA"];
-                    dr["Campo6"] = dar["IMPORTE"];
-                    dr["Campo7"] = dar["COTIZACIONVENTA"];
-                    dr["Campo8"] = dar["COTIZACIONCOBRO"];
-                    dr["Campo9"] = Convert.ToDecimal(dar["IMPORTE"]) * (Convert.ToDecimal(dar["COTIZACIONCOBRO"]) - Convert.ToDecimal(dar["COTIZACIONVENTA"]));
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = FechaInforme(lector["FECHACOBRO"]);
+                    dr["Campo2"] = lector["NUMCOMPROBANTE"];
+                    dr["Campo3"] = lector["NUMCLIENTE"];
+                    dr["Campo4"] = NombreCliente(lector);
+                    dr["Campo5"] = lector["NUMVENTA"];
+                    dr["Campo6"] = lector["IMPORTE"];
+                    dr["Campo7"] = lector["COTIZACIONVENTA"];
+                    dr["Campo8"] = lector["COTIZACIONCOBRO"];
+                    dr["Campo9"] = Convert.ToDecimal(lector["IMPORTE"]) * (Convert.ToDecimal(lector["COTIZACIONCOBRO"]) - Convert.ToDecimal(lector["COTIZACIONVENTA"]));
+                    return true;
+                });
         }
 
         /// <summary>
@@ -651,49 +484,28 @@ namespace SentInformes
         /// </summary>
         public DataSet InfControlDocumentos(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente, string desdecomprobante, string hastacomprobante)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT V.FECHAVENTA, TC.NUMTIPOCOMPRO, V.NUMVENTA, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, SUM(FC.IMPORTECUOTA) AS IMPORTE, SUM(FC.SALDOCUOTA) AS SALDO" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT V.FECHAVENTA, TC.NUMTIPOCOMPRO, V.NUMVENTA, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, SUM(FC.IMPORTECUOTA) AS IMPORTE, SUM(FC.SALDOCUOTA) AS SALDO" +
                   " FROM VENTAS V" +
                   " INNER JOIN FACTURACOBRAR FC ON FC.CODVENTA = V.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " LEFT JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "V.FECHAVENTA", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  Rango(cmd, "TC.NUMTIPOCOMPRO", "Comprobante", desdecomprobante, hastacomprobante) +
-                  " GROUP BY V.FECHAVENTA, TC.NUMTIPOCOMPRO, V.NUMVENTA, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE ORDER BY V.FECHAVENTA, V.NUMVENTA";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "V.FECHAVENTA", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  Rango(comando, "TC.NUMTIPOCOMPRO", "Comprobante", desdecomprobante, hastacomprobante) +
+                  " GROUP BY V.FECHAVENTA, TC.NUMTIPOCOMPRO, V.NUMVENTA, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE ORDER BY V.FECHAVENTA, V.NUMVENTA",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHAVENTA"]);
-                    dr["Campo2"] = dar["NUMTIPOCOMPRO"];
-                    dr["Campo3"] = dar["NUMVENTA"];
-                    dr["Campo4"] = dar["NUMCLIENTE"];
-                    dr["Campo5"] = NombreCliente(dar);
-                    dr["Campo6"] = dar["IMPORTE"];
-                    dr["Campo7"] = dar["SALDO"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = FechaInforme(lector["FECHAVENTA"]);
+                    dr["Campo2"] = lector["NUMTIPOCOMPRO"];
+                    dr["Campo3"] = lector["NUMVENTA"];
+                    dr["Campo4"] = lector["NUMCLIENTE"];
+                    dr["Campo5"] = NombreCliente(lector);
+                    dr["Campo6"] = lector["IMPORTE"];
+                    dr["Campo7"] = lector["SALDO"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -701,55 +513,34 @@ namespace SentInformes
         /// </summary>
         public DataSet InfMovimientosRegistrados(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT 'DEBITO' AS MOVIMIENTO, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, U.DESUSUARIO, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS IMPORTE" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT 'DEBITO' AS MOVIMIENTO, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, U.DESUSUARIO, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS IMPORTE" +
                   " FROM VENTAS V" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " LEFT JOIN USUARIO U ON U.CODUSUARIO = V.CODUSUARIO" +
                   " WHERE V.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "V.FECHAVENTA", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  RangoFecha(comando, "V.FECHAVENTA", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
                   " UNION ALL " +
                   "SELECT 'CREDITO' AS MOVIMIENTO, CO.FECHACOBRO AS FECHA, CO.NUMCOMPROBANTE AS NUMERO, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, U.DESUSUARIO, CO.IMPORTECOBRO AS IMPORTE" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " LEFT JOIN USUARIO U ON U.CODUSUARIO = CO.CODUSUARIO" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY FECHA, MOVIMIENTO, NUMERO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY FECHA, MOVIMIENTO, NUMERO",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["MOVIMIENTO"];
-                    dr["Campo2"] = FechaInforme(dar["FECHA"]);
-                    dr["Campo3"] = dar["NUMERO"];
-                    dr["Campo4"] = dar["NUMCLIENTE"];
-                    dr["Campo5"] = NombreCliente(dar);
-                    dr["Campo6"] = dar["DESUSUARIO"];
-                    dr["Campo7"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["MOVIMIENTO"];
+                    dr["Campo2"] = FechaInforme(lector["FECHA"]);
+                    dr["Campo3"] = lector["NUMERO"];
+                    dr["Campo4"] = lector["NUMCLIENTE"];
+                    dr["Campo5"] = NombreCliente(lector);
+                    dr["Campo6"] = lector["DESUSUARIO"];
+                    dr["Campo7"] = lector["IMPORTE"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -757,52 +548,13 @@ namespace SentInformes
         /// </summary>
         public DataSet InfChequeRecibido(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdebanco, string hastabanco, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE, CH.LIBRADOR, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, E.DESESTADO, CH.IMPORTE" +
-                  " FROM CHEQUERECIBIDO CH" +
-                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = CH.CODCOBRANZA" +
-                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
-                  " LEFT JOIN BANCO B ON B.CODBANCO = CH.CODBANCO" +
-                  " LEFT JOIN ESTADOCHEQUE E ON E.CODESTADO = CH.CODESTADO" +
-                  " WHERE CH.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY CO.FECHACOBRO, B.DESBANCO, CH.NUMCHEQUE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
-                {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = FechaInforme(dar["FECHAVCTO"]);
-                    dr["Campo3"] = dar["DESBANCO"];
-                    dr["Campo4"] = dar["NUMCHEQUE"];
-                    dr["Campo5"] = dar["LIBRADOR"];
-                    dr["Campo6"] = dar["NUMCLIENTE"];
-                    dr["Campo7"] = NombreCliente(dar);
-                    dr["Campo8"] = dar["DESESTADO"];
-                    dr["Campo9"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                Cheques +
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY CO.FECHACOBRO, B.DESBANCO, CH.NUMCHEQUE",
+                FilaCheque);
         }
 
         /// <summary>
@@ -810,52 +562,13 @@ namespace SentInformes
         /// </summary>
         public DataSet InfChequesDiferidos(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdebanco, string hastabanco, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE, CH.LIBRADOR, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, E.DESESTADO, CH.IMPORTE" +
-                  " FROM CHEQUERECIBIDO CH" +
-                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = CH.CODCOBRANZA" +
-                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
-                  " LEFT JOIN BANCO B ON B.CODBANCO = CH.CODBANCO" +
-                  " LEFT JOIN ESTADOCHEQUE E ON E.CODESTADO = CH.CODESTADO" +
-                  " WHERE CH.CODEMPRESA = @EmpCodigo AND CH.FECHAVCTO > CO.FECHACOBRO" +
-                  RangoFecha(cmd, "CH.FECHAVCTO", desdefecha, hastafecha) +
-                  Rango(cmd, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
-                {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = FechaInforme(dar["FECHAVCTO"]);
-                    dr["Campo3"] = dar["DESBANCO"];
-                    dr["Campo4"] = dar["NUMCHEQUE"];
-                    dr["Campo5"] = dar["LIBRADOR"];
-                    dr["Campo6"] = dar["NUMCLIENTE"];
-                    dr["Campo7"] = NombreCliente(dar);
-                    dr["Campo8"] = dar["DESESTADO"];
-                    dr["Campo9"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                Cheques + " AND CH.FECHAVCTO > CO.FECHACOBRO" +
+                  RangoFecha(comando, "CH.FECHAVCTO", desdefecha, hastafecha) +
+                  Rango(comando, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE",
+                FilaCheque);
         }
 
         /// <summary>
@@ -863,52 +576,13 @@ namespace SentInformes
         /// </summary>
         public DataSet InfChequesDisponibles(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdebanco, string hastabanco, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE, CH.LIBRADOR, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, E.DESESTADO, CH.IMPORTE" +
-                  " FROM CHEQUERECIBIDO CH" +
-                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = CH.CODCOBRANZA" +
-                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
-                  " LEFT JOIN BANCO B ON B.CODBANCO = CH.CODBANCO" +
-                  " LEFT JOIN ESTADOCHEQUE E ON E.CODESTADO = CH.CODESTADO" +
-                  " WHERE CH.CODEMPRESA = @EmpCodigo AND CH.FECHAVCTO <= CO.FECHACOBRO" +
-                  RangoFecha(cmd, "CH.FECHAVCTO", desdefecha, hastafecha) +
-                  Rango(cmd, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
-                {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = FechaInforme(dar["FECHAVCTO"]);
-                    dr["Campo3"] = dar["DESBANCO"];
-                    dr["Campo4"] = dar["NUMCHEQUE"];
-                    dr["Campo5"] = dar["LIBRADOR"];
-                    dr["Campo6"] = dar["NUMCLIENTE"];
-                    dr["Campo7"] = NombreCliente(dar);
-                    dr["Campo8"] = dar["DESESTADO"];
-                    dr["Campo9"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                Cheques + " AND CH.FECHAVCTO <= CO.FECHACOBRO" +
+                  RangoFecha(comando, "CH.FECHAVCTO", desdefecha, hastafecha) +
+                  Rango(comando, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE",
+                FilaCheque);
         }
 
         /// <summary>
@@ -916,52 +590,13 @@ namespace SentInformes
         /// </summary>
         public DataSet InfChequesaEnviar(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdebanco, string hastabanco, string desdeestado, string hastaestado)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE, CH.LIBRADOR, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, E.DESESTADO, CH.IMPORTE" +
-                  " FROM CHEQUERECIBIDO CH" +
-                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = CH.CODCOBRANZA" +
-                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
-                  " LEFT JOIN BANCO B ON B.CODBANCO = CH.CODBANCO" +
-                  " LEFT JOIN ESTADOCHEQUE E ON E.CODESTADO = CH.CODESTADO" +
-                  " WHERE CH.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CH.FECHAVCTO", desdefecha, hastafecha) +
-                  Rango(cmd, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
-                  Rango(cmd, "E.NUMESTADO", "Estado", desdeestado, hastaestado) +
-                  " ORDER BY B.DESBANCO, CH.FECHAVCTO, CH.NUMCHEQUE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
-                {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = FechaInforme(dar["FECHAVCTO"]);
-                    dr["Campo3"] = dar["DESBANCO"];
-                    dr["Campo4"] = dar["NUMCHEQUE"];
-                    dr["Campo5"] = dar["LIBRADOR"];
-                    dr["Campo6"] = dar["NUMCLIENTE"];
-                    dr["Campo7"] = NombreCliente(dar);
-                    dr["Campo8"] = dar["DESESTADO"];
-                    dr["Campo9"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                Cheques +
+                  RangoFecha(comando, "CH.FECHAVCTO", desdefecha, hastafecha) +
+                  Rango(comando, "B.NUMBANCO", "Banco", desdebanco, hastabanco) +
+                  Rango(comando, "E.NUMESTADO", "Estado", desdeestado, hastaestado) +
+                  " ORDER BY B.DESBANCO, CH.FECHAVCTO, CH.NUMCHEQUE",
+                FilaCheque);
         }
 
         /// <summary>
@@ -969,52 +604,13 @@ namespace SentInformes
         /// </summary>
         public DataSet InfEstadoChequeClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdeestado, string hastaestado, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CO.FECHACOBRO, CH.FECHAVCTO, B.DESBANCO, CH.NUMCHEQUE, CH.LIBRADOR, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, E.DESESTADO, CH.IMPORTE" +
-                  " FROM CHEQUERECIBIDO CH" +
-                  " INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = CH.CODCOBRANZA" +
-                  " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
-                  " LEFT JOIN BANCO B ON B.CODBANCO = CH.CODBANCO" +
-                  " LEFT JOIN ESTADOCHEQUE E ON E.CODESTADO = CH.CODESTADO" +
-                  " WHERE CH.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CH.FECHAVCTO", desdefecha, hastafecha) +
-                  Rango(cmd, "E.NUMESTADO", "Estado", desdeestado, hastaestado) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY E.DESESTADO, CL.NUMCLIENTE, CH.FECHAVCTO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
-                {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHACOBRO"]);
-                    dr["Campo2"] = FechaInforme(dar["FECHAVCTO"]);
-                    dr["Campo3"] = dar["DESBANCO"];
-                    dr["Campo4"] = dar["NUMCHEQUE"];
-                    dr["Campo5"] = dar["LIBRADOR"];
-                    dr["Campo6"] = dar["NUMCLIENTE"];
-                    dr["Campo7"] = NombreCliente(dar);
-                    dr["Campo8"] = dar["DESESTADO"];
-                    dr["Campo9"] = dar["IMPORTE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                Cheques +
+                  RangoFecha(comando, "CH.FECHAVCTO", desdefecha, hastafecha) +
+                  Rango(comando, "E.NUMESTADO", "Estado", desdeestado, hastaestado) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY E.DESESTADO, CL.NUMCLIENTE, CH.FECHAVCTO",
+                FilaCheque);
         }
 
         /// <summary>
@@ -1022,50 +618,29 @@ namespace SentInformes
         /// </summary>
         public DataSet InfFacturasAcobrar(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente, string desdevendedor, string hastavendedor)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT FC.FECHAVCTO, V.NUMVENTA, FC.CODNUMEROCUOTA, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, VN.DESVENDEDOR, FC.IMPORTECUOTA, FC.SALDOCUOTA" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT FC.FECHAVCTO, V.NUMVENTA, FC.CODNUMEROCUOTA, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, VN.DESVENDEDOR, FC.IMPORTECUOTA, FC.SALDOCUOTA" +
                   " FROM FACTURACOBRAR FC" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " LEFT JOIN VENDEDOR VN ON VN.CODVENDEDOR = V.CODVENDEDOR" +
                   " WHERE V.CODEMPRESA = @EmpCodigo AND FC.SALDOCUOTA > 0" +
-                  RangoFecha(cmd, "FC.FECHAVCTO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  Rango(cmd, "VN.NUMVENDEDOR", "Vendedor", desdevendedor, hastavendedor) +
-                  " ORDER BY FC.FECHAVCTO, CL.NUMCLIENTE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "FC.FECHAVCTO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  Rango(comando, "VN.NUMVENDEDOR", "Vendedor", desdevendedor, hastavendedor) +
+                  " ORDER BY FC.FECHAVCTO, CL.NUMCLIENTE",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHAVCTO"]);
-                    dr["Campo2"] = dar["NUMVENTA"];
-                    dr["Campo3"] = dar["CODNUMEROCUOTA"];
-                    dr["Campo4"] = dar["NUMCLIENTE"];
-                    dr["Campo5"] = NombreCliente(dar);
-                    dr["Campo6"] = dar["DESVENDEDOR"];
-                    dr["Campo7"] = dar["IMPORTECUOTA"];
-                    dr["Campo8"] = dar["SALDOCUOTA"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = FechaInforme(lector["FECHAVCTO"]);
+                    dr["Campo2"] = lector["NUMVENTA"];
+                    dr["Campo3"] = lector["CODNUMEROCUOTA"];
+                    dr["Campo4"] = lector["NUMCLIENTE"];
+                    dr["Campo5"] = NombreCliente(lector);
+                    dr["Campo6"] = lector["DESVENDEDOR"];
+                    dr["Campo7"] = lector["IMPORTECUOTA"];
+                    dr["Campo8"] = lector["SALDOCUOTA"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -1073,48 +648,27 @@ namespace SentInformes
         /// </summary>
         public DataSet InfPagareporFecha(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT P.FECHAEMISION, P.NUMPAGARE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, P.FECHAVCTO, M.DESMONEDA, P.IMPORTE, P.SALDOPAGARE" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT P.FECHAEMISION, P.NUMPAGARE, CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, P.FECHAVCTO, M.DESMONEDA, P.IMPORTE, P.SALDOPAGARE" +
                   " FROM PAGARE P" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = P.CODCLIENTE" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = P.CODMONEDA" +
                   " WHERE P.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "P.FECHAEMISION", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY P.FECHAEMISION, P.NUMPAGARE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "P.FECHAEMISION", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY P.FECHAEMISION, P.NUMPAGARE",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = FechaInforme(dar["FECHAEMISION"]);
-                    dr["Campo2"] = dar["NUMPAGARE"];
-                    dr["Campo3"] = dar["NUMCLIENTE"];
-                    dr["Campo4"] = NombreCliente(dar);
-                    dr["Campo5"] = FechaInforme(dar["FECHAVCTO"]);
-                    dr["Campo6"] = dar["DESMONEDA"];
-                    dr["Campo7"] = dar["IMPORTE"];
-                    dr["Campo8"] = dar["SALDOPAGARE"];
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = FechaInforme(lector["FECHAEMISION"]);
+                    dr["Campo2"] = lector["NUMPAGARE"];
+                    dr["Campo3"] = lector["NUMCLIENTE"];
+                    dr["Campo4"] = NombreCliente(lector);
+                    dr["Campo5"] = FechaInforme(lector["FECHAVCTO"]);
+                    dr["Campo6"] = lector["DESMONEDA"];
+                    dr["Campo7"] = lector["IMPORTE"];
+                    dr["Campo8"] = lector["SALDOPAGARE"];
+                    return true;
+                });
         }
 
         /// <summary>
@@ -1122,62 +676,41 @@ namespace SentInformes
         /// </summary>
         public DataSet InfMovimientoExtractoClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS DEBITO, 0 AS CREDITO" +
+            string cliente = null;
+            decimal saldo = 0;
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, V.FECHAVENTA AS FECHA, V.NUMVENTA AS NUMERO, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS DEBITO, 0 AS CREDITO" +
                   " FROM VENTAS V" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "V.FECHAVENTA", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  RangoFecha(comando, "V.FECHAVENTA", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
                   " UNION ALL " +
                   "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, CO.FECHACOBRO AS FECHA, CO.NUMCOMPROBANTE AS NUMERO, 0 AS DEBITO, CO.IMPORTECOBRO AS CREDITO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " ORDER BY NUMCLIENTE, FECHA, CREDITO";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                string cliente = null;
-                decimal saldo = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  " ORDER BY NUMCLIENTE, FECHA, CREDITO",
+                (lector, dr) =>
                 {
                     // The balance starts again at each client.
-                    if (cliente != dar["NUMCLIENTE"].ToString())
+                    if (cliente != lector["NUMCLIENTE"].ToString())
                     {
-                        cliente = dar["NUMCLIENTE"].ToString();
+                        cliente = lector["NUMCLIENTE"].ToString();
                         saldo = 0;
                     }
-                    saldo += Convert.ToDecimal(dar["DEBITO"]) - Convert.ToDecimal(dar["CREDITO"]);
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMCLIENTE"];
-                    dr["Campo2"] = NombreCliente(dar);
-                    dr["Campo3"] = FechaInforme(dar["FECHA"]);
-                    dr["Campo4"] = dar["NUMERO"];
-                    dr["Campo5"] = dar["DEBITO"];
-                    dr["Campo6"] = dar["CREDITO"];
+                    saldo += Convert.ToDecimal(lector["DEBITO"]) - Convert.ToDecimal(lector["CREDITO"]);
+                    dr["Campo1"] = lector["NUMCLIENTE"];
+                    dr["Campo2"] = NombreCliente(lector);
+                    dr["Campo3"] = FechaInforme(lector["FECHA"]);
+                    dr["Campo4"] = lector["NUMERO"];
+                    dr["Campo5"] = lector["DEBITO"];
+                    dr["Campo6"] = lector["CREDITO"];
                     dr["Campo7"] = saldo;
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    return true;
+                });
         }
 
         /// <summary>
@@ -1185,56 +718,35 @@ namespace SentInformes
         /// </summary>
         public DataSet InfMovimientosClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente, string desdetipocliente, string hastatipocliente)
         {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            cnn = ser.Abrir();
-            cmd = new SqlCommand("", cnn);
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = "SELECT NUMCLIENTE, APELLIDO, NOMBRE, SUM(DEBITO) AS DEBITO, SUM(CREDITO) AS CREDITO FROM (" +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT NUMCLIENTE, APELLIDO, NOMBRE, SUM(DEBITO) AS DEBITO, SUM(CREDITO) AS CREDITO FROM (" +
                   "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, ISNULL(V.TOTALEXENTA, 0) + ISNULL(V.TOTALGRAVADA, 0) AS DEBITO, 0 AS CREDITO" +
                   " FROM VENTAS V" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " LEFT JOIN TIPOCLIENTE TCL ON TCL.CODTIPOCLIENTE = CL.CODTIPOCLIENTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "V.FECHAVENTA", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  Rango(cmd, "TCL.NUMTIPOCLIENTE", "TipoCliente", desdetipocliente, hastatipocliente) +
+                  RangoFecha(comando, "V.FECHAVENTA", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  Rango(comando, "TCL.NUMTIPOCLIENTE", "TipoCliente", desdetipocliente, hastatipocliente) +
                   " UNION ALL " +
                   "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, 0 AS DEBITO, CO.IMPORTECOBRO AS CREDITO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
                   " LEFT JOIN TIPOCLIENTE TCL ON TCL.CODTIPOCLIENTE = CL.CODTIPOCLIENTE" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
-                  RangoFecha(cmd, "CO.FECHACOBRO", desdefecha, hastafecha) +
-                  Rango(cmd, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  Rango(cmd, "TCL.NUMTIPOCLIENTE", "TipoCliente", desdetipocliente, hastatipocliente) +
-                  ") MOVIMIENTOS GROUP BY NUMCLIENTE, APELLIDO, NOMBRE ORDER BY NUMCLIENTE";
-            try
-            {
-                cmd.CommandText = sql;
-                dar = cmd.ExecuteReader();
-                long nuregistro = 0;
-                while (dar.Read())
+                  RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
+                  Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
+                  Rango(comando, "TCL.NUMTIPOCLIENTE", "TipoCliente", desdetipocliente, hastatipocliente) +
+                  ") MOVIMIENTOS GROUP BY NUMCLIENTE, APELLIDO, NOMBRE ORDER BY NUMCLIENTE",
+                (lector, dr) =>
                 {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    dr["Campo1"] = dar["NUMCLIENTE"];
-                    dr["Campo2"] = NombreCliente(dar);
-                    dr["Campo3"] = dar["DEBITO"];
-                    dr["Campo4"] = dar["CREDITO"];
-                    dr["Campo5"] = Convert.ToDecimal(dar["DEBITO"]) - Convert.ToDecimal(dar["CREDITO"]);
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                Cabecera(xDs, EmpDescripcion, nuregistro);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+                    dr["Campo1"] = lector["NUMCLIENTE"];
+                    dr["Campo2"] = NombreCliente(lector);
+                    dr["Campo3"] = lector["DEBITO"];
+                    dr["Campo4"] = lector["CREDITO"];
+                    dr["Campo5"] = Convert.ToDecimal(lector["DEBITO"]) - Convert.ToDecimal(lector["CREDITO"]);
+                    return true;
+                });
         }
     }
 }
