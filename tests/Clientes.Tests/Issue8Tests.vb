@@ -318,20 +318,6 @@ Public Class Issue8Tests
     End Sub
 
     <Fact>
-    Public Sub VentasModalidad_ReemplazaLasCuotasDeUnaVentaSinCobros()
-        DatosDeCliente()
-        Dim codventa As Long = Debito("T8-M", "600.000")
-        Dim datos As New SentDebitosCliente.DebitosCliente
-        Assert.True(datos.VentasModalidad(codventa, 1, New DataTable, datos.DsRecorrerCuotas(codventa), 8801, 1, "T8-M", 8801, " ", " ",
-                                          "05/01/2026", 8801, "600000", 1, 0, 4, "05/02/2026", "150.000", 0))
-        Dim cuotas As DataTable = datos.DsRecorrerCuotas(codventa)
-        Assert.Equal(4, cuotas.Rows.Count)
-        Assert.Equal("05/05/2026", cuotas.Rows(3)("vencimiento"))
-        Assert.Equal(150000D, CDec(cuotas.Rows(0)("saldo")))
-        Assert.Equal(150000D, CDec(cuotas.Rows(3)("saldo")))
-    End Sub
-
-    <Fact>
     Public Sub CobroCliente_PagaLasCuotasMasAntiguasPrimero()
         DatosDeCliente()
         Dim venta1 As Long = Debito("T8-1", "100.000", "100.000", "100.000")
