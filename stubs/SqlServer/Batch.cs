@@ -224,7 +224,7 @@ sealed class Batch
     string VarText(Dictionary<string, Var> vars, Tok k)
     {
         if (k.Text.StartsWith("@@"))
-            return k.Text.ToUpperInvariant() switch { "@@TRANCOUNT" => session.InTransaction ? "1" : "0", "@@ROWCOUNT" => rowCount.ToString(), "@@ERROR" => "0", "@@VERSION" => "'Microsoft SQL Server stand-in'", _ => "NULL" };
+            return k.Text.ToUpperInvariant() switch { "@@TRANCOUNT" => session.InTransaction ? "1" : "0", "@@ROWCOUNT" => rowCount.ToString(), _ => "NULL" };
         if (!vars.TryGetValue(k.Text, out var v)) throw new TsqlException(137, $"Must declare the scalar variable \"{k.Text}\".");
         return Lit(v.Value, v.PgType);
     }
