@@ -75,7 +75,7 @@ Public Class ConsultaDebitoCliente
             cmdMovimiento.PerformClick()
             e.Handled = True
         ElseIf Asc(e.KeyChar) = 42 Then
-            MdBuscador.Buscar_Tabla("VENTAS V INNER JOIN CLIENTES C ON C.CODCLIENTE = V.CODCLIENTE", "RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE)", "V.CODVENTA", "V.NUMVENTA", "Buscar Documentos", "V.CODCOMPROBANTE = " & Val(TextBox1.Tag) & " AND V.CODEMPRESA =", "", "", "CONVERT(VARCHAR(10),V.FECHAVENTA,103)", "Fecha", "", "", "", "", "", "", "")
+            MdBuscador.Buscar_Tabla("VENTAS V INNER JOIN CLIENTES C ON C.CODCLIENTE = V.CODCLIENTE", "RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE)", "V.CODVENTA", "V.NUMVENTA", "Buscar Documentos", "V.CODCOMPROBANTE = @CodComprobante AND V.CODEMPRESA =", "", "", "CONVERT(VARCHAR(10),V.FECHAVENTA,103)", "Fecha", "", "", "", "", "", "", "", "@CodComprobante", Val(TextBox1.Tag))
             If MdBuscador.Campo_clave_tablas <> "0" Then
                 TextBox2.Text = MdBuscador.Campo_numero_tablas
             End If
@@ -84,7 +84,7 @@ Public Class ConsultaDebitoCliente
     End Sub
 
     Private Sub cmdMovimiento_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMovimiento.Click
-        Dim codventa As Long = Val(sentFuncion.Validar_Tabla("CODVENTA", "VENTAS", "CODCOMPROBANTE = " & Val(TextBox1.Tag) & " AND NUMVENTA", TextBox2.Text.Trim, EmpCodigo))
+        Dim codventa As Long = Val(MdBuscador.LeerTabla("SELECT ISNULL(MAX(CODVENTA), 0) FROM VENTAS WHERE CODCOMPROBANTE = @CodComprobante AND NUMVENTA = @NumVenta AND CODEMPRESA = @EmpCodigo", "@CodComprobante", Val(TextBox1.Tag), "@NumVenta", TextBox2.Text.Trim).Rows(0)(0))
         If codventa = 0 Then
             Mensaje("Documento inexistente. Favor Verifique....")
             TextBox2.Focus()
@@ -117,7 +117,7 @@ Public Class ConsultaDebitoCliente
         If devuelta IsNot Nothing AndAlso devuelta.Rows.Count > 0 Then
             TextBox13.Text = Trim(devuelta.Rows(0).Item("NUMTIPOCOMPROPLANILLA").ToString & " " & devuelta.Rows(0).Item("NUMEROPLANILLA").ToString)
         End If
-        dgCuotas.DataSource = sentPagare.Ventas_Debitos_Cuotas("FC.CODVENTA = " & codventa, EmpCodigo).Tables(0)
+        dgCuotas.DataSource = sentPagare.Ventas_Debitos_Cuotas({codventa}, EmpCodigo).Tables(0)
         dgPagos.DataSource = Leer(SentDocumentosEntregados.DrCargarGrillaPagos(codventa, EmpCodigo))
         dgMovimientos.DataSource = Leer(SentDocumentosEntregados.DrCargarGrillaMovimiento(codventa, EmpCodigo))
     End Sub

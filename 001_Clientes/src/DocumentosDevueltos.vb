@@ -312,11 +312,12 @@ Public Class DocumentosDevueltos
             cmd.CommandText = "DELETE FROM DOCUMENTOSDEVUELTOS WHERE CODEMPRESA = @EmpCodigo AND CODCOMPROBANTE = @CodComprobante AND NUMEROPLANILLA = @NumeroPlanilla"
             cmd.ExecuteNonQuery()
             If grabar Then
-                Dim codCobrador As Long = Val(sentFuncion.Validar_Tabla("ISNULL(CODCOBRADOR,0)", "DOCUMENTOSENTREGADOS", "CODCOMPROBANTE = " & Val(TextBox3.Tag) & " AND NUMEROPLANILLA", TextBox4.Text.Trim, EmpCodigo))
-                cmd.Parameters.AddWithValue("@FechaPlanilla", Fecha1.FechaDate)
-                cmd.Parameters.AddWithValue("@CodCobrador", codCobrador)
                 cmd.Parameters.AddWithValue("@CodEntrega", Val(TextBox3.Tag))
                 cmd.Parameters.AddWithValue("@Entrega", TextBox4.Text.Trim)
+                cmd.CommandText = "SELECT ISNULL(MAX(ISNULL(CODCOBRADOR,0)), 0) FROM DOCUMENTOSENTREGADOS WHERE CODCOMPROBANTE = @CodEntrega AND NUMEROPLANILLA = @Entrega AND CODEMPRESA = @EmpCodigo"
+                Dim codCobrador As Long = Val(cmd.ExecuteScalar)
+                cmd.Parameters.AddWithValue("@FechaPlanilla", Fecha1.FechaDate)
+                cmd.Parameters.AddWithValue("@CodCobrador", codCobrador)
                 cmd.Parameters.AddWithValue("@Observacion", TextBox5.Text.Trim)
                 cmd.Parameters.AddWithValue("@CodUsuario", UsuCodigo)
                 cmd.Parameters.Add("@CodVenta", SqlDbType.Decimal)

@@ -87,7 +87,7 @@ Partial Public Class DocumentosEntregados
     ''' (number) and TextBox5 (instalment; 0 or empty for a cash invoice).
     ''' </summary>
     Private Function CargarDebito() As Boolean
-        Dim venta As Long = Val(funcion.Validar_Tabla("CODVENTA", "VENTAS", "CODCOMPROBANTE = " & Val(TextBox9.Tag) & " AND NUMVENTA", TextBox6.Text.Trim, EmpCodigo))
+        Dim venta As Long = Val(MdBuscador.LeerTabla("SELECT ISNULL(MAX(CODVENTA), 0) FROM VENTAS WHERE CODCOMPROBANTE = @CodComprobante AND NUMVENTA = @NumVenta AND CODEMPRESA = @EmpCodigo", "@CodComprobante", Val(TextBox9.Tag), "@NumVenta", TextBox6.Text.Trim).Rows(0)(0))
         If venta = 0 Then
             Mensaje("Débito inexistente. Favor Verifique....")
             TextBox6.Focus()
@@ -212,7 +212,7 @@ Partial Public Class DocumentosEntregados
             TextBox5.Focus()
         End If
         If KeyAscii = 42 Then
-            MdBuscador.Buscar_Tabla("VENTAS V INNER JOIN FACTURACOBRAR FC ON FC.CODVENTA = V.CODVENTA INNER JOIN CLIENTES C ON C.CODCLIENTE = V.CODCLIENTE", "MAX(RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE))", "V.CODVENTA", "MAX(V.NUMVENTA)", "Buscar Facturas Crédito", "FC.SALDOCUOTA > 0 AND V.CODCOMPROBANTE = " & Val(TextBox9.Tag) & " AND V.CODEMPRESA =", "V.CODVENTA", "", "MIN(FC.CODNUMEROCUOTA)", "Cuota", "", "", "", "", "", "", "")
+            MdBuscador.Buscar_Tabla("VENTAS V INNER JOIN FACTURACOBRAR FC ON FC.CODVENTA = V.CODVENTA INNER JOIN CLIENTES C ON C.CODCLIENTE = V.CODCLIENTE", "MAX(RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE))", "V.CODVENTA", "MAX(V.NUMVENTA)", "Buscar Facturas Crédito", "FC.SALDOCUOTA > 0 AND V.CODCOMPROBANTE = @CodComprobante AND V.CODEMPRESA =", "V.CODVENTA", "", "MIN(FC.CODNUMEROCUOTA)", "Cuota", "", "", "", "", "", "", "", "@CodComprobante", Val(TextBox9.Tag))
             If CDbl(MdBuscador.Campo_clave_tablas) <> 0 Then
                 TextBox6.Text = MdBuscador.Campo_numero_tablas
                 TextBox5.Text = MdBuscador.Campo1_clave
@@ -220,7 +220,7 @@ Partial Public Class DocumentosEntregados
             KeyAscii = 0
         End If
         If KeyAscii = 43 Then
-            MdBuscador.Buscar_Tabla("VENTAS V INNER JOIN CLIENTES C ON C.CODCLIENTE = V.CODCLIENTE", "RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE)", "V.CODVENTA", "V.NUMVENTA", "Buscar Facturas Contado", "V.CODVENTA NOT IN (SELECT CODVENTA FROM FACTURACOBRAR) AND V.CODCOMPROBANTE = " & Val(TextBox9.Tag) & " AND V.CODEMPRESA =", "", "", "", "", "", "", "", "", "", "", "")
+            MdBuscador.Buscar_Tabla("VENTAS V INNER JOIN CLIENTES C ON C.CODCLIENTE = V.CODCLIENTE", "RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE)", "V.CODVENTA", "V.NUMVENTA", "Buscar Facturas Contado", "V.CODVENTA NOT IN (SELECT CODVENTA FROM FACTURACOBRAR) AND V.CODCOMPROBANTE = @CodComprobante AND V.CODEMPRESA =", "", "", "", "", "", "", "", "", "", "", "", "@CodComprobante", Val(TextBox9.Tag))
             If CDbl(MdBuscador.Campo_clave_tablas) <> 0 Then
                 TextBox6.Text = MdBuscador.Campo_numero_tablas
                 TextBox5.Text = "0"

@@ -17,12 +17,13 @@ Public Module MdBuscador
     ''' <summary>
     ''' condicion is a WHERE part ending in "CODEMPRESA =" (the company is added here); empty means
     ''' the table's own CODEMPRESA. agrupar and tener are GROUP BY and HAVING parts for lookups
-    ''' whose columns are aggregates. The last argument is not used.
+    ''' whose columns are aggregates. The argument otro is not used; after it come the name/value
+    ''' pairs of the parameters that condicion names.
     ''' </summary>
     Public Sub Buscar_Tabla(ByVal tabla As String, ByVal descripcion As String, ByVal clave As String, ByVal numero As String, ByVal titulo As String, ByVal condicion As String, ByVal agrupar As String, ByVal tener As String,
                             ByVal campo1 As String, ByVal titulo1 As String, ByVal campo2 As String, ByVal titulo2 As String,
-                            ByVal campo3 As String, ByVal titulo3 As String, ByVal campo4 As String, ByVal titulo4 As String, ByVal otro As String)
-        AbrirBusqueda(tabla, descripcion, clave, numero, titulo, condicion, agrupar, tener, New String() {campo1, campo2, campo3, campo4}, New String() {titulo1, titulo2, titulo3, titulo4}, False, False)
+                            ByVal campo3 As String, ByVal titulo3 As String, ByVal campo4 As String, ByVal titulo4 As String, ByVal otro As String, ByVal ParamArray parametros() As Object)
+        AbrirBusqueda(tabla, descripcion, clave, numero, titulo, condicion, agrupar, tener, New String() {campo1, campo2, campo3, campo4}, New String() {titulo1, titulo2, titulo3, titulo4}, False, False, parametros)
     End Sub
 
     ''' <summary>
@@ -62,15 +63,18 @@ Public Module MdBuscador
     End Function
 
     ''' <summary>
-    ''' Runs a lookup's SELECT with the company as @EmpCodigo.
+    ''' Runs a lookup's SELECT with the company as @EmpCodigo and the name/value pairs that follow.
     ''' </summary>
-    Public Function LeerTabla(ByVal sql As String) As DataTable
+    Public Function LeerTabla(ByVal sql As String, ByVal ParamArray parametros() As Object) As DataTable
         Dim datos As New DataTable
         Dim ser As New BD.ABD
         Dim cnn As SqlConnection = ser.Abrir
         Try
             Dim cmd As New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo)
+            For i As Integer = 0 To parametros.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(CStr(parametros(i)), parametros(i + 1))
+            Next
             Dim da As New SqlDataAdapter(cmd)
             da.Fill(datos)
         Finally
@@ -79,14 +83,14 @@ Public Module MdBuscador
         Return datos
     End Function
 
-    Private Sub AbrirBusqueda(ByVal tabla As String, ByVal descripcion As String, ByVal clave As String, ByVal numero As String, ByVal titulo As String, ByVal condicion As String, ByVal agrupar As String, ByVal tener As String, ByVal campos() As String, ByVal titulos() As String, ByVal ultimo As Boolean, ByVal todas As Boolean)
+    Private Sub AbrirBusqueda(ByVal tabla As String, ByVal descripcion As String, ByVal clave As String, ByVal numero As String, ByVal titulo As String, ByVal condicion As String, ByVal agrupar As String, ByVal tener As String, ByVal campos() As String, ByVal titulos() As String, ByVal ultimo As Boolean, ByVal todas As Boolean, ByVal ParamArray parametros() As Object)
         Campo_clave_tablas = "0"
         Campo_numero_tablas = ""
         Campo_descripcion_tablas = ""
         Campo1_clave = ""
         Campo2_clave = ""
 
-        Dim datos As DataTable = LeerTabla(Sentencia(tabla, descripcion, clave, numero, condicion, agrupar, tener, campos, titulos, ultimo))
+        Dim datos As DataTable = LeerTabla(Sentencia(tabla, descripcion, clave, numero, condicion, agrupar, tener, campos, titulos, ultimo), parametros)
 
         Dim frm As New Buscar
         frm.Text = titulo

@@ -443,7 +443,7 @@ Partial Public Class Pagare
     ''' </summary>
     Private Sub Acepta1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Acepta1.Click
         TextBox5.Tag = Val(sentFuncion.Validar_Tabla("CODCOMPROBANTE", "TIPOCOMPROBANTE", "NUMTIPOCOMPRO", TextBox5.Text.Trim, EmpCodigo))
-        Dim codventa As Long = Val(sentFuncion.Validar_Tabla("CODVENTA", "VENTAS", "CODCOMPROBANTE = " & Val(TextBox5.Tag) & " AND NUMVENTA", TextBox6.Text.Trim, EmpCodigo))
+        Dim codventa As Long = Val(MdBuscador.LeerTabla("SELECT ISNULL(MAX(CODVENTA), 0) FROM VENTAS WHERE CODCOMPROBANTE = @CodComprobante AND NUMVENTA = @NumVenta AND CODEMPRESA = @EmpCodigo", "@CodComprobante", Val(TextBox5.Tag), "@NumVenta", TextBox6.Text.Trim).Rows(0)(0))
         If codventa = 0 Then
             Mensaje("Factura inexistente. Favor Verifique....")
             TextBox6.Focus() : Exit Sub
@@ -488,15 +488,15 @@ Partial Public Class Pagare
     ''' </summary>
     Private Sub CargarFacturasAfectadas()
         Dim total As Decimal = 0
-        Dim condicion As String = ""
+        Dim ventas As New List(Of Long)
         For Each fila As DataRow In detFactura.Rows
             total += CDec(fila("Importe"))
-            condicion &= If(condicion = "", "", " OR ") & "FC.CODVENTA = " & Val(fila("Codventa"))
+            ventas.Add(Val(fila("Codventa")))
         Next
-        If condicion = "" Then
+        If ventas.Count = 0 Then
             detFacturaAfectada = New DataTable("detFacturaAfectada")
         Else
-            detFacturaAfectada = sentPagare.Ventas_Debitos_Cuotas(condicion, EmpCodigo).Tables(0)
+            detFacturaAfectada = sentPagare.Ventas_Debitos_Cuotas(ventas, EmpCodigo).Tables(0)
         End If
         TxtMoneda7.TextoText(total.ToString)
         TxtMoneda3.TextoText(total.ToString)

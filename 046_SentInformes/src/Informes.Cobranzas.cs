@@ -94,9 +94,9 @@ namespace SentInformes
             cnn = ser.Abrir();
             cmd = new SqlCommand("", cnn);
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            sql = sentencia(cmd);
             try
             {
+                sql = sentencia(cmd);
                 cmd.CommandText = sql;
                 dar = cmd.ExecuteReader();
                 long nuregistro = 0;

@@ -1,7 +1,6 @@
 using System;
 using System.Data;
 using System.Data.SqlClient;
-using System.Globalization;
 
 namespace SentInformes
 {
@@ -13,93 +12,16 @@ namespace SentInformes
     public partial class Informes
     {
         /// <summary>
-        /// " AND campo >= @Desde..." and " AND campo <= @Hasta..." for the ends that were typed.
+        /// Copies the row's columns, in order, into Campo1.. of Detalle; dates as dd/MM/yyyy.
         /// </summary>
-        private static string CondicionRango(SqlCommand comando, string campo, string nombre, string desde, string hasta)
+        private static bool Columnas(SqlDataReader lector, DataRow dr)
         {
-            string condicion = "";
-            if (!string.IsNullOrEmpty(desde))
+            for (int i = 0; i < lector.FieldCount; i++)
             {
-                condicion += " AND " + campo + " >= @Desde" + nombre;
-                comando.Parameters.AddWithValue("@Desde" + nombre, desde.Trim());
+                object valor = lector.GetValue(i);
+                dr["Campo" + (i + 1)] = valor is DateTime ? FechaInforme(valor) : valor;
             }
-            if (!string.IsNullOrEmpty(hasta))
-            {
-                condicion += " AND " + campo + " <= @Hasta" + nombre;
-                comando.Parameters.AddWithValue("@Hasta" + nombre, hasta.Trim());
-            }
-            return condicion;
-        }
-
-        /// <summary>
-        /// Date range from the screens' dd/MM/yyyy text; the end day is taken whole.
-        /// </summary>
-        private static string CondicionFechas(SqlCommand comando, string campo, string nombre, string desde, string hasta)
-        {
-            string condicion = "";
-            if (!string.IsNullOrEmpty(desde))
-            {
-                condicion += " AND " + campo + " >= @Desde" + nombre;
-                comando.Parameters.AddWithValue("@Desde" + nombre, FechaDia(desde));
-            }
-            if (!string.IsNullOrEmpty(hasta))
-            {
-                condicion += " AND " + campo + " < @Hasta" + nombre;
-                comando.Parameters.AddWithValue("@Hasta" + nombre, FechaDia(hasta).AddDays(1));
-            }
-            return condicion;
-        }
-
-        private static DateTime FechaDia(string fecha)
-        {
-            return DateTime.ParseExact(fecha.Trim(), new string[] { "dd/MM/yyyy", "d/M/yyyy" }, CultureInfo.InvariantCulture, DateTimeStyles.None);
-        }
-
-        private static string TextoFecha(object fecha)
-        {
-            if (fecha == DBNull.Value)
-                return "";
-            return Convert.ToDateTime(fecha).ToString("dd/MM/yyyy");
-        }
-
-        /// <summary>
-        /// Runs the command and copies each row's columns, in order, into Campo1.. of Detalle;
-        /// Cabecera gets the company and the number of rows.
-        /// </summary>
-        private DataSet LlenarDetalle(string Direccion, string EmpDescripcion, SqlCommand comando)
-        {
-            DataSet xDs = new DataSet();
-            DataRow dr;
-            xDs.ReadXml(Direccion);
-            long nuregistro = 0;
-            cnn = ser.Abrir();
-            try
-            {
-                comando.Connection = cnn;
-                dar = comando.ExecuteReader();
-                while (dar.Read())
-                {
-                    dr = xDs.Tables["Detalle"].NewRow();
-                    for (int i = 0; i < dar.FieldCount; i++)
-                    {
-                        object valor = dar.GetValue(i);
-                        dr["Campo" + (i + 1)] = valor is DateTime ? TextoFecha(valor) : valor;
-                    }
-                    xDs.Tables["Detalle"].Rows.Add(dr);
-                    nuregistro += 1;
-                }
-                dar.Close();
-                dr = xDs.Tables["Cabecera"].NewRow();
-                dr["Campo1"] = EmpDescripcion;
-                dr["Numero1"] = nuregistro;
-                xDs.Tables["Cabecera"].Rows.Add(dr);
-            }
-            finally
-            {
-                cnn.Close();
-                ser.Cerrar(ref cnn);
-            }
-            return xDs;
+            return true;
         }
 
         /// <summary>
@@ -108,11 +30,11 @@ namespace SentInformes
         /// </summary>
         public DataSet InfDocumentosEntregados(string Direccion, long EmpCodigo, string EmpDescripcion, long CodComprobante, string NumeroPlanilla)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.Parameters.AddWithValue("@CodComprobante", CodComprobante);
-            cmd.Parameters.AddWithValue("@NumeroPlanilla", NumeroPlanilla);
-            cmd.CommandText = "SELECT RTRIM(DE.NUMEROPLANILLA) AS NUMEROPLANILLA, DE.FECHAPLANILLA," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+            {
+                comando.Parameters.AddWithValue("@CodComprobante", CodComprobante);
+                comando.Parameters.AddWithValue("@NumeroPlanilla", NumeroPlanilla);
+                return "SELECT RTRIM(DE.NUMEROPLANILLA) AS NUMEROPLANILLA, DE.FECHAPLANILLA," +
                   " ISNULL(RTRIM(CO.DESCOBRADOR), RTRIM(CH.DESCHOFER)) AS ENTREGADO," +
                   " RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, DE.CODNUMEROCUOTA," +
                   " RTRIM(C.NUMCLIENTE) AS NUMCLIENTE, RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE) AS CLIENTE," +
@@ -126,7 +48,7 @@ namespace SentInformes
                   " LEFT JOIN CHOFERES CH ON CH.CODCHOFER = DE.CODCHOFER" +
                   " WHERE DE.CODEMPRESA = @EmpCodigo AND DE.CODCOMPROBANTE = @CodComprobante AND DE.NUMEROPLANILLA = @NumeroPlanilla" +
                   " ORDER BY C.NUMCLIENTE, V.NUMVENTA";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+            }, Columnas);
         }
 
         /// <summary>
@@ -135,10 +57,10 @@ namespace SentInformes
         /// </summary>
         public DataSet InfPagare(string Direccion, long EmpCodigo, string EmpDescripcion, long CodOperacion)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.Parameters.AddWithValue("@CodOperacion", CodOperacion);
-            cmd.CommandText = "SELECT RTRIM(P.NUMPAGARE) AS NUMPAGARE, P.FECHAEMISION, PC.FECVENCIMIENTO," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+            {
+                comando.Parameters.AddWithValue("@CodOperacion", CodOperacion);
+                return "SELECT RTRIM(P.NUMPAGARE) AS NUMPAGARE, P.FECHAEMISION, PC.FECVENCIMIENTO," +
                   " RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE) AS CLIENTE, RTRIM(C.NUMCEDULA) AS NUMCEDULA, RTRIM(C.RUC) AS RUC, RTRIM(C.DIRECCION) AS DIRECCION," +
                   " RTRIM(M.DESMONEDA) AS DESMONEDA, RTRIM(PC.NUMEROCUOTA) AS NUMEROCUOTA, PC.IMPORTE, P.IMPORTE AS TOTAL, ISNULL(RTRIM(P.DESPAGARE), '') AS DESPAGARE" +
                   " FROM PAGARE P" +
@@ -147,7 +69,7 @@ namespace SentInformes
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = P.CODMONEDA" +
                   " WHERE P.CODEMPRESA = @EmpCodigo AND P.CODOPERACION = @CodOperacion" +
                   " ORDER BY P.CODPAGARE, PC.FECVENCIMIENTO";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+            }, Columnas);
         }
 
         /// <summary>
@@ -156,17 +78,15 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeCliente, string hastaCliente)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, ISNULL(RTRIM(CL.RUC), '') AS RUC," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, ISNULL(RTRIM(CL.RUC), '') AS RUC," +
                   " ISNULL(RTRIM(CL.NUMCEDULA), '') AS NUMCEDULA, ISNULL(RTRIM(CL.DIRECCION), '') AS DIRECCION, ISNULL(RTRIM(CL.TELEFONO), '') AS TELEFONO," +
                   " ISNULL(RTRIM(VN.DESVENDEDOR), '') AS DESVENDEDOR" +
                   " FROM CLIENTES CL" +
                   " LEFT JOIN VENDEDOR VN ON VN.CODVENDEDOR = CL.CODVENDEDOR" +
                   " WHERE CL.CODEMPRESA = @EmpCodigo"
-                  + CondicionRango(cmd, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
-                  + " ORDER BY CL.NUMCLIENTE";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + Rango(comando, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
+                  + " ORDER BY CL.NUMCLIENTE", Columnas);
         }
 
         /// <summary>
@@ -176,15 +96,15 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoAntiguedad(string Direccion, long EmpCodigo, string EmpDescripcion, string fechaCorte, string desdeCliente, string hastaCliente)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            DateTime corte = string.IsNullOrEmpty(fechaCorte) ? DateTime.Today : FechaDia(fechaCorte);
-            cmd.Parameters.AddWithValue("@Corte", corte);
-            cmd.Parameters.AddWithValue("@Corte30", corte.AddDays(-30));
-            cmd.Parameters.AddWithValue("@Corte60", corte.AddDays(-60));
-            cmd.Parameters.AddWithValue("@Corte90", corte.AddDays(-90));
-            cmd.Parameters.AddWithValue("@Hasta", corte.AddDays(1));
-            cmd.CommandText = "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
+            DateTime corte = string.IsNullOrEmpty(fechaCorte) ? DateTime.Today : FechaTexto(fechaCorte);
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+            {
+                comando.Parameters.AddWithValue("@Corte", corte);
+                comando.Parameters.AddWithValue("@Corte30", corte.AddDays(-30));
+                comando.Parameters.AddWithValue("@Corte60", corte.AddDays(-60));
+                comando.Parameters.AddWithValue("@Corte90", corte.AddDays(-90));
+                comando.Parameters.AddWithValue("@Hasta", corte.AddDays(1));
+                return "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
                   " RTRIM(V.NUMVENTA) AS NUMVENTA, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.SALDOCUOTA," +
                   " CASE WHEN FC.FECHAVCTO >= @Corte THEN FC.SALDOCUOTA ELSE 0 END AS AVENCER," +
                   " CASE WHEN FC.FECHAVCTO < @Corte AND FC.FECHAVCTO >= @Corte30 THEN FC.SALDOCUOTA ELSE 0 END AS DIAS30," +
@@ -196,9 +116,9 @@ namespace SentInformes
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " INNER JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo AND FC.SALDOCUOTA > 0 AND V.FECHAVENTA < @Hasta"
-                  + CondicionRango(cmd, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
+                  + Rango(comando, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
                   + " ORDER BY CL.NUMCLIENTE, FC.FECHAVCTO";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+            }, Columnas);
         }
 
         /// <summary>
@@ -207,9 +127,8 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoDebitoTipoComprobante(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeComprobante, string hastaComprobante, string desdeFecha, string hastaFecha)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(TC.DESCOMPROBANTE) AS DESCOMPROBANTE, RTRIM(V.NUMVENTA) AS NUMVENTA, V.FECHAVENTA," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(TC.DESCOMPROBANTE) AS DESCOMPROBANTE, RTRIM(V.NUMVENTA) AS NUMVENTA, V.FECHAVENTA," +
                   " RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, ISNULL(RTRIM(M.NUMMONEDA), '') AS NUMMONEDA," +
                   " ISNULL(V.TOTALGRAVADA, 0) + ISNULL(V.TOTALIVA, 0) + ISNULL(V.TOTALEXENTA, 0) - ISNULL(V.TOTALDESCUENTO, 0) AS TOTAL," +
                   " ISNULL((SELECT SUM(FC.SALDOCUOTA) FROM FACTURACOBRAR FC WHERE FC.CODVENTA = V.CODVENTA), 0) AS SALDO" +
@@ -218,10 +137,9 @@ namespace SentInformes
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " LEFT JOIN MONEDA M ON M.CODMONEDA = V.CODMONEDA" +
                   " WHERE V.CODEMPRESA = @EmpCodigo"
-                  + CondicionRango(cmd, "TC.NUMTIPOCOMPRO", "Comprobante", desdeComprobante, hastaComprobante)
-                  + CondicionFechas(cmd, "V.FECHAVENTA", "Fecha", desdeFecha, hastaFecha)
-                  + " ORDER BY TC.NUMTIPOCOMPRO, V.FECHAVENTA, V.NUMVENTA";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + Rango(comando, "TC.NUMTIPOCOMPRO", "Comprobante", desdeComprobante, hastaComprobante)
+                  + RangoFecha(comando, "V.FECHAVENTA", desdeFecha, hastaFecha)
+                  + " ORDER BY TC.NUMTIPOCOMPRO, V.FECHAVENTA, V.NUMVENTA", Columnas);
         }
 
         /// <summary>
@@ -230,9 +148,8 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoDocumentosNoDevueltos(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeCobrador, string hastaCobrador, string desdeFecha, string hastaFecha)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT RTRIM(DE.NUMEROPLANILLA) AS NUMEROPLANILLA, DE.FECHAPLANILLA, ISNULL(RTRIM(CO.DESCOBRADOR), ISNULL(RTRIM(CH.DESCHOFER), '')) AS ENTREGADO," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT RTRIM(DE.NUMEROPLANILLA) AS NUMEROPLANILLA, DE.FECHAPLANILLA, ISNULL(RTRIM(CO.DESCOBRADOR), ISNULL(RTRIM(CH.DESCHOFER), '')) AS ENTREGADO," +
                   " RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, DE.CODNUMEROCUOTA, RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, DE.IMPORTE" +
                   " FROM DOCUMENTOSENTREGADOS DE" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = DE.CODVENTA" +
@@ -242,10 +159,9 @@ namespace SentInformes
                   " LEFT JOIN CHOFERES CH ON CH.CODCHOFER = DE.CODCHOFER" +
                   " WHERE DE.CODEMPRESA = @EmpCodigo AND NOT EXISTS (SELECT 1 FROM DOCUMENTOSDEVUELTOS DD WHERE DD.CODEMPRESA = DE.CODEMPRESA" +
                   " AND DD.NUMEROPLANILLA_ENTREGA = DE.NUMEROPLANILLA AND DD.CODVENTA = DE.CODVENTA AND ISNULL(DD.CODNUMEROCUOTA, 0) = ISNULL(DE.CODNUMEROCUOTA, 0))"
-                  + CondicionRango(cmd, "CO.NUMCOBRADOR", "Cobrador", desdeCobrador, hastaCobrador)
-                  + CondicionFechas(cmd, "DE.FECHAPLANILLA", "Fecha", desdeFecha, hastaFecha)
-                  + " ORDER BY DE.FECHAPLANILLA, DE.NUMEROPLANILLA, CL.NUMCLIENTE";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + Rango(comando, "CO.NUMCOBRADOR", "Cobrador", desdeCobrador, hastaCobrador)
+                  + RangoFecha(comando, "DE.FECHAPLANILLA", desdeFecha, hastaFecha)
+                  + " ORDER BY DE.FECHAPLANILLA, DE.NUMEROPLANILLA, CL.NUMCLIENTE", Columnas);
         }
 
         /// <summary>
@@ -254,19 +170,17 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoDocumentosPendientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeCliente, string hastaCliente, string desdeFecha, string hastaFecha)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
                   " RTRIM(V.NUMVENTA) AS NUMVENTA, V.FECHAVENTA, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.IMPORTECUOTA, FC.SALDOCUOTA" +
                   " FROM FACTURACOBRAR FC" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " INNER JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo AND FC.SALDOCUOTA > 0"
-                  + CondicionRango(cmd, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
-                  + CondicionFechas(cmd, "V.FECHAVENTA", "Fecha", desdeFecha, hastaFecha)
-                  + " ORDER BY CL.NUMCLIENTE, V.NUMVENTA, FC.CODNUMEROCUOTA";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + Rango(comando, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
+                  + RangoFecha(comando, "V.FECHAVENTA", desdeFecha, hastaFecha)
+                  + " ORDER BY CL.NUMCLIENTE, V.NUMVENTA, FC.CODNUMEROCUOTA", Columnas);
         }
 
         /// <summary>
@@ -275,9 +189,8 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoDocumentosPendientesVendedor(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeVendedor, string hastaVendedor, string desdeCliente, string hastaCliente)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT ISNULL(RTRIM(VN.DESVENDEDOR), '') AS DESVENDEDOR, RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT ISNULL(RTRIM(VN.DESVENDEDOR), '') AS DESVENDEDOR, RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE," +
                   " RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.SALDOCUOTA" +
                   " FROM FACTURACOBRAR FC" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA" +
@@ -285,10 +198,9 @@ namespace SentInformes
                   " INNER JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " LEFT JOIN VENDEDOR VN ON VN.CODVENDEDOR = V.CODVENDEDOR" +
                   " WHERE V.CODEMPRESA = @EmpCodigo AND FC.SALDOCUOTA > 0"
-                  + CondicionRango(cmd, "VN.NUMVENDEDOR", "Vendedor", desdeVendedor, hastaVendedor)
-                  + CondicionRango(cmd, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
-                  + " ORDER BY VN.NUMVENDEDOR, CL.NUMCLIENTE, FC.FECHAVCTO";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + Rango(comando, "VN.NUMVENDEDOR", "Vendedor", desdeVendedor, hastaVendedor)
+                  + Rango(comando, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
+                  + " ORDER BY VN.NUMVENDEDOR, CL.NUMCLIENTE, FC.FECHAVCTO", Columnas);
         }
 
         /// <summary>
@@ -297,19 +209,17 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoDocumentosVencer(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeFecha, string hastaFecha, string desdeCliente, string hastaCliente)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT FC.FECHAVCTO, RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT FC.FECHAVCTO, RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
                   " RTRIM(V.NUMVENTA) AS NUMVENTA, FC.CODNUMEROCUOTA, FC.IMPORTECUOTA, FC.SALDOCUOTA" +
                   " FROM FACTURACOBRAR FC" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " INNER JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo AND FC.SALDOCUOTA > 0"
-                  + CondicionFechas(cmd, "FC.FECHAVCTO", "Fecha", desdeFecha, hastaFecha)
-                  + CondicionRango(cmd, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
-                  + " ORDER BY FC.FECHAVCTO, CL.NUMCLIENTE";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + RangoFecha(comando, "FC.FECHAVCTO", desdeFecha, hastaFecha)
+                  + Rango(comando, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
+                  + " ORDER BY FC.FECHAVCTO, CL.NUMCLIENTE", Columnas);
         }
 
         /// <summary>
@@ -318,19 +228,19 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoDocumentosVencidos(string Direccion, long EmpCodigo, string EmpDescripcion, string fechaCorte, string desdeCliente, string hastaCliente)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.Parameters.AddWithValue("@Corte", string.IsNullOrEmpty(fechaCorte) ? DateTime.Today : FechaDia(fechaCorte));
-            cmd.CommandText = "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+            {
+                comando.Parameters.AddWithValue("@Corte", string.IsNullOrEmpty(fechaCorte) ? DateTime.Today : FechaTexto(fechaCorte));
+                return "SELECT RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO," +
                   " RTRIM(V.NUMVENTA) AS NUMVENTA, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.IMPORTECUOTA, FC.SALDOCUOTA" +
                   " FROM FACTURACOBRAR FC" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " INNER JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo AND FC.SALDOCUOTA > 0 AND FC.FECHAVCTO < @Corte"
-                  + CondicionRango(cmd, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
+                  + Rango(comando, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
                   + " ORDER BY CL.NUMCLIENTE, FC.FECHAVCTO";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+            }, Columnas);
         }
 
         /// <summary>
@@ -339,19 +249,17 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoFacturasaCobrarporFecha(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeFecha, string hastaFecha, string desdeComprobante, string hastaComprobante)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT V.FECHAVENTA, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT V.FECHAVENTA, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, RTRIM(CL.NUMCLIENTE) AS NUMCLIENTE," +
                   " RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.IMPORTECUOTA, FC.SALDOCUOTA" +
                   " FROM FACTURACOBRAR FC" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " INNER JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo"
-                  + CondicionFechas(cmd, "V.FECHAVENTA", "Fecha", desdeFecha, hastaFecha)
-                  + CondicionRango(cmd, "TC.NUMTIPOCOMPRO", "Comprobante", desdeComprobante, hastaComprobante)
-                  + " ORDER BY V.FECHAVENTA, V.NUMVENTA, FC.CODNUMEROCUOTA";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + RangoFecha(comando, "V.FECHAVENTA", desdeFecha, hastaFecha)
+                  + Rango(comando, "TC.NUMTIPOCOMPRO", "Comprobante", desdeComprobante, hastaComprobante)
+                  + " ORDER BY V.FECHAVENTA, V.NUMVENTA, FC.CODNUMEROCUOTA", Columnas);
         }
 
         /// <summary>
@@ -360,17 +268,15 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoMonedaCotizacion(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeMoneda, string hastaMoneda, string desdeFecha, string hastaFecha)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT C.FECHAMOVIMIENTO, RTRIM(M.NUMMONEDA) AS NUMMONEDA, RTRIM(M.DESMONEDA) AS DESMONEDA, C.COTIZACION1COMPRA, C.COTIZACION1VENTA," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT C.FECHAMOVIMIENTO, RTRIM(M.NUMMONEDA) AS NUMMONEDA, RTRIM(M.DESMONEDA) AS DESMONEDA, C.COTIZACION1COMPRA, C.COTIZACION1VENTA," +
                   " C.COTIZACION2COMPRA, C.COTIZACION2VENTA" +
                   " FROM COTIZACION C" +
                   " INNER JOIN MONEDA M ON M.CODMONEDA = C.CODMONEDA" +
                   " WHERE C.CODEMPRESA = @EmpCodigo"
-                  + CondicionRango(cmd, "M.NUMMONEDA", "Moneda", desdeMoneda, hastaMoneda)
-                  + CondicionFechas(cmd, "C.FECHAMOVIMIENTO", "Fecha", desdeFecha, hastaFecha)
-                  + " ORDER BY M.NUMMONEDA, C.FECHAMOVIMIENTO";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + Rango(comando, "M.NUMMONEDA", "Moneda", desdeMoneda, hastaMoneda)
+                  + RangoFecha(comando, "C.FECHAMOVIMIENTO", desdeFecha, hastaFecha)
+                  + " ORDER BY M.NUMMONEDA, C.FECHAMOVIMIENTO", Columnas);
         }
 
         /// <summary>
@@ -379,19 +285,17 @@ namespace SentInformes
         /// </summary>
         public DataSet InfRangoResumenIVA(string Direccion, long EmpCodigo, string EmpDescripcion, string desdeFecha, string hastaFecha, string desdeCliente, string hastaCliente)
         {
-            cmd = new SqlCommand();
-            cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
-            cmd.CommandText = "SELECT V.FECHAVENTA, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, ISNULL(RTRIM(CL.RUC), '') AS RUC," +
+            return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
+                "SELECT V.FECHAVENTA, RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, RTRIM(CL.APELLIDO) + ' ' + RTRIM(CL.NOMBRE) AS CLIENTE, ISNULL(RTRIM(CL.RUC), '') AS RUC," +
                   " ISNULL(V.TOTALGRAVADA, 0) AS TOTALGRAVADA, ISNULL(V.TOTALIVA, 0) AS TOTALIVA, ISNULL(V.TOTALEXENTA, 0) AS TOTALEXENTA," +
                   " ISNULL(V.TOTALGRAVADA, 0) + ISNULL(V.TOTALIVA, 0) + ISNULL(V.TOTALEXENTA, 0) - ISNULL(V.TOTALDESCUENTO, 0) AS TOTAL" +
                   " FROM VENTAS V" +
                   " INNER JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
                   " WHERE V.CODEMPRESA = @EmpCodigo"
-                  + CondicionFechas(cmd, "V.FECHAVENTA", "Fecha", desdeFecha, hastaFecha)
-                  + CondicionRango(cmd, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
-                  + " ORDER BY V.FECHAVENTA, V.NUMVENTA";
-            return LlenarDetalle(Direccion, EmpDescripcion, cmd);
+                  + RangoFecha(comando, "V.FECHAVENTA", desdeFecha, hastaFecha)
+                  + Rango(comando, "CL.NUMCLIENTE", "Cliente", desdeCliente, hastaCliente)
+                  + " ORDER BY V.FECHAVENTA, V.NUMVENTA", Columnas);
         }
     }
 }

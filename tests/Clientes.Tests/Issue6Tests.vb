@@ -6,6 +6,7 @@ Imports System.Windows.Forms
 ''' against the database stand-in (scripts/db.sh start), company 1 and user 1 of the seed.
 ''' </summary>
 Public Class Issue6Tests
+    Implements IDisposable
 
     Private ReadOnly marca As String = Now.ToString("HHmmssff")
 
@@ -14,6 +15,11 @@ Public Class Issue6Tests
         Clientes.Principal.UsuCodigo = 1
         Clientes.Principal.EmpDescripcion = "EMPRESA"
         Clientes.Principal.NumSistemas = 1
+    End Sub
+
+    ' The collection sheet's line has no voucher type, so no sheet screen can show it: each test takes its own away.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Leer("DELETE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA = 1 AND NUMEROPLANILLA = @p0", "PL" & marca)
     End Sub
 
     ' A customer on account: an invoice of 1.000.000 on 01/12/2026 in two instalments of 500.000

@@ -419,9 +419,6 @@ Public Class Issue9Tests
     <Fact>
     Public Sub Menu_MovimientosPlanillaInformesFacturas_OpensEachScreen()
         Principal.Iniciar()
-        ' Sheet lines without a voucher type (written straight into the table by other tests) are no
-        ' sheet the Planilla screen can show.
-        Ejecutar("DELETE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA = 1 AND CODCOMPROBANTE IS NULL")
         Dim dialogos As New List(Of String)
         Dim reloj As New System.Windows.Forms.Timer
         reloj.Interval = 50
