@@ -1,5 +1,5 @@
 'Funcion's helpers, SentAuditoria and a data library on the database stand-in (scripts/db.sh start).
-'Each test works in a company code of its own (9902..9906) and removes its rows before and after.
+'Each test works in a company code of its own (9901..9905) and removes its rows before and after.
 Public Class FuncionTests
 
     Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
@@ -17,6 +17,23 @@ Public Class FuncionTests
     Private Shared Function Valor(ByVal sql As String) As Object
         Return New Global.Funcion.Funcion().ExecuteScalar(sql)
     End Function
+
+    <Fact>
+    Public Sub MaximoMas1_GivesOneOnAnEmptyTable_AndMaxPlusOneAfter()
+        Dim f As New Global.Funcion.Funcion
+        Dim tabla As String = "RUTAS WHERE CODEMPRESA = 9901"
+        Ejecutar("DELETE FROM RUTAS WHERE CODEMPRESA = 9901")
+        Dim cnn As New SqlConnection
+        Call New BD.ABD().Abrir(cnn)
+        Try
+            Assert.Equal(1L, f.MaximoMas1("CODRUTA", tabla, cnn))
+            Call New SqlCommand("INSERT INTO RUTAS(CODRUTA, CODEMPRESA, NUMRUTA, DESRUTA) VALUES(41, 9901, '41', 'Prueba')", cnn).ExecuteNonQuery()
+            Assert.Equal(42L, f.MaximoMas1("CODRUTA", tabla, cnn))
+        Finally
+            cnn.Close()
+            Ejecutar("DELETE FROM RUTAS WHERE CODEMPRESA = 9901")
+        End Try
+    End Sub
 
     <Fact>
     Public Sub Descripcion_Tabla_GivesZeroForAnUnknownCode()
