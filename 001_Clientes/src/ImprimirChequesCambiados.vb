@@ -583,4 +583,19 @@ Partial Public Class ImprimirChequesCambiados
             TextBox1.Focus()
         End If
     End Sub
+
+    '-----INFORME CHEQUES CAMBIADOS-----
+
+    ''' <summary>
+    ''' Hands the report the cheques of the exchange request whose key TextBox1.Tag holds.
+    ''' </summary>
+    Private Sub InfChequesCambiados()
+        Dim rpt As New Reportes.infChequesCambiados
+        Dim ver As New VerInformes
+        rpt.SetDataSource(SentInformes.InfChequesCambiados(EmpCodigo, EmpDescripcion, Val(TextBox1.Tag)))
+        ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        ver.MyCrystalReportViewer1.ReportSource = rpt
+        ver.WindowState = FormWindowState.Maximized
+        ver.Show()
+    End Sub
 End Class

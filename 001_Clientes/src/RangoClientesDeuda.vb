@@ -1053,4 +1053,20 @@ Public Class RangoClientesDeuda
     Private Sub Label50_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label50.Click
 
     End Sub
+
+    '-----INFORME CLIENTES DEUDA-----
+
+    ''' <summary>
+    ''' Hands the report what the clients of the ranges in condicionesCliente owe in the currencies
+    ''' and due dates of condiciones1 (invoices) and condiciones2 (promissory notes).
+    ''' </summary>
+    Private Sub frmRangoClientesDeuda()
+        Dim rpt As New Reportes.infClientesDeuda
+        Dim ver As New VerInformes
+        rpt.SetDataSource(SentInformes.InfClientesDeuda(Principal.EmpCodigo, Principal.EmpDescripcion, condicionesCliente, condiciones1, condiciones2))
+        ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        ver.MyCrystalReportViewer1.ReportSource = rpt
+        ver.WindowState = FormWindowState.Maximized
+        ver.Show()
+    End Sub
 End Class

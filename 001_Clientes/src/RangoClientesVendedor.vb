@@ -437,4 +437,20 @@ Public Class RangoClientesVendedor
     Private Sub TextBoX2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Validated
         Me.Mensaje(sentFuncion.descripcion_rango(TextBox2, Label7, "NUMCLIENTE", "CLIENTES", "RTRIM(APELLIDO)+' '+RTRIM(NOMBRE)", EmpCodigo))
     End Sub
+
+    '-----INFORME CLIENTES POR VENDEDOR-----
+
+    ''' <summary>
+    ''' Hands the report the clients of the seller and client ranges that condiciones selects and
+    ''' shows it in a new viewer window.
+    ''' </summary>
+    Public Sub ExtractoCuentasClientes()
+        Dim CrystalReportLibro As New Reportes.infExtractoCuentasClientes
+        Dim verDialog As New VerInformes
+        CrystalReportLibro.SetDataSource(SentInformes.InfClientesVendedor(EmpCodigo, EmpDescripcion, condiciones))
+        verDialog.MyCrystalReportViewer1.DisplayGroupTree = False
+        verDialog.MyCrystalReportViewer1.ReportSource = CrystalReportLibro
+        verDialog.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        verDialog.Show()
+    End Sub
 End Class

@@ -976,4 +976,27 @@ Public Class RangoEstadoChequeLibrador
     Private Sub TextBox18_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox18.TextChanged
 
     End Sub
+
+    '-----INFORME ESTADO DE CHEQUES POR LIBRADOR-----
+
+    ''' <summary>
+    ''' Hands the report the received cheques of condiciones that fall due from fechadesde to
+    ''' fechahasta, per drawer and state.
+    ''' </summary>
+    Private Sub EstadisticoCompras()
+        Dim rpt As New Reportes.infEstadoChequeLibrador
+        Dim ver As New VerInformes
+        rpt.SetDataSource(SentInformes.InfEstadoChequeLibrador(EmpCodigo, EmpDescripcion, fechadesde, fechahasta, condiciones))
+        ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        ver.MyCrystalReportViewer1.ReportSource = rpt
+        ver.WindowState = FormWindowState.Maximized
+        ver.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The last cantidad characters of texto (all of it when shorter).
+    ''' </summary>
+    Private Function Derecha(ByVal texto As String, ByVal cantidad As Integer) As String
+        Return Microsoft.VisualBasic.Right(texto, cantidad)
+    End Function
 End Class

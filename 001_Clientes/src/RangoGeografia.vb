@@ -561,4 +561,32 @@ Public Class RangoGeografia
         Cargar_Ciudad()
     End Sub
 
+    '-----INFORMES DE GEOGRAFIA-----
+
+    ''' <summary>
+    ''' The departments of the country chosen in ComboBox1, in the layout of Direccion.
+    ''' </summary>
+    Private Sub InformeDepartamento()
+        Dim rpt As New Reportes.infRangoDepartamento
+        Dim ver As New VerInformes
+        rpt.SetDataSource(sentInformes.InfDepartamento(Direccion, EmpCodigo, EmpDescripcion, SucCodigo, SucDescripcion, ComboBox1.SelectedValue, False))
+        ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        ver.MyCrystalReportViewer1.ReportSource = rpt
+        ver.WindowState = FormWindowState.Maximized
+        ver.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The cities of the department chosen in ComboBox2: all of them with CheckBox3 ("Todos")
+    ''' checked, else the one chosen in ComboBox3.
+    ''' </summary>
+    Private Sub InformeCiudad()
+        Dim rpt As New Reportes.infRangoCiudad
+        Dim ver As New VerInformes
+        rpt.SetDataSource(sentInformes.InfCiudad(EmpCodigo, EmpDescripcion, ComboBox2.SelectedValue, ComboBox3.SelectedValue, CheckBox3.Checked))
+        ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        ver.MyCrystalReportViewer1.ReportSource = rpt
+        ver.WindowState = FormWindowState.Maximized
+        ver.Show()
+    End Sub
 End Class

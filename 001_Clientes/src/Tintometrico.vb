@@ -1052,4 +1052,19 @@ Partial Public Class Tintometrico
     Private Sub Tintometrico_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Validated
 
     End Sub
+
+    '-----INFORME TINTOMETRICO-----
+
+    ''' <summary>
+    ''' Hands the report the record on screen (its key is TextBox100.Tag).
+    ''' </summary>
+    Private Sub infTintometrico()
+        Ver = New VerInformes
+        reporte = New Reportes.infRangoTintometrico
+        reporte.SetDataSource(informe.infRangoTinto("", "", "", "", "AND t.CODTINTOMETRICO = " & Val(TextBox100.Tag) & " ", "", EmpCodigo))
+        Ver.MyCrystalReportViewer1.DisplayGroupTree = False
+        Ver.MyCrystalReportViewer1.ReportSource = reporte
+        Ver.WindowState = FormWindowState.Maximized
+        Ver.Show()
+    End Sub
 End Class

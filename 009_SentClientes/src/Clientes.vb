@@ -9,7 +9,7 @@ Imports Funcion
 ''' and closes it before returning, so the shared fields only hold state for the call in
 ''' progress.
 ''' </summary>
-Public Class Clientes
+Partial Public Class Clientes
 
     Private ser As New ABD
     Private sentFuncion As New Funcion.Funcion

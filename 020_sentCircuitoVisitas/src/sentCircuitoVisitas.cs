@@ -7,7 +7,7 @@ namespace sentCircuitoVisitas
     /// <summary>
     ///Represents the sentCircuitoVisitas.
     ///</summary>
-    public class sentCircuitoVisitas
+    public partial class sentCircuitoVisitas
     {
         private Funcion.Funcion funcion;
         private SentAuditoria.Auditoria auditoria;

@@ -3,7 +3,7 @@ Imports Funcion.Funcion
 Imports System.Data.SqlClient
 Imports System.Globalization
 
-Public Class Sucursal
+Partial Public Class Sucursal
 
     Private sql As String
     Private ser As New BD.ABD
