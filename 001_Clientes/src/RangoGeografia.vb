@@ -467,11 +467,11 @@ Public Class RangoGeografia
 
     Sub Cargar_Pais()
         ComboBox1.DataBindings.Clear()
-        ComboBox1.DataSource = sentPais.CargarPais(EmpCodigo)
-        ' The "Table." prefix requires the returned source to expose a member named Table holding
-        ' these columns.
-        ComboBox1.DisplayMember = "Table.DESPAIS"
-        ComboBox1.ValueMember = "Table.CODPAIS"
+        ComboBox1.DataSource = sentPais.CargarPais(EmpCodigo).Tables("Table")
+        ' The combos show the "Table" table of the returned set (a DataSet source with "Table."
+        ' member paths gives no values under Mono).
+        ComboBox1.DisplayMember = "DESPAIS"
+        ComboBox1.ValueMember = "CODPAIS"
         ' Setting SelectedIndex in code does not raise SelectionChangeCommitted, so departments
         ' load only after the user picks a country. An empty country list makes this line throw.
         ComboBox1.SelectedIndex = 0
@@ -479,9 +479,9 @@ Public Class RangoGeografia
 
     Sub Cargar_Departamento()
         ComboBox2.DataBindings.Clear()
-        ComboBox2.DataSource = sentDepartamento.CargarDepartamento(EmpCodigo, ComboBox1.SelectedValue)
-        ComboBox2.DisplayMember = "Table.DESDEPARTAMENTO"
-        ComboBox2.ValueMember = "Table.CODDEPARTAMENTO"
+        ComboBox2.DataSource = sentDepartamento.CargarDepartamento(EmpCodigo, ComboBox1.SelectedValue).Tables("Table")
+        ComboBox2.DisplayMember = "DESDEPARTAMENTO"
+        ComboBox2.ValueMember = "CODDEPARTAMENTO"
         ' An index below zero means the list came back empty; the user is told and sent back to
         ' the country list.
         If ComboBox2.SelectedIndex < 0 Then
@@ -492,9 +492,9 @@ Public Class RangoGeografia
 
     Sub Cargar_Ciudad()
         ComboBox3.DataBindings.Clear()
-        ComboBox3.DataSource = sentCiudad.CargarCiudad(EmpCodigo, ComboBox1.SelectedValue, ComboBox2.SelectedValue)
-        ComboBox3.DisplayMember = "Table.DESCIUDAD"
-        ComboBox3.ValueMember = "Table.CODCIUDAD"
+        ComboBox3.DataSource = sentCiudad.CargarCiudad(EmpCodigo, ComboBox1.SelectedValue, ComboBox2.SelectedValue).Tables("Table")
+        ComboBox3.DisplayMember = "DESCIUDAD"
+        ComboBox3.ValueMember = "CODCIUDAD"
         ' An empty city list sends the user back to the department list.
         If ComboBox3.SelectedIndex < 0 Then
             Mensaje("No existen ciudades cargadas para este departamento")

@@ -1,3 +1,4 @@
+Imports System.Collections.Generic
 Imports System.Data
 Imports System.Data.SqlClient
 Imports System.Globalization
@@ -40,6 +41,9 @@ Public Class FormsTests
                  "INSERT INTO POSEEDORCHEQUES (CODPOSEEDOR_CHEQUES, CODEMPRESA, NOMBRE) VALUES (9201, 920, 'FINANCIERA')",
                  "INSERT INTO CIRCUITO (CODCIRCUITO, CODEMPRESA, NUMCIRCUITO, DESCIRCUITO) VALUES (9201, 920, 'CI92', 'CIRCUITO NORTE')",
                  "INSERT INTO CIRCUITODIAS (CODDIAS, CODEMPRESA, NUMDIAS, DESDIAS) VALUES (9201, 920, 'D1', 'LUNES')",
+                 "INSERT INTO PAIS (CODPAIS, CODEMPRESA, NUMPAIS, DESPAIS, CODUSUARIO) VALUES (9201, 920, 'PY', 'PARAGUAY', 1)",
+                 "INSERT INTO DEPARTAMENTO (CODDEPARTAMENTO, CODEMPRESA, CODPAIS, NUMDEPARTAMENTO, DESDEPARTAMENTO, CODUSUARIO) VALUES (9201, 920, 9201, 'D11', 'CENTRAL', 1)",
+                 "INSERT INTO CIUDAD (CODCIUDAD, CODEMPRESA, CODDEPARTAMENTO, NUMCIUDAD, DESCIUDAD, CODUSUARIO) VALUES (9201, 920, 9201, 'C11', 'LUQUE', 1)",
                  "INSERT INTO VENDEDOR (CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES (9201, 920, 'V1', 'VENDEDOR UNO')",
                  "INSERT INTO VENDEDOR (CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES (9202, 920, 'V2', 'VENDEDOR DOS')",
                  "INSERT INTO CLIENTES (CODCLIENTE, CODEMPRESA, NUMCLIENTE, APELLIDO, NOMBRE, CODVENDEDOR, RUC, CODPLANCUENTA) VALUES (9201, 920, 'C1', 'PRIMERO', 'ANA', 9201, '800-1', 9201)",
@@ -63,7 +67,7 @@ Public Class FormsTests
                 "DELETE FROM FACTURAAFECTADA WHERE CODEMPRESA = 920", "DELETE FROM CHEQUERECIBIDO WHERE CODEMPRESA = 920", "DELETE FROM CAMBIOCHEQUEDET WHERE CODCAMBIO = 9201",
                 "DELETE FROM CAMBIOCHEQUE WHERE CODEMPRESA = 920", "DELETE FROM PAGARECUOTAS WHERE CODPAGARE = 9201", "DELETE FROM PAGARE WHERE CODEMPRESA = 920",
                 "DELETE FROM TINTOMETRICO WHERE CODEMPRESA = 920", "DELETE FROM LIBRADOR WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITOVISITAS WHERE CODEMPRESA = 920",
-                "DELETE FROM AUDITORIATABLAS WHERE EMPRESA = 920", "DELETE FROM DEVOLUCION WHERE CODEMPRESA = 920", "DELETE FROM POSEEDORCHEQUES WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITO WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITODIAS WHERE CODEMPRESA = 920"}
+                "DELETE FROM AUDITORIATABLAS WHERE EMPRESA = 920", "DELETE FROM DEVOLUCION WHERE CODEMPRESA = 920", "DELETE FROM POSEEDORCHEQUES WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITO WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITODIAS WHERE CODEMPRESA = 920", "DELETE FROM CIUDAD WHERE CODEMPRESA = 920", "DELETE FROM DEPARTAMENTO WHERE CODEMPRESA = 920", "DELETE FROM PAIS WHERE CODEMPRESA = 920"}
         End Get
     End Property
 
@@ -268,6 +272,31 @@ Public Class FormsTests
         Finally
             f.Close()
             t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RangoGeografia_ListsTheDepartmentsOfTheCountryAndTheCitiesOfTheDepartment()
+        Dim f As New RangoGeografia
+        Try
+            f.Show()
+            ' Choosing a country, then a department, opens the next list, as the user's choice does.
+            Dim elegido As Reflection.MethodInfo = GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            elegido.Invoke(f.Controls.Find("ComboBox1", True)(0), New Object() {EventArgs.Empty})
+            elegido.Invoke(f.Controls.Find("ComboBox2", True)(0), New Object() {EventArgs.Empty})
+            Dim abiertas As Integer = Application.OpenForms.OfType(Of VerInformes)().Count()
+            CType(f.Controls.Find("cmdRango", True)(0), Button).PerformClick()
+            Dim informes As VerInformes() = Application.OpenForms.OfType(Of VerInformes)().Skip(abiertas).ToArray()
+            Dim listas As New List(Of String)
+            For Each ver As VerInformes In informes
+                Dim visor As Control = ver.Controls.Find("MyCrystalReportViewer1", True)(0)
+                Dim detalle As TabPage = visor.Controls.OfType(Of TabControl)().Single().TabPages.Cast(Of TabPage)().Single(Function(p) p.Text.StartsWith("Detalle"))
+                listas.Add(String.Join(",", Columna(CType(CType(detalle.Controls(0), DataGridView).DataSource, DataTable), "Campo2")))
+                ver.Close()
+            Next
+            Assert.Equal(New String() {"CENTRAL", "LUQUE"}, listas.ToArray())
+        Finally
+            f.Close()
         End Try
     End Sub
 
