@@ -255,7 +255,7 @@ Public Class FormsTests
     End Sub
 
     <Fact>
-    Public Sub CircuitoVisitas_AddsTheDayToTheCircuit()
+    Public Sub CircuitoVisitas_AddsTheDayToTheCircuitAndHistorialTablasShowsItsAudit()
         Dim t As System.Windows.Forms.Timer = CerrarMensajes()
         Dim f As New CircuitoVisitas
         Try
@@ -268,11 +268,16 @@ Public Class FormsTests
             Dim grabar As Control = f.Controls.Find("cmdGrabarPre", True)(0)
             GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grabar, New Object() {EventArgs.Empty})
             Assert.Equal("9201", Principal.funcion.Descripcion_Tabla("CODDIAS", "CIRCUITOVISITAS", "CODCIRCUITO", 9201, 920))
-            Assert.Equal(1, CInt(Principal.funcion.ExecuteScalar("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE TABLA = 'CIRCUITOVISITAS' AND EMPRESA = 920")))
         Finally
             f.Close()
             t.Dispose()
         End Try
+        ' Historial de Tablas shows the day's audit of the change.
+        Dim historial As New HistorialTablas
+        historial.Show()
+        Dim auditoria As DataTable = CType(CType(historial.Controls.Find("dgDetalle", True)(0), DataGrid).DataSource, DataTable)
+        Assert.Equal(New String() {"CIRCUITOVISITAS"}, Columna(auditoria, "ARCHIVO"))
+        historial.Close()
     End Sub
 
     <Fact>
