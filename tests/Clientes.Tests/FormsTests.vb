@@ -197,6 +197,7 @@ Public Class FormsTests
         cambio.Controls.Find("TextBox1", True)(0).Tag = 9201
         Assert.Equal(New String() {"CH93"}, Columna(Mostrar(cambio, "cmdMostrar"), "Campo4"))
         Assert.Equal(New String() {"AZ-1"}, Columna(Mostrar(New ReporteTintometrico, "cmdMostrar"), "Campo4"))
+        Assert.Equal(New String() {"AZ-1"}, Columna(Mostrar(New Tintometrico, "cmdReporte"), "Campo4"))
         Assert.Equal(New String() {"D92"}, Columna(Mostrar(New RangoDevolucionesVentas, "cmdMostrar", "TextBox3=C2", "TextBox4=C2", "TextBox19=G92", "TxtMoneda1=1", "Fecha1=01/03/2026", "Fecha2=31/03/2026"), "Campo1"))
         t.Dispose()
     End Sub
