@@ -1,14 +1,12 @@
 ''' <summary>
 ''' Program-wide names some screens read unqualified that the Principal module does not hold: the
 ''' ledger-account mask of the TxtConta boxes, the decimals of amounts in the debt notice, and the
-''' report-data provider the range screens ask for their report's rows; and the cashier's shift,
-''' collector, cash box and its opening that AccesoCajero sets when a cashier logs in.
+''' cashier's shift, collector, cash box and its opening that AccesoCajero sets when a cashier logs in.
 ''' </summary>
 Public Module Globales
     ' Pattern of a ledger account number (# a digit, & a separator), as TxtConta's own default.
     Public FORMATOCUENTA As String = "#&##&##&##&###"
     Public g_Decimales As Integer = 2
-    Public informe As New SentInformes.Informes
     ' The cashier's session (AccesoCajero).
     Public CodTurno As Long
     Public NumTurno As String = ""

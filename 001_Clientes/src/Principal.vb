@@ -52,6 +52,8 @@ Public Module Principal
     Public NombreTablaBus As String = ""
 
     Public funcion As New Funcion.Funcion
+    ' The report-data provider the range screens ask for their report's rows.
+    Public informe As New SentInformes.Informes
     Public Ver As VerInformes
     Public reporte As CrystalDecisions.CrystalReports.Engine.ReportDocument
 #End Region
