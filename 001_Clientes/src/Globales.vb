@@ -17,4 +17,6 @@ Public Module Globales
     Public NumCaja As Long
     Public NumeroCaja As String = ""
     Public numapertura As Long
+    ' Table of the persons already entered whose RUC the taxpayer look-up (RUC_SET) checks first.
+    Public Const TABLACONSUTARUC As String = "CLIENTES"
 End Module

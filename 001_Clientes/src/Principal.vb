@@ -122,6 +122,23 @@ Public Module Principal
     End Sub
 
     ''' <summary>
+    ''' Shows a message in the form's popup, as the forms' own Mensaje does; without a popup,
+    ''' as Mensaje(text).
+    ''' </summary>
+    Public Sub Mensaje(ByVal mensaje_desplegar As String, ByVal win As WinPopup.WinPopup)
+        If win Is Nothing Then
+            Mensaje(mensaje_desplegar)
+            Exit Sub
+        End If
+        win.WinPopupTitulo = "ElriVo"
+        win.WinPopupMensaje = mensaje_desplegar
+        win.WinPopupAutoHide = True
+        win.WinPopupGosthSpeed = 25
+        win.WinPopupAutoShow = True
+        win.WinPopupGosth = True
+    End Sub
+
+    ''' <summary>
     ''' Gives the direct children of elControl the configured fonts and colours, and closes the
     ''' form with Escape pressed in any of them.
     ''' </summary>

@@ -100,6 +100,18 @@ Partial Class frmProcesarFacturasVencidas
         CargarDatos = True
 
     End Sub
+    ''' <summary>
+    ''' Opens the window maximized when ElriVo.xml says so under the form's name ("1").
+    ''' </summary>
+    Private Sub Configuraciones()
+        Dim xmldoc As New Xml.XmlDocument
+        xmldoc.Load(IO.Path.Combine(IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location), "ElriVo.xml"))
+        For Each Elemento As Xml.XmlNode In xmldoc.Item("configuration").Item("Usuario")
+            If Elemento.Name = "add" AndAlso Elemento.Attributes.GetNamedItem("key").Value = Me.Name Then
+                If Elemento.Attributes.GetNamedItem("value").Value = "1" Then Me.WindowState = FormWindowState.Maximized
+            End If
+        Next
+    End Sub
     Private Sub HabilitarBotones()
         cmdNuevo.Enabled = True
         cmdModificar.Enabled = True
@@ -254,7 +266,8 @@ Partial Class frmProcesarFacturasVencidas
         If CargarDatos = True Then
             dtCodigo.Rows.Clear()
 
-            dtCodigo = SentClientes.DsRecorrerCodigo(EmpCodigo)
+            ' The company's zones, one sheet each (CODIGO is the zone's CODZONA).
+            dtCodigo = SentClientes.Zona(EmpCodigo)
             AsignarDataBinds()
             CargarDatos = False
         End If
@@ -275,7 +288,7 @@ Partial Class frmProcesarFacturasVencidas
         LimpiarDatabinds()
 
         'NUMERO DE PLANILLA(CODZONA)_________________________________
-        lblPlanilla.DataBindings.Add(New Binding("Tag", dtCodigo, "CODZONA"))
+        lblPlanilla.DataBindings.Add(New Binding("Tag", dtCodigo, "CODIGO"))
         'NUMERO DE PLANILLA(CODZONA)_________________________________
 
         dtDescripcion.Rows.Clear()
