@@ -636,7 +636,7 @@ Partial Public Class CambioCheque
             With detCambioCheques
                 For m = 1 To .Rows.Count
                     ban = 0
-                    madre = Funcion.Cadenas.Extrae((.Rows(m - 1)("Codigo")), 1, 6)
+                    madre = Global.Funcion.Cadenas.Extrae((.Rows(m - 1)("Codigo")), 1, 6)
                     With detCambioCheques2
                         ' A linear scan over the rows collected so far; ban = 1 marks madre as
                         ' already present.

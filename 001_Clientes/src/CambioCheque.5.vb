@@ -1,4 +1,3 @@
-' Part of the CambioCheque screen, which stays out of the build (see Clientes.vbproj).
 ''' <summary>
 ''' The pieces of CambioCheque the other files use and none declares: the controls that
 ''' InitializeComponent (CambioCheque.2.Designer.vb) creates beyond those of CambioCheque.Designer.vb,
@@ -11,6 +10,7 @@ Partial Public Class CambioCheque
     Public Sub New()
         MyBase.New()
         InitializeComponent()
+        sentFuncion = New Global.Funcion.Funcion
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -69,7 +69,7 @@ Partial Public Class CambioCheque
     ' (dsMoverCambioCheques); the sales its cheques pay (dtVentasAfectadas).
     Private dsRecorrer As New DataSet
     Private dsMoverCambioCheques As New DataSet
-    Private dtVentasAfectadas As DataTable
+    Private dtVentasAfectadas As New DataTable
     ' The client's data, the currency of the exchange and its decimals, the VAT rate.
     Private ruc, cedula, direccion1 As String
     Private codmoneda As Long
