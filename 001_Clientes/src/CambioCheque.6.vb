@@ -114,9 +114,10 @@ Partial Public Class CambioCheque
         Fecha3.Text = Now.ToString("dd/MM/yyyy")
         CheckBox1.Checked = False
         dtVentasAfectadas = New DataTable
+        ' The grid keeps a (now empty) table: Mono's DataGrid fails when left without one.
         CrearDetalle()
-        dgDetalle.TableStyles.Clear()
-        dgDetalle.DataSource = Nothing
+        MakeDataStyleConColor()
+        dgDetalle.DataSource = detCambioCheques
         MakeTotales()
         GroupBox2.Enabled = True
         GroupBox7.Enabled = True
@@ -182,6 +183,8 @@ Partial Public Class CambioCheque
         TextBox24.Enabled = True
         TxtMoneda6.Enabled = True
         HabilitarCamposCheque()
+        ' The cheque's data give its currency by number only (TextBox6); the save asks its code.
+        TextBox6.Tag = sentFuncion.Validar_Tabla("CODMONEDA", "MONEDA", "NUMMONEDA", TextBox6.Text.Trim, EmpCodigo)
     End Sub
 
     ''' <summary>
