@@ -1,0 +1,235 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Modules of a system whose access the permissions govern (Clientes > Seguridad > Módulos): number,
+''' name (the ModuloCodigo text the menus check) and system; written like EstadoCheque, with the screen's
+''' own parameterised SQL over MODULOS.
+''' </summary>
+Public Class Modulos
+    Inherits System.Windows.Forms.Form
+    Private sentFuncion As New Funcion.Funcion
+    ' Codes of the company's rows in number order, the row shown, and whether a new row is being written.
+    Private Codigos As New DataTable
+    Private Posicion As Integer = -1
+    Private Nuevo As Boolean
+    Private Editando As Boolean
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Public Sub Mensaje(ByVal mensaje_desplegar As String)
+        If mensaje_desplegar = "0" Then Exit Sub
+        WinPopup1.WinPopupTitulo = "ElriVo"
+        WinPopup1.WinPopupMensaje = mensaje_desplegar
+        WinPopup1.WinPopupAutoHide = True
+        WinPopup1.WinPopupGosthSpeed = 25
+        WinPopup1.WinPopupAutoShow = True
+        WinPopup1.WinPopupGosth = True
+    End Sub
+
+    Private Sub Modulos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AsignarEventos(Me)
+        Tool.SetToolTip(cmdNuevo, "Agrega un registro")
+        Tool.SetToolTip(cmdModificar, "Modifica el registro")
+        Tool.SetToolTip(cmdEliminar, "Elimina el registro")
+        Tool.SetToolTip(cmdBuscar, "Busca un registro")
+        Cargar()
+        If Codigos.Rows.Count > 0 Then Mostrar(0) Else Limpiar()
+        Editar(False)
+    End Sub
+
+    ' Runs sql with its @name / value pairs and gives back its rows.
+    Private Function Consulta(ByVal sql As String, ByVal ParamArray parametros() As Object) As DataTable
+        Dim tabla As New DataTable
+        Dim cnn As SqlConnection = New BD.ABD().Abrir
+        Try
+            Dim cmd As New SqlCommand(sql, cnn)
+            For i As Integer = 0 To parametros.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(CStr(parametros(i)), If(parametros(i + 1), DBNull.Value))
+            Next
+            Dim da As New SqlDataAdapter(cmd)
+            da.Fill(tabla)
+        Finally
+            cnn.Close()
+        End Try
+        Return tabla
+    End Function
+
+    Public Sub Cargar()
+        Codigos = Consulta("SELECT CODMODULO FROM MODULOS WHERE CODEMPRESA = @EmpCodigo ORDER BY NUMMODULO", "@EmpCodigo", EmpCodigo)
+    End Sub
+
+    Public Sub Limpiar()
+        TextBox1.Text = ""
+        TextBox2.Text = ""
+        TextBox3.Text = ""
+        TextBox3.Tag = 0
+        Label23.Text = ""
+    End Sub
+
+    ''' <summary>
+    ''' Shows the row at posicion of Codigos.
+    ''' </summary>
+    Public Sub Mostrar(ByVal posicion As Integer)
+        If posicion < 0 Or posicion >= Codigos.Rows.Count Then Exit Sub
+        Me.Posicion = posicion
+        Dim fila As DataTable = Consulta("SELECT RTRIM(NUMMODULO) AS NUMMODULO, RTRIM(DESMODULO) AS DESMODULO, CODSISTEMAS FROM MODULOS WHERE CODMODULO = @Codigo", "@Codigo", Codigos.Rows(posicion)(0))
+        If fila.Rows.Count = 0 Then Exit Sub
+        Limpiar()
+        TextBox1.Text = If(IsDBNull(fila.Rows(0)("NUMMODULO")), "", CStr(fila.Rows(0)("NUMMODULO")))
+        TextBox2.Text = If(IsDBNull(fila.Rows(0)("DESMODULO")), "", CStr(fila.Rows(0)("DESMODULO")))
+        If Not IsDBNull(fila.Rows(0)("CODSISTEMAS")) Then
+            TextBox3.Tag = CLng(fila.Rows(0)("CODSISTEMAS"))
+            TextBox3.Text = sentFuncion.Descripcion_Tabla("NUMSISTEMAS", "SISTEMAS", "CODSISTEMAS", TextBox3.Tag, EmpCodigo)
+            Label23.Text = sentFuncion.Descripcion_Tabla("DESSISTEMAS", "SISTEMAS", "CODSISTEMAS", TextBox3.Tag, EmpCodigo)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the fields for writing (the number only for a new row) or closes them.
+    ''' </summary>
+    Public Sub Editar(ByVal habilitar As Boolean)
+        Editando = habilitar
+        TextBox1.ReadOnly = Not habilitar
+        TextBox2.ReadOnly = Not habilitar
+        TextBox3.ReadOnly = Not habilitar
+        If habilitar And Not Nuevo Then TextBox1.ReadOnly = True
+        cmdGrabar.Enabled = habilitar
+        cmdDeshacer.Enabled = habilitar
+    End Sub
+
+    Private Sub cmdPrimero_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrimero.Click
+        If Not Editando Then Mostrar(0)
+    End Sub
+
+    Private Sub cmdAnterior_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAnterior.Click
+        If Not Editando Then Mostrar(Posicion - 1)
+    End Sub
+
+    Private Sub cmdSiguiente_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSiguiente.Click
+        If Not Editando Then Mostrar(Posicion + 1)
+    End Sub
+
+    Private Sub cmdUltimo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdUltimo.Click
+        If Not Editando Then Mostrar(Codigos.Rows.Count - 1)
+    End Sub
+
+    Private Sub cmdNuevo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdNuevo.Click
+        Nuevo = True
+        Limpiar()
+        Editar(True)
+        TextBox1.Focus()
+    End Sub
+
+    Private Sub cmdModificar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdModificar.Click
+        If Posicion < 0 Then Exit Sub
+        Nuevo = False
+        Editar(True)
+        TextBox2.Focus()
+    End Sub
+
+    Private Sub cmdDeshacer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDeshacer.Click
+        Editar(False)
+        Limpiar()
+        Mostrar(Posicion)
+    End Sub
+
+    Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+        If Grabar() Then Editar(False)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the fields: a new row (code MAX + 1) or the shown one; the number is unique in the company.
+    ''' </summary>
+    Public Function Grabar() As Boolean
+        If TextBox1.Text.Trim = "" Or TextBox2.Text.Trim = "" Then
+            Mensaje("Complete el número y la descripción. Favor Verifique....")
+            Return False
+        End If
+        If Val(TextBox3.Tag) = 0 Then
+            Mensaje("Código inexistente. Favor Verifique....")
+            TextBox3.Focus()
+            Return False
+        End If
+        Dim codigo As Long
+        If Nuevo Then
+            If Consulta("SELECT CODMODULO FROM MODULOS WHERE CODEMPRESA = @EmpCodigo AND NUMMODULO = @Numero", "@EmpCodigo", EmpCodigo, "@Numero", TextBox1.Text.Trim).Rows.Count > 0 Then
+                Mensaje("Número existente. Favor Verifique....")
+                TextBox1.Focus()
+                Return False
+            End If
+            Dim cnn As SqlConnection = New BD.ABD().Abrir
+            Try
+                codigo = sentFuncion.MaximoMas1("CODMODULO", "MODULOS", cnn)
+            Finally
+                cnn.Close()
+            End Try
+            Consulta("INSERT INTO MODULOS (CODMODULO, CODEMPRESA, CODUSUARIO, FECGRA, NUMMODULO, DESMODULO, CODSISTEMAS) VALUES (@Codigo, @EmpCodigo, @UsuCodigo, GETDATE(), @NUMMODULO, @DESMODULO, @CODSISTEMAS)", "@Codigo", codigo, "@EmpCodigo", EmpCodigo, "@UsuCodigo", UsuCodigo, "@NUMMODULO", TextBox1.Text.Trim, "@DESMODULO", TextBox2.Text.Trim, "@CODSISTEMAS", CLng(TextBox3.Tag))
+        Else
+            codigo = CLng(Codigos.Rows(Posicion)(0))
+            Consulta("UPDATE MODULOS SET DESMODULO = @DESMODULO, CODSISTEMAS = @CODSISTEMAS, CODUSUARIO = @UsuCodigo, FECGRA = GETDATE() WHERE CODMODULO = @Codigo", "@Codigo", codigo, "@UsuCodigo", UsuCodigo, "@NUMMODULO", TextBox1.Text.Trim, "@DESMODULO", TextBox2.Text.Trim, "@CODSISTEMAS", CLng(TextBox3.Tag))
+        End If
+        Nuevo = False
+        Cargar()
+        For i As Integer = 0 To Codigos.Rows.Count - 1
+            If CLng(Codigos.Rows(i)(0)) = codigo Then Mostrar(i)
+        Next
+        Return True
+    End Function
+
+    Private Sub cmdEliminar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdEliminar.Click
+        If Posicion < 0 Or Editando Then Exit Sub
+        If MsgBox("¿Elimina el registro?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "ElriVo") = MsgBoxResult.Yes Then Eliminar()
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the shown row and shows the one before it.
+    ''' </summary>
+    Public Sub Eliminar()
+        Consulta("DELETE FROM MODULOS WHERE CODMODULO = @Codigo", "@Codigo", Codigos.Rows(Posicion)(0))
+        Cargar()
+        Limpiar()
+        Mostrar(Math.Min(Posicion, Codigos.Rows.Count - 1))
+    End Sub
+
+    Private Sub cmdBuscar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
+        If Editando Then Exit Sub
+        Buscar_Tabla("MODULOS", "DESMODULO", "CODMODULO", "NUMMODULO", "Buscar Módulos", "", "", "", "", "", "", "", "", "", "", "", "")
+        If Campo_clave_tablas <> "0" Then
+            For i As Integer = 0 To Codigos.Rows.Count - 1
+                If CLng(Codigos.Rows(i)(0)) = Val(Campo_clave_tablas) Then Mostrar(i)
+            Next
+        End If
+    End Sub
+
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+        If Asc(e.KeyChar) = 13 Then TextBox2.Focus()
+    End Sub
+
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
+        If Asc(e.KeyChar) = 13 Then TextBox3.Focus()
+    End Sub
+
+    Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
+        If Asc(e.KeyChar) = 13 Then cmdGrabar.Focus()
+        If Asc(e.KeyChar) = 42 And Editando Then
+            Buscar_Tabla("SISTEMAS", "DESSISTEMAS", "CODSISTEMAS", "NUMSISTEMAS", "Buscar Sistema", "", "", "", "", "", "", "", "", "", "", "", "")
+            If Campo_clave_tablas <> "0" Then
+                TextBox3.Tag = Val(Campo_clave_tablas)
+                TextBox3.Text = Campo_numero_tablas
+                Label23.Text = Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.Validated
+        If Not Editando Then Exit Sub
+        TextBox3.Tag = Val(sentFuncion.Validar_Tabla("CODSISTEMAS", "SISTEMAS", "NUMSISTEMAS", TextBox3.Text.Trim, EmpCodigo))
+        Label23.Text = ""
+        If Val(TextBox3.Tag) <> 0 Then Label23.Text = sentFuncion.Descripcion_Tabla("DESSISTEMAS", "SISTEMAS", "CODSISTEMAS", TextBox3.Tag, EmpCodigo)
+    End Sub
+
+End Class

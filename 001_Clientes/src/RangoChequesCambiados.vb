@@ -1,0 +1,96 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Range screen of the cheque exchanges between two dates with the cheques of each (Informes > Cheques > Detalle
+''' Cheques Cambiados); the data comes from SentInformes.InfChequesCambiados.
+''' </summary>
+Public Class RangoChequesCambiados
+    Inherits System.Windows.Forms.Form
+    Private SentInformes As New SentInformes.Informes
+    Private sentFuncion As New Funcion.Funcion
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Public Sub Mensaje(ByVal mensaje_desplegar As String)
+        If mensaje_desplegar = "0" Then Exit Sub
+        WinPopup1.WinPopupTitulo = "ElriVo"
+        WinPopup1.WinPopupMensaje = mensaje_desplegar
+        WinPopup1.WinPopupAutoHide = True
+        WinPopup1.WinPopupGosthSpeed = 25
+        WinPopup1.WinPopupAutoShow = True
+        WinPopup1.WinPopupGosth = True
+    End Sub
+
+    Public Sub Limpiar()
+        Fecha1.Text = New Date(Now.Year, Now.Month, 1).ToString("dd/MM/yyyy")
+        Fecha2.Text = Now.ToString("dd/MM/yyyy")
+    End Sub
+
+    Public Sub texto()
+        Tool.SetToolTip(cmdMostrar, "Muestra el Informe")
+        Tool.SetToolTip(cmdLimpiar, "Limpia todos los criterios de seleccion")
+    End Sub
+
+    Private Sub RangoChequesCambiados_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AsignarEventos(Me)
+        Limpiar()
+        texto()
+    End Sub
+
+    Private Sub Fecha1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Fecha1.KeyPress
+        If Asc(e.KeyChar) = 13 Then Fecha2.Focus()
+    End Sub
+
+    Private Sub Fecha2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Fecha2.KeyPress
+        If Asc(e.KeyChar) = 13 Then cmdMostrar.Focus()
+    End Sub
+
+    Private Sub cmdLimpiar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLimpiar.Click
+        Limpiar()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the report only when the ranges are in order and the dates valid.
+    ''' </summary>
+    Private Sub cmdMostrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMostrar.Click
+        If Me.Validaciones Then
+            Informe()
+        End If
+    End Sub
+
+    Public Function Validaciones() As Boolean
+        If Fecha1.FechaCadena = "" Then
+            Mensaje("Ingrese una fecha válida (dd/mm/aaaa)")
+            Fecha1.Focus()
+            Return False
+        End If
+        If Fecha2.FechaCadena = "" Then
+            Mensaje("Ingrese una fecha válida (dd/mm/aaaa)")
+            Fecha2.Focus()
+            Return False
+        End If
+        If Fecha1.FechaDate > Fecha2.FechaDate Then
+            Mensaje("El Hasta no puede ser menor al desde. Favor Verifique....")
+            Fecha2.Focus()
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Loads the report with the data of the active company and shows it in a new viewer.
+    ''' </summary>
+    Public Sub Informe()
+        Dim rpt As New Reportes.infChequesCambiados
+        rpt.SetDataSource(SentInformes.InfChequesCambiados(EmpCodigo, EmpDescripcion, Fecha1.FechaDate, Fecha2.FechaDate))
+        Dim v As New VerInformes
+        v.MyCrystalReportViewer1.DisplayGroupTree = False
+        v.MyCrystalReportViewer1.ReportSource = rpt
+        v.WindowState = FormWindowState.Maximized
+        v.Show()
+    End Sub
+
+End Class

@@ -1,0 +1,118 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+''' <summary>
+''' Range screen of the estado civil listing (Informes > Tablas), written like RangoClientesVendedor:
+''' estado civil range ("*" searches); the data comes from SentInformes.InfEstadoCivil.
+''' </summary>
+Public Class RangoEstadoCivil
+    Inherits System.Windows.Forms.Form
+    Private SentInformes As New SentInformes.Informes
+    Private sentFuncion As New Funcion.Funcion
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Public Sub Mensaje(ByVal mensaje_desplegar As String)
+        If mensaje_desplegar = "0" Then Exit Sub
+        WinPopup1.WinPopupTitulo = "ElriVo"
+        WinPopup1.WinPopupMensaje = mensaje_desplegar
+        WinPopup1.WinPopupAutoHide = True
+        WinPopup1.WinPopupGosthSpeed = 25
+        WinPopup1.WinPopupAutoShow = True
+        WinPopup1.WinPopupGosth = True
+    End Sub
+
+    Public Sub Limpiar()
+        TextBox1.Text = ""
+        Label21.Text = ""
+        TextBox2.Text = ""
+        Label22.Text = ""
+    End Sub
+
+    Public Sub texto()
+        Tool.SetToolTip(cmdMostrar, "Muestra el Informe")
+        Tool.SetToolTip(cmdLimpiar, "Limpia todos los criterios de seleccion")
+    End Sub
+
+    Private Sub RangoEstadoCivil_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        AsignarEventos(Me)
+        Limpiar()
+        texto()
+    End Sub
+
+    Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+        Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
+        If KeyAscii = 13 Then TextBox2.Focus()
+        ' 42 is '*', which opens the lookup; the asterisk stays out of the box.
+        If KeyAscii = 42 Then
+            Buscar_Tabla("ESTADOCIVIL", "DESCIVIL", "CODCIVIL", "NUMCIVIL", "Buscar Estado Civil", "", "", "", "", "", "", "", "", "", "", "", "")
+            If Campo_clave_tablas <> "0" Then
+                TextBox1.Tag = Val(Campo_clave_tablas)
+                TextBox1.Text = Campo_numero_tablas
+                Label21.Text = Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Validated
+        Me.Mensaje(sentFuncion.descripcion_rango(TextBox1, Label21, "NUMCIVIL", "ESTADOCIVIL", "DESCIVIL", EmpCodigo))
+    End Sub
+
+    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
+        Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
+        If KeyAscii = 13 Then cmdMostrar.Focus()
+        ' 42 is '*', which opens the lookup; the asterisk stays out of the box.
+        If KeyAscii = 42 Then
+            Buscar_Tabla("ESTADOCIVIL", "DESCIVIL", "CODCIVIL", "NUMCIVIL", "Buscar Estado Civil", "", "", "", "", "", "", "", "", "", "", "", "")
+            If Campo_clave_tablas <> "0" Then
+                TextBox2.Tag = Val(Campo_clave_tablas)
+                TextBox2.Text = Campo_numero_tablas
+                Label22.Text = Campo_descripcion_tablas
+            End If
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub TextBox2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Validated
+        Me.Mensaje(sentFuncion.descripcion_rango(TextBox2, Label22, "NUMCIVIL", "ESTADOCIVIL", "DESCIVIL", EmpCodigo))
+    End Sub
+
+    Private Sub cmdLimpiar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLimpiar.Click
+        Limpiar()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the report only when the ranges are in order.
+    ''' </summary>
+    Private Sub cmdMostrar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdMostrar.Click
+        If Me.Validaciones Then
+            Informe()
+        End If
+    End Sub
+
+    Public Function Validaciones() As Boolean
+        If sentFuncion.validated_rango_informe(TextBox1, TextBox2) = False Then
+            Mensaje("El Hasta no puede ser menor al desde. Favor Verifique....")
+            TextBox2.Focus()
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Loads the report with the data of the active company and shows it in a new viewer.
+    ''' </summary>
+    Public Sub Informe()
+        Dim rpt As New Reportes.infRangoEstadoCivil
+        rpt.SetDataSource(SentInformes.InfEstadoCivil(EmpCodigo, EmpDescripcion, TextBox1.Text.Trim, TextBox2.Text.Trim))
+        Dim v As New VerInformes
+        v.MyCrystalReportViewer1.DisplayGroupTree = False
+        v.MyCrystalReportViewer1.ReportSource = rpt
+        v.WindowState = FormWindowState.Maximized
+        v.Show()
+    End Sub
+
+End Class

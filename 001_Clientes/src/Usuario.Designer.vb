@@ -1,0 +1,249 @@
+﻿<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Usuario
+    Inherits System.Windows.Forms.Form
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.TextBox2 = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.TextBox3 = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.TextBox4 = New System.Windows.Forms.TextBox()
+        Me.cmdPrimero = New System.Windows.Forms.Button()
+        Me.cmdAnterior = New System.Windows.Forms.Button()
+        Me.cmdSiguiente = New System.Windows.Forms.Button()
+        Me.cmdUltimo = New System.Windows.Forms.Button()
+        Me.cmdNuevo = New System.Windows.Forms.Button()
+        Me.cmdModificar = New System.Windows.Forms.Button()
+        Me.cmdGrabar = New System.Windows.Forms.Button()
+        Me.cmdDeshacer = New System.Windows.Forms.Button()
+        Me.cmdEliminar = New System.Windows.Forms.Button()
+        Me.cmdBuscarCodigo = New System.Windows.Forms.Button()
+        Me.WinPopup1 = New WinPopup.WinPopup()
+        Me.Tool = New System.Windows.Forms.ToolTip(Me.components)
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(16, 23)
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Número"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(130, 20)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox1.TabIndex = 1
+        Me.TextBox1.MaxLength = 10
+        Me.TextBox1.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(16, 49)
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "Nombre"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(130, 46)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(250, 20)
+        Me.TextBox2.TabIndex = 3
+        Me.TextBox2.MaxLength = 50
+        Me.TextBox2.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(16, 75)
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "Contraseña"
+        '
+        'TextBox3
+        '
+        Me.TextBox3.Location = New System.Drawing.Point(130, 72)
+        Me.TextBox3.Name = "TextBox3"
+        Me.TextBox3.Size = New System.Drawing.Size(100, 20)
+        Me.TextBox3.TabIndex = 5
+        Me.TextBox3.MaxLength = 20
+        Me.TextBox3.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(16, 101)
+        Me.Label4.Name = "Label4"
+        Me.Label4.TabIndex = 6
+        Me.Label4.Text = "Nivel"
+        '
+        'TextBox4
+        '
+        Me.TextBox4.Location = New System.Drawing.Point(130, 98)
+        Me.TextBox4.Name = "TextBox4"
+        Me.TextBox4.Size = New System.Drawing.Size(40, 20)
+        Me.TextBox4.TabIndex = 7
+        Me.TextBox4.MaxLength = 2
+        Me.TextBox4.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        '
+        'cmdPrimero
+        '
+        Me.cmdPrimero.Location = New System.Drawing.Point(16, 138)
+        Me.cmdPrimero.Name = "cmdPrimero"
+        Me.cmdPrimero.Size = New System.Drawing.Size(32, 23)
+        Me.cmdPrimero.TabIndex = 8
+        Me.cmdPrimero.Text = "<<"
+        '
+        'cmdAnterior
+        '
+        Me.cmdAnterior.Location = New System.Drawing.Point(52, 138)
+        Me.cmdAnterior.Name = "cmdAnterior"
+        Me.cmdAnterior.Size = New System.Drawing.Size(32, 23)
+        Me.cmdAnterior.TabIndex = 9
+        Me.cmdAnterior.Text = "<"
+        '
+        'cmdSiguiente
+        '
+        Me.cmdSiguiente.Location = New System.Drawing.Point(88, 138)
+        Me.cmdSiguiente.Name = "cmdSiguiente"
+        Me.cmdSiguiente.Size = New System.Drawing.Size(32, 23)
+        Me.cmdSiguiente.TabIndex = 10
+        Me.cmdSiguiente.Text = ">"
+        '
+        'cmdUltimo
+        '
+        Me.cmdUltimo.Location = New System.Drawing.Point(124, 138)
+        Me.cmdUltimo.Name = "cmdUltimo"
+        Me.cmdUltimo.Size = New System.Drawing.Size(32, 23)
+        Me.cmdUltimo.TabIndex = 11
+        Me.cmdUltimo.Text = ">>"
+        '
+        'cmdNuevo
+        '
+        Me.cmdNuevo.Location = New System.Drawing.Point(160, 138)
+        Me.cmdNuevo.Name = "cmdNuevo"
+        Me.cmdNuevo.Size = New System.Drawing.Size(72, 23)
+        Me.cmdNuevo.TabIndex = 12
+        Me.cmdNuevo.Text = "&Nuevo"
+        '
+        'cmdModificar
+        '
+        Me.cmdModificar.Location = New System.Drawing.Point(236, 138)
+        Me.cmdModificar.Name = "cmdModificar"
+        Me.cmdModificar.Size = New System.Drawing.Size(72, 23)
+        Me.cmdModificar.TabIndex = 13
+        Me.cmdModificar.Text = "&Modificar"
+        '
+        'cmdGrabar
+        '
+        Me.cmdGrabar.Location = New System.Drawing.Point(312, 138)
+        Me.cmdGrabar.Name = "cmdGrabar"
+        Me.cmdGrabar.Size = New System.Drawing.Size(72, 23)
+        Me.cmdGrabar.TabIndex = 14
+        Me.cmdGrabar.Text = "&Grabar"
+        '
+        'cmdDeshacer
+        '
+        Me.cmdDeshacer.Location = New System.Drawing.Point(388, 138)
+        Me.cmdDeshacer.Name = "cmdDeshacer"
+        Me.cmdDeshacer.Size = New System.Drawing.Size(72, 23)
+        Me.cmdDeshacer.TabIndex = 15
+        Me.cmdDeshacer.Text = "&Deshacer"
+        '
+        'cmdEliminar
+        '
+        Me.cmdEliminar.Location = New System.Drawing.Point(464, 138)
+        Me.cmdEliminar.Name = "cmdEliminar"
+        Me.cmdEliminar.Size = New System.Drawing.Size(72, 23)
+        Me.cmdEliminar.TabIndex = 16
+        Me.cmdEliminar.Text = "&Eliminar"
+        '
+        'cmdBuscarCodigo
+        '
+        Me.cmdBuscarCodigo.Location = New System.Drawing.Point(540, 138)
+        Me.cmdBuscarCodigo.Name = "cmdBuscarCodigo"
+        Me.cmdBuscarCodigo.Size = New System.Drawing.Size(72, 23)
+        Me.cmdBuscarCodigo.TabIndex = 17
+        Me.cmdBuscarCodigo.Text = "&Buscar"
+        '
+        'WinPopup1
+        '
+        Me.WinPopup1.Location = New System.Drawing.Point(400, 168)
+        Me.WinPopup1.Name = "WinPopup1"
+        Me.WinPopup1.Size = New System.Drawing.Size(230, 100)
+        Me.WinPopup1.TabIndex = 18
+        Me.WinPopup1.Visible = False
+        '
+        'Usuario
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(632, 278)
+        Me.Controls.Add(Me.WinPopup1)
+        Me.Controls.Add(Me.cmdBuscarCodigo)
+        Me.Controls.Add(Me.cmdEliminar)
+        Me.Controls.Add(Me.cmdDeshacer)
+        Me.Controls.Add(Me.cmdGrabar)
+        Me.Controls.Add(Me.cmdModificar)
+        Me.Controls.Add(Me.cmdNuevo)
+        Me.Controls.Add(Me.cmdUltimo)
+        Me.Controls.Add(Me.cmdSiguiente)
+        Me.Controls.Add(Me.cmdAnterior)
+        Me.Controls.Add(Me.cmdPrimero)
+        Me.Controls.Add(Me.TextBox4)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.TextBox3)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.TextBox2)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.Label1)
+        Me.KeyPreview = True
+        Me.Name = "Usuario"
+        Me.Text = "Usuarios"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents cmdPrimero As System.Windows.Forms.Button
+    Friend WithEvents cmdAnterior As System.Windows.Forms.Button
+    Friend WithEvents cmdSiguiente As System.Windows.Forms.Button
+    Friend WithEvents cmdUltimo As System.Windows.Forms.Button
+    Friend WithEvents cmdNuevo As System.Windows.Forms.Button
+    Friend WithEvents cmdModificar As System.Windows.Forms.Button
+    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+    Friend WithEvents cmdDeshacer As System.Windows.Forms.Button
+    Friend WithEvents cmdEliminar As System.Windows.Forms.Button
+    Friend WithEvents cmdBuscarCodigo As System.Windows.Forms.Button
+    Friend WithEvents WinPopup1 As WinPopup.WinPopup
+    Friend WithEvents Tool As System.Windows.Forms.ToolTip
+End Class
