@@ -1,3 +1,5 @@
+Imports MetroFormCustomControls
+
 ''' <summary>
 ''' The leaves of MDI's menu that had no handler: each does what the same item of MDIClientes2 (the
 ''' window with MDI's menu layout) does, so both windows open the same screen with the same module
@@ -118,8 +120,6 @@ Partial Public Class MDI
 
     ' Tipo Lista de Precio (MDIClientes2: ToolStripMenuItem29).
     Private Sub MenuItem116_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem116.Click
-                                        ByVal e As EventArgs) _
-                                        Handles ToolStripMenuItem29.Click
         Dim VarMantenimiento As New TipoListaPrecio
 
         ' Unlike most module names here, this one has no spaces. It is passed to both calls
@@ -142,8 +142,6 @@ Partial Public Class MDI
 
     ' Rutas (MDIClientes2: ToolStripMenuItem30).
     Private Sub MenuItem117_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem117.Click
-                                        ByVal e As EventArgs) _
-                                        Handles ToolStripMenuItem30.Click
         Dim VarMantenimiento As New frmRutas
 
         ModuloCodigo = "Rutas"
@@ -182,8 +180,6 @@ Partial Public Class MDI
 
     ' Tablas > Cotización de Monedas (MDIClientes2: ToolStripMenuItem27).
     Private Sub MenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
-                                           ByVal e As EventArgs) _
-                                           Handles ToolStripMenuItem27.Click
         Dim VarMantenimiento As New Cotizacion
 
         ' The permission call needs a new button and a modify button in fixed positions. These two
@@ -408,8 +404,6 @@ Partial Public Class MDI
 
     ' Tipos de Forma de Cobro (MDIClientes2: ToolStripMenuItem24).
     Private Sub MenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
-                                          ByVal e As EventArgs) _
-                                          Handles ToolStripMenuItem24.Click
         Dim VarMantenimiento As New TipoFormaCobro
 
         ' ModuloCodigo is not declared in this class. The text is passed unchanged to both calls,
@@ -479,8 +473,6 @@ Partial Public Class MDI
 
     ' Moneda (MDIClientes2: ToolStripMenuItem26).
     Private Sub MenuItem55_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
-                                          ByVal e As EventArgs) _
-                                          Handles ToolStripMenuItem26.Click
         Dim VarMantenimiento As New Monedas
 
         ModuloCodigo = "Monedas"
@@ -534,8 +526,6 @@ Partial Public Class MDI
 
     ' Chofer (MDIClientes2: ToolStripMenuItem28).
     Private Sub MenuItem89_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem89.Click
-                                        ByVal e As EventArgs) _
-                                        Handles ToolStripMenuItem28.Click
         Dim VarMantenimiento As New formChoferes
 
         ModuloCodigo = "Chofer"

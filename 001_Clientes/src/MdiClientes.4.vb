@@ -11,7 +11,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Branches form, with full record buttons.
     ''' </summary>
-    Private Sub MenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem25.Click
         Dim frm As Clientes.Sucursal
         frm = New Clientes.Sucursal
         ' Both access calls read Principal.ModuloCodigo, so it must be set before them. The text
@@ -40,7 +40,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Customers form, with the same full set of record buttons as the branches form.
     ''' </summary>
-    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         Dim frm As Clientes.Cliente
         frm = New Clientes.Cliente
         Principal.ModuloCodigo = "Clientes"
@@ -63,7 +63,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Collections form under module code "Créditos".
     ''' </summary>
-    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         Dim frm As Clientes.CobroCliente
         frm = New Clientes.CobroCliente
         Principal.ModuloCodigo = "Créditos"
@@ -89,7 +89,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Debits form. Like the collections form, it is shown modally instead of through AbreForm.
     ''' </summary>
-    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         Dim frm As Clientes.DebitosClientes
         frm = New Clientes.DebitosClientes
         Principal.ModuloCodigo = "Débitos"
@@ -112,7 +112,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Co-debtors form, with full record buttons.
     ''' </summary>
-    Private Sub MenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem27.Click
         Dim frm As Clientes.Codeudores
 
         frm = New Clientes.Codeudores
@@ -135,7 +135,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Report range forms use Otorgarpermisos_reportes, which governs only the cmdMostrar button.
     ''' </summary>
-    Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
         Dim frm As Clientes.RangoFacturasaCobrarporFecha
         frm = New Clientes.RangoFacturasaCobrarporFecha
         Principal.ModuloCodigo = "Control de Documentos"
@@ -157,7 +157,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Promissory-note report by date. The form is declared and created in one statement.
     ''' </summary>
-    Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
         Dim frm As New RangoPagareporFecha
         Principal.ModuloCodigo = "Pagaré por Fecha"
         If sentFuncion.Entrar_OpciondeMenu(Principal.UsuCodigo, Principal.ModuloCodigo, Principal.EmpCodigo, Principal.NumSistemas) = 0 Then
@@ -178,7 +178,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Form for changing the state of a received cheque.
     ''' </summary>
-    Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem33_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
         Dim frm As Clientes.CambioEstadoChequeRecibido2018
 
         frm = New Clientes.CambioEstadoChequeRecibido2018
@@ -205,7 +205,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Customer contact form. Its module code text is passed exactly as written.
     ''' </summary>
-    Private Sub MenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem34_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem34.Click
         Dim frm As Clientes.NombreContacto2
         frm = New Clientes.NombreContacto2
         Principal.ModuloCodigo = "Contaco del Cliente"
@@ -228,7 +228,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Account statement report by customer type. Only cmdMostrar is governed.
     ''' </summary>
-    Private Sub MenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem36.Click
         Dim frm As Clientes.RangoExtractoCuentasClientes
         frm = New Clientes.RangoExtractoCuentasClientes
         Principal.ModuloCodigo = "Extracto de Cuentas por Tipo de Cliente"
@@ -250,7 +250,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Collections-by-date report range. Only cmdMostrar is governed.
     ''' </summary>
-    Private Sub MenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem38.Click
         Dim frm As Clientes.RangoCobroFecha
         frm = New Clientes.RangoCobroFecha
         Principal.ModuloCodigo = "Rango de Cobros por Fecha"
@@ -272,7 +272,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Collections by payment method report range. Only cmdMostrar is governed.
     ''' </summary>
-    Private Sub MenuItem39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem39_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem39.Click
         Dim frm As Clientes.RangoCobrosRealizados
         frm = New Clientes.RangoCobrosRealizados
         Principal.ModuloCodigo = "Rango de Cobros por Forma de Cobro"
@@ -293,9 +293,9 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Voucher type form, with full record buttons.
     ''' </summary>
-    Private Sub MenuItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim frm As Clientes.Comprobante
-        frm = New Clientes.Comprobante
+    Private Sub MenuItem42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem42.Click
+        Dim frm As Clientes.TipoComprobante
+        frm = New Clientes.TipoComprobante
         Principal.ModuloCodigo = "Tipo de Comprobante"
         If sentFuncion.Entrar_OpciondeMenu(Principal.UsuCodigo, Principal.ModuloCodigo, Principal.EmpCodigo, Principal.NumSistemas) = 0 Then
             MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
@@ -315,7 +315,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Cheque states form, with full record buttons.
     ''' </summary>
-    Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem41_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
         Dim frm As Clientes.EstadoCheque
         frm = New Clientes.EstadoCheque
         Principal.ModuloCodigo = "Estado de Cheques"
@@ -338,7 +338,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Banks form, with full record buttons.
     ''' </summary>
-    Private Sub MenuItem40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
         Dim frm As Clientes.Banco
         frm = New Clientes.Banco
         Principal.ModuloCodigo = "Banco"
@@ -363,7 +363,7 @@ Partial Public Class MdiClientes
     ''' <summary>
     ''' Received-cheque report range.
     ''' </summary>
-    Private Sub MenuItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem44.Click
         Dim frm As New RangoChequeRecibido
         ' This module code is written as the form's class name rather than as a spaced title. It
         ' is still the exact text both access calls receive.

@@ -10,7 +10,7 @@ Partial Public Class MdiClientes
     ''' Opens the credit card type maintenance window. This is the only handler here that also hands
     ''' over the modify button, so editing existing records is permission-controlled in this window.
     ''' </summary>
-    Private Sub MenuItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem45.Click
 
         Dim frm As New tipotarjeta
         ' The module name must be assigned before either call below, because both read
@@ -43,7 +43,7 @@ Partial Public Class MdiClientes
         End If
     End Sub
     'MENU CONSULTA
-    Private Sub MenuItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem46.Click
         ' The form is constructed before the access check, so its constructor runs even when
         ' access is denied.
         Dim frm As New RangoDocumentosPendientes
@@ -66,7 +66,7 @@ Partial Public Class MdiClientes
             MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
         End If
     End Sub
-    Private Sub MenuItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem47.Click
         ' Unlike most handlers, this one applies permissions before showing the window. ShowDialog
         ' blocks until the dialog closes, so any change made after it would only take effect once
         ' the user had already left.
@@ -92,7 +92,7 @@ Partial Public Class MdiClientes
         frm.ShowDialog()
     End Sub
 
-    Private Sub MenuItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem48.Click
         Dim frm As New RangoMovimientosClientes
         Principal.ModuloCodigo = "Control de Movimientos"
 
@@ -230,7 +230,9 @@ Partial Public Class MdiClientes
     Private Sub MenuInformeZona_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuInformeZona.Click
         InformeZona()
     End Sub
-    Private Sub MenuInformeDepartamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuInformeDepartamento.Click
+    ' MenuInformeDepartamento opens RangoGeografia (MenuItem57_Click above), whose Departamento report
+    ' this routine also gives; with both handlers the item opened two windows.
+    Private Sub MenuInformeDepartamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         InformeDepartamento()
     End Sub
 
@@ -283,7 +285,7 @@ Partial Public Class MdiClientes
         End If
     End Sub
 
-    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         Dim frm As New RangoClientes
         Principal.ModuloCodigo = "Listado de Clientes"
 

@@ -148,6 +148,7 @@ Public Class Modulos
             Mensaje("Complete el número y la descripción. Favor Verifique....")
             Return False
         End If
+        TextBox3.Tag = Val(sentFuncion.Validar_Tabla("CODSISTEMAS", "SISTEMAS", "NUMSISTEMAS", TextBox3.Text.Trim, EmpCodigo))
         If Val(TextBox3.Tag) = 0 Then
             Mensaje("Código inexistente. Favor Verifique....")
             TextBox3.Focus()

@@ -47,7 +47,7 @@ Public Class RangoTipoComprobante
         If KeyAscii = 13 Then TextBox2.Focus()
         ' 42 is '*', which opens the lookup; the asterisk stays out of the box.
         If KeyAscii = 42 Then
-            Buscar_Tabla("TIPOCOMPROBANTE", "DESCOMPROBANTE", "CODCOMPROBANTE", "NUMTIPOCOMPRO", "Buscar Tipo de Comprobante", "@EmpCodigo =", "", "", "", "", "", "", "", "", "", "", "")
+            Buscar_Tabla("TIPOCOMPROBANTE", "DESCOMPROBANTE", "CODCOMPROBANTE", "NUMTIPOCOMPRO", "Buscar Tipo de Comprobante", "", "", "", "", "", "", "", "", "", "", "", "")
             If Campo_clave_tablas <> "0" Then
                 TextBox1.Tag = Val(Campo_clave_tablas)
                 TextBox1.Text = Campo_numero_tablas
@@ -58,16 +58,7 @@ Public Class RangoTipoComprobante
     End Sub
 
     Private Sub TextBox1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Validated
-        ' The table holds no company column: its description is read without one.
-        Label21.Text = ""
-        If TextBox1.Text.Trim = "" Then Exit Sub
-        Dim d As String = sentFuncion.Descripcion_Tabla_Especial("DESCOMPROBANTE", "TIPOCOMPROBANTE", "NUMTIPOCOMPRO", TextBox1.Text.Trim)
-        If d = "0" Then
-            Mensaje("Código inexistente. Favor Verifique....")
-            TextBox1.Focus()
-        Else
-            Label21.Text = d
-        End If
+        Me.Mensaje(sentFuncion.descripcion_rango(TextBox1, Label21, "NUMTIPOCOMPRO", "TIPOCOMPROBANTE", "DESCOMPROBANTE", EmpCodigo))
     End Sub
 
     Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
@@ -75,7 +66,7 @@ Public Class RangoTipoComprobante
         If KeyAscii = 13 Then cmdMostrar.Focus()
         ' 42 is '*', which opens the lookup; the asterisk stays out of the box.
         If KeyAscii = 42 Then
-            Buscar_Tabla("TIPOCOMPROBANTE", "DESCOMPROBANTE", "CODCOMPROBANTE", "NUMTIPOCOMPRO", "Buscar Tipo de Comprobante", "@EmpCodigo =", "", "", "", "", "", "", "", "", "", "", "")
+            Buscar_Tabla("TIPOCOMPROBANTE", "DESCOMPROBANTE", "CODCOMPROBANTE", "NUMTIPOCOMPRO", "Buscar Tipo de Comprobante", "", "", "", "", "", "", "", "", "", "", "", "")
             If Campo_clave_tablas <> "0" Then
                 TextBox2.Tag = Val(Campo_clave_tablas)
                 TextBox2.Text = Campo_numero_tablas
@@ -86,16 +77,7 @@ Public Class RangoTipoComprobante
     End Sub
 
     Private Sub TextBox2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox2.Validated
-        ' The table holds no company column: its description is read without one.
-        Label22.Text = ""
-        If TextBox2.Text.Trim = "" Then Exit Sub
-        Dim d As String = sentFuncion.Descripcion_Tabla_Especial("DESCOMPROBANTE", "TIPOCOMPROBANTE", "NUMTIPOCOMPRO", TextBox2.Text.Trim)
-        If d = "0" Then
-            Mensaje("Código inexistente. Favor Verifique....")
-            TextBox2.Focus()
-        Else
-            Label22.Text = d
-        End If
+        Me.Mensaje(sentFuncion.descripcion_rango(TextBox2, Label22, "NUMTIPOCOMPRO", "TIPOCOMPROBANTE", "DESCOMPROBANTE", EmpCodigo))
     End Sub
 
     Private Sub cmdLimpiar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLimpiar.Click

@@ -10,13 +10,13 @@ namespace SentInformes
     // Range ends left empty do not filter.
     public partial class Informes
     {
-        // Listing of one code table of the company: number, description, date and user of the
-        // last change, for the numbers in the range.
-        private DataSet ListadoTabla(long EmpCodigo, string EmpDescripcion, string titulo, string tabla, string num, string des, bool conEmpresa, string desde, string hasta)
+        // Listing of one code table of the company: number, description and, where the table keeps
+        // them (conGrabacion), date and user of the last change, for the numbers in the range.
+        private DataSet ListadoTabla(long EmpCodigo, string EmpDescripcion, string titulo, string tabla, string num, string des, bool conGrabacion, string desde, string hasta)
         {
             string sentencia = "SELECT RTRIM(T." + num + ") AS NUMERO, RTRIM(T." + des + ") AS DESCRIPCION" +
-                               (conEmpresa ? ", T.FECGRA, (SELECT RTRIM(U.DESUSUARIO) FROM USUARIO U WHERE U.CODUSUARIO = T.CODUSUARIO) AS DESUSUARIO" : "") +
-                               " FROM " + tabla + " T WHERE " + (conEmpresa ? "T.CODEMPRESA = @EmpCodigo" : "1 = 1");
+                               (conGrabacion ? ", T.FECGRA, (SELECT RTRIM(U.DESUSUARIO) FROM USUARIO U WHERE U.CODUSUARIO = T.CODUSUARIO) AS DESUSUARIO" : "") +
+                               " FROM " + tabla + " T WHERE T.CODEMPRESA = @EmpCodigo";
             if (!string.IsNullOrEmpty(desde)) sentencia += " AND T." + num + " >= @Desde";
             if (!string.IsNullOrEmpty(hasta)) sentencia += " AND T." + num + " <= @Hasta";
             DataTable det = Consulta(sentencia + " ORDER BY T." + num, "@EmpCodigo", EmpCodigo, "@Desde", desde, "@Hasta", hasta);
@@ -33,7 +33,6 @@ namespace SentInformes
             return ListadoTabla(EmpCodigo, EmpDescripcion, "Listado de Estados Civiles", "ESTADOCIVIL", "NUMCIVIL", "DESCIVIL", true, desde, hasta);
         }
 
-        // TIPOCOMPROBANTE holds no company: every voucher type is listed.
         public DataSet InfTipoComprobante(long EmpCodigo, string EmpDescripcion, string desde, string hasta)
         {
             return ListadoTabla(EmpCodigo, EmpDescripcion, "Listado de Tipos de Comprobantes", "TIPOCOMPROBANTE", "NUMTIPOCOMPRO", "DESCOMPROBANTE", false, desde, hasta);
