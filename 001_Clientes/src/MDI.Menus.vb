@@ -1,4 +1,5 @@
 Imports MetroFormCustomControls
+Imports Clientes.Tablas
 
 ''' <summary>
 ''' The leaves of MDI's menu that had no handler: each does what the same item of MDIClientes2 (the

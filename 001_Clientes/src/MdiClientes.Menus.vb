@@ -1,4 +1,5 @@
 Imports MetroFormCustomControls
+Imports Clientes.Tablas
 
 ''' <summary>
 ''' The leaves of MdiClientes's menu that had no code (Archivos > Tablas, Configuración del Sistema,
