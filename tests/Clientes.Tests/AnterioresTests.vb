@@ -141,6 +141,17 @@ Public Class AnterioresTests
     End Sub
 
     <Fact>
+    Public Sub RangoTipoFormadeCobro_Mostrar_ListaLasFormasDeCobro()
+        Dim cod As Long = CLng(Leer("SELECT ISNULL(MAX(CODFORCOBRO), 0) + 1 AS C FROM TIPOFORMACOBRO").Rows(0)(0))
+        Leer("INSERT INTO TIPOFORMACOBRO (CODFORCOBRO, CODEMPRESA, CODUSUARIO, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD, COBRANZAS, CAJA) VALUES (@p0, 1, 1, @p1, 'EFECTIVO', '0', '1', '0')", cod, "T" & marca)
+        Using f As New Clientes.RangoTipoFormadeCobro
+            f.Show()
+            Dim det As DataTable = Mostrar(f, f.cmdMostrar)
+            Assert.Equal("EFECTIVO", det.Select("Campo1 = 'T" & marca & "'")(0)("Campo2").ToString)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ClientesCredito_Mostrar_DaElDisponibleDeLosClientesDelVendedor()
         ClienteConMovimientos()
         Using f As New Clientes.ClientesCredito
