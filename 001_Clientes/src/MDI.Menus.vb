@@ -44,7 +44,7 @@ Partial Public Class MDI
 
     ' Detalle de Cheques (MDIClientes2: DetalleDeChequesToolStripMenuItem).
     Private Sub MenuItem111_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem111.Click
-        Dim frm As New Reportes.Facturacion.RangoChequesaEnviar
+        Dim frm As New RangoChequesaEnviar
 
         ' This reuses the Diferidos key for RangoChequesaEnviar. Any change to that entry also
         ' changes access here.
@@ -87,7 +87,7 @@ Partial Public Class MDI
 
     ' Retenciones (MDIClientes2: RetencionesToolStripMenuItem).
     Private Sub MenuItem114_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem114.Click
-        Dim frm As New Reportes.Cobranzas.RangoCobrosRetenciones
+        Dim frm As New RangoCobrosRetenciones
 
         ' This is the same key as the Forma de Cobro item above, even though it opens
         ' RangoCobrosRetenciones. Access to the two reports cannot differ.
@@ -104,7 +104,7 @@ Partial Public Class MDI
 
     ' Disponibles (MDIClientes2: DisponiblesToolStripMenuItem).
     Private Sub MenuItem115_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem115.Click
-        Dim frm As New Reportes.Facturacion.RangoChequesDisponibles
+        Dim frm As New RangoChequesDisponibles
 
         ' This is the third report under the Diferidos key. Separating its access would require a
         ' key of its own, both here and wherever the permissions are stored.

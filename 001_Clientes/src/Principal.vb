@@ -64,7 +64,10 @@ Public Module Principal
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
         Iniciar()
-        Application.Run(New MDIClientes2)
+        ' The first argument may name the older main window MDI.
+        Dim args() As String = Environment.GetCommandLineArgs()
+        Dim opcion As String = If(args.Length > 1, args(1).ToUpper, "")
+        Application.Run(If(opcion = "MDI", CType(New MDI, Form), New MDIClientes2))
     End Sub
 
     ''' <summary>

@@ -310,4 +310,16 @@ Public Class AnterioresTests
         End Try
     End Sub
 
+    ' The older main window MDI: a menu leaf that had no handler opens its screen once.
+    <Fact>
+    Public Sub MDI_CargoDelContacto_AbreLaPantallaUnaVez()
+        Using m As New Clientes.MDI
+            m.Show()
+            m.MenuItem22.PerformClick()
+            m.MenuItem22.PerformClick()
+            Assert.Equal(1, m.MdiChildren.Length)
+            Assert.Equal("CargoContacto", m.MdiChildren(0).Name)
+        End Using
+    End Sub
+
 End Class
