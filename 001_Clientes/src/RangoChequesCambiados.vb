@@ -2,7 +2,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
 ''' Range screen of the cheque exchanges between two dates with the cheques of each (Informes > Cheques > Detalle
-''' Cheques Cambiados); the data comes from SentInformes.InfChequesCambiados.
+''' Cheques Cambiados); the data comes from SentInformes.InfDetalleChequesCambiados.
 ''' </summary>
 Public Class RangoChequesCambiados
     Inherits System.Windows.Forms.Form
@@ -84,8 +84,8 @@ Public Class RangoChequesCambiados
     ''' Loads the report with the data of the active company and shows it in a new viewer.
     ''' </summary>
     Public Sub Informe()
-        Dim rpt As New Reportes.infChequesCambiados
-        rpt.SetDataSource(SentInformes.InfChequesCambiados(EmpCodigo, EmpDescripcion, Fecha1.FechaDate, Fecha2.FechaDate))
+        Dim rpt As New Reportes.infDetalleChequesCambiados
+        rpt.SetDataSource(SentInformes.InfDetalleChequesCambiados(EmpCodigo, EmpDescripcion, Fecha1.FechaDate, Fecha2.FechaDate))
         Dim v As New VerInformes
         v.MyCrystalReportViewer1.DisplayGroupTree = False
         v.MyCrystalReportViewer1.ReportSource = rpt

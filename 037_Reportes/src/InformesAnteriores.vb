@@ -422,12 +422,12 @@ End Class
 ''' <summary>
 ''' Detalle de Cheques Cambiados.
 ''' </summary>
-Public Class infChequesCambiados
+Public Class infDetalleChequesCambiados
     Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
 
     Public Overrides Property ResourceName() As String
         Get
-            Return "infChequesCambiados.rpt"
+            Return "infDetalleChequesCambiados.rpt"
         End Get
         Set(ByVal value As String)
         End Set
@@ -435,7 +435,7 @@ Public Class infChequesCambiados
 
     Public Overrides Property FullResourceName() As String
         Get
-            Return "Reportes.infChequesCambiados.rpt"
+            Return "Reportes.infDetalleChequesCambiados.rpt"
         End Get
         Set(ByVal value As String)
         End Set

@@ -217,7 +217,7 @@ namespace SentInformes
 
         // Detalle Cheques Cambiados: each cheque exchange between the dates with the cheques it
         // handed over.
-        public DataSet InfChequesCambiados(long EmpCodigo, string EmpDescripcion, DateTime desdeFecha, DateTime hastaFecha)
+        public DataSet InfDetalleChequesCambiados(long EmpCodigo, string EmpDescripcion, DateTime desdeFecha, DateTime hastaFecha)
         {
             DataTable det = Consulta("SELECT RTRIM(C.NUMCAMBIO) AS NUMCAMBIO, C.FECHACAMBIO, RTRIM(D.NUMCHEQUE) AS NUMCHEQUE, ISNULL(RTRIM(B.DESBANCO), '') AS BANCO, " +
                                      "D.FECHAVCTO, D.IMPORTE, D.INTERES FROM CAMBIOCHEQUE C INNER JOIN CAMBIOCHEQUEDET D ON D.CODCAMBIO = C.CODCAMBIO " +
