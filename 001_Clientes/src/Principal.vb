@@ -64,10 +64,10 @@ Public Module Principal
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
         Iniciar()
-        ' The first argument may name the older main window MDI.
+        ' The first argument may name an older main window: MDI or MdiClientes.
         Dim args() As String = Environment.GetCommandLineArgs()
         Dim opcion As String = If(args.Length > 1, args(1).ToUpper, "")
-        Application.Run(If(opcion = "MDI", CType(New MDI, Form), New MDIClientes2))
+        Application.Run(If(opcion = "MDI", New MDI, If(opcion = "MDICLIENTES", CType(New MdiClientes, Form), New MDIClientes2)))
     End Sub
 
     ''' <summary>

@@ -310,6 +310,39 @@ Public Class AnterioresTests
         End Try
     End Sub
 
+    ' The older main window MdiClientes: a menu item opens its screen inside the window and applies
+    ' the user's rights in the module to its buttons.
+    <Fact>
+    Public Sub MdiClientes_Sistemas_AbreLaPantallaConLosDerechosDelUsuario()
+        Leer("UPDATE MODULOUSUARIO SET ELIMINAR = 0 WHERE CODUSUARIO = 1 AND CODMODULO = (SELECT CODMODULO FROM MODULOS WHERE DESMODULO = 'Sistemas' AND CODEMPRESA = 1)")
+        Try
+            Using m As New Clientes.MdiClientes
+                m.Show()
+                m.MenuItem84.PerformClick()
+                m.MenuItem84.PerformClick()
+                Assert.Equal(1, m.MdiChildren.Length)
+                Dim f As Clientes.SISTEMAS = CType(m.MdiChildren(0), Clientes.SISTEMAS)
+                Assert.False(f.cmdEliminar.Visible)
+                Assert.True(f.cmdNuevo.Visible)
+            End Using
+        Finally
+            Leer("UPDATE MODULOUSUARIO SET ELIMINAR = 1 WHERE CODUSUARIO = 1")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MdiClientes_InformeZona_ListaLasZonasDeLaEmpresa()
+        Dim cod As Long = CLng(Leer("SELECT ISNULL(MAX(CODZONA), 0) + 1 AS C FROM ZONA").Rows(0)(0))
+        Leer("INSERT INTO ZONA (CODZONA, CODEMPRESA, CODUSUARIO, NUMZONA, DESZONA) VALUES (@p0, 1, 1, @p1, 'CENTRO')", cod, "Z" & marca)
+        Using m As New Clientes.MdiClientes
+            m.MenuInformeZona.PerformClick()
+            Dim v As Clientes.VerInformes = Clientes.Principal.Ver
+            Dim det As DataTable = CType(GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetProperty("DataSource", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(v.MyCrystalReportViewer1.ReportSource), DataSet).Tables("Detalle")
+            v.Close()
+            Assert.Equal("CENTRO", det.Select("NUMERO = 'Z" & marca & "'")(0)("DESCRIPCION").ToString)
+        End Using
+    End Sub
+
     ' The older main window MDI: a menu leaf that had no handler opens its screen once.
     <Fact>
     Public Sub MDI_CargoDelContacto_AbreLaPantallaUnaVez()
