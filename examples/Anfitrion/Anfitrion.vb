@@ -1,0 +1,134 @@
+' Anfitrion: an example that does the host program's part, and no more, for the parts that are
+' libraries of another program. It builds the objects their callers hand them (ConexionBD on the
+' stand-in database, Utilidades1, PermisosEmpleado) and opens the form its argument names; with
+' "Emailer" it sends one mail through 002's Correo.Enviar to an SMTP server on this machine
+' (ServidorCorreo) and prints what the server received.
+'   Anfitrion.exe ProductosRecargoEquiv | Empleados | Emailer | a form's class name (frmMenuTalleres ...)
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Diagnostics
+Imports System.Runtime.ExceptionServices
+
+Public Module Anfitrion
+
+    ' The seed's user, standing for the employee the host has signed in.
+    Private Const Empleado As String = "1"
+
+    Public bd As ConexionBD.ConexionBD
+    Public ut As Utilidades.Utilidades1
+    Public permisos As PermisosEmpleado.PermisosEmpleado
+
+    Public Function Main(ByVal args() As String) As Integer
+        Console.OutputEncoding = New Text.UTF8Encoding(False)
+        If args.Length = 0 Then
+            Console.Error.WriteLine("Uso: Anfitrion.exe ProductosRecargoEquiv | Empleados | Emailer | nombre de la clase del formulario")
+            Return 2
+        End If
+        Try
+            If args(0).Equals("Emailer", StringComparison.OrdinalIgnoreCase) Then
+                Dim m As MimeKit.MimeMessage = EnviarCorreo()
+                Console.WriteLine("El servidor SMTP recibió: asunto """ & m.Subject & """, para " & m.To.ToString() &
+                                  ", adjunto " & String.Join(", ", m.Attachments.Select(Function(a) CType(a, MimeKit.MimePart).FileName)))
+                Return 0
+            End If
+            Application.Run(Abrir(args(0)))
+            Return 0
+        Catch ex As Exception
+            Console.Error.WriteLine("No se pudo abrir " & args(0) & ": " & ex.Message)
+            Return 1
+        End Try
+    End Function
+
+    ' Builds the host's objects (the connection once) and returns the form named by its class name, its full name, or
+    ' the name of its library (the form there that the host opens through Instance), made through
+    ' its Shared Instance or else its constructor, with the host's objects where their types ask.
+    Public Function Abrir(ByVal nombre As String) As Form
+        Dim tipo As Type = Buscar(nombre)
+        If bd Is Nothing Then
+            bd = ConexionBD.ConexionBD.AbrirConexion()
+            ut = New Utilidades.Utilidades1(bd.conexion, "000", "", GetType(Anfitrion).Assembly.GetName().Version.ToString(), Application.StartupPath)
+        End If
+        permisos = New PermisosEmpleado.PermisosEmpleado(Empleado, nombre)
+        Try
+            Dim instancia As PropertyInfo = tipo.GetProperty("Instance", BindingFlags.Public Or BindingFlags.Static)
+            If instancia IsNot Nothing Then Return CType(instancia.GetValue(Nothing, Argumentos(instancia.GetIndexParameters())), Form)
+            Dim constructor As ConstructorInfo = tipo.GetConstructors().OrderByDescending(Function(c) c.GetParameters().Count(Function(p) Valor(p) IsNot Nothing)).First()
+            Return CType(constructor.Invoke(Argumentos(constructor.GetParameters())), Form)
+        Catch ex As TargetInvocationException
+            ExceptionDispatchInfo.Capture(ex.InnerException).Throw()
+            Throw
+        End Try
+    End Function
+
+    Private Function Argumentos(ByVal parametros() As ParameterInfo) As Object()
+        Return parametros.Select(Function(p) If(Valor(p), If(p.IsOptional, p.DefaultValue,
+                                     If(p.ParameterType.IsValueType, Activator.CreateInstance(p.ParameterType), Nothing)))).ToArray()
+    End Function
+
+    Private Function Valor(ByVal p As ParameterInfo) As Object
+        Return {CObj(bd), ut, permisos}.FirstOrDefault(Function(o) p.ParameterType.IsInstanceOfType(o))
+    End Function
+
+    ' The forms of the libraries beside this program (the ones its project references).
+    Private Function Buscar(ByVal nombre As String) As Type
+        Dim formularios As New List(Of Type)
+        For Each archivo As String In Directory.GetFiles(Path.GetDirectoryName(GetType(Anfitrion).Assembly.Location), "*.dll")
+            Dim ensamblado As Assembly
+            Try
+                ensamblado = Assembly.Load(AssemblyName.GetAssemblyName(archivo))
+            Catch ex As BadImageFormatException
+                Continue For
+            End Try
+            If Not ensamblado.GetReferencedAssemblies().Any(Function(r) r.Name = "System.Windows.Forms") Then Continue For
+            Dim tipos() As Type
+            Try
+                tipos = ensamblado.GetTypes()
+            Catch ex As ReflectionTypeLoadException
+                tipos = ex.Types
+            End Try
+            formularios.AddRange(tipos.Where(Function(t) t IsNot Nothing AndAlso t.IsSubclassOf(GetType(Form)) AndAlso Not t.IsAbstract))
+        Next
+        Dim hallados As List(Of Type) = formularios.Where(Function(t) nombre.Equals(t.Name, StringComparison.OrdinalIgnoreCase) OrElse
+                                                               nombre.Equals(t.FullName, StringComparison.OrdinalIgnoreCase)).ToList()
+        If hallados.Count = 0 Then
+            hallados = formularios.Where(Function(t) nombre.Equals(t.Assembly.GetName().Name, StringComparison.OrdinalIgnoreCase) AndAlso
+                                             t.GetProperty("Instance", BindingFlags.Public Or BindingFlags.Static) IsNot Nothing).ToList()
+        End If
+        If hallados.Count = 1 Then Return hallados(0)
+        If hallados.Count = 0 Then Throw New ArgumentException("ninguna biblioteca referenciada tiene el formulario " & nombre & ".")
+        Throw New ArgumentException("hay varios formularios " & nombre & " (" & String.Join(", ", hallados.Select(Function(t) t.FullName)) &
+                                    "): dé el nombre completo o el de su biblioteca.")
+    End Function
+
+    ' Sends one mail with an attachment through Correo.Enviar to the SMTP server ServidorCorreo
+    ' (netDumbster) started here on a free port of this machine, and returns the message as the
+    ' server received it.
+    Public Function EnviarCorreo() As MimeKit.MimeMessage
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start()
+        Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port
+        libre.Stop()
+        Dim inicio As New ProcessStartInfo("dotnet", """" & Path.Combine(Path.GetDirectoryName(GetType(Anfitrion).Assembly.Location), "ServidorCorreo", "ServidorCorreo.dll") & """ " & puerto) With
+            {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
+        Using servidor As Process = Process.Start(inicio)
+            Try
+                If servidor.StandardOutput.ReadLine() <> "LISTO" Then Throw New InvalidOperationException("el servidor SMTP no arrancó.")
+                Dim adjunto As String = Path.Combine(Path.GetTempPath(), "Anfitrion-adjunto.txt")
+                File.WriteAllText(adjunto, "Adjunto del ejemplo Anfitrion.")
+                Dim correo As New Emailer.Correo With {.Destinatario = "cliente@elrivo.example", .Asunto = "Ejemplo Anfitrion",
+                    .Body = "<p>Correo enviado por el ejemplo Anfitrion.</p>", .CC = New String() {}, .BCC = New String() {}, .Adjuntos = {adjunto}}
+                Dim configuracion As New Emailer.ConfiguracionCorreo With {.host = "127.0.0.1", .puerto = puerto,
+                    .CredencialMail = "anfitrion", .CredencialPassword = "anfitrion", .CorreoDeEnvio = "anfitrion@elrivo.example"}
+                Dim log As String = ""
+                correo.Enviar(configuracion, log, True)
+                Dim linea As String = servidor.StandardOutput.ReadLine()
+                If linea Is Nothing OrElse Not linea.StartsWith("MENSAJE ") Then Throw New InvalidOperationException("el servidor SMTP no recibió el correo: " & log)
+                Return MimeKit.MimeMessage.Load(New MemoryStream(Convert.FromBase64String(linea.Substring(8))))
+            Finally
+                servidor.StandardInput.Close()
+                servidor.WaitForExit(5000)
+            End Try
+        End Using
+    End Function
+
+End Module
