@@ -268,7 +268,7 @@ Partial Public Class CambioCheque
         If KeyAscii = 13 Then
             ' Enter on the due date goes to the drawer for cheques. Other forms hand off to
             ' txtFocus with "linea".
-            If TextBox24.Text = "CHE" Then
+            If EsCheque() Then
                 TextBox21.Focus()
             Else
                 txtFocus.Text = "linea"
@@ -295,7 +295,7 @@ Partial Public Class CambioCheque
             Fecha2.Focus()
             Exit Sub
         End If
-        If TextBox24.Text = "CHE" Then
+        If EsCheque() Then
             ' This compares the parsed texts. The empty check above runs first, because an empty
             ' date would fail in CDate.
             If CDate(Fecha2.Text) < CDate(Fecha1.Text) Then
@@ -308,7 +308,7 @@ Partial Public Class CambioCheque
         End If
         ' For non-cheque forms, leaving the date adds the line right away and returns to the form
         ' field for the next entry. Cheque lines are not added here.
-        If TextBox24.Text <> "CHE" Then
+        If Not EsCheque() Then
             agregarEFE()
             TextBox24.Focus()
         End If
@@ -499,7 +499,7 @@ Partial Public Class CambioCheque
         MoverLinea(sender, False)
     End Sub
 
-    Private Sub TxtMoneda6_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtMoneda6_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtMoneda6.Validated
 
         If TxtMoneda6.Text = "" Then
             Mensaje("Ingrese el importe")
@@ -517,7 +517,7 @@ Partial Public Class CambioCheque
             Exit Sub
         End If
 
-        If TextBox24.Text <> "CHE" Then
+        If Not EsCheque() Then
 
             ' For "INT-", the interest amount may not exceed the total in TxtMoneda12.
             If TextBox24.Text = "INT-" Then
@@ -584,7 +584,7 @@ Partial Public Class CambioCheque
                 Mensaje("Codigo no existe...Verifique!!!")
                 TextBox24.Focus()
             Else
-                If TextBox24.Text <> "CHE" Then
+                If Not EsCheque() Then
                     DeshabilitarCamposCheque()
                     ' Non-cheque lines take today as their date.
                     Fecha2.Text = Now.Date
@@ -601,7 +601,7 @@ Partial Public Class CambioCheque
 
         ' This loop runs even when the form code was just rejected above.
         For A = 1 To Filas
-            If DetCambioCheques.Rows(A - 1)("NumForCobro") <> "CHE" Then
+            If DetCambioCheques.Rows(A - 1)("CodForCobro") <> "2" Then
                 ' Each non-cheque payment form may appear only once in the detail. Cheque lines
                 ' can repeat and are kept unique by bank and number instead.
                 If DetCambioCheques.Rows(A - 1)("NumForCobro") = TextBox24.Text And EstadoDetalle = 0 Then
@@ -614,7 +614,7 @@ Partial Public Class CambioCheque
         ' Once a bank has been entered, switching to a non-cheque form clears every cheque field,
         ' including the form itself.
         If TextBox9.Text.Length <> 0 Then
-            If TextBox24.Text <> "CHE" Then
+            If Not EsCheque() Then
                 Mensaje("No corresponde la Forma de Cobro")
                 LimpiarCamposCheque()
                 TextBox24.Focus()
@@ -706,7 +706,7 @@ Partial Public Class CambioCheque
         TxtMoneda4.Enabled = False
     End Sub
 
-    Private Sub TextBox26_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox26.Validated
+    Private Sub TextBox26_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox26.Validated, TextBox27.Validated
         ' The number is upper-cased before the swap number is fetched.
         TextBox26.Text = TextBox26.Text.ToUpper()
         TraerNumeroCambio()

@@ -34,6 +34,8 @@ Partial Public Class CambioCheque
         ' the bank code of a line gets its code and name when left.
         AddHandler txtFocus.GotFocus, AddressOf txtFocus_GotFocus
         AddHandler TextBox9.Validated, AddressOf TextBox9_Validated
+        ' The exchange's voucher is typed in; leaving it draws the number.
+        TextBox27.Text = ""
         limpiar()
         limpiarDetalle()
         HabilitarBotones()
@@ -51,11 +53,16 @@ Partial Public Class CambioCheque
     ' Agregar detalle: adds (or, for a line taken from the grid, replaces) the line in the fields.
     Private Sub Volcar2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Volcar2.Click
         If Not cmdGrabar.Enabled Then Exit Sub
-        If TextBox24.Text = "CHE" Then
+        If EsCheque() Then
             agregarDetalle()
         Else
             agregarEFE()
         End If
+    End Sub
+
+    ' Enter leaves the amount; TxtMoneda6_Validated then goes on to the bank or the due date.
+    Private Sub TxtMoneda6_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TxtMoneda6.KeyPress
+        If e.KeyChar = ChrW(13) Then SelectNextControl(TxtMoneda6, True, True, True, True)
     End Sub
 
     ' Nuevo detalle: clears the line fields for another line.
@@ -72,6 +79,7 @@ Partial Public Class CambioCheque
         For i As Integer = 0 To detCambioCheques.Rows.Count - 1
             detCambioCheques.Rows(i)("Lin") = i + 1
         Next
+        MostrarDetalle()
         MakeTotales()
         If detCambioCheques.Rows.Count = 0 Then
             GroupBox2.Enabled = True
@@ -114,10 +122,10 @@ Partial Public Class CambioCheque
         Fecha3.Text = Now.ToString("dd/MM/yyyy")
         CheckBox1.Checked = False
         dtVentasAfectadas = New DataTable
-        ' The grid keeps a (now empty) table: Mono's DataGrid fails when left without one.
+        ' The grid keeps a (now empty) detail: Mono's DataGrid fails when left without one.
         CrearDetalle()
         MakeDataStyleConColor()
-        dgDetalle.DataSource = detCambioCheques
+        MostrarDetalle()
         MakeTotales()
         GroupBox2.Enabled = True
         GroupBox7.Enabled = True
@@ -217,7 +225,7 @@ Partial Public Class CambioCheque
             fila("Lin") = detCambioCheques.Rows.Count + 1
             detCambioCheques.Rows.Add(fila)
         End If
-        Dim cheque As Boolean = TextBox24.Text = "CHE"
+        Dim cheque As Boolean = EsCheque()
         fila("CodForCobro") = CStr(Val(TextBox24.Tag))
         fila("NumForCobro") = TextBox24.Text.Trim
         fila("CodBanco") = If(cheque, CStr(Val(TextBox9.Tag)), "")
@@ -240,7 +248,17 @@ Partial Public Class CambioCheque
         fila("Cotizacion2") = If(cheque, TxtMoneda4.Text, "0")
         fila("Interes") = If(TextBox29.Text.Trim = "SI", "SI", "NO")
         EstadoDetalle = 0
+        MostrarDetalle()
         MakeTotales()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the detail in the grid as a fresh read-only view: Mono's DataGrid does not follow rows
+    ''' added to or taken from the list it shows, and ends the program on a click into an empty
+    ''' one that could add rows.
+    ''' </summary>
+    Private Sub MostrarDetalle()
+        dgDetalle.DataSource = New DataView(detCambioCheques) With {.AllowNew = False}
     End Sub
 
     ''' <summary>The detail of the exchange on screen, from the tables of its system.</summary>
@@ -291,7 +309,7 @@ Partial Public Class CambioCheque
             End Try
         End If
         MakeDataStyleConColor()
-        dgDetalle.DataSource = detCambioCheques
+        MostrarDetalle()
         MakeTotales()
     End Sub
 
@@ -316,6 +334,12 @@ Partial Public Class CambioCheque
             cnn.Close()
         End Try
     End Sub
+
+    ' A line is a cheque when its payment form has the code 2: the data part stores those lines
+    ' as new received cheques.
+    Private Function EsCheque() As Boolean
+        Return Codigo(TextBox24.Tag) = 2
+    End Function
 
     ' A code held in a Tag (a number, its text, or nothing) as a number.
     Private Shared Function Codigo(ByVal valor As Object) As Long

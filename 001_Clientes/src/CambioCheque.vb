@@ -307,9 +307,9 @@ Partial Public Class CambioCheque
         TxtMoneda3.Text = detCambioCheques.Rows(Linea - 1).Item("Cotizacion1")
         TxtMoneda4.Text = detCambioCheques.Rows(Linea - 1).Item("Cotizacion2")
 
-        ' Cheque-only fields are enabled only when the collection form is "CHE". Other forms keep
-        ' their current state.
-        If TextBox24.Text = "CHE" Then HabilitarCamposCheque()
+        ' Cheque-only fields are enabled only when the collection form is the cheque (code 2).
+        ' Other forms keep their current state.
+        If EsCheque() Then HabilitarCamposCheque()
 
         TextBox24.Focus()
         ' 2 marks that the fields now hold an existing line loaded from the grid.

@@ -488,12 +488,12 @@ Partial Public Class CambioCheque
         Else
             Mensaje("Ingrese el Banco")
             TextBox9.Focus()
-            ' Leaves before the "CHE" check, so an empty bank gives only one message.
+            ' Leaves before the cheque check, so an empty bank gives only one message.
             Exit Sub
         End If
 
-        ' Even a valid bank is cleared unless TextBox24 is "CHE", and focus moves to TextBox24.
-        If TextBox9.Text.Length <> 0 And TextBox24.Text <> "CHE" Then
+        ' Even a valid bank is cleared unless TextBox24 holds the cheque form; focus moves to it.
+        If TextBox9.Text.Length <> 0 And Not EsCheque() Then
             Mensaje("Código de Banco no Existe")
             TextBox9.Text = ""
             TextBox24.Text = ""
