@@ -19,6 +19,18 @@ Public Class TxtMoneda
     Public Sub New()
         MyBase.New()
         TextAlign = HorizontalAlignment.Right
+        AddHandler DataBindings.CollectionChanging, AddressOf Desligar
+    End Sub
+
+    ' A binding that DataBindings.Clear (or Remove) takes away stops, as .NET's does: Mono leaves it
+    ' listening to the box, and on leaving the box it would still write the amount back into its
+    ' row, where "7.310,50" or "" fails in a numeric column and the box can't be left.
+    Private Sub Desligar(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
+        If e.Action = CollectionChangeAction.Add Then Exit Sub
+        For Each quitada As Binding In If(e.Element Is Nothing, CType(DataBindings, IEnumerable), {e.Element})
+            quitada.DataSourceUpdateMode = DataSourceUpdateMode.Never
+            quitada.ControlUpdateMode = ControlUpdateMode.Never
+        Next
     End Sub
 
     Public Sub New(ByVal container As IContainer)

@@ -5,8 +5,19 @@
 INSERT INTO empresa (codempresa, numempresa, desempresa, ruc, direccion, telefono, codusuario, fecgra)
 VALUES (1, '1', 'EMPRESA', '', '', '', 1, LOCALTIMESTAMP(3));
 
+-- The branch's zone (with its city, department and country): the Sucursal and Zona screens
+-- show only a branch or zone whose rows they join are there.
+INSERT INTO pais (codpais, codempresa, numpais, despais, prioridad, codusuario, fecgra)
+VALUES (1, 1, 'PY', 'PARAGUAY', 0, 1, LOCALTIMESTAMP(3));
+INSERT INTO departamento (coddepartamento, codempresa, codpais, numdepartamento, desdepartamento, codusuario, fecgra)
+VALUES (1, 1, 1, '1', 'CAPITAL', 1, LOCALTIMESTAMP(3));
+INSERT INTO ciudad (codciudad, codempresa, coddepartamento, numciudad, desciudad, codusuario, fecgra)
+VALUES (1, 1, 1, '1', 'ASUNCION', 1, LOCALTIMESTAMP(3));
+INSERT INTO zona (codzona, codempresa, codciudad, numzona, deszona, codusuario, fecgra)
+VALUES (1, 1, 1, '1', 'CENTRO', 1, LOCALTIMESTAMP(3));
+
 INSERT INTO sucursal (codsucursal, codempresa, numsucursal, dessucursal, direccion, telefono, codzona, codusuario, fecgra)
-VALUES (1, 1, '1', 'CASA CENTRAL', '', '', NULL, 1, LOCALTIMESTAMP(3));
+VALUES (1, 1, '1', 'CASA CENTRAL', '', '', 1, 1, LOCALTIMESTAMP(3));
 
 -- NIVELCUENTA: 1 Administrador, 2 Supervisor, 3 Operador.
 INSERT INTO usuario (codusuario, codempresa, codsucursal, numusuario, desusuario, passusuario, nivelcuenta, fecgra)

@@ -287,7 +287,8 @@ Partial Public Class Cotizacion
     End Sub
 
     Public Sub Buscar()
-        MdBuscador.Buscar_Tabla("MONEDA", "DESMONEDA", "CODMONEDA", "NUMMONEDA", "Buscar Moneda", "", "", "", "", "", "", "", "", "", "", "", "")
+        MdBuscador.Buscar_Tabla_Ultimo("COTIZACION C INNER JOIN MONEDA M ON C.CODMONEDA = M.CODMONEDA", "M.DESMONEDA", "C.CODCOTIZACION", "M.NUMMONEDA", "Buscar Cotización", "C.CODEMPRESA =", "", "",
+                                       "CONVERT(VARCHAR(10), C.FECHAMOVIMIENTO, 103)", "Fecha", "C.COTIZACION1VENTA", "Venta", "", "", "", "")
         If MdBuscador.Campo_clave_tablas <> 0 Then
             TextBox1.Text = MdBuscador.Campo_clave_tablas
             AsignarDataBindsBuscarCodigo(MdBuscador.Campo_clave_tablas)

@@ -48,12 +48,14 @@ Partial Public Class DocumentosEntregados
     End Sub
 
     ''' <summary>
-    ''' The promissory note of the sheet is for the sum of its lines.
+    ''' The promissory note of the sheet (in MONEDA1, at rate 1) is for the sum of its lines, each taken
+    ''' to the main currency at its sale's rate (VENTAS.COTIZACION1), as the pagarés sum their invoices.
     ''' </summary>
     Private Sub TotalPlanilla()
         Dim total As Decimal = 0
         For Each fila As DataRow In detDocumentosEntregados.Rows
-            total += CDec(fila("Importe"))
+            Dim cotizacion As Decimal = Val(funcion.Descripcion_Tabla("COTIZACION1", "VENTAS", "CODVENTA", fila("CodVenta"), EmpCodigo))
+            total += CDec(fila("Importe")) * IIf(cotizacion = 0, 1, cotizacion)
         Next
         TxtMoneda2.TxtMonedaDecimales = CANDECIMALESIMPORTE
         TxtMoneda2.TextoText(total.ToString)

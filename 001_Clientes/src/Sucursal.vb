@@ -435,6 +435,8 @@ Partial Public Class Sucursal
         Me.TextBox4.DataBindings.Clear()
         Me.TextBox5.DataBindings.Clear()
         Me.TextBox6.DataBindings.Clear()
+        ' A branch the query doesn't return (one without a zone) leaves no other branch's values.
+        TextBox2.Text = "" : TextBox3.Text = "" : TextBox4.Text = "" : TextBox5.Text = "" : TextBox6.Text = ""
 
         DsMover.Dispose()
         DsMover.Clear()

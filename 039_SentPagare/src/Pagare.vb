@@ -94,16 +94,16 @@ Public Class Pagare
                             cmd.CommandText = sql
                             dr = cmd.ExecuteReader()
                             dr.Read()
+                            CodigoPagare = CLng(Val(dr("MAXCODPAGARE").ToString()) + 1)
                             If generar Then
                                 NumeroPagare = dr("MAXNUMPAGARE") + 1
                             Else
                                 NumeroPagare = numeroIngresado & "/" & y + 1
                             End If
-                            CodigoPagare = CLng(dr("MAXCODPAGARE") + 1)
                         Catch ex As Exception
                         Finally
                             dr.Close()
-                            If NumeroPagare = "0" Then
+                            If NumeroPagare = "" Then
                                 NumeroPagare = "1"
                             End If
                             If CodigoPagare = 0 Then

@@ -181,7 +181,8 @@ namespace SentInformes
 
         /// <summary>
         /// Ageing of what clients owe at a date (RangoAntiguedadSaldo): each instalment of a sale up
-        /// to that date, less what collections up to that date applied to it, by days past due.
+        /// to that date, less what collections up to that date applied to it and what pagarés issued
+        /// up to that date took from it, by days past due.
         /// condiciones1 filters the sales (V, M), condiciones2 the collections (CO, M) and
         /// condicionesCliente the client and salesman (CL, VN); the screen builds them.
         /// </summary>
@@ -191,7 +192,10 @@ namespace SentInformes
             return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
                 "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, VN.DESVENDEDOR, M.DESMONEDA, V.NUMVENTA, FC.CODNUMEROCUOTA, FC.FECHAVCTO, FC.IMPORTECUOTA," +
                   " (SELECT SUM(FA.IMPORTE) FROM FACTURAAFECTADA FA INNER JOIN COBRANZAS CO ON CO.CODCOBRANZA = FA.CODCOBRANZA" +
-                  " WHERE FA.CODVENTA = FC.CODVENTA AND FA.CODNUMEROCUOTA = FC.CODNUMEROCUOTA " + condiciones2 + ") AS COBRADO" +
+                  " WHERE FA.CODVENTA = FC.CODVENTA AND FA.CODNUMEROCUOTA = FC.CODNUMEROCUOTA " + condiciones2 + ") AS COBRADO," +
+                  " (SELECT SUM(PF.IMPORTE) FROM PAGAREFACTURA PF INNER JOIN PAGARE P ON P.CODPAGARE = PF.CODPAGARE" +
+                  " WHERE PF.CODVENTA = FC.CODVENTA AND PF.CODNUMEROCUOTA = FC.CODNUMEROCUOTA" +
+                  RangoFecha(comando, "P.FECHAEMISION", null, fecha) + ") AS PAGARE" +
                   " FROM FACTURACOBRAR FC" +
                   " INNER JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = V.CODCLIENTE" +
@@ -204,6 +208,8 @@ namespace SentInformes
                     decimal saldo = Convert.ToDecimal(lector["IMPORTECUOTA"]);
                     if (lector["COBRADO"] != DBNull.Value)
                         saldo -= Convert.ToDecimal(lector["COBRADO"]);
+                    if (lector["PAGARE"] != DBNull.Value)
+                        saldo -= Convert.ToDecimal(lector["PAGARE"]);
                     if (saldo <= 0)
                         return false;
                     // Days past due at the cut-off date; 0 or less is not yet due.
@@ -340,18 +346,19 @@ namespace SentInformes
         }
 
         /// <summary>
-        /// For each client, how many collections it paid between two dates, their total and their average.
+        /// For each client and currency, how many collections it paid between two dates, their total and their average.
         /// </summary>
         public DataSet InfEstadisticoPagosClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente)
         {
             return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
-                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE, MIN(CO.FECHACOBRO) AS PRIMERO, MAX(CO.FECHACOBRO) AS ULTIMO" +
+                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE, MIN(CO.FECHACOBRO) AS PRIMERO, MAX(CO.FECHACOBRO) AS ULTIMO" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
+                  " LEFT JOIN MONEDA M ON M.CODMONEDA = CO.CODMONEDA" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
                   RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
                   Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
-                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE ORDER BY CL.NUMCLIENTE",
+                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, M.DESMONEDA ORDER BY CL.NUMCLIENTE, M.DESMONEDA",
                 (lector, dr) =>
                 {
                     dr["Campo1"] = lector["NUMCLIENTE"];
@@ -361,25 +368,27 @@ namespace SentInformes
                     dr["Campo5"] = Convert.ToDecimal(lector["IMPORTE"]) / Convert.ToDecimal(lector["CANTIDAD"]);
                     dr["Campo6"] = FechaInforme(lector["PRIMERO"]);
                     dr["Campo7"] = FechaInforme(lector["ULTIMO"]);
+                    dr["Campo8"] = lector["DESMONEDA"];
                     return true;
                 });
         }
 
         /// <summary>
-        /// For each client and kind of voucher, how many receipts were issued between two dates and their total.
+        /// For each client, kind of voucher and currency, how many receipts were issued between two dates and their total.
         /// </summary>
         public DataSet InfEstadisticoRecibosClientes(string Direccion, long EmpCodigo, string EmpDescripcion, string desdefecha, string hastafecha, string desdecliente, string hastacliente, string desdecomprobante, string hastacomprobante)
         {
             return Detalle(Direccion, EmpCodigo, EmpDescripcion, comando =>
-                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE" +
+                "SELECT CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE, M.DESMONEDA, COUNT(*) AS CANTIDAD, SUM(CO.IMPORTECOBRO) AS IMPORTE" +
                   " FROM COBRANZAS CO" +
                   " INNER JOIN CLIENTES CL ON CL.CODCLIENTE = CO.CODCLIENTE" +
+                  " LEFT JOIN MONEDA M ON M.CODMONEDA = CO.CODMONEDA" +
                   " LEFT JOIN TIPOCOMPROBANTE TC ON TC.CODCOMPROBANTE = CO.CODCOMPROBANTE" +
                   " WHERE CO.CODEMPRESA = @EmpCodigo" +
                   RangoFecha(comando, "CO.FECHACOBRO", desdefecha, hastafecha) +
                   Rango(comando, "CL.NUMCLIENTE", "Cliente", desdecliente, hastacliente) +
                   Rango(comando, "TC.NUMTIPOCOMPRO", "Comprobante", desdecomprobante, hastacomprobante) +
-                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE ORDER BY CL.NUMCLIENTE, TC.NUMTIPOCOMPRO",
+                  " GROUP BY CL.NUMCLIENTE, CL.APELLIDO, CL.NOMBRE, TC.NUMTIPOCOMPRO, TC.DESCOMPROBANTE, M.DESMONEDA ORDER BY CL.NUMCLIENTE, TC.NUMTIPOCOMPRO, M.DESMONEDA",
                 (lector, dr) =>
                 {
                     dr["Campo1"] = lector["NUMCLIENTE"];
@@ -388,6 +397,7 @@ namespace SentInformes
                     dr["Campo4"] = lector["DESCOMPROBANTE"];
                     dr["Campo5"] = lector["CANTIDAD"];
                     dr["Campo6"] = lector["IMPORTE"];
+                    dr["Campo7"] = lector["DESMONEDA"];
                     return true;
                 });
         }

@@ -101,6 +101,7 @@ sealed class Batch
     {
         var first = st[0];
         if (Ignored.Contains(first.Text)) return null;
+        if (first.Is("SELECT")) st = InKeyOrder(st);
         if (first.Is("DECLARE"))
         {
             foreach (var (s, e) in Lexer.Split(st, 1, st.Count))
@@ -199,6 +200,54 @@ sealed class Batch
         }
         if (guard) session.Exec("RELEASE SAVEPOINT tsql_stmt");
         return pg;
+    }
+
+    // ---- row order ----
+    static Dictionary<string, string[]> clustered;
+    static readonly object clusteredLock = new();
+    static readonly HashSet<string> Unordered = new(StringComparer.OrdinalIgnoreCase)
+    { "ORDER", "GROUP", "HAVING", "UNION", "EXCEPT", "INTERSECT", "INTO", "DISTINCT", "JOIN", "APPLY", "FOR", "OPTION" };
+    static readonly HashSet<string> Aggregates = new(StringComparer.OrdinalIgnoreCase)
+    { "COUNT", "COUNT_BIG", "SUM", "MIN", "MAX", "AVG", "STDEV", "STDEVP", "VAR", "VARP", "STRING_AGG", "CHECKSUM_AGG" };
+
+    /// <summary>A plain SELECT of one table, without ORDER BY, gets ORDER BY the table's clustered
+    /// key (database/tables-orden.sql): SQL Server scans such a table in that order, PostgreSQL in
+    /// storage order, where a changed row moves to the end. Joins, grouping, aggregates, DISTINCT,
+    /// UNION and SELECT INTO stay as they are; TOP takes its rows in that order.</summary>
+    List<Tok> InKeyOrder(List<Tok> st)
+    {
+        int from = Lexer.Find(st, 1, st.Count, x => x.Is("FROM"));
+        if (from < 0 || Lexer.Find(st, 1, st.Count, x => x.Kind == K.Word && Unordered.Contains(x.Text)) >= 0) return st;
+        for (int i = 1; i < from; i++)
+            if (st[i].Kind == K.Word && st[i + 1].Is("(") && Aggregates.Contains(st[i].Text)) return st;
+        int where = Lexer.Find(st, from, st.Count, x => x.Is("WHERE"));
+        var refs = Translator.TableRefs(st, from + 1, where < 0 ? st.Count : where);
+        if (refs.Count != 1 || !ClusteredKeys().TryGetValue(refs[0].table, out var key)) return st;
+        var r = new List<Tok>(st) { new() { Kind = K.Word, Text = "ORDER", Space = true }, new() { Kind = K.Word, Text = "BY", Space = true } };
+        for (int i = 0; i < key.Length; i++)
+        {
+            if (i > 0) r.Add(new Tok { Kind = K.Op, Text = "," });
+            r.Add(new Tok { Kind = K.Quoted, Text = refs[0].alias ?? refs[0].table, Space = true });
+            r.Add(new Tok { Kind = K.Op, Text = "." });
+            r.Add(new Tok { Kind = K.Quoted, Text = key[i] });
+        }
+        return r;
+    }
+
+    /// <summary>Each table's clustered index columns, read once from PostgreSQL's catalog.</summary>
+    Dictionary<string, string[]> ClusteredKeys()
+    {
+        lock (clusteredLock)
+        {
+            if (clustered != null) return clustered;
+            var d = new Dictionary<string, string[]>(StringComparer.OrdinalIgnoreCase);
+            using (var cmd = Command("SELECT t.relname, array_agg(a.attname::text ORDER BY k.n) FROM pg_index i JOIN pg_class t ON t.oid = i.indrelid" +
+                " CROSS JOIN LATERAL unnest(i.indkey::int2[]) WITH ORDINALITY k(attnum, n) JOIN pg_attribute a ON a.attrelid = t.oid AND a.attnum = k.attnum" +
+                " WHERE i.indisclustered AND t.relnamespace = 'public'::regnamespace GROUP BY t.relname"))
+            using (var rd = cmd.ExecuteReader())
+                while (rd.Read()) d[rd.GetString(0)] = rd.GetFieldValue<string[]>(1);
+            return clustered = d;
+        }
     }
 
     NpgsqlCommand Command(string sql) => new(sql, session.Pg) { CommandTimeout = 0 };

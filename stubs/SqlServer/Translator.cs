@@ -311,7 +311,7 @@ sealed class Translator
     { "INNER", "LEFT", "RIGHT", "FULL", "OUTER", "CROSS", "JOIN", "ON", "WHERE", "WITH", "GROUP", "ORDER", "HAVING", "UNION" };
 
     /// <summary>Tables named in a FROM clause and their aliases.</summary>
-    static List<(string table, string alias)> TableRefs(List<Tok> t, int s, int e)
+    internal static List<(string table, string alias)> TableRefs(List<Tok> t, int s, int e)
     {
         var r = new List<(string, string)>();
         int d = 0;
