@@ -23,6 +23,8 @@ Public Class ConexionBD
 
     Public Function ConsultaBD_DataTable(ByVal sql As String) As DataTable
         Dim dt As New DataTable
+        ' An empty statement asks for nothing: no rows.
+        If sql.Trim() = "" Then Return dt
         Using da As New SqlDataAdapter(sql, conexion)
             da.Fill(dt)
         End Using
@@ -35,6 +37,8 @@ Public Class ConexionBD
 
     ' valores: "campo=valor,campo2=valor2," with the values quoted or not; each value goes as a parameter.
     Public Function Insert_BD_Local(ByVal tabla As String, ByVal valores As String, Optional ByVal otros As String = "") As Integer
+        ' Some callers hand the whole statement instead of the values: it runs as given.
+        If EsSentencia(valores) Then Return Ejecutar(New SqlCommand(valores))
         Dim cmd As New SqlCommand
         Dim campos As New List(Of String)
         Dim marcas As New List(Of String)
@@ -47,6 +51,8 @@ Public Class ConexionBD
     End Function
 
     Public Function Update_BD_Local(ByVal tabla As String, ByVal valores As String, ByVal condicion As String) As Integer
+        ' Some callers hand whole statements instead of the values and the condition: each runs as given.
+        If EsSentencia(valores) Then Return Ejecutar(New SqlCommand(valores)) + If(EsSentencia(condicion), Ejecutar(New SqlCommand(condicion)), 0)
         Dim cmd As New SqlCommand
         Dim sets As New List(Of String)
         For Each par As KeyValuePair(Of String, String) In Pares(valores)
@@ -87,6 +93,10 @@ Public Class ConexionBD
         Finally
             If Not abierta Then conexion.Close()
         End Try
+    End Function
+
+    Private Shared Function EsSentencia(ByVal texto As String) As Boolean
+        Return Regex.IsMatch(texto, "^\s*(insert|update|delete)\s", RegexOptions.IgnoreCase)
     End Function
 
     Private Shared Function Donde(ByVal condicion As String) As String

@@ -79,7 +79,7 @@ Partial Public Class frmClientesTalleres
         cbZona.SelectedIndex = 0
 
         chkDistribuidor.Checked = False
-        cbEmpleados.SelectedValue = empleado.codigo
+        cbEmpleados.SelectedValue = _PermisoEmpleado.codigo
         txtEmail2.Text = ""
         txtFacebook.Text = ""
         txtTwitter.Text = ""
@@ -118,7 +118,7 @@ Partial Public Class frmClientesTalleres
     ''' Fecha. For example, rows 5 "A", 5 "B", 7 "C" give three grid rows, and the "B" row has an
     ''' empty date.
     ''' </summary>
-    Private Sub GridObservaciones()
+    Private Sub RellenarObservaciones()
         ' When the optional view is on, the joined listing replaces this one entirely.
         If mostrarObservacionesOpcionales Then
             GridObservacionesOpcionales()

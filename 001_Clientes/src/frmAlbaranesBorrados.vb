@@ -179,6 +179,7 @@ Public Class frmAlbaranesBorrados
                 Insert &= NumVenta & ")"
                 bd.Insert_BD_Local(TablaBase, Insert, "")
             Loop
+            Ok = True
         Catch ex As Exception
             Return False
         End Try
@@ -213,6 +214,7 @@ Public Class frmAlbaranesBorrados
                 " where " & NumVentaVarchar & " = " & NumRecepcion
                 bd.Insert_BD_Local(TablaBase, Insert, "")
             End If
+            Ok = True
         Catch ex As Exception
             Return False
         End Try
@@ -248,6 +250,11 @@ Public Class frmAlbaranesBorrados
                 End If
             End If
         End If
+    End Sub
+
+    Private Sub frmAlbaranesBorrados_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' A closed form is disposed: the next Instance makes a new one.
+        _Instance = Nothing
     End Sub
 
     Private Sub cmdSalir_Click(sender As Object, e As EventArgs) Handles cmdSalir.Click

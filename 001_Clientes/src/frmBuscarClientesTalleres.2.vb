@@ -42,7 +42,7 @@ Partial Public Class frmBuscarClientesTalleres
     End Sub
 
     Private Sub frmBuscarClientes_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        frmBuscarClientesTalleres.myInstance = Nothing
+        _instance = Nothing
     End Sub
 
     Private Sub CargaDatosGrid()

@@ -109,6 +109,7 @@ Partial Public Class frmBuscarClientesTalleres
         TieneLicencia = CBool(Proyecto.Acceso.Get_16place(9756))
         ' Inicializar el formulario
         DB = _bd
+        conexionDatos = DB : conexion = DB
         ' DB and Ut must be set before the checks below, which read DB.conexion and Ut. Contains
         ' is case-sensitive: the connection string is lower-cased for the Instancia, Labores,
         ' Agencia and StrServicios tests but upper-cased for Retail, so each constant must use the

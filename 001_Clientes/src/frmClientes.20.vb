@@ -253,8 +253,8 @@ Partial Public Class frmClientes
     Private Sub cmdNuevo_Click(sender As Object, e As EventArgs) Handles cmdNuevo.Click
 
 
-        ' True means the client limit is reached, so the notice is shown instead.
-        If U1.ComprobarLimiteItems("Clientes") = False Then
+        ' True while the licence lets one more customer be added; otherwise the notice is shown.
+        If U1.ComprobarLimiteItems("Clientes") = True Then
             If ConsultarStock(cmdNuevo.Name) Then
                 ' While this is False, ModoCambios leaves the screen unchanged. Saving a new
                 ' record or cancelling reads it again from the permissions.

@@ -302,7 +302,7 @@ Partial Public Class frmClientes
         End If
 
         cbVencimientos.DataSource = conn.ConsultaBD_DataTable(consulta)
-        cbVencimientos.ValueMember = "idFPago"
+        cbVencimientos.ValueMember = "idVencimientos"
         cbVencimientos.DisplayMember = "descripcion"
     End Sub
 
@@ -316,8 +316,8 @@ Partial Public Class frmClientes
         End If
 
         cbTransportista.DataSource = conn.ConsultaBD_DataTable(consulta)
-        cbTransportista.ValueMember = "idFPago"
-        cbTransportista.DisplayMember = "descripcion"
+        cbTransportista.ValueMember = "idTransportista"
+        cbTransportista.DisplayMember = "nombre"
     End Sub
 
 

@@ -56,7 +56,7 @@ Partial Public Class frmClientes
 
             For Each fila As DataRow In datos.Rows
                 Dim conceptos As String = ""
-                cadenaSelectSubTabla = "SELECT Concepto FROM " & tablaLineas & " WHERE Fecha= " & fila("Fecha")
+                cadenaSelectSubTabla = "SELECT Concepto FROM " & tablaLineas & " WHERE Fecha= '" & CDate(fila("Fecha")).ToString("yyyy/MM/dd HH:mm:ss") & "'"
                 Dim lector As DataTableReader = conexionGestion.ConsultaBD_DataTableReader(cadenaSelectSubTabla)
                 While lector.Read()
                     conceptos = conceptos & lector("Concepto") & ", "

@@ -21,7 +21,7 @@ Imports FacturacionElectronicaPV
 Partial Public Class frmClientes
     Inherits System.Windows.Forms.Form
 
-    Private Sub MostrarDatos()
+    Private Sub MostrarDatosRegistros()
         Dim filtroCli As String = "", sql As String = ""
         ' With no client selected there is no filter, so all shops are shown. The shop filter
         ' applies only together with a client.

@@ -96,7 +96,7 @@ Partial Public Class frmClientes
         buscaDatosPresupuestoActivamente = retorno
     End Function
 
-    Private Sub cmdRegistroNew_Click(sender As Object, e As EventArgs) Handles Button12.Click
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
 
         ' The panel receives the customer currently on screen, plus the shared connection,
         ' permissions and utilities.

@@ -137,7 +137,7 @@ Partial Public Class frmClientes
             ' The print allowance is checked before anything is printed. When it is used up, only
             ' the limit warning is shown.
             If Utilidades.ComprobarLimiteItems("impresion_contrato") Then
-                ImprimirContratoConfi(Conexion, codigo)
+                ImprimirContratoConfi(conexionInformes, codigo)
                 Dim formespera As New frmEspera
                 ' ShowDialog blocks, so the report viewer opens only after the wait form closes.
                 formespera.ShowDialog()

@@ -107,7 +107,7 @@ Public Class frmClientesRenovacion
             If validarEmail(txtEmail.Text) Then
                 ' Single quotes are doubled so an apostrophe in the address stays inside the SQL
                 ' string literal.
-                Dim resutl As Integer = bd.Update_BD_Local("FAC_CLIENTES", " EMAIL = '" & Replace(txtEmail.Text, "'", "''"), " Where idCLIENTE = " & codigoSeleccionado)
+                Dim resutl As Integer = bd.Update_BD_Local("FAC_CLIENTES", " EMAIL = '" & Replace(txtEmail.Text, "'", "''") & "'", " Where idCLIENTE = " & codigoSeleccionado)
                 If resutl <> 0 Then
                     MsgBox("Se ha modificado el Email.", vbInformation, Titulo)
                     cargarGrid()

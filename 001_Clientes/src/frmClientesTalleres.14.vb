@@ -77,7 +77,7 @@ Partial Public Class frmClientesTalleres
         Next
     End Sub
 
-    Private Sub EliminarLlamada(sender As Object, e As DataGridViewCellEventArgs) Handles gridLlamadas.CellClick
+    Private Sub gridLlamadas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridLlamadas.CellClick
         If e.RowIndex > -1 And e.ColumnIndex = gridLlamadas.Columns(Idioma.getstring(57292)).Index Then
             Dim borde As Integer = CInt((Me.Width - ClientSize.Width) / 2)
             Dim posicion As Point = New Point(Me.Left + frTab.Left + borde - 1, Me.Top + Panel3.Top + frTab.Top + 30)
@@ -110,7 +110,7 @@ Partial Public Class frmClientesTalleres
             sql += Idioma.getstring(10564) & Date.Now.ToShortTimeString & Idioma.getstring(5631)
             sql += Idioma.getstring(9620) & mensaje2 & Idioma.getstring(5631)
             sql += Idioma.getstring(57537) & frNuevaLlamada.Tag & Idioma.getstring(5631)
-            sql += Idioma.getstring(10476) & usuario.codigo & Idioma.getstring(5631)
+            sql += Idioma.getstring(10476) & _PermisoEmpleado.codigo & Idioma.getstring(5631)
 
             Dim idLLamada As Integer = conexion.Insert_BD_Local(Idioma.getstring(57504), sql, "")
 
@@ -122,7 +122,7 @@ Partial Public Class frmClientesTalleres
             Else
                 sql += Idioma.getstring(57641) & txtNombre.Text & Idioma.getstring(5631)
             End If
-            sql += Idioma.getstring(10476) & usuario.codigo & Idioma.getstring(5631)
+            sql += Idioma.getstring(10476) & _PermisoEmpleado.codigo & Idioma.getstring(5631)
 
             conexion.Insert_BD_Local(Idioma.getstring(57734), sql, "")
 
@@ -193,7 +193,7 @@ Partial Public Class frmClientesTalleres
             Dim sql As String = Idioma.getstring(14444) & Date.Now.ToString(formatoFecha) & Idioma.getstring(5631)
             sql += Idioma.getstring(10564) & Date.Now.ToShortTimeString & Idioma.getstring(5631)
             sql += Idioma.getstring(58210) & txtNombre.Text & Idioma.getstring(5631)
-            sql += Idioma.getstring(10476) & usuario.codigo & Idioma.getstring(5631)
+            sql += Idioma.getstring(10476) & _PermisoEmpleado.codigo & Idioma.getstring(5631)
 
             Dim idAccion As Integer = conexion.Insert_BD_Local(Idioma.getstring(57734), sql, "")
             RellenarObservaciones()
@@ -207,7 +207,7 @@ Partial Public Class frmClientesTalleres
                 Dim sql As String = Idioma.getstring(14444) & Date.Now.ToString(formatoFecha) & Idioma.getstring(5631)
                 sql += Idioma.getstring(10564) & Date.Now.ToShortTimeString & Idioma.getstring(5631)
                 sql += Idioma.getstring(58305) & txtNombre.Text & Idioma.getstring(5631)
-                sql += Idioma.getstring(10476) & usuario.codigo & Idioma.getstring(5631)
+                sql += Idioma.getstring(10476) & _PermisoEmpleado.codigo & Idioma.getstring(5631)
 
                 conexion.Insert_BD_Local(Idioma.getstring(57734), sql, "")
                 RellenarObservaciones()

@@ -29,7 +29,7 @@ Partial Public Class frmClientesTalleres
 
         If tipoFicha.ToLower() = "" Then
 
-            If ComprobarDatosCliente(conservar_bd, codigo) = False Then
+            If ComprobarDatosCliente(conservar_bd, codigo) = True Then
                 GoTo cagada
             End If
 
@@ -226,7 +226,7 @@ Partial Public Class frmClientesTalleres
 
                 Dim e As New EnviarCorreo(conservar_bd, c_cgEmpresa)
                 Dim mensaje As String
-                mensaje = usuarioId & c_lbGuardaDatosBancarios & fecha
+                mensaje = usuarioId & c_lbGuardaDatosBancarios & Now.ToString(cteFormatoFechaMysql)
                 e.GuardarHistoricoEnvios(codigo, tbClientes, tiEnvios.Email, mensaje, CLng(reg.codigo))
 
             End If

@@ -147,7 +147,7 @@ Partial Public Class frmClientesTalleres
             ' horizontally; a 1200-wide form gives x 300 and width 600.
             Dim punto As Drawing.Point = New Drawing.Point((Me.Width / 4), 160)
             Dim tamano As Drawing.Size = New Drawing.Size(Me.Width / 2, Me.Height)
-            Dim mAvisoIncompleto As FacturacionElectronicaPV.frmAvisoClienteIncompleto = New FacturacionElectronicaPV.frmAvisoClienteIncompleto(bd.conexion, con.disco_num, con.proc, "", punto, tamano, codigo)
+            Dim mAvisoIncompleto As FacturacionElectronicaPV.frmAvisoClienteIncompleto = New FacturacionElectronicaPV.frmAvisoClienteIncompleto(bd.conexion, C_ut.disco_num, C_ut.proc, "", punto, tamano, codigo)
             ' ShowDialog blocks here until the notice closes, so the result reflects what the user
             ' did in it.
             Dim resp = mAvisoIncompleto.ShowDialog()
@@ -170,7 +170,7 @@ Partial Public Class frmClientesTalleres
                 If FacturacionElectronicaPV.FuncionesComunes.claveCertificadoVeriFactu.Length = 0 Or FacturacionElectronicaPV.FuncionesComunes.NombrecertificadoVeriFactu.Length = 0 Then
                     Dim punto As Drawing.Point = New Drawing.Point(500, 150)
                     Dim tamano As Drawing.Size = New Drawing.Size(850, 500)
-                    Dim tabVeri As New FacturacionElectronicaPV.frmAvisoVeriFactu(bd.conexion, con.disco_num, con.proc, "", punto, tamano)
+                    Dim tabVeri As New FacturacionElectronicaPV.frmAvisoVeriFactu(bd.conexion, C_ut.disco_num, C_ut.proc, "", punto, tamano)
                     tabVeri.ShowDialog()
                     Return True
                 End If
@@ -197,7 +197,7 @@ Partial Public Class frmClientesTalleres
             Dim intAjusteXWindows10 As Integer = (Me.Width - ClientSize.Width) / 2
             Dim punto As Drawing.Point = New Drawing.Point((Me.Width / 4), 200)
             Dim tamano As Drawing.Size = New Drawing.Size(Me.Width / 2, Me.Height)
-            Dim mAvisoIncompleto As FacturacionElectronicaPV.frmAvisoClienteIncompleto = New FacturacionElectronicaPV.frmAvisoClienteIncompleto(bd.conexion, con.disco_num, con.proc, "", punto, tamano, codigo)
+            Dim mAvisoIncompleto As FacturacionElectronicaPV.frmAvisoClienteIncompleto = New FacturacionElectronicaPV.frmAvisoClienteIncompleto(bd.conexion, C_ut.disco_num, C_ut.proc, "", punto, tamano, codigo)
             Dim resp = mAvisoIncompleto.ShowDialog()
             If resp = Windows.Forms.DialogResult.OK Then
                 resultadoVerifactu = True

@@ -29,7 +29,7 @@ Partial Public Class frmClientesTalleres
             TablaEstadisticas.Columns.Add("horas")
             TablaEstadisticas.Columns.Add("costesmano")
             TablaEstadisticas.Columns.Add("margen")
-            For mes = 1 To 4
+            For mes As Integer = 1 To 4
                 Dim SQLStr As String = "SELECT sum(total) AS ingresos, sum(presupuestos_importe) AS flujo, sum(presupuestos_tiempo) AS presupuestos, sum(horas) AS horas, sum(costesmano) AS costesmano, sum(margen) AS margen" &
                     " FROM (SELECT total, 0 AS presupuestos_importe, 0 AS presupuestos_tiempo, 0 AS horas, 0 AS costesmano, 0 AS margen FROM facturascab WHERE cliente=" & codigo & " AND month(fecha)=" & FechaActual.Month & " AND year(fecha)=" & FechaActual.Year
                 ' Income is limited to the current connection only when idCliente is positive, and
@@ -79,7 +79,7 @@ Partial Public Class frmClientesTalleres
 
         'Si el usuario que ha iniciado sesion tiene la licencia caducada el
         'sistema mostrara el formulario de advertencia
-        If estado <> "Licencia demo" And uti.ObtenerTipoLic = Utilidades.Licencia.Modelo1 Then
+        If uti.ObtenerTipoLic <> "Licencia demo" And uti.ObtenerTipoLic = Utilidades.Licencia.Modelo1 Then
             'y el usuario no tiene permisos para la pestaña se mostrara el formulario
             'de aviso para modulos de licenciea caducada
             Dim f As New Avisos.frmModCaducado
@@ -96,7 +96,7 @@ Partial Public Class frmClientesTalleres
         End If
     End Sub
 
-    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub cmdCancelarEliminar_Click(sender As Object, e As EventArgs) Handles Button3.Click
         frEliminar.Visible = False
     End Sub
 

@@ -15,6 +15,7 @@ Partial Public Class frmClientesTalleres
     ''' </summary>
     Private Sub frmClientesTalleres_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         FormularioActivo = glb_formularioActivo
+        instancia = Nothing
     End Sub
 
 #End Region

@@ -67,7 +67,7 @@ Partial Public Class frmClientesTalleres
         frRegistroAlbaranes.Visible = True
     End Sub
 
-    Private Sub cmdActualizarRegistros_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActualizarRegistrosNuevo.Click
+    Private Sub cmdActualizarRegistrosNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActualizarRegistrosNuevo.Click
         ActualizarFacturas()
         ' The refresh runs first, then the new grid takes the old grid's position. Both grids end
         ' up visible.

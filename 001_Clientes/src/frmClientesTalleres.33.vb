@@ -86,9 +86,9 @@ Partial Public Class frmClientesTalleres
         res = MsgBox("Atención: Se va a generar contrato QR de confidencialidad, así como los contratos de prestación de servicios a 1 y 2 años. Una vez generada la documentación, no podrá volver a generarse a través de la plataforma en los próximos años. ¿ Seguro que desea continuar ?", MsgBoxStyle.OkCancel, "QR")
 
         If res = MsgBoxResult.Ok Then
-            ' A True result means the usage limit for contract generation is reached, so the limit
+            ' True while the licence lets one more contract be generated; otherwise the limit
             ' notice is shown instead of generating anything.
-            If Not Utilidades.ComprobarLimiteItems("generación de contratos de mantenimiento") Then
+            If Utilidades.ComprobarLimiteItems("generación de contratos de mantenimiento") Then
                 ImprimirContratoConfi(con, codigo)
                 Dim espera As New frmEspera
                 ' The wait form is modal, so the report opens only after it is closed.

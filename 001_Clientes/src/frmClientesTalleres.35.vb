@@ -13,7 +13,7 @@ Partial Public Class frmClientesTalleres
         lblFormaPago.Text = ""
 
         Dim select1 As String = "select top(18) CONCAT(ISNULL(importe,''), '€') as Importe,  "
-        Dim orden = "orden, "
+        Dim orden = ""
         Dim limite = "top(10) "
         Dim filtro As String = ""
 
@@ -40,14 +40,14 @@ Partial Public Class frmClientesTalleres
             ' Newest visit first.
             consulta += " order by fechaEntrada desc"
 
-            Dim consultaDatatable As DataTable = con.ConsultaBD_DataTable(consulta)
+            Dim consultaDatatable As DataTable = cf.ConsultaBD_DataTable(consulta)
             For Each row As DataRow In consultaDatatable.Rows
 
                 Dim acondicionado As String = ""
                 ' One query per history row, keyed on that row's Año, which comes from
                 ' anoMatriculacion; the top(10) prefix caps how many sums are read.
                 consulta = "select " & limite & "convert(varchar(20), (convert(int, sum(km)))) as Acondicionado from VehiculosTotalKilometros_view where ano = " & row.Item("Año")
-                Dim dr As DataTableReader = con.ConsultaBD_DataTableReader(consulta)
+                Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(consulta)
                 While dr.Read
                     acondicionado = acondicionado & dr("Acondicionado") & "','"
                 End While
@@ -105,7 +105,7 @@ Partial Public Class frmClientesTalleres
     Public Function ObtenerKilometros(ByVal vehiculo As Long) As String
         Dim km As String = ""
         Dim consulta As String = "select top 1 km from VehiculosKilometros_view where codigo = " & vehiculo
-        Dim dr As DataTableReader = con.ConsultaBD_DataTableReader(consulta)
+        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(consulta)
         If dr.Read Then
             ' A DBNull Kms value becomes an empty string; with no row at all the empty default is
             ' returned.
@@ -120,7 +120,7 @@ Partial Public Class frmClientesTalleres
         ' Ordered by fecha ascending and only the first row is read, so this returns the earliest
         ' of the two rows, not the latest.
         Dim consulta As String = "select top 2 km from VehiculosKilometros_view where codigo = " & vehiculo & " order by fecha asc"
-        Dim dr As DataTableReader = con.ConsultaBD_DataTableReader(consulta)
+        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(consulta)
         If dr.Read Then
             km = IIf(IsDBNull(dr("Kms")), "", dr("Kms"))
         End If
@@ -136,7 +136,7 @@ Partial Public Class frmClientesTalleres
         lblFormaPago.Text = ""
 
         Dim select1 As String = "select top(18) CONCAT(ISNULL(importe,''), '€') as Importe,  "
-        Dim orden = "orden, "
+        Dim orden = ""
         Dim limite = "top(10) "
         Dim filtro As String = ""
 
@@ -161,23 +161,23 @@ Partial Public Class frmClientesTalleres
             & "cliente = " & codigo _
             & " and " & orden & "vehiculo = " & cliente
 
-            ' The company filter applies only when con.idCliente is positive, and the shop filter
+            ' The company filter applies only when cf.idCliente is positive, and the shop filter
             ' only inside it, so a shop never narrows the history without a company.
-            If con.idCliente > 0 Then
-                consulta = consulta & " and " & orden & "idCliente = " & con.idCliente
-                If con.tienda > 0 Then
-                    consulta = consulta & " and " & orden & "tienda = " & con.tienda
+            If cf.idCliente > 0 Then
+                consulta = consulta & " and " & orden & "idCliente = " & cf.idCliente
+                If cf.tienda > 0 Then
+                    consulta = consulta & " and " & orden & "tienda = " & cf.tienda
                 End If
             End If
             consulta += " order by fechaEntrada desc"
 
-            Dim consultaDatatable As DataTable = con.ConsultaBD_DataTable(consulta)
+            Dim consultaDatatable As DataTable = cf.ConsultaBD_DataTable(consulta)
             For Each row As DataRow In consultaDatatable.Rows
                 Dim acondicionado As String = ""
 
                 consulta = "select " & limite & "convert(varchar(20), (convert(int, sum(km)))) as Acondicionado from VehiculosTotalKilometros_view where ano = " & row.Item("Año")
 
-                Dim dr As DataTableReader = con.ConsultaBD_DataTableReader(consulta)
+                Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(consulta)
                 While dr.Read
                     acondicionado = acondicionado & dr("Acondicionado") & "','"
                 End While

@@ -100,6 +100,8 @@ Partial Public Class frmClientesTalleres
         Me.Close()
     End Sub
 
+    ' Another copy of cmdVisor_Click, the one that handles cmdVisor is in .28.vb: this one stays out of the build.
+#If False Then
     Private Sub cmdVisor_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
         ' The file name is the title with ConstantesCS.cliente removed, lowercased, with ".rvt"
         ' appended. The same expression is built again below and must match.
@@ -117,6 +119,7 @@ Partial Public Class frmClientesTalleres
             iMsg = MsgBox(String.Concat(sCad), 63432, ConstantesCS.visor)
         End If
     End Sub
+#End If
 
     Private Sub cmdBuscar_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles cmdBuscar.Click
         Dim b As New frmBuscarClientesTalleres(BD, miUtilidades)

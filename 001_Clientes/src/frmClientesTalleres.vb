@@ -41,12 +41,6 @@ Partial Public Class frmClientesTalleres
     ''' </summary>
     Private con As OleDbConnection      'Utilizo esta conexion para hacer Updates de campos Memo (Observaciones)
     Private Colorear As Redimensionar.Colorear
-    ''' <summary>
-    ''' Shared means there is one slot for the whole type, not one per form, so every
-    ''' frmClientesTalleres object sees the same reference. An object stored here stays reachable,
-    ''' and so is not collected, until the slot is overwritten or set to Nothing.
-    ''' </summary>
-    Private Shared instance As frmClientesTalleres
 
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer

@@ -101,6 +101,11 @@ Public Class frmComprobarRenoVaciones
         dr.Close()
         Return sNombre
     End Function
+    Private Sub frmComprobarRenoVaciones_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' A closed form is disposed: the next Instance makes a new one.
+        _instance = Nothing
+    End Sub
+
     Private Sub cmd_Salir_Click(sender As Object, e As EventArgs) Handles cmd_Salir.Click
         MyBase.Close()
     End Sub

@@ -111,7 +111,7 @@ Public Class frmRecuperarCliente
             ' up by the column name "Codigo".
             Dim codigoFichaABorrar As String = grid_resultado.Rows(row).Cells("Codigo").Value.ToString
             '1º-Insertamos en la BBDD
-            If bd.Update_BD_Local("clientes_baja", "codigo", " SET codigo = " & codigoFichaABorrar) > 0 Then
+            If bd.Update_BD_Local("clientes_baja", "codigo = " & codigoFichaABorrar, "codigo = " & codigoFichaABorrar) > 0 Then
                 MsgBox("Cliente Recuperado Correctamente.", 0, "Aviso")
                 ' The code string is converted to Long here, so callers read it as a number.
                 codigoRecuperado = codigoFichaABorrar
@@ -129,6 +129,11 @@ Public Class frmRecuperarCliente
 
         End If
     End Sub
+    Private Sub frmRecuperarCliente_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' A closed form is disposed: the next Instance makes a new one.
+        _instancia = Nothing
+    End Sub
+
     Private Sub cmdCancelar_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancelar.Click
 
         Me.DialogResult = DialogResult.Cancel

@@ -24,7 +24,13 @@ sealed class Batch
         // dbo.X and db..X name PostgreSQL's one schema.
         for (int i = tokens.Count - 2; i >= 0; i--)
             if (tokens[i].Kind == K.Word && tokens[i + 1].Is(".") && (tokens[i].Text.Equals("dbo", StringComparison.OrdinalIgnoreCase) || (i + 2 < tokens.Count && tokens[i + 2].Is("."))))
+            {
+                // The name keeps the space before the prefix: FROM dbo.T is FROM T, not FROMT.
+                bool space = tokens[i].Space;
                 tokens.RemoveRange(i, tokens[i].Text.Equals("dbo", StringComparison.OrdinalIgnoreCase) ? 2 : 3);
+                if (i < tokens.Count) tokens[i].Space = space;
+            }
+        NamesFirst(tokens);
         var names = ColumnNames(tokens);
         int doneToken = inProc ? 0xFF : 0xFD;
         var tr = new Translator(k => VarText(vars, k));
@@ -209,6 +215,44 @@ sealed class Batch
     { "ORDER", "GROUP", "HAVING", "UNION", "EXCEPT", "INTERSECT", "INTO", "DISTINCT", "JOIN", "APPLY", "FOR", "OPTION" };
     static readonly HashSet<string> Aggregates = new(StringComparer.OrdinalIgnoreCase)
     { "COUNT", "COUNT_BIG", "SUM", "MIN", "MAX", "AVG", "STDEV", "STDEVP", "VAR", "VARP", "STRING_AGG", "CHECKSUM_AGG" };
+
+    static readonly HashSet<string> ListEnds = new(StringComparer.OrdinalIgnoreCase)
+    { "FROM", "INTO", "WHERE", "GROUP", "ORDER", "HAVING", "UNION", "EXCEPT", "INTERSECT", "OPTION",
+      "SELECT", "INSERT", "UPDATE", "DELETE", "DECLARE", "EXEC", "EXECUTE" };
+
+    /// <summary>T-SQL's select-list items "name = expression" become "expression AS name".</summary>
+    static void NamesFirst(List<Tok> t)
+    {
+        for (int i = t.Count - 1; i >= 0; i--)
+        {
+            if (!t[i].Is("SELECT")) continue;
+            int s = i + 1;
+            if (s < t.Count && (t[s].Is("DISTINCT") || t[s].Is("ALL"))) s++;
+            if (s < t.Count && t[s].Is("TOP"))
+            {
+                s = s + 1 < t.Count && t[s + 1].Is("(") ? Lexer.Match(t, s + 1, t.Count) + 1 : s + 2;
+                if (s < t.Count && t[s].Is("PERCENT")) s++;
+                if (s + 1 < t.Count && t[s].Is("WITH") && t[s + 1].Is("TIES")) s += 2;
+            }
+            int e = s, d = 0;
+            for (; e < t.Count; e++)
+            {
+                if (t[e].Is("(")) d++;
+                else if (t[e].Is(")") && --d < 0) break;
+                else if (d == 0 && (t[e].Is(";") || ListEnds.Contains(t[e].Text) && t[e].Kind == K.Word)) break;
+            }
+            var items = Lexer.Split(t, s, e);
+            for (int n = items.Count - 1; n >= 0; n--)
+            {
+                var (a, b) = items[n];
+                if (b - a < 3 || !(t[a].Kind == K.Word || t[a].Kind == K.Quoted) || !t[a + 1].Is("=")) continue;
+                var nombre = t[a];
+                t[a + 2].Space = nombre.Space;
+                t.RemoveRange(a, 2);
+                t.InsertRange(b - 2, new[] { new Tok { Kind = K.Word, Text = "AS", Space = true }, new Tok { Kind = nombre.Kind, Text = nombre.Text, Space = true } });
+            }
+        }
+    }
 
     /// <summary>A plain SELECT of one table, without ORDER BY, gets ORDER BY the table's clustered
     /// key (database/tables-orden.sql): SQL Server scans such a table in that order, PostgreSQL in

@@ -1,0 +1,283 @@
+' Stand-in for the host program of the "Talleres" family (see TalleresHost.vbproj): the names of the
+' host that only frmClientes (001_Clientes/src/frmClientes*.vb) calls. Called members only. The
+' host's own windows (viewers, mail, statistics, sales) are not rebuilt: each is a plain window.
+
+' The host's names of its tables, columns and documents.
+Public Class ConstantesVentas
+    Public Class tablas
+        Public Const clientes As String = "clientes"
+        Public Const documentos As String = "documentos"
+    End Class
+    Public Class clientes
+        Public Const codigo As String = "codigo"
+    End Class
+    Public Class columnas
+        Public Const plantilla_reporting As String = "plantilla_reporting"
+        Public Const tlfo_movil As String = "movil"
+    End Class
+    Public Class documentos
+        Public Const contrato_de_venta As String = "contrato_de_venta"
+    End Class
+    Public Class consultas
+        ' The printer and report template of a document of a shop.
+        Public Shared Function getImpresora_y_plantilla(tabla As String, documento As String, tienda As Object) As String
+            Return "SELECT impresora, plantilla_reporting FROM " & tabla & " WHERE documento = '" & documento.Replace("'", "''") & "' AND tienda = " & CLng(Val(tienda))
+        End Function
+    End Class
+End Class
+
+Public Class ConstantesIncidencia
+    Public Class tipos
+        Public Const MODIFICACION As String = "MODIFICACION"
+    End Class
+End Class
+
+Public NotInheritable Class Clientes_Ventas
+    Public Const nombre_tabla As String = "clientes"
+    Public Class descripcion
+        Public Const MODIFICACION As String = "Modificación del cliente"
+    End Class
+    ' The host's sales window: not rebuilt.
+    Public Class AbrirVentas
+        Public Sub AbreVentaTPV(bd As Object, ut As Object, permisos As Object, ruta As Object, codigo As Object)
+            MsgBox("Las ventas las abre el programa anfitrión, que no está aquí.")
+        End Sub
+    End Class
+End Class
+
+Public NotInheritable Class Imprimir
+    Public Const vCierto As Boolean = True
+End Class
+
+Public NotInheritable Class Formatos
+    Public Const FechaSQL As String = "yyyy-MM-dd HH:mm:ss"
+End Class
+
+Public NotInheritable Class Tablas
+    Public Const estadisticas As String = "estadisticas"
+End Class
+
+' The host's globals about the connection in use.
+Partial Public Module Globales
+    Public tipoConexion As String = ""
+    Public tipoConexionInicial As String = ""
+End Module
+
+' The host's signed-in session: the employee and the shop's pages.
+Public NotInheritable Class Principal
+    Public Shared codigo As Long
+    Public Shared nombre As String = ""
+    Public Shared webFacebook As String = "https://www.facebook.com/"
+    Public Shared webTwitter As String = "https://twitter.com/"
+    Public Shared WebYoutube As String = "https://www.youtube.com/"
+End Class
+
+' The host's company settings.
+Partial Public Module MiEmpresa
+    Public idCliente As Long
+    Public Muestra_Consecionario_Recargo As Boolean
+End Module
+
+' The host's state of electronic invoicing (TicketBAI / VeriFactu) for this session.
+Public NotInheritable Class FacturacionElectronicaEnProduccion
+    Public Shared TieneActivadoVeriFactu As Boolean
+    Public Shared TieneActivadoTicketBai As Boolean
+    Public Shared TieneFacturacionElectronica As Boolean
+    Public Shared EnviosPendientes As Integer
+    Public Shared EnviosPendientesTicketBai As Integer
+    Public Shared MiTicket As String = "0"
+    Public Shared MiCadenaQR As String = ""
+
+    ' True when the host's configuration marks electronic invoicing as on.
+    Public Shared Function ObtenerFacturacionElectronica(bd As ConexionBD.ConexionBD) As Boolean
+        Return TieneActivadoVeriFactu OrElse TieneActivadoTicketBai
+    End Function
+End Class
+
+Namespace FacturacionElectronicaPV
+
+    ' The host's electronic-invoicing library (it sends invoices to the tax offices' services, which
+    ' can't be had here): no invoicing system is active, so nothing is ever sent.
+    Public Class ConexionNet
+        Public conexion As Object
+        Public Sub New(cn As Object)
+            conexion = cn
+        End Sub
+    End Class
+
+    Partial Public Module FuncionesComunes
+        Public claveCertificadoTicketbai As String = ""
+        Public claveCertificadoVeriFactu As String = ""
+        Public NombrecertificadoTicketbai As String = ""
+        Public NombrecertificadoVeriFactu As String = ""
+
+        Public Function TieneActivadoVeriFactu(cn As ConexionNet) As Boolean
+            Return False
+        End Function
+        Public Function TieneActivadoTicketBai(cn As ConexionNet) As Boolean
+            Return False
+        End Function
+        Public Sub CargarDatosVeriFactu(cn As ConexionNet)
+        End Sub
+        Public Sub CargarDatosTicketBai(cn As ConexionNet)
+        End Sub
+        Public Function EnviosPendientesVeriFactu(cn As ConexionNet) As Integer
+            Return 0
+        End Function
+        Public Function EnviosPendientesTicketBai(cn As ConexionNet) As Integer
+            Return 0
+        End Function
+        Public Sub GuardarFacturaElectronica(cn As ConexionNet, esBoleta As Boolean, serie As Long, numero As Long)
+        End Sub
+        Public Sub PonerEstadoPendiente(cn As ConexionNet)
+        End Sub
+        Public Sub PonerEstadoPendienteVeriFactu(cn As ConexionNet)
+        End Sub
+    End Module
+
+    Public Module FuncionesModificacionFacturas
+        Public Function ObtenerNumFacConsecutivo(cn As ConexionNet) As Long
+            Return 0
+        End Function
+    End Module
+
+    Public Class EnviarFacturaPV_F
+        Public Sub New(cn As ConexionNet, numero As String, esBoleta As Boolean)
+        End Sub
+        Public Sub Enviar()
+        End Sub
+    End Class
+
+    Public Class EnviarFacturaVF_F
+        Public Sub New(cn As ConexionNet, numero As String, esBoleta As Boolean)
+        End Sub
+        Public Sub Enviar()
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace VisorRegistros
+
+    ' The host's licence-registration viewer: not rebuilt; it opens empty and selects no customer.
+    Public Class frmVisorRegistros
+        Inherits Form
+        Public Event SeleccionaCliente()
+        Public codCliente As Long
+
+        Public Sub New(bd As ConexionBD.ConexionBD, permisos As PermisosEmpleado.PermisosEmpleado, codPrograma As Object, nomPrograma As Object, versionPrograma As Object)
+            Text = "Visor de registros"
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace EnvioEmail
+
+    ' The host's mail sender: sends through the SMTP server on this machine (port 25) and keeps a
+    ' history row of each message sent to a customer (historicoEnvios, the list frmClientes shows).
+    Public Class EnviarCorreo
+        Protected bd As ConexionBD.ConexionBD
+        Public posicionEspera As Point
+        Public tamEspera As Size
+
+        Public Sub New(_bd As ConexionBD.ConexionBD, configuracion As Object, Optional esperar As Boolean = True)
+            bd = _bd
+        End Sub
+
+        Public Sub EnviarMensajeSimple(destinatario As String, asunto As String, texto As String, remitente As String)
+            Using smtp As New System.Net.Mail.SmtpClient("127.0.0.1", 25)
+                smtp.Send(New System.Net.Mail.MailMessage("crm@localhost", destinatario, asunto, texto & vbCrLf & remitente))
+            End Using
+        End Sub
+
+        Public Sub EnviarMensajeNotificacionLicAnual(email As String, tipoCliente As String, contacto As String, clave As String, emailDenuncia As String)
+            EnviarMensajeSimple(email, "Licencia anual " & tipoCliente, contacto & vbCrLf & emailDenuncia, "")
+        End Sub
+
+        Public Sub GuardarHistoricoEnvios(codigoDestino As Long, tipoDestino As String, direccion As String, texto As String, codigoEmpleado As Long)
+            bd.Insert_BD_Local("historicoEnvios", "codigoCliente=" & codigoDestino & ", tipo='" & tipoDestino.Replace("'", "''") &
+                               "', email='" & direccion.Replace("'", "''") & "', direccion='" & direccion.Replace("'", "''") &
+                               "', descripcion='" & texto.Replace("'", "''") & "', codigoEmpleado=" & codigoEmpleado &
+                               ", Fecha='" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'")
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace ServicioCorreos
+
+    Public Class EnviarCorreo
+        Inherits EnvioEmail.EnviarCorreo
+        Public Sub New(_bd As ConexionBD.ConexionBD, configuracion As Object)
+            MyBase.New(_bd, configuracion)
+        End Sub
+    End Class
+
+    ' The host's mail-management window: not rebuilt.
+    Public Class frmServiciosEmailGestion
+        Inherits Form
+        Public Shared Function Instance(bd As ConexionBD.ConexionBD, ut As Utilidades.Utilidades1) As frmServiciosEmailGestion
+            Return New frmServiciosEmailGestion With {.Text = "Gestión de correos"}
+        End Function
+    End Class
+
+End Namespace
+
+Namespace EnvioMensajes
+
+    ' The host's SMS window: not rebuilt.
+    Public Class frmMensaje
+        Inherits Form
+        Public Sub New(bd As ConexionBD.ConexionBD, ut As Utilidades.Utilidades1, codigoCliente As Integer, texto As String)
+            Text = "Mensaje"
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace ComprobacionQR
+
+    Public Class CalculosCIFDNI
+        ' A Spanish CIF: a letter, seven digits and a control digit or letter.
+        Public Shared Function ValidarCIF(cif As String) As Boolean
+            Dim c As String = UCase(Trim(cif))
+            If Not System.Text.RegularExpressions.Regex.IsMatch(c, "^[ABCDEFGHJNPQRSUVW]\d{7}[0-9A-J]$") Then Return False
+            Dim suma As Integer = 0
+            For i As Integer = 1 To 7
+                Dim d As Integer = Val(c.Substring(i, 1))
+                If i Mod 2 = 1 Then d = (d * 2) \ 10 + (d * 2) Mod 10
+                suma += d
+            Next
+            Dim control As Integer = (10 - suma Mod 10) Mod 10
+            Return c.Substring(8) = CStr(control) OrElse c.Substring(8) = "JABCDEFGHI".Substring(control, 1)
+        End Function
+    End Class
+
+End Namespace
+
+' The host's main window, that shows the screens' messages.
+Public NotInheritable Class TallerMDI
+    Public Shared Sub muestraMensaje(titulo As String, texto As String)
+        MsgBox(texto, MsgBoxStyle.Information, titulo)
+    End Sub
+End Class
+
+Namespace ConexionODBC
+
+    ' The host's windows of the web shop's purchases and of the remote assistance: not rebuilt.
+    Public Class FrmComprasWeb
+        Inherits Form
+        Public Shared Function Instance(bd As ConexionBD.ConexionBD, ut As Utilidades.Utilidades1, permisos As PermisosEmpleado.PermisosEmpleado, tipo As Object) As FrmComprasWeb
+            Return New FrmComprasWeb With {.Text = "Compras web"}
+        End Function
+    End Class
+
+    Public Class frmAsistenciaAzure
+        Inherits Form
+        Public Shared Function Instance(bd As ConexionBD.ConexionBD, ut As Utilidades.Utilidades1, permisos As PermisosEmpleado.PermisosEmpleado, tipo As Object) As frmAsistenciaAzure
+            Return New frmAsistenciaAzure With {.Text = "Asistencia"}
+        End Function
+    End Class
+
+End Namespace

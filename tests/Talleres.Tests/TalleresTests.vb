@@ -1,0 +1,331 @@
+Imports System.Data.SqlClient
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' The jobs of the "Talleres" family's small screens and licence controls, through their own code as
+''' the example Anfitrion opens them (with the host's objects), on rows 9161-9179 of the family's own
+''' tables, written here and removed before and after.
+''' </summary>
+Public Class TalleresTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Borrado As String() = {
+        "DELETE FROM t_clientes WHERE codigo BETWEEN 9161 AND 9179", "DELETE FROM clientes_baja WHERE codigo BETWEEN 9161 AND 9179",
+        "DELETE FROM albaranes_ventas_auxiliar WHERE id_ventas BETWEEN 9161 AND 9179 OR cliente BETWEEN 9161 AND 9179", "DELETE FROM total_albaranes WHERE idventa BETWEEN 9161 AND 9179",
+        "DELETE FROM albaranes_ventas WHERE numero BETWEEN 9161 AND 9179", "DELETE FROM programas WHERE codprograma BETWEEN 9161 AND 9179",
+        "DELETE FROM fac_clientes WHERE idcliente BETWEEN 9161 AND 9179", "DELETE FROM clientes WHERE codigo BETWEEN 9161 AND 9179",
+        "DELETE FROM clientes_procesados WHERE codcliente BETWEEN 9161 AND 9179", "DELETE FROM vehiculos WHERE idcliente BETWEEN 9161 AND 9179",
+        "DELETE FROM ventas_cabecera WHERE codcliente BETWEEN 9161 AND 9179", "DELETE FROM clientestarifa WHERE idcliente BETWEEN 9161 AND 9179"}
+
+    Public Sub New()
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("es-PY")
+        Ejecutar(Borrado)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ejecutar(Borrado)
+    End Sub
+
+    Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
+        Dim cnn As SqlConnection = New BD.ABD().Abrir()
+        Try
+            For Each sentencia As String In sentencias
+                Using cmd As New SqlCommand(sentencia, cnn)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        Finally
+            cnn.Close()
+        End Try
+    End Sub
+
+    Private Shared Function Valor(ByVal consulta As String) As Object
+        Dim cnn As SqlConnection = New BD.ABD().Abrir()
+        Try
+            Using cmd As New SqlCommand(consulta, cnn)
+                Return cmd.ExecuteScalar()
+            End Using
+        Finally
+            cnn.Close()
+        End Try
+    End Function
+
+    ' The form as the example opens it, shown (its Load runs).
+    Private Shared Function Abrir(ByVal nombre As String) As Form
+        Dim f As Form = Global.Anfitrion.Anfitrion.Abrir("Clientes." & nombre)
+        f.Show()
+        Return f
+    End Function
+
+    Private Shared Function Control(ByVal c As Control, ByVal nombre As String) As Control
+        Return c.Controls.Find(nombre, True)(0)
+    End Function
+
+    ' Clicks as a user does (PerformClick needs the control shown and enabled).
+    Private Shared Sub Pulsar(ByVal c As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+    End Sub
+
+    Private Shared Sub PulsarCelda(ByVal grid As DataGridView, ByVal columna As String, ByVal fila As Integer)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.Columns(columna).Index, fila)})
+    End Sub
+
+    ' Closes the message boxes and dialogs the screen opens, keeping their texts.
+    Private Shared Function Cerrar(ByVal vistos As List(Of String)) As System.Windows.Forms.Timer
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If d.Modal Then
+                                       vistos.Add(String.Join(" ", d.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                       d.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    <Fact>
+    Public Sub BuscarClientes_FindsTheCustomersOfTheName()
+        Ejecutar("INSERT INTO t_clientes (codigo, nombre, telefono, email) VALUES (9161, 'TALLERES 9161 PEREZ', '600916100', 'a@talleres.test'), " &
+                 "(9162, 'TALLERES 9162 PEREZ', '600916200', 'b@talleres.test'), (9163, 'TALLERES 9163 GOMEZ', '600916300', 'c@talleres.test')")
+        Dim f As Form = Abrir("frmBuscarClientes")
+        Try
+            Control(f, "txtNombre").Text = "916_ PEREZ"
+            Pulsar(Control(f, "cmdBuscar"))
+            Dim grid As DataGridView = CType(Control(f, "gridClientes"), DataGridView)
+            Assert.Equal({"TALLERES 9161 PEREZ", "TALLERES 9162 PEREZ"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("nombre").Value)))
+            PulsarCelda(grid, "nombre", 1)
+            Assert.Equal(9162L, CType(f, Clientes.frmBuscarClientes).codigoSeleccionado)
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecuperarCliente_ListsAndReturnsTheCustomerTakenOff()
+        Ejecutar("INSERT INTO clientes_baja (codigo, descripcion) VALUES (9164, 'TALLERES 9164')")
+        Dim vistos As New List(Of String)
+        Dim t As System.Windows.Forms.Timer = Cerrar(vistos)
+        Dim f As Form = Abrir("frmRecuperarCliente")
+        Try
+            Dim grid As DataGridView = CType(Control(f, "grid_resultado"), DataGridView)
+            Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("descripcion").Value) = "TALLERES 9164")
+            grid.CurrentCell = fila.Cells(0)
+            Pulsar(Control(f, "cmdAceptar"))
+            Assert.Equal(9164L, CType(f, Clientes.frmRecuperarCliente).codigoRecuperado)
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+            Assert.Equal(1, vistos.Count)
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AlbaranesBorrados_ListsTheDeletedDeliveryNote()
+        Ejecutar("INSERT INTO albaranes_ventas_auxiliar (id_ventas, ref_externa, cliente, fecha_auxiliar, modificado, num_albaran) VALUES (9165, 9165, 9161, CURRENT_DATE - 2, CURRENT_DATE - 2, 9165)",
+                 "INSERT INTO total_albaranes (idventa, total) VALUES (9165, 120.50)", "INSERT INTO albaranes_ventas (numero, num_albaran, visto) VALUES (9165, 9165, 0)")
+        Dim f As Form = Abrir("frmAlbaranesBorrados")
+        Try
+            Pulsar(Control(f, "cmdComprobarAlbaranes"))
+            Dim grid As DataGridView = CType(Control(f, "gridRegistros"), DataGridView)
+            Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("num_albaran").Value) = "9165")
+            Assert.Equal(9161L, CLng(fila.Cells("Cliente").Value))
+            Assert.Equal(120.5D, CDec(fila.Cells("total").Value))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' Restoring answers Yes to the screen's question: both tables mark the note as seen.
+    <Fact>
+    Public Sub AlbaranesBorrados_RestoresTheDeliveryNote()
+        Ejecutar("INSERT INTO albaranes_ventas_auxiliar (id_ventas, ref_externa, cliente, tienda, fecha_auxiliar, modificado, num_albaran, num_venta) VALUES (9165, 9165, 9161, 0, CURRENT_DATE - 2, CURRENT_DATE - 2, 9165, 9165)",
+                 "INSERT INTO total_albaranes (idventa, total) VALUES (9165, 120.50)", "INSERT INTO albaranes_ventas (numero, num_albaran, visto) VALUES (9165, 9165, 0)")
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
+                                   Pulsar(d.Controls.OfType(Of Button)().OrderBy(Function(b) b.Left).First())
+                               Next
+                           End Sub
+        t.Start()
+        Dim f As Form = Abrir("frmAlbaranesBorrados")
+        Try
+            Pulsar(Control(f, "cmdComprobarAlbaranes"))
+            Dim grid As DataGridView = CType(Control(f, "gridRegistros"), DataGridView)
+            PulsarCelda(grid, "PasarAAlbaran", grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("num_albaran").Value) = "9165").Index)
+            Assert.Equal("1", Convert.ToString(Valor("SELECT visto FROM albaranes_ventas WHERE numero = 9165")))
+            Assert.Equal("1", Convert.ToString(Valor("SELECT visto FROM albaranes_ventas_auxiliar WHERE id_ventas = 9165")))
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SelPrograma_ReturnsTheProgramPressed()
+        Ejecutar("INSERT INTO programas (codprograma, programa) VALUES (9166, 'TALLERES 9166'), (9167, 'TALLERES 9167')")
+        Dim f As Form = Abrir("frmSelPrograma")
+        Try
+            Dim boton As Control = f.Controls.Find("panelProgramas", True)(0).Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.Cast(Of Control)()).
+                First(Function(c) c.Text = "TALLERES 9167")
+            Pulsar(boton)
+            Dim sel As Clientes.frmSelPrograma = CType(f, Clientes.frmSelPrograma)
+            Assert.Equal(9167L, sel.codPrograma)
+            Assert.Equal("TALLERES 9167", sel.nomPrograma)
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientesRenovacion_ChangesTheMailOfTheCustomer()
+        Ejecutar("INSERT INTO fac_clientes (idcliente, email, enviados) VALUES (9168, 'viejo@talleres.test', 0)")
+        Dim vistos As New List(Of String)
+        Dim t As System.Windows.Forms.Timer = Cerrar(vistos)
+        Dim f As Form = Abrir("frmClientesRenovacion")
+        Try
+            Dim grid As DataGridView = CType(Control(f, "gridRegistros"), DataGridView)
+            PulsarCelda(grid, "Cliente", grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells("Cliente").Value) = "9168").Index)
+            Control(f, "txtEmail").Text = "nuevo@talleres.test"
+            Pulsar(Control(f, "Button1"))
+            Assert.Equal("nuevo@talleres.test", CStr(Valor("SELECT email FROM fac_clientes WHERE idcliente = 9168")))
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClientesActualizacion_ChangesTheMailOfTheCustomerNotYetTold()
+        Ejecutar("INSERT INTO clientes (codigo, nombre, apellido1, apellido2, email, enviados) VALUES (9177, 'TALLERES', '9177', 'ACT', 'viejo@talleres.test', '0')")
+        Dim vistos As New List(Of String)
+        Dim t As System.Windows.Forms.Timer = Cerrar(vistos)
+        Dim f As Form = Abrir("frmClientesActualizacion")
+        Try
+            Dim grid As DataGridView = CType(Control(f, "gridRegistros"), DataGridView)
+            Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("COD_CLIENTE").Value) = "9177")
+            Assert.Equal("TALLERES 9177 ACT", CStr(fila.Cells("CLIENTE").Value))
+            PulsarCelda(grid, "EMAIL", fila.Index)
+            Control(f, "txtEmail").Text = "nuevo@talleres.test"
+            Pulsar(Control(f, "Button1"))
+            Assert.Equal("nuevo@talleres.test", CStr(Valor("SELECT email FROM clientes WHERE codigo = 9177")))
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' As frmClientesTalleres opens it for a customer's new document.
+    <Fact>
+    Public Sub SelVehiculo_ReturnsTheVehicleChosen()
+        Ejecutar("INSERT INTO vehiculos (idvehiculo, idcliente, matricula, marca, modelo) VALUES (9171, 9171, '9171AAA', 'SEAT', 'IBIZA'), (9172, 9171, '9172BBB', 'SEAT', 'LEON')")
+        Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
+        Dim f As New Clientes.frmSelVehiculo(Global.Anfitrion.Anfitrion.bd, Global.Anfitrion.Anfitrion.ut, "Pre", 9171)
+        Try
+            f.Show()
+            Control(f, "txtBuscarXMatricula").Text = "9172"
+            Dim grid As DataGridView = CType(Control(f, "gridVehiculos"), DataGridView)
+            Assert.Equal(1, grid.Rows.Count)
+            PulsarCelda(grid, "matricula", 0)
+            Assert.Equal(9172L, f.codVehiculo)
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub HistoricoConsumo_ListsTheCustomersOpenTickets()
+        Ejecutar("INSERT INTO ventas_cabecera (numero, codcliente, tienda, fechaventa, total, liquidado) VALUES (9173, 9173, 0, CURRENT_DATE, 15, 0), (9174, 9173, 0, CURRENT_DATE, 20, 1)",
+                 "INSERT INTO clientestarifa (idcliente, tienda, email1) VALUES (9173, 0, 'cliente@talleres.test')")
+        Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
+        Dim f As New Clientes.frmHistoricoConsumo(Global.Anfitrion.Anfitrion.bd, Global.Anfitrion.Anfitrion.ut, 9173)
+        Try
+            f.Show()
+            Dim grid As DataGridView = CType(Control(f, "gridVentas"), DataGridView)
+            Assert.Equal({9173L}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CLng(r.Cells("numero").Value)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' The renewals due in the chosen days: a click on Seleccionar marks the row for sending, a click
+    ' elsewhere selects the customer for the host; the host marks the renewal through the bote.
+    <Fact>
+    Public Sub BoteLicencias_ListsTheRenewalDueAndMarksIt()
+        Ejecutar("INSERT INTO programas (codprograma, programa, procesable, renovablecliente) VALUES (9166, 'TALLERES 9166', '1', '1')",
+                 "INSERT INTO clientes (codigo, codcliente, numero, estado, codtipocliente, codprograma, email, f_ultcompra, f_bajaproducto, renovado) " &
+                 "VALUES (9170, 9170, 9170, 'A', 5, 9166, 'bote@talleres.test', CURRENT_DATE + 5 - INTERVAL '1 year', CURRENT_DATE + 30, '0')")
+        Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
+        Dim bote As New Clientes.BoteLicencias With {.conLocal = Global.Anfitrion.Anfitrion.bd, .objUtilidades = Global.Anfitrion.Anfitrion.ut}
+        Dim ventana As New Form
+        ventana.Controls.Add(bote)
+        Try
+            ventana.Show()
+            CType(Control(bote, "dtpDesde"), DateTimePicker).Value = Date.Today
+            CType(Control(bote, "dtpHasta"), DateTimePicker).Value = Date.Today.AddDays(10)
+            Pulsar(Control(bote, "btnAceptar"))
+            Dim grid As DataGridView = CType(Control(bote, "gridRegistros"), DataGridView)
+            Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("codCliente").Value) = "9170")
+            PulsarCelda(grid, "Seleccionar", fila.Index)
+            Assert.Equal("SI", CStr(fila.Cells("Seleccionar").Value))
+            Dim elegido As Boolean = False
+            AddHandler bote.ClickCliente, Sub() elegido = True
+            PulsarCelda(grid, "email", fila.Index)
+            Assert.True(elegido)
+            Assert.Equal(9170L, bote.CodClienteSeleccionado)
+            bote.PonerComoRenovado(9170, 1)
+            Assert.Equal("1", CStr(Valor("SELECT renovado FROM clientes WHERE codigo = 9170")))
+        Finally
+            ventana.Close()
+        End Try
+    End Sub
+
+    ' The program of a registration is chosen from the programs open to registration.
+    <Fact>
+    Public Sub RegistroAzure_ChoosesTheProgram()
+        Ejecutar("INSERT INTO programas (codprograma, programa, registrar) VALUES (9167, 'TALLERES 9167', 'Altas')")
+        Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
+        Dim registro As New Clientes.RegistroAzure With {.conexionBD = Global.Anfitrion.Anfitrion.bd, .util = Global.Anfitrion.Anfitrion.ut,
+            .permisos = Global.Anfitrion.Anfitrion.permisos}
+        Dim ventana As New Form
+        ventana.Controls.Add(registro)
+        Try
+            ventana.Show()
+            Pulsar(Control(registro, "cmdCambiarPrograma"))
+            Pulsar(Control(registro, "panelProgramas").Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.Cast(Of Control)()).
+                First(Function(c) c.Text = "TALLERES 9167"))
+            Pulsar(Control(registro, "cmdAceptarProg"))
+            Assert.Equal("TALLERES 9167", Control(registro, "lblPrograma").Text)
+            Assert.Equal("9167", CStr(Control(registro, "lblPrograma").Tag))
+        Finally
+            ventana.Close()
+        End Try
+    End Sub
+
+    ' No licence key is made: RegistroGarraVio cannot even be made (its settings are hidden), and
+    ' RegistroAzure's licence service refuses, so no registration number is shown.
+    <Fact>
+    Public Sub LicenceControls_Refuse()
+        Assert.ThrowsAny(Of Exception)(Function() New Clientes.RegistroGarraVio())
+        Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
+        Dim registro As New Clientes.RegistroAzure With {.conexionBD = Global.Anfitrion.Anfitrion.bd, .util = Global.Anfitrion.Anfitrion.ut,
+            .permisos = Global.Anfitrion.Anfitrion.permisos, .emailEmpresa = "empresa@talleres.test"}
+        Dim ventana As New Form
+        ventana.Controls.Add(registro)
+        Try
+            ventana.Show()
+            Pulsar(Control(registro, "cmdBasica"))
+            Assert.Equal("", Control(registro, "lblNumRegistro").Text)
+        Finally
+            ventana.Close()
+        End Try
+    End Sub
+
+End Class
