@@ -242,6 +242,9 @@ CREATE TABLE IF NOT EXISTS restricciones_empleado (codigo_empleado citext, siste
 -- ClienteSeleccionado reads these without a null check: a customer always has them.
 ALTER TABLE clientes ALTER COLUMN pago_credito SET DEFAULT 'False', ALTER COLUMN r_equiv SET DEFAULT 'False',
   ALTER COLUMN recargo SET DEFAULT '0';
+-- SMS promotions (frmClientes.36.vb, PromocionSMS) and the registration each is tied to.
+CREATE TABLE IF NOT EXISTS promocionessms (codigo serial, desde timestamp(3), hasta timestamp(3), tipo numeric(2),
+  descuento citext, horas citext, observaciones citext, empleado citext, codigoregistro numeric(18));
 -- frmClientesTalleres: the attention flags of a customer (guardarAtencion writes them as they change).
 CREATE TABLE IF NOT EXISTS clientes_avisos (id_cliente numeric(18), no_atender citext, cliente_muerto citext, vip citext);
 

@@ -46,7 +46,7 @@ Partial Public Class frmClientes
             Dim tamanioFormularioAviso As New Size(Me.Width / 2, Me.Height)
             Dim frAvisoClienteIncompleto As frmAvisoClienteIncompleto
             ' Needs at least one row in the EMPRESA table of dtsImpresion, or this line throws.
-            frAvisoClienteIncompleto = New frmAvisoClienteIncompleto(conBase.conexion, usuario.disco_num, usuario.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso, codigo)
+            frAvisoClienteIncompleto = New frmAvisoClienteIncompleto(conBase.conexion, util.disco_num, util.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso, codigo)
             Dim resultadoDialogo As DialogResult = frAvisoClienteIncompleto.ShowDialog()
             ' Only the abrirFormulario result lets the sale proceed. Closing the warning any other
             ' way keeps it blocked.
@@ -106,7 +106,7 @@ Partial Public Class frmClientes
                     Dim localizacionFormularioAviso As New Point(0, 0)
                     Dim tamanioFormularioAviso As New Size(200, 200)
                     Dim frAvisoTicketbai As frmAvisoTicketbai
-                    frAvisoTicketbai = New frmAvisoTicketbai(conBase.conexion, usuario.disco_num, usuario.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso)
+                    frAvisoTicketbai = New frmAvisoTicketbai(conBase.conexion, util.disco_num, util.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso)
                     frAvisoTicketbai.ShowDialog()
                     ' Reports incomplete data whatever way the warning dialog was closed.
                     Return True
@@ -134,7 +134,7 @@ Partial Public Class frmClientes
             Dim localizacionFormularioAviso As New Point(Me.Width / 2, 0)
             Dim tamanioFormularioAviso As New Size(Me.Width / 2, Me.Height)
             Dim frAvisoClienteIncompleto As frmAvisoClienteIncompleto
-            frAvisoClienteIncompleto = New frmAvisoClienteIncompleto(conBase.conexion, usuario.disco_num, usuario.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso, codigo)
+            frAvisoClienteIncompleto = New frmAvisoClienteIncompleto(conBase.conexion, util.disco_num, util.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso, codigo)
             Dim resultadoDialogo As DialogResult = frAvisoClienteIncompleto.ShowDialog()
             If resultadoDialogo = resultadoAbrirFormularioAgenda.abrirFormulario Then
                 resultado = True
@@ -152,7 +152,7 @@ Partial Public Class frmClientes
                     Dim localizacionFormularioAviso As New Point(0, 0)
                     Dim tamanioFormularioAviso As New Size(200, 200)
                     Dim frAvisoVeriFactu As frmAvisoVeriFactu
-                    frAvisoVeriFactu = New frmAvisoVeriFactu(conBase.conexion, usuario.disco_num, usuario.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso)
+                    frAvisoVeriFactu = New frmAvisoVeriFactu(conBase.conexion, util.disco_num, util.proc, dtsImpresion.Tables("EMPRESA").Rows(0)("empresa"), localizacionFormularioAviso, tamanioFormularioAviso)
                     Dim resultadoDialogo As DialogResult = frAvisoVeriFactu.ShowDialog()
                     Return True
                 End If

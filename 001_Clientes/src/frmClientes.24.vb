@@ -28,7 +28,7 @@ Partial Public Class frmClientes
                 tablaLineas = "PresupuestoLineas"
                 ' The state columns are only selected under the same condition checked after
                 ' the query, since that code reads Aceptado, FechaAceptacion and Estado.
-                If cliente AndAlso conexionGestion.idCliente = 0 Then campoEstado = ", Aceptado, FechaAceptacion, '' As 'Estado'"
+                If cliente IsNot Nothing AndAlso conexionGestion.idCliente = 0 Then campoEstado = ", Aceptado, FechaAceptacion, '' As 'Estado'"
             End If
 
             ' Quotes in the name are doubled so they stay inside the SQL literal. The upper
@@ -66,7 +66,7 @@ Partial Public Class frmClientes
                 ' joined line concepts replace the Tipo value.
                 fila("Tipo") = conceptos.Substring(0, conceptos.Length - 2)
 
-                If cliente AndAlso conexionGestion.idCliente = 0 Then
+                If cliente IsNot Nothing AndAlso conexionGestion.idCliente = 0 Then
                     If tipoVenta = "Presupuestos" Then
                         ' Only quotes with an acceptance date get a state. Aceptado 0 marks
                         ' Estado "Pendiente", and 1 writes "Aceptado" into Concepto.
@@ -91,7 +91,7 @@ Partial Public Class frmClientes
         gridVentas.Columns("Nombre").DisplayIndex = 4
         gridVentas.Columns("Tipo").DisplayIndex = 5
 
-        If cliente AndAlso conexionGestion.idCliente = 0 Then
+        If cliente IsNot Nothing AndAlso conexionGestion.idCliente = 0 Then
             For Each filaGrid As DataGridViewRow In gridVentas.Rows
                 If EstadoFecha(filaGrid.Cells("Concepto").Value) <> "accept" Then
                     filaGrid.Cells("Concepto").Style.BackColor = Color.Yellow

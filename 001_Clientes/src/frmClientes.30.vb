@@ -85,16 +85,16 @@ Partial Public Class frmClientes
 
 
         Me.regSM.idCliente = Me.codigo
-        Me.regSM.Nombre_Cliente = Me.txtNombre.Text
-        Me.regSM.Email_Cliente = Me.txtEmail.Text
+        Me.regSM.Cliente = Me.txtNombre.Text
+        Me.regSM.EmailEnvioPDF = Me.txtEmail.Text
         Me.regSM.Poblacion_Cliente = Me.txtPobFact.Text
         Me.regSM.Pais_Cliente = Me.cbPais_Fact.Text
-        Me.regSM.Telefono_Cliente = Me.txtTelefono.Text
+        Me.regSM.TelefonoMovil = Me.txtTelefono.Text
 
 
-        Me.regSM.oPermisos = Me.oPermisos
-        Me.regSM.myConexion = myConexion
-        Me.regSM.myUtilidades = myUtilidades
+        Me.regSM.permisos = Me.oPermisos
+        Me.regSM.conexion = myConexion
+        Me.regSM.util = myUtilidades
 
 
         Me.regSM.Visible = True

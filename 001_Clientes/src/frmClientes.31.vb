@@ -295,15 +295,15 @@ Partial Public Class frmClientes
         regSM.Location = cmdDirFact.Location
         regSM.lblPrograma.Text = cbTipoCliente.Text
         regSM.lblPrograma.Tag = cbTipoCliente.SelectedValue
-        regSM.codigoCliente = codigo
-        regSM.nombreCliente = txtNombre.Text
+        regSM.idCliente = codigo
+        regSM.NomCliente = txtNombre.Text
         regSM.email = txtEmail.Text
-        regSM.poblacionCliente = txtPobFact.Text
-        regSM.nombrePais = cbPais_Fact.Text
-        regSM.telefono = txtTelefono.Text
-        regSM.Empleado = NuestroEmpleado
-        regSM.NuestroUsuario = NuestroUsuario
-        regSM.NuestraConexion = NuestraConexion
+        regSM.Poblacion_Cliente = txtPobFact.Text
+        regSM.Pais_Cliente = cbPais_Fact.Text
+        regSM.TelefonoMovil = txtTelefono.Text
+        regSM.permisos = NuestroEmpleado
+        regSM.conexion = NuestroUsuario
+        regSM.util = NuestraConexion
 
         regSM.Visible = True
         regAz.Visible = True
@@ -373,9 +373,9 @@ Partial Public Class frmClientes
         bote.Width = Me.Width
         ' Placed at y = 1000 and sized to the full form width.
         bote.Location = New Point(0, 1000)
-        bote.NuestroUsuario = NuestroUsuario
-        bote.NuestraConexion = NuestraConexion
-        bote.codigoEmpleado = NuestroEmpleado.codigo
+        bote.conLocal = NuestroUsuario
+        bote.objUtilidades = NuestraConexion
+        bote.codEmpleado = NuestroEmpleado.codigo
         bote.Visible = True
 
         frBotonera.Visible = True

@@ -20,7 +20,7 @@ Partial Public Class frmClientes
             codigo = bote.CodClienteSeleccionado
             ConsultaClientes()
             'Termina mod.
-            cmdActualizarRegistros_New_Click(cmdActualizarRegistrosNuevo, Nothing)
+            cmdActualizarRegistrosNuevo_Click(cmdActualizarRegistrosNuevo, Nothing)
         End If
     End Sub
 
@@ -105,16 +105,16 @@ Partial Public Class frmClientes
         regAz.lblPrograma.Text = cbTipoCliente.Text
         regAz.lblPrograma.Tag = cbTipoCliente.SelectedValue
 
-        regAz.codCliente = codigo
-        regAz.nomCliente = txtNombre.Text
-        regAz.emailCliente = txtEmail.Text
-        regAz.poblacionCliente = txtPobFact.Text
+        regAz.idTienda = codigo
+        regAz.nombreEmpresa = txtNombre.Text
+        regAz.emailEmpresa = txtEmail.Text
+        regAz.poblacionEmpresa = txtPobFact.Text
         regAz.paisCliente = cbPais_Fact.Text
         regAz.telefonoCliente = txtTelefono.Text
 
-        regAz.permisosEmpleado = permisosEmpleado
-        regAz.cBD = cBD
-        regAz.utl = utl
+        regAz.permisos = permisosEmpleado
+        regAz.conexionBD = cBD
+        regAz.util = utl
         regAz.Visible = True
         ' The button bar is hidden while the registration panel is shown.
         frBotonera.Visible = False

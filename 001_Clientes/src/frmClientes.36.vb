@@ -79,12 +79,12 @@ Partial Public Class frmClientes
 
                         If f.ShowDialog = Windows.Forms.DialogResult.OK Then
                             ' The promotion is constant unless the staggered option is checked.
-                            Dim tipoProm As Integer = TipoPromocion.Constante
+                            Dim tipoProm As Integer = SMS.TipoPromocion.Constante
 
                             If f.optEscalonado.Checked Then
-                                tipoProm = TipoPromocion.Escalonado
+                                tipoProm = SMS.TipoPromocion.Escalonado
                             Else
-                                tipoProm = TipoPromocion.Constante
+                                tipoProm = SMS.TipoPromocion.Constante
                             End If
 
                             Dim codProcVent As Long = PromocionSMS(f.dtpDesde.Value, f.dtpHasta.Value, tipoProm, f.txtDescuento.Text, f.txtHoras.Text, f.txtObservaciones.Text, permisos.nombre)

@@ -71,6 +71,44 @@ Namespace Global.System.Data.OleDb
             Throw New NotSupportedException()
         End Function
 
+        ' frmClientes.37.vb takes its vehicles' database from a ConexionBD (AbrirConexion): the same
+        ' server's connection string, under OLE DB.
+        Public Shared Narrowing Operator CType(ByVal bd As Global.ConexionBD.ConexionBD) As OleDbConnection
+            Return New OleDbConnection(bd.conexion.ConnectionString)
+        End Operator
+
+    End Class
+
+    ' A command with ? markers bound by position, in the order its parameters are added.
+    Public Class OleDbCommand
+        Implements IDisposable
+
+        Public ReadOnly CommandText As String
+        Public ReadOnly Connection As OleDbConnection
+        Public ReadOnly Parameters As New OleDbParameterCollection
+
+        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
+            CommandText = cmdText
+            Me.Connection = connection
+        End Sub
+
+        ' Runs on an open connection only: opening one needs the OLE DB driver, which is not here.
+        Public Function ExecuteNonQuery() As Integer
+            Connection.Open()
+            Return 0
+        End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+
+    End Class
+
+    Public Class OleDbParameterCollection
+        Friend ReadOnly Valores As New List(Of Object)
+
+        Public Sub AddWithValue(ByVal parameterName As String, ByVal value As Object)
+            Valores.Add(value)
+        End Sub
     End Class
 
     Public Class OleDbDataAdapter
@@ -83,6 +121,27 @@ Namespace Global.System.Data.OleDb
 
         Public Function Fill(ByVal dataSet As DataSet, ByVal startRecord As Integer, ByVal maxRecords As Integer, ByVal srcTable As String) As Integer
             Return adaptador.Fill(dataSet, startRecord, maxRecords, srcTable)
+        End Function
+
+        Public Sub New(ByVal selectCommandText As String, ByVal selectConnection As OleDbConnection)
+            Me.New(selectCommandText, selectConnection.ConnectionString)
+        End Sub
+
+        ' The command's ? markers become SqlClient's @p0, @p1 ... with its values.
+        Public Sub New(ByVal selectCommand As OleDbCommand)
+            Dim partes() As String = selectCommand.CommandText.Split("?"c)
+            Dim texto As String = partes(0)
+            For i As Integer = 1 To partes.Length - 1
+                texto &= "@p" & (i - 1) & partes(i)
+            Next
+            adaptador = New SqlDataAdapter(texto, selectCommand.Connection.ConnectionString)
+            For i As Integer = 0 To selectCommand.Parameters.Valores.Count - 1
+                adaptador.SelectCommand.Parameters.AddWithValue("@p" & i, If(selectCommand.Parameters.Valores(i), DBNull.Value))
+            Next
+        End Sub
+
+        Public Function Fill(ByVal dataTable As DataTable) As Integer
+            Return adaptador.Fill(dataTable)
         End Function
 
     End Class

@@ -42,6 +42,9 @@ Public NotInheritable Class Clientes_Ventas
         Public Sub AbreVentaTPV(bd As Object, ut As Object, permisos As Object, ruta As Object, codigo As Object)
             MsgBox("Las ventas las abre el programa anfitrión, que no está aquí.")
         End Sub
+        Public Sub AbreVenta(bd As Object, permisos As Object, acceso As Object, iniciales As String, codigo As Long)
+            MsgBox("Las ventas las abre el programa anfitrión, que no está aquí.")
+        End Sub
     End Class
 End Class
 
@@ -70,6 +73,12 @@ Public NotInheritable Class Principal
     Public Shared webFacebook As String = "https://www.facebook.com/"
     Public Shared webTwitter As String = "https://twitter.com/"
     Public Shared WebYoutube As String = "https://www.youtube.com/"
+
+    ' frmClientes searches the demos and licences through the session (frmClientes.34.vb): the search
+    ' of licence registrations is VisorRegistros.Principal's.
+    Public Function BuscarXCriterio(ByVal tipo As Object, ByVal nombre As String, ByVal email As String, ByVal telefono As String, ByVal licencia As String) As DataTable
+        Return New VisorRegistros.Principal().BuscarXCriterio(tipo, nombre, email, telefono, licencia)
+    End Function
 End Class
 
 ' The host's company settings.
@@ -133,6 +142,15 @@ Namespace FacturacionElectronicaPV
         End Sub
         Public Sub PonerEstadoPendienteVeriFactu(cn As ConexionNet)
         End Sub
+
+        ' A customer's last electronic invoice (its series, number, date, amount): with no invoicing
+        ' system active there is none, and the series comes back empty.
+        Public Function ObtenerDatosTicketBaiClienteXCodigo(cn As ConexionNet, codigo As Long, ByRef numeroVenta As String, ByRef fechaHora As String, ByRef importe As String, ByRef numeroFactura As String) As String
+            Return ""
+        End Function
+        Public Function ObtenerDatosVeriFactuClienteXCodigo(cn As ConexionNet, codigo As Long, ByRef numeroVenta As String, ByRef fechaHora As String, ByRef importe As String, ByRef numeroFactura As String) As String
+            Return ""
+        End Function
     End Module
 
     Public Module FuncionesModificacionFacturas
@@ -281,3 +299,147 @@ Namespace ConexionODBC
     End Class
 
 End Namespace
+
+' The host's stock movements: where a movement comes from (sale, unusable stock, appliance, unusable
+' stock of a customer).
+Public Class GeneraMovimiento
+    Public Enum GenMovStockOrigen
+        MTO_VTA = 1
+        MTO_INUT = 2
+        MTO_APARATO = 3
+        MTO_INUTC = 4
+    End Enum
+End Class
+
+' The host's routines: the values an id lookup returns when it finds nothing or an empty id.
+Public NotInheritable Class Rutinas
+    Public Const NUMERO_ERROR As Integer = -1
+    Public Const NUMERO_MINIMO As Integer = 0
+End Class
+
+' The host's values of kind: the zero an empty number column is read as.
+Public NotInheritable Class Tipos
+    Public Const Numero_Cero As Integer = 0
+
+    ' The vehicle types: a public-service vehicle is "checked", a private one "revised"
+    ' (frmClientes.37.vb).
+    Public Const VehiculoPrivado As Integer = 1, VehiculoPublico As Integer = 2
+    Public Shared Function TipoPulicoPrivado(ByVal tipoVehiculo As Integer) As Boolean
+        Return tipoVehiculo = VehiculoPublico
+    End Function
+End Class
+
+' The kinds of check of a vehicle in its history.
+Public Enum TiposComprobaciones
+    Comprobacion = 1
+    Baja = 2
+End Enum
+
+' The host's menu: the name of the signed-in user is the session's.
+Public NotInheritable Class frmMenu
+    Public Shared ReadOnly Property nombreusuario As String
+        Get
+            Return Principal.nombre
+        End Get
+    End Property
+End Class
+
+Namespace Agenda_ES
+
+    ' The host's SQL pieces for the licences copied to Vellerel (frmClientesNuevos.vb): the licences
+    ' of a customer, the table they are copied to, and the pieces a statement is joined with.
+    Public NotInheritable Class Constantes
+        Public Const c_TABLE_LICENCIAS_VELLEREL As String = "Licencias_Clientes"
+        Public Const c_SQL_LICENCIAS_CLIENTES_VELLEREL As String = "SELECT * FROM Licencias_Clientes WHERE idCliente="
+        Public Const c_WHERE As String = " WHERE "
+        Public Const c_ComillaSimple As String = "'"
+
+        Public NotInheritable Class Agenda
+        End Class
+    End Class
+
+End Namespace
+
+Namespace Incidencias
+    ' frmClientes opens the incidents of a customer without saying whether a new one is started
+    ' (frmClientes.30.vb): it opens them as they are.
+    Partial Public Class frmPrincipal
+        Public Shared Function Instance(ByVal bd As ConexionBD.ConexionBD, ByVal ut As Utilidades.Utilidades1, ByVal permisos As PermisosEmpleado.PermisosEmpleado, ByVal codigo As Long) As frmPrincipal
+            Return Instance(bd, ut, permisos, codigo, False)
+        End Function
+    End Class
+End Namespace
+
+Namespace GestionConocimiento
+    ' The host's help window (frmClientes.30.vb, Label75).
+    Public Class frmAyuda
+        Inherits VentanaAnfitrionTalleres
+        Public Sub New()
+            MyBase.New("Ayuda")
+        End Sub
+        Public Shared Function Instance(ByVal bd As ConexionBD.ConexionBD, ByVal ut As Utilidades.Utilidades1, ByVal permisos As PermisosEmpleado.PermisosEmpleado, ByVal codigo As Long) As frmAyuda
+            Return New frmAyuda()
+        End Function
+    End Class
+End Namespace
+
+Namespace SMS
+
+    ' The kinds of licence of a registration, with the words the registrations grid shows.
+    Public NotInheritable Class TiposLicencia
+        Public Const NADA As Integer = 0, FreeWeb As Integer = 1, BasicSMS As Integer = 2, PremiumSMS As Integer = 3
+        Public Const BasicPaymonSMS As Integer = 4, PremiumPaymonSMS As Integer = 5, PromocionSMS As Integer = 6
+        Public Const NADA_DESC As String = "Nada", FreeWeb_DESC As String = "Free Web", BasicSMS_DESC As String = "Basic SMS"
+        Public Const PremiumSMS_DESC As String = "Premium SMS", BasicPaymonSMS_DESC As String = "Basic Paymon SMS"
+        Public Const PremiumPaymonSMS_DESC As String = "Premium Paymon SMS", PromocionSMS_DESC As String = "Promoción SMS"
+    End Class
+
+    ' A promotion keeps one discount all along, or rises by steps.
+    Public Enum TipoPromocion
+        Constante = 0
+        Escalonado = 1
+    End Enum
+
+    ' The host's choice of an SMS promotion (frmClientes.36.vb): dates, discount, hours, notes.
+    Public Class frmSelPromocion
+        Inherits VentanaAnfitrionTalleres
+        Public optEscalonado As New RadioButton, dtpDesde As New DateTimePicker, dtpHasta As New DateTimePicker
+        Public txtDescuento As New TextBox, txtHoras As New TextBox, txtObservaciones As New TextBox
+        Public Sub New(ByVal color As Color)
+            MyBase.New("Promoción")
+            BackColor = color
+        End Sub
+    End Class
+
+End Namespace
+
+' What the host's notice of an incomplete customer answers when the user chooses to go on.
+Public Enum resultadoAbrirFormularioAgenda
+    abrirFormulario = DialogResult.OK
+End Enum
+
+Namespace VariablesGlobales
+    ' The host's globals: the name of its company-data screen, which opens no sale (frmClientes.23.vb).
+    Public NotInheritable Class Variables_globales
+        Public Const DatosEmpresa As String = "DatosEmpresa"
+    End Class
+End Namespace
+
+Namespace ImpresionVentas
+    ' The host's print data (the company's row in EMPRESA), which the host fills when it prints.
+    Public NotInheritable Class Clases
+        Public Shared dtsImpresion As New DataSet
+    End Class
+End Namespace
+
+' The host's permissions of the signed-in employee by screen (its permissions file, not here): an
+' employee it restricts in nothing, as PermisosEmpleado does without rows.
+Public Enum eTipoPermiso
+    Consultar = 1
+End Enum
+
+Public NotInheritable Class NuestrosPermisosXML
+    Public Shared Function TienePermiso(ByVal pantalla As Integer, ByVal tipo As eTipoPermiso) As Boolean
+        Return True
+    End Function
+End Class

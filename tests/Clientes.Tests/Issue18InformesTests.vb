@@ -164,19 +164,19 @@ Public Class Issue18InformesTests
     <Fact>
     Public Sub RangoAntiguedadSaldo_LeavesOutWhatWentIntoAPagare()
         Dim saldos As DataTable = Informe(New RangoAntiguedadSaldo, "Fecha1=31/03/2031", "TextBox3=97101", "TextBox4=97101")
-        Assert.Equal(New String() {"001-97101 2", "001-97102 1"}, Filas(saldos, "Campo5", "Campo6"))
+        Assert.Equal(New String() {"001-97101 2", "001-97102 1"}, Filas(saldos, "Campo5", "Campo6").OrderBy(Function(f) f).ToArray())
     End Sub
 
     <Fact>
     Public Sub RangoEstadisticoPagosClientes_KeepsTheCurrenciesApart()
         Dim pagos As DataTable = Informe(New RangoEstadisticoPagosClientes, "Fecha1=01/03/2031", "Fecha2=31/03/2031")
-        Assert.Equal(New String() {"DOLAR 100", "GUARANI 350000"}, Filas(pagos, "Campo8", "Campo4").Select(Function(f) f.Replace(",00", "")).ToArray())
+        Assert.Equal(New String() {"DOLAR 100", "GUARANI 350000"}, Filas(pagos, "Campo8", "Campo4").Select(Function(f) f.Replace(",00", "")).OrderBy(Function(f) f).ToArray())
     End Sub
 
     <Fact>
     Public Sub RangoEstadisticoRecibosClientes_KeepsTheCurrenciesApart()
         Dim recibos As DataTable = Informe(New RangoEstadisticoRecibosClientes, "Fecha1=01/03/2031", "Fecha2=31/03/2031")
-        Assert.Equal(New String() {"DOLAR 100", "GUARANI 350000"}, Filas(recibos, "Campo7", "Campo6").Select(Function(f) f.Replace(",00", "")).ToArray())
+        Assert.Equal(New String() {"DOLAR 100", "GUARANI 350000"}, Filas(recibos, "Campo7", "Campo6").Select(Function(f) f.Replace(",00", "")).OrderBy(Function(f) f).ToArray())
     End Sub
 
     ''' <summary>

@@ -3,16 +3,18 @@ Partial Public Class frmClientes
 
     ' The pieces name the connection, the utilities and the employee under names of their own; all of
     ' them are the ones the constructor is handed (cBD, cUT, empleadoAcceso).
-    Private MiConexion, miConexPV, cnxWeb, MyCliente, conect, cliAzure, bd1, NuestroUsuario As ConexionBD.ConexionBD
-    Private NuestraConexion, utl As Utilidades.Utilidades1
+    Private MiConexion, miConexPV, cnxWeb, MyCliente, conect, cliAzure, bd1, NuestroUsuario, cliente As ConexionBD.ConexionBD
+    Private NuestraConexion As Utilidades.Utilidades1
     Private NuestroEmpleado, empleadoActual, clienteActual, seguridad As PermisosEmpleado.PermisosEmpleado
 
     Private Sub AsignarAlias()
-        MiConexion = cBD : miConexPV = cBD : cnxWeb = cBD : MyCliente = cBD : conect = cBD : cliAzure = cBD : bd1 = cBD : NuestroUsuario = cBD
+        MiConexion = cBD : cliente = cBD : miConexPV = cBD : cnxWeb = cBD : MyCliente = cBD : conect = cBD : cliAzure = cBD : bd1 = cBD : NuestroUsuario = cBD
         conn = cBD : conexionGestion = cBD : conexionBBDD = cBD : conectado = cBD : cBDLog = cBD : Conexion = cBD : BD = cBD : dbConex = cBD
         NuestraConexion = cUT : utl = cUT : Utilidad = cUT : Utilidades = cUT : U1 = cUT : util = cUT
         NuestroEmpleado = empleadoAcceso : empleadoActual = empleadoAcceso : clienteActual = empleadoAcceso : seguridad = empleadoAcceso
-        Permisos = empleadoAcceso : usuarios = empleadoAcceso
+        Permisos = empleadoAcceso : usuarios = empleadoAcceso : permisosEmpleado = empleadoAcceso : permisosEmp = empleadoAcceso : conBD = cBD : utilidadesApp = cUT
+        ConexionPrincipal = cBD : BD_Local = cBD : BD_Permisos = empleadoAcceso : bdClientes = cBD
+        myConexion = cBD : myUtilidades = cUT : oPermisos = empleadoAcceso : conBase = cBD : conexionBaseDatos = cBD : cfg = cBD
         UsuarioActivo = empleadoAcceso : usuario = empleadoAcceso : permEmp = empleadoAcceso
         MiConfiguracion = New ConfiguracionCRM(cBD)
     End Sub
@@ -63,7 +65,7 @@ Partial Public Class frmClientes
     End Class
 
     ' State the pieces share and that no piece sets.
-    Private verVentas As String = "", esGenerico, clientePromoFam, cliente, SMS_Enabled, TieneHonorarios, cerrar_extendido As Boolean
+    Private verVentas As String = "", esGenerico, clientePromoFam, SMS_Enabled, TieneHonorarios, cerrar_extendido As Boolean
     Private mostrarMensajesConfirmacion As Boolean = True, SinConexionInternet, EsPc_Restaurante, Cancelar, MostrarPlazos As Boolean
     Private Const SalidaCompleta As Boolean = True, BASCOENVIO As Boolean = False, BASVERIFACTUENVIO As Boolean = False
     Private numfacticbai, numfacverifactu As Long, configuracionCorreo As Object, frm_Principal1 As Object
@@ -575,6 +577,10 @@ Friend Class ConfiguracionCRM
 
     Private Function Valor(nombre As String) As Boolean
         Return fila IsNot Nothing AndAlso fila.Table.Columns.Contains(nombre) AndAlso Not IsDBNull(fila(nombre)) AndAlso CBool(fila(nombre))
+    End Function
+
+    Public Function Numero(nombre As String) As Integer
+        Return If(fila IsNot Nothing AndAlso fila.Table.Columns.Contains(nombre) AndAlso Not IsDBNull(fila(nombre)), CInt(fila(nombre)), 0)
     End Function
 
     Public ReadOnly Property ObtenerColor_Barras As Color

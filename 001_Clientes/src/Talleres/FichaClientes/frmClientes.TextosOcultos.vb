@@ -12,6 +12,11 @@ Partial Public Class frmClientes
         Throw New MissingManifestResourceException("frmClientes: la traducción de """ & texto & """ no está disponible.")
     End Function
 
+    ' The CRM's texts by number (frmClientes.31.vb: SQL pieces, column names, titles).
+    Private Function FormIdiomaCRM(ByVal numero As Integer) As String
+        Throw New MissingManifestResourceException("frmClientes: el texto " & numero & " está oculto y no está disponible.")
+    End Function
+
     Private NotInheritable Class NombresOcultos
 
         Public Function descCampoCodigo(ByVal numero As Integer) As String
