@@ -215,13 +215,19 @@ namespace SentInformes
                 "Vencimientos: " + desdeFecha.ToString("dd/MM/yyyy") + " a " + hastaFecha.ToString("dd/MM/yyyy"), det);
         }
 
+        // The company's exchanges, one row each: an exchange of several cheques keeps one
+        // CAMBIOCHEQUE row per cheque it took in, under one code, each with the exchange's number,
+        // date and totals.
+        private const string CambioUnaFila = "(SELECT CODCAMBIO, MAX(NUMCAMBIO) AS NUMCAMBIO, MAX(FECHACAMBIO) AS FECHACAMBIO, MAX(INTERES) AS INTERES, MAX(TOTAL) AS TOTAL " +
+                                             "FROM CAMBIOCHEQUE WHERE CODEMPRESA = @EmpCodigo GROUP BY CODCAMBIO)";
+
         // Detalle Cheques Cambiados: each cheque exchange between the dates with the cheques it
         // handed over.
         public DataSet InfDetalleChequesCambiados(long EmpCodigo, string EmpDescripcion, DateTime desdeFecha, DateTime hastaFecha)
         {
             DataTable det = Consulta("SELECT RTRIM(C.NUMCAMBIO) AS NUMCAMBIO, C.FECHACAMBIO, RTRIM(D.NUMCHEQUE) AS NUMCHEQUE, ISNULL(RTRIM(B.DESBANCO), '') AS BANCO, " +
-                                     "D.FECHAVCTO, D.IMPORTE, D.INTERES FROM CAMBIOCHEQUE C INNER JOIN CAMBIOCHEQUEDET D ON D.CODCAMBIO = C.CODCAMBIO " +
-                                     "LEFT JOIN BANCO B ON B.CODBANCO = D.CODBANCO WHERE C.CODEMPRESA = @EmpCodigo AND C.FECHACAMBIO >= @Desde AND C.FECHACAMBIO < @Hasta " +
+                                     "D.FECHAVCTO, D.IMPORTE, D.INTERES FROM " + CambioUnaFila + " C INNER JOIN CAMBIOCHEQUEDET D ON D.CODCAMBIO = C.CODCAMBIO " +
+                                     "LEFT JOIN BANCO B ON B.CODBANCO = D.CODBANCO WHERE C.FECHACAMBIO >= @Desde AND C.FECHACAMBIO < @Hasta " +
                                      "ORDER BY C.FECHACAMBIO, C.NUMCAMBIO, D.NUMCHEQUE",
                                      "@EmpCodigo", EmpCodigo, "@Desde", desdeFecha.Date, "@Hasta", hastaFecha.Date.AddDays(1));
             return Informe(EmpDescripcion, "Detalle de Cheques Cambiados", "Fechas: " + desdeFecha.ToString("dd/MM/yyyy") + " a " + hastaFecha.ToString("dd/MM/yyyy"), det);
@@ -232,8 +238,8 @@ namespace SentInformes
         public DataSet InfResumenChequesCambiados(long EmpCodigo, string EmpDescripcion, DateTime desdeFecha, DateTime hastaFecha)
         {
             DataTable det = Consulta("SELECT RTRIM(C.NUMCAMBIO) AS NUMCAMBIO, C.FECHACAMBIO, (SELECT COUNT(*) FROM CAMBIOCHEQUEDET D WHERE D.CODCAMBIO = C.CODCAMBIO) AS CHEQUES, " +
-                                     "ISNULL(C.INTERES, 0) AS INTERES, ISNULL(C.TOTAL, 0) AS TOTAL FROM CAMBIOCHEQUE C " +
-                                     "WHERE C.CODEMPRESA = @EmpCodigo AND C.FECHACAMBIO >= @Desde AND C.FECHACAMBIO < @Hasta ORDER BY C.FECHACAMBIO, C.NUMCAMBIO",
+                                     "ISNULL(C.INTERES, 0) AS INTERES, ISNULL(C.TOTAL, 0) AS TOTAL FROM " + CambioUnaFila + " C " +
+                                     "WHERE C.FECHACAMBIO >= @Desde AND C.FECHACAMBIO < @Hasta ORDER BY C.FECHACAMBIO, C.NUMCAMBIO",
                                      "@EmpCodigo", EmpCodigo, "@Desde", desdeFecha.Date, "@Hasta", hastaFecha.Date.AddDays(1));
             return Informe(EmpDescripcion, "Resumen de Cheques Cambiados", "Fechas: " + desdeFecha.ToString("dd/MM/yyyy") + " a " + hastaFecha.ToString("dd/MM/yyyy"), det);
         }

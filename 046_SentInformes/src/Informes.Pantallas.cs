@@ -228,8 +228,8 @@ namespace SentInformes
         {
             SqlCommand comando = new SqlCommand(
                 "SELECT RTRIM(CC.NUMCAMBIO) AS NUMCAMBIO, CC.FECHACAMBIO, RTRIM(B.DESBANCO) AS DESBANCO, RTRIM(D.NUMCHEQUE) AS NUMCHEQUE, D.FECHAVCTO, D.IMPORTE, D.INTERES " +
-                "FROM CAMBIOCHEQUE CC INNER JOIN CAMBIOCHEQUEDET D ON D.CODCAMBIO = CC.CODCAMBIO LEFT JOIN BANCO B ON B.CODBANCO = D.CODBANCO " +
-                "WHERE CC.CODEMPRESA = @EmpCodigo AND CC.CODCAMBIO = @CodCambio ORDER BY D.FECHAVCTO, D.NUMCHEQUE");
+                "FROM " + CambioUnaFila + " CC INNER JOIN CAMBIOCHEQUEDET D ON D.CODCAMBIO = CC.CODCAMBIO LEFT JOIN BANCO B ON B.CODBANCO = D.CODBANCO " +
+                "WHERE CC.CODCAMBIO = @CodCambio ORDER BY D.FECHAVCTO, D.NUMCHEQUE");
             comando.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
             comando.Parameters.AddWithValue("@CodCambio", codCambio);
             return PantallaInforme(EmpDescripcion, comando);

@@ -293,6 +293,42 @@ Public Class AnterioresTests
         End Using
     End Sub
 
+    ' Varios Cheques por Varios saves one CAMBIOCHEQUE row per cheque it takes in, under one code
+    ' and each with the exchange's total: two of 1.000.000 for two new ones of 1.000.000.
+    <Fact>
+    Public Sub ChequesCambiados_VariosPorVarios_DanCadaChequeUnaVezYElTotalDelCambio()
+        Dim fecha As New Date(2031, 2, 1 + CInt(marca) Mod 28)
+        Dim cambio As Long = CLng(Leer("SELECT ISNULL(MAX(CODCAMBIO), 0) + 1 AS C FROM CAMBIOCHEQUE").Rows(0)(0))
+        For i As Integer = 1 To 2
+            Leer("INSERT INTO CAMBIOCHEQUE (CODCAMBIO, CODEMPRESA, NUMCAMBIO, NUMCHEQUE, FECHACAMBIO, INTERES, TOTAL) VALUES (@p0, 1, @p1, @p2, @p3, 0, 2000000)", cambio, "W" & marca, "V" & i, fecha)
+            Leer("INSERT INTO CAMBIOCHEQUEDET (CODCAMBIO, NUMCHEQUE, FECHAVCTO, IMPORTE, INTERES) VALUES (@p0, @p1, @p2, 1000000, 0)", cambio, "N" & i, fecha)
+        Next
+        Dim filtro As String = "NUMCAMBIO = 'W" & marca & "'"
+        Using f As New Clientes.RangoChequesCambiados
+            f.Show()
+            f.Fecha1.Text = fecha.ToString("dd/MM/yyyy")
+            f.Fecha2.Text = fecha.ToString("dd/MM/yyyy")
+            Dim det As DataTable = Mostrar(f, f.cmdMostrar)
+            Assert.Equal(2, det.Select(filtro).Length)
+            Assert.Equal(2000000D, CDec(det.Compute("SUM(IMPORTE)", filtro)))
+        End Using
+        Using f As New Clientes.ResumenChequesCambiados
+            f.Show()
+            f.Fecha1.Text = fecha.ToString("dd/MM/yyyy")
+            f.Fecha2.Text = fecha.ToString("dd/MM/yyyy")
+            Dim filas() As DataRow = Mostrar(f, f.cmdMostrar).Select(filtro)
+            Assert.Equal(1, filas.Length)
+            Assert.Equal(2000000D, CDec(filas(0)("TOTAL")))
+        End Using
+        Using f As New Clientes.ImprimirChequesCambiados
+            f.Show()
+            f.TextBox1.Tag = cambio
+            Dim comprobante As DataTable = Mostrar(f, f.cmdMostrar)
+            Assert.Equal(2, comprobante.Rows.Count)
+            Assert.Equal(2000000D, CDec(comprobante.Compute("SUM(Campo6)", "")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub MigraCuentaCorriente_Migrar_EscribeLasCuotasPendientes()
         Dim num As String = ClienteConMovimientos()
