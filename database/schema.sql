@@ -433,6 +433,7 @@ CREATE TABLE creditos (
   tipo numeric(18)
 );
 CREATE TABLE creditoscheque (
+  codbanco numeric(18),
   codcredito numeric(18),
   numcheque citext
 );

@@ -158,6 +158,23 @@ Public Class CambioChequesTests
     End Sub
 
     <Fact>
+    Public Sub ImprimirChequesCambiados_StarFindsTheExchangeOfTheOldCheque()
+        Ejecutar("INSERT INTO CAMBIOCHEQUE (CODCAMBIO, CODEMPRESA, NUMCAMBIO, NUMCHEQUE, CODBANCO, FECHACAMBIO, TOTAL) VALUES (98101, 981, '98', 'CH981', 9811, '2026-03-10', 60000)",
+                 "INSERT INTO CAMBIOCHEQUEDET (CODCAMBIO, NUMCHEQUE, CODBANCO, FECHAVCTO, IMPORTE) VALUES (98101, 'N984', 9811, '2026-07-10', 60000)")
+        Dim t As System.Windows.Forms.Timer = Responder()
+        Dim f As New ImprimirChequesCambiados
+        Try
+            f.Show()
+            filtro = "CH981"
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.TextBox1, New Object() {New KeyPressEventArgs("*"c)})
+            Assert.Equal("98101", CStr(f.TextBox1.Tag))
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CambioCheque_StoresTheNewChequeOfTheExchange()
         Dim t As System.Windows.Forms.Timer = Responder()
         Dim f As New CambioCheque
