@@ -289,10 +289,11 @@ CREATE TABLE IF NOT EXISTS clientes_procesados_renovaciones_emails (codigoproces
 CREATE TABLE IF NOT EXISTS clientes_pv (codcliente numeric(18), codprograma numeric(18), f_fra timestamp(3));
 ALTER TABLE tiposcliente ADD COLUMN IF NOT EXISTS codtipocliente numeric(18) GENERATED ALWAYS AS (idtipo) STORED,
   ADD COLUMN IF NOT EXISTS tipocliente citext GENERATED ALWAYS AS (descripcion) STORED;
--- frmVerEstadisticas: the lines of a sale and the monthly sales of each product.
+-- frmVerEstadisticas: the lines of a sale and the monthly sales of each product (of the host's customer and
+-- shop, when it names them).
 CREATE TABLE IF NOT EXISTS v_ventas_lineas (numventa numeric(18), codproducto citext, concepto citext);
 CREATE TABLE IF NOT EXISTS v_ventas_tipo_mensual (idproducto citext, ano numeric(4), mes numeric(2),
-  unidades_totales numeric(18,2), ventas_totales numeric(18,2));
+  unidades_totales numeric(18,2), ventas_totales numeric(18,2), idcliente numeric(18), idempresa numeric(18));
 -- frmHistoricoConsumo: the tickets of a customer and the customer's rates and mail.
 CREATE TABLE IF NOT EXISTS ventas_cabecera (numero numeric(18), codcliente numeric(18), tienda numeric(18),
   fechaventa timestamp(3), total numeric(18,2), liquidado numeric(1) DEFAULT 0);

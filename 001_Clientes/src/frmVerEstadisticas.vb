@@ -109,7 +109,7 @@ Public Class frmVerEstadisticas
                 reg = cn.ConsultaBD_DataTableReader(sqlSentencia)
                 If reg.Read Then
                     ' A month with no matching rows gives a DBNull sum, which counts as 0.
-                    comp = IIf(IsDBNull(reg("sum(UNIDADES_TOTALES)")), 0, reg("sum(UNIDADES_TOTALES)"))
+                    comp = IIf(IsDBNull(reg(0)), 0, reg(0))
                 Else
                     comp = 0
                 End If
@@ -131,11 +131,11 @@ Public Class frmVerEstadisticas
             End If
             reg = cn.ConsultaBD_DataTableReader(sqlSentencia)
             If reg.Read Then
-                tot_gastos = tot_gastos + IIf(IsDBNull(reg("sum(VENTAS_TOTALES)")), 0, reg("sum(VENTAS_TOTALES)"))
+                tot_gastos = tot_gastos + IIf(IsDBNull(reg(1)), 0, reg(1))
 
                 ' FormatNumber follows the current culture, so a decimal comma is swapped for a
                 ' dot before the text is used as the point value.
-                chartComparativa.Series(1).Points.AddXY(cadenaMes, FormatNumber(IIf(IsDBNull(reg("sum(VENTAS_TOTALES)")), "0", reg("sum(VENTAS_TOTALES)")), , TriState.False, TriState.False, TriState.False).Replace(",", "."))
+                chartComparativa.Series(1).Points.AddXY(cadenaMes, FormatNumber(IIf(IsDBNull(reg(1)), "0", reg(1)), , TriState.False, TriState.False, TriState.False).Replace(",", "."))
             Else
                 chartComparativa.Series(1).Points.AddXY(cadenaMes, 0)
             End If
