@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Builds and starts the example that opens a form library as its host program does
 # (examples/Anfitrion), with the database, under Xvfb where there is no display:
-#   scripts/ejemplo.sh ProductosRecargoEquiv | Empleados | Emailer | the class name of a form
+#   scripts/ejemplo.sh ProductosRecargoEquiv | Empleados | Emailer | the class name of a form or user control [NAME=value ...]
 set -eu
 cd "$(dirname "$0")/.."
 dotnet build examples/Anfitrion/Anfitrion.vbproj -nologo -v q

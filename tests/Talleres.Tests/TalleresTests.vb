@@ -52,9 +52,9 @@ Public Class TalleresTests
         End Try
     End Function
 
-    ' The form as the example opens it, shown (its Load runs).
-    Private Shared Function Abrir(ByVal nombre As String) As Form
-        Dim f As Form = Global.Anfitrion.Anfitrion.Abrir("Clientes." & nombre)
+    ' The form as the example opens it, with the values given on its command line, shown (its Load runs).
+    Private Shared Function Abrir(ByVal nombre As String, ParamArray valores() As String) As Form
+        Dim f As Form = Global.Anfitrion.Anfitrion.Abrir("Clientes." & nombre, valores)
         f.Show()
         Return f
     End Function
@@ -221,6 +221,34 @@ Public Class TalleresTests
         End Try
     End Sub
 
+    ' Handed the host's screen for its size (as the host hands its window's), it keeps its own.
+    <Fact>
+    Public Sub Eliminar_OpensAtTheHostsSizeAndConfirms()
+        Dim f As Form = Abrir("frmEliminar", "descripcion=TALLERES 9178")
+        Try
+            Assert.InRange(f.Width, 400, Screen.PrimaryScreen.WorkingArea.Width)
+            Assert.Equal("TALLERES 9178", Control(f, "TextBox1").Text)
+            Pulsar(Control(f, "cmdGuardar"))
+            Assert.Equal(DialogResult.Yes, f.DialogResult)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' The program the host hands (as frmClientes does after frmSelPrograma) chooses the customers.
+    <Fact>
+    Public Sub ClientesActualizacion_ListsTheCustomersOfTheProgramHanded()
+        Ejecutar("INSERT INTO clientes (codigo, nombre, apellido1, apellido2, email, enviados, programa) VALUES " &
+                 "(9178, 'TALLERES', '9178', 'ACT', 'a@talleres.test', '0', 9178), (9179, 'TALLERES', '9179', 'ACT', 'b@talleres.test', '0', 9179)")
+        Dim f As Form = Abrir("frmClientesActualizacion", "_codProg=9178")
+        Try
+            Dim grid As DataGridView = CType(Control(f, "gridRegistros"), DataGridView)
+            Assert.Equal({"9178"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells("COD_CLIENTE").Value)))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ' As frmClientesTalleres opens it for a customer's new document.
     <Fact>
     Public Sub SelVehiculo_ReturnsTheVehicleChosen()
@@ -284,6 +312,25 @@ Public Class TalleresTests
             Assert.Equal("1", CStr(Valor("SELECT renovado FROM clientes WHERE codigo = 9170")))
         Finally
             ventana.Close()
+        End Try
+    End Sub
+
+    ' Named to the example, the user control opens on a window, with the host's connection.
+    <Fact>
+    Public Sub BoteLicencias_OpensOnAWindowAndListsTheRenewalDue()
+        Ejecutar("INSERT INTO programas (codprograma, programa, procesable, renovablecliente) VALUES (9166, 'TALLERES 9166', '1', '1')",
+                 "INSERT INTO clientes (codigo, codcliente, numero, estado, codtipocliente, codprograma, email, f_ultcompra, f_bajaproducto, renovado) " &
+                 "VALUES (9170, 9170, 9170, 'A', 5, 9166, 'bote@talleres.test', CURRENT_DATE + 5 - INTERVAL '1 year', CURRENT_DATE + 30, '0')")
+        Dim f As Form = Abrir("BoteLicencias")
+        Try
+            Dim bote As Control = f.Controls.OfType(Of Clientes.BoteLicencias)().Single()
+            CType(Control(bote, "dtpDesde"), DateTimePicker).Value = Date.Today
+            CType(Control(bote, "dtpHasta"), DateTimePicker).Value = Date.Today.AddDays(10)
+            Pulsar(Control(bote, "btnAceptar"))
+            Dim grid As DataGridView = CType(Control(bote, "gridRegistros"), DataGridView)
+            Assert.Contains("9170", grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells("codCliente").Value)))
+        Finally
+            f.Close()
         End Try
     End Sub
 
