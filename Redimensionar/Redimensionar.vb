@@ -2,9 +2,9 @@
 Public Class Redimensionar
 
     ' Shrinks the form (and its controls) when its designed size does not fit the screen's
-    ' working area; a form that fits keeps its size, and so does one given no screen size.
+    ' working area; a form that fits keeps its size.
     Public Sub CambiarTamaño(ByVal formulario As Form, ByVal ancho As Integer, ByVal alto As Integer, ByVal anchoPantalla As Integer, ByVal altoPantalla As Integer)
-        If ancho <= 0 OrElse alto <= 0 OrElse anchoPantalla <= 0 OrElse altoPantalla <= 0 Then Exit Sub
+        If ancho <= 0 OrElse alto <= 0 Then Exit Sub
         Dim factor As Single = CSng(Math.Min(anchoPantalla / ancho, altoPantalla / alto))
         If factor < 1 Then formulario.Scale(New SizeF(factor, factor))
     End Sub

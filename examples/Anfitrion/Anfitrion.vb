@@ -99,10 +99,11 @@ Public Module Anfitrion
     End Function
 
     ' The value named on the command line, else the host's object of the type, else its screen's
-    ' working area as a size or a place.
+    ' working area as a size or a place, or its height and width (alto, ancho).
     Private Function Valor(ByVal nombre As String, ByVal tipo As Type) As Object
         If nombrados.ContainsKey(nombre) Then Return TypeDescriptor.GetConverter(tipo).ConvertFromInvariantString(nombrados(nombre))
         Dim area As Drawing.Rectangle = Screen.PrimaryScreen.WorkingArea
+        If nombre = "alto" OrElse nombre = "ancho" Then Return If(nombre = "alto", area.Height, area.Width)
         Return {CObj(bd), ut, permisos, area.Size, area.Location}.FirstOrDefault(Function(o) tipo.IsInstanceOfType(o))
     End Function
 
