@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Starts or stops the database the program talks to: a private PostgreSQL cluster under run/
-# (created and loaded from database/schema.sql, each screen group's database/tables-*.sql and
-# database/seed.sql when new) and the SQL Server
+# (created and loaded from database/schema.sql, each screen group's database/tables-*.sql (the
+# row order's tables-orden.sql last) and database/seed.sql when new) and the SQL Server
 # stand-in (stubs/SqlServer), which speaks TDS on 127.0.0.1 and hands the T-SQL on to PostgreSQL.
 #   scripts/db.sh start | stop | status | reset (drops the cluster, so the next start loads the schema anew)
 # Ports: ELRIVO_SQL_PORT (TDS, default 1433, the one 014_BD/src/Total.xml names),
@@ -42,7 +42,7 @@ start_pg() {
     || { cat "$PGDATA/server.log"; exit 1; }
   if [ -z "$("${PSQL[@]}" -d postgres -tAc "SELECT 1 FROM pg_database WHERE datname='$DB'")" ]; then
     "${PSQL[@]}" -d postgres -c "CREATE DATABASE $DB"
-    "${PSQL[@]}" -d "$DB" -f "$ROOT/database/schema.sql" $(for f in "$ROOT"/database/tables-*.sql; do [ -f "$f" ] && printf -- '-f %s ' "$f"; done) -f "$ROOT/database/seed.sql" >"$RUN/load.log" 2>&1 \
+    "${PSQL[@]}" -d "$DB" -f "$ROOT/database/schema.sql" $(for f in "$ROOT"/database/tables-*.sql; do [ -f "$f" ] && [ "${f##*/}" != tables-orden.sql ] && printf -- '-f %s ' "$f"; done) -f "$ROOT/database/tables-orden.sql" -f "$ROOT/database/seed.sql" >"$RUN/load.log" 2>&1 \
       || { cat "$RUN/load.log"; "${PSQL[@]}" -d postgres -c "DROP DATABASE $DB"; exit 1; }
   fi
 }
