@@ -773,8 +773,8 @@ Partial Public Class Vendedor
     End Function
 
     Private Sub TextBox10_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox10.Validated
-        If cmdGrabar.Enabled = True And TextBox10.Text.Trim <> "" Then
-            If Not ValidarUsuario() Then
+        If cmdGrabar.Enabled = True Then
+            If Not ValidarUsuario() AndAlso TextBox10.Text.Trim <> "" Then
                 Mensaje("El usuario no existe, ingrese otro")
                 TextBox10.Focus()
             End If
