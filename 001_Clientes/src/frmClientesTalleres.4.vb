@@ -100,7 +100,8 @@ Partial Public Class frmClientesTalleres
         Me.Close()
     End Sub
 
-    ' Another copy of cmdVisor_Click, the one that handles cmdVisor is in .28.vb: this one stays out of the build.
+    ' Another version of cmdVisor_Click (it opens the customer's local .rvt file); the one that handles
+    ' cmdVisor, in .28.vb, opens the registrations viewer: this one stays out of the build.
 #If False Then
     Private Sub cmdVisor_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
         ' The file name is the title with ConstantesCS.cliente removed, lowercased, with ".rvt"

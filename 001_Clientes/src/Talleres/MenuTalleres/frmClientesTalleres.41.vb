@@ -365,7 +365,7 @@ Partial Public Class frmClientesTalleres
         tipoCliente = cbTipoCliente.Text
     End Sub
 
-    ' Joins the two grids' clicks (EVENTS.md): a click on a sale or on a visit of a vehicle makes its
+    ' Joins the two grids' clicks: a click on a sale or on a visit of a vehicle makes its
     ' row the current one, which the screen's buttons then act on.
     Private Sub gridVentas_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridVentas.CellClick
         If e.RowIndex >= 0 AndAlso e.RowIndex < gridVentas.Rows.Count Then gridVentas.Rows(e.RowIndex).Selected = True

@@ -7,11 +7,11 @@ Imports System.Windows.Forms
 Imports Clientes
 
 ''' <summary>
-''' Issue 18: the Planilla's pagaré over guaraní and dollar lines, the ageing without what went into a
+''' The Planilla's pagaré over guaraní and dollar lines, the ageing without what went into a
 ''' pagaré, the collection statistics by currency and the row order a table screen browses, each
 ''' through its screen, on rows of companies of their own (971, 972) in March 2031.
 ''' </summary>
-Public Class Issue18InformesTests
+Public Class PlanillaAntiguedadEstadisticosPaisTests
     Implements IDisposable
 
     Private ReadOnly empresa As Long = Principal.EmpCodigo

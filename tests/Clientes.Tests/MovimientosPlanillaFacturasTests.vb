@@ -10,13 +10,13 @@ Imports Clientes
 ''' Movimientos, Planilla, Procesos and Informes > Facturas: each screen's job on rows of a company
 ''' of its own (909), typed through the screen or written in the setup, in March 2031.
 ''' </summary>
-Public Class Issue9Tests
+Public Class MovimientosPlanillaFacturasTests
     Implements IDisposable
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-PY")
         Principal.EmpCodigo = 909
-        Principal.EmpDescripcion = "EMPRESA ISSUE 9"
+        Principal.EmpDescripcion = "EMPRESA 909"
         Principal.SucCodigo = 909
         Principal.UsuCodigo = 909
         Principal.MONEDA1 = "G9"

@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 ' Archivos > Tablas (cont.) and Movimientos: each screen of MDIClientes2.3.vb does its job on the
 ' database, driven through its own buttons and fields. The rows a job needs (customer, seller,
 ' voucher type ...) are written first with SQL under codes of their own ("T8...").
-Public Class Issue8Tests
+Public Class TablasMovimientosTests
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-PY")

@@ -11,7 +11,7 @@ Imports Clientes
 ''' setup for a company of its own (910), in March 2031. A range over March must hand the report
 ''' those rows; a range over a month without movements must hand it none.
 ''' </summary>
-Public Class Issue10Tests
+Public Class InformesCobrosChequesTests
     Implements IDisposable
 
     Private Const Marzo As String = "01/03/2031"
@@ -25,7 +25,7 @@ Public Class Issue10Tests
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-PY")
         Principal.EmpCodigo = 910
-        Principal.EmpDescripcion = "EMPRESA ISSUE 10"
+        Principal.EmpDescripcion = "EMPRESA 910"
         Ejecutar(Borrado)
         Ejecutar("INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9101, 910, 'G10', 'GUARANI', 0, 1)",
                  "INSERT INTO COTIZACION (CODEMPRESA, CODMONEDA, FECHAMOVIMIENTO, COTIZACION1VENTA, COTIZACION1COMPRA, COTIZACION2VENTA, COTIZACION2COMPRA) VALUES (910, 9101, '2026-01-01', 1, 1, 1, 1)",

@@ -7,7 +7,7 @@ Imports Clientes
 ''' Archivos > Tablas: each screen adds a row through its own Nuevo and Grabar and shows it back
 ''' read from the database.
 ''' </summary>
-Public Class Issue7Tests
+Public Class ArchivosTablasTests
     Implements IDisposable
 
     Private ReadOnly abiertos As New List(Of Form)

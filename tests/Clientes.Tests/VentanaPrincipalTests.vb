@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 ''' The screens the main window's first two menu pieces open, each driven through its own buttons
 ''' against the database stand-in (scripts/db.sh start), company 1 and user 1 of the seed.
 ''' </summary>
-Public Class Issue6Tests
+Public Class VentanaPrincipalTests
     Implements IDisposable
 
     Private ReadOnly marca As String = Now.ToString("HHmmssff")

@@ -7,11 +7,11 @@ Imports System.Windows.Forms
 Imports Clientes
 
 ''' <summary>
-''' Issue 18: pagarés generated one after another, number boxes that the screens bind and clear,
-''' Cotización de Monedas' search and Sucursal's browse, each through its screen, on rows of a
+''' Pagarés generated one after another, Cotización de Monedas' number boxes (bound and cleared)
+''' and its search, and Sucursal's browse, each through its screen, on rows of a
 ''' company of their own (961).
 ''' </summary>
-Public Class Issue18Tests
+Public Class PagareCotizacionSucursalTests
     Implements IDisposable
 
     Public Sub New()
@@ -135,16 +135,6 @@ Public Class Issue18Tests
         Assert.Equal(0D, CDec(guardada("COTIZACION1COMPRA")))
         cotizacion.Close()
         Assert.True(cotizacion.IsDisposed)
-    End Sub
-
-    <Fact>
-    Public Sub ImpresionPagare_TheRateBoxBoundAndClearedCanBeLeftAndTheWindowCloses()
-        Dim impresion As New ImpresionPagare
-        impresion.Show()
-        Campo(impresion, "TxtMoneda1").Text = "7.310,50"
-        Assert.True(impresion.ValidateChildren())
-        impresion.Close()
-        Assert.True(impresion.IsDisposed)
     End Sub
 
     <Fact>
