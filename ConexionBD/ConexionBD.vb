@@ -35,6 +35,24 @@ Public Class ConexionBD
         Return ConsultaBD_DataTable(sql).CreateDataReader()
     End Function
 
+    ' A statement whose values go as its parameters: its rows, or (GrabacionBD) the rows it touched.
+    Public Function ConsultaBD_DataTable(ByVal cmd As SqlCommand) As DataTable
+        Dim dt As New DataTable
+        cmd.Connection = conexion
+        Using da As New SqlDataAdapter(cmd)
+            da.Fill(dt)
+        End Using
+        Return dt
+    End Function
+
+    Public Function ConsultaBD_DataTableReader(ByVal cmd As SqlCommand) As DataTableReader
+        Return ConsultaBD_DataTable(cmd).CreateDataReader()
+    End Function
+
+    Public Function GrabacionBD(ByVal cmd As SqlCommand) As Integer
+        Return Ejecutar(cmd)
+    End Function
+
     ' valores: "campo=valor,campo2=valor2," with the values quoted or not; each value goes as a parameter.
     Public Function Insert_BD_Local(ByVal tabla As String, ByVal valores As String, Optional ByVal otros As String = "") As Integer
         ' Some callers hand the whole statement instead of the values: it runs as given.

@@ -229,8 +229,8 @@ Partial Public Class CambioChequesVarios
         ElseIf cheque AndAlso CLng(TextBox9.Tag) = 0 Then
             Mensaje("El código de Banco ingresado no existe")
             TextBox9.Focus()
-        ElseIf cheque AndAlso (TextBox19.Text.Trim = "" OrElse sentFuncion.Validar_Tabla("CODCOBRANZA", "CHEQUERECIBIDO", "CODBANCO = " & CLng(TextBox9.Tag) & " AND NUMCHEQUE", TextBox19.Text.Trim, EmpCodigo) > 0 OrElse
-                                  sentFuncion.Validar_Tabla("CODINGRESO", "CAJACHEQUESRECIBIDOS", "CODBANCO = " & CLng(TextBox9.Tag) & " AND NUMCHEQUE", TextBox19.Text.Trim, EmpCodigo) > 0 OrElse
+        ElseIf cheque AndAlso (TextBox19.Text.Trim = "" OrElse sentFuncion.DsRecorrerTabla("CODBANCO", "CHEQUERECIBIDO", "CODCOBRANZA > 0 AND NUMCHEQUE", TextBox19.Text.Trim, EmpCodigo).Tables(0).Select("NUMCODIGO = '" & CLng(TextBox9.Tag) & "'").Length > 0 OrElse
+                                  sentFuncion.DsRecorrerTabla("CODBANCO", "CAJACHEQUESRECIBIDOS", "CODINGRESO > 0 AND NUMCHEQUE", TextBox19.Text.Trim, EmpCodigo).Tables(0).Select("NUMCODIGO = '" & CLng(TextBox9.Tag) & "'").Length > 0 OrElse
                                   detCambioCheques.Select("CodBanco = '" & CLng(TextBox9.Tag) & "' AND NumCheque = '" & TextBox19.Text.Trim.Replace("'", "''") & "'").Length > 0) Then
             Mensaje("Ingrese un Número de Cheque que no exista")
             TextBox19.Focus()

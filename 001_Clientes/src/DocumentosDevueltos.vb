@@ -275,7 +275,7 @@ Public Class DocumentosDevueltos
             Mensaje("Marque al menos un Documento devuelto...")
             TextBox4.Focus() : Return False
         End If
-        If cmdGrabar.Text = "&Grabar" And sentFuncion.Validar_Tabla_cod_string("NUMEROPLANILLA", "DOCUMENTOSDEVUELTOS", "CODCOMPROBANTE = " & Val(TextBox1.Tag) & " AND NUMEROPLANILLA", TextBox2.Text.Trim, EmpCodigo) Then
+        If cmdGrabar.Text = "&Grabar" And sentFuncion.DsRecorrerTabla("CODCOMPROBANTE", "DOCUMENTOSDEVUELTOS", "NUMEROPLANILLA", TextBox2.Text.Trim, EmpCodigo).Tables(0).Select("NUMCODIGO = '" & Val(TextBox1.Tag) & "'").Length > 0 Then
             Mensaje("La Devolución ya existe...")
             TextBox2.Focus() : Return False
         End If

@@ -288,7 +288,7 @@ Public Class IngresoCheques
             Mensaje("Ingrese el Importe del Cheque")
             TxtMoneda1.Focus() : Return False
         End If
-        If cmdGrabar.Text = "&Grabar" And sentFuncion.Validar_Tabla_cod_string("NUMCHEQUE", "CHEQUERECIBIDO", "CODBANCO = " & Val(TextBox1.Tag) & " AND NUMCHEQUE", TextBox2.Text.Trim, EmpCodigo) Then
+        If cmdGrabar.Text = "&Grabar" And sentFuncion.DsRecorrerTabla("CODBANCO", "CHEQUERECIBIDO", "NUMCHEQUE", TextBox2.Text.Trim, EmpCodigo).Tables(0).Select("NUMCODIGO = '" & Val(TextBox1.Tag) & "'").Length > 0 Then
             Mensaje("El Cheque ya fue ingresado para este Banco...")
             TextBox2.Focus() : Return False
         End If

@@ -1061,7 +1061,7 @@ Partial Public Class Tintometrico
     Private Sub infTintometrico()
         Ver = New VerInformes
         reporte = New Reportes.infRangoTintometrico
-        reporte.SetDataSource(informe.infRangoTinto("", "", "", "", "AND t.CODTINTOMETRICO = " & Val(TextBox100.Tag) & " ", "", EmpCodigo))
+        reporte.SetDataSource(informe.infRangoTinto("", "", "", "", "", "", EmpCodigo, CLng(Val(TextBox100.Tag))))
         Ver.MyCrystalReportViewer1.DisplayGroupTree = False
         Ver.MyCrystalReportViewer1.ReportSource = reporte
         Ver.WindowState = FormWindowState.Maximized

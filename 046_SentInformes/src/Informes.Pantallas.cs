@@ -236,15 +236,18 @@ namespace SentInformes
         }
 
         // Tintometric records (ReporteTintometrico, Tintometrico): the colour formulas of the
-        // customers (C) and dates of condicion over TINTOMETRICO t, with their preparer.
-        public DataSet infRangoTinto(string desdeCliente, string hastaCliente, string desde, string hasta, string condicion, string orden, long EmpCodigo)
+        // customers (C) and dates of condicion over TINTOMETRICO t, with their preparer; only the
+        // record codTintometrico when one is given.
+        public DataSet infRangoTinto(string desdeCliente, string hastaCliente, string desde, string hasta, string condicion, string orden, long EmpCodigo, long? codTintometrico = null)
         {
             SqlCommand comando = new SqlCommand(
                 "SELECT RTRIM(C.NUMCLIENTE) AS NUMCLIENTE, RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE) AS CLIENTE, t.FECHATINTOMETRICO, RTRIM(t.CODIGOCOLOR) AS CODIGOCOLOR, " +
                 "RTRIM(P.DESPREPARADOR) AS PREPARADOR, t.MONTO, RTRIM(t.OBSERVACION) AS OBSERVACION " +
                 "FROM TINTOMETRICO t INNER JOIN CLIENTES C ON C.CODCLIENTE = t.CODCLIENTE LEFT JOIN PREPARADOR P ON P.CODPREPARADOR = t.CODPREPARADOR " +
-                "WHERE t.CODEMPRESA = @EmpCodigo " + condicion + " ORDER BY " + (string.IsNullOrEmpty((orden ?? "").Trim()) ? "1, 3" : orden));
+                "WHERE t.CODEMPRESA = @EmpCodigo " + (codTintometrico.HasValue ? "AND t.CODTINTOMETRICO = @CodTintometrico " : "") + condicion +
+                " ORDER BY " + (string.IsNullOrEmpty((orden ?? "").Trim()) ? "1, 3" : orden));
             comando.Parameters.AddWithValue("@EmpCodigo", EmpCodigo);
+            if (codTintometrico.HasValue) comando.Parameters.AddWithValue("@CodTintometrico", codTintometrico.Value);
             return PantallaInforme("", comando);
         }
             // Cities of a department (RangoGeografia): all of them, or only codCiudad when todas is false.

@@ -19,9 +19,12 @@ Public Class ConstantesVentas
         Public Const contrato_de_venta As String = "contrato_de_venta"
     End Class
     Public Class consultas
-        ' The printer and report template of a document of a shop.
-        Public Shared Function getImpresora_y_plantilla(tabla As String, documento As String, tienda As Object) As String
-            Return "SELECT impresora, plantilla_reporting FROM " & tabla & " WHERE documento = '" & documento.Replace("'", "''") & "' AND tienda = " & CLng(Val(tienda))
+        ' The printer and report template of a document of a shop: the statement, its values as parameters.
+        Public Shared Function getImpresora_y_plantilla(tabla As String, documento As String, tienda As Object) As SqlClient.SqlCommand
+            Dim cmd As New SqlClient.SqlCommand("SELECT impresora, plantilla_reporting FROM " & tabla & " WHERE documento = @documento AND tienda = @tienda")
+            cmd.Parameters.AddWithValue("@documento", documento)
+            cmd.Parameters.AddWithValue("@tienda", CLng(Val(tienda)))
+            Return cmd
         End Function
     End Class
 End Class
@@ -214,10 +217,15 @@ Namespace EnvioEmail
         End Sub
 
         Public Sub GuardarHistoricoEnvios(codigoDestino As Long, tipoDestino As String, direccion As String, texto As String, codigoEmpleado As Long)
-            bd.Insert_BD_Local("historicoEnvios", "codigoCliente=" & codigoDestino & ", tipo='" & tipoDestino.Replace("'", "''") &
-                               "', email='" & direccion.Replace("'", "''") & "', direccion='" & direccion.Replace("'", "''") &
-                               "', descripcion='" & texto.Replace("'", "''") & "', codigoEmpleado=" & codigoEmpleado &
-                               ", Fecha='" & Date.Now.ToString("yyyy-MM-dd HH:mm:ss") & "'")
+            Dim cmd As New SqlClient.SqlCommand("INSERT INTO historicoEnvios (codigoCliente, tipo, email, direccion, descripcion, codigoEmpleado, Fecha) " &
+                                                "VALUES (@cliente, @tipo, @direccion, @direccion, @texto, @empleado, @fecha)")
+            cmd.Parameters.AddWithValue("@cliente", codigoDestino)
+            cmd.Parameters.AddWithValue("@tipo", tipoDestino)
+            cmd.Parameters.AddWithValue("@direccion", direccion)
+            cmd.Parameters.AddWithValue("@texto", texto)
+            cmd.Parameters.AddWithValue("@empleado", codigoEmpleado)
+            cmd.Parameters.AddWithValue("@fecha", Date.Now.ToString("yyyy-MM-dd HH:mm:ss"))
+            bd.GrabacionBD(cmd)
         End Sub
     End Class
 

@@ -226,7 +226,9 @@ Partial Public Class frmClientes
     End Sub
 
     Private Function BuscaDistribuidor(idDistribuidor As Object) As String
-        Dim dt As DataTable = cBD.ConsultaBD_DataTable("SELECT nombre FROM clientes WHERE codigo = " & CLng(idDistribuidor))
+        Dim cmd As New SqlClient.SqlCommand("SELECT nombre FROM clientes WHERE codigo = @codigo")
+        cmd.Parameters.AddWithValue("@codigo", CLng(idDistribuidor))
+        Dim dt As DataTable = cBD.ConsultaBD_DataTable(cmd)
         Return If(dt.Rows.Count > 0, dt.Rows(0)(0).ToString(), "")
     End Function
 
@@ -373,7 +375,9 @@ Partial Public Class frmClientes
 
     ' The customer's sales by month, in gridEstadisticas.
     Private Sub cargarEstadisticas()
-        gridEstadisticas.DataSource = cBD.ConsultaBD_DataTable("SELECT MONTH(Fecha) AS Mes, COUNT(*) AS NumVentas, SUM(Total) AS Total FROM Facturas WHERE idCliente = " & codigo & " GROUP BY MONTH(Fecha) ORDER BY Mes")
+        Dim cmd As New SqlClient.SqlCommand("SELECT MONTH(Fecha) AS Mes, COUNT(*) AS NumVentas, SUM(Total) AS Total FROM Facturas WHERE idCliente = @cliente GROUP BY MONTH(Fecha) ORDER BY Mes")
+        cmd.Parameters.AddWithValue("@cliente", codigo)
+        gridEstadisticas.DataSource = cBD.ConsultaBD_DataTable(cmd)
     End Sub
 
     ' The state of a quote by its concept: "accept" once accepted.
@@ -416,7 +420,9 @@ Partial Public Class frmClientes
 
     ' The payments of an invoice or delivery note, in gridPagos; importe is what is still owed.
     Private Sub Calcular_Pago_Factura(bd As ConexionBD.ConexionBD, tabla As String, numero As Long, grid As DataGridView, ByRef importe As Double, ByRef texto As String)
-        Dim dt As DataTable = bd.ConsultaBD_DataTable("SELECT * FROM PAGOS_FACTURAS WHERE Num_Factura = " & numero)
+        Dim cmd As New SqlClient.SqlCommand("SELECT * FROM PAGOS_FACTURAS WHERE Num_Factura = @numero")
+        cmd.Parameters.AddWithValue("@numero", numero)
+        Dim dt As DataTable = bd.ConsultaBD_DataTable(cmd)
         grid.DataSource = dt
         importe = TotalFactura(numero, tabla)
         For Each fila As DataRow In dt.Rows
@@ -432,12 +438,19 @@ Partial Public Class frmClientes
     End Sub
 
     Private Function NumAlbaranConPagos(albaran As Long) As Boolean
-        Return BD.ConsultaBD_DataTable("SELECT * FROM PAGOS_ALBARANES WHERE Num_Factura = " & albaran).Rows.Count > 0
+        Return PagosAlbaran(BD, albaran).Rows.Count > 0
     End Function
 
     Private Sub datosRegistroAlbaranes(bd As ConexionBD.ConexionBD, tipo As String, albaran As Long, grid As DataGridView)
-        grid.DataSource = bd.ConsultaBD_DataTable("SELECT * FROM PAGOS_ALBARANES WHERE Num_Factura = " & albaran)
+        grid.DataSource = PagosAlbaran(bd, albaran)
     End Sub
+
+    ' The payments of a delivery note.
+    Private Shared Function PagosAlbaran(bd As ConexionBD.ConexionBD, albaran As Long) As DataTable
+        Dim cmd As New SqlClient.SqlCommand("SELECT * FROM PAGOS_ALBARANES WHERE Num_Factura = @albaran")
+        cmd.Parameters.AddWithValue("@albaran", albaran)
+        Return bd.ConsultaBD_DataTable(cmd)
+    End Function
 
     ' Electronic invoicing (never active here: see FacturacionElectronicaPV in the host's stand-in).
     Private Function ObtenerNumidLibreparaenviofacturas(tipo As String, numid As Long, ByRef numeroNuevo As Long) As Boolean
@@ -446,7 +459,11 @@ Partial Public Class frmClientes
     End Function
 
     Private Sub InsertaVentaFactElectronicaConsulta(tipo As String, numid As Long, numeroNuevo As Long)
-        conexion.Insert_BD_Local("FacturasElectronicas", "tipo='" & tipo & "', numid=" & numid & ", numero=" & numeroNuevo)
+        Dim cmd As New SqlClient.SqlCommand("INSERT INTO FacturasElectronicas (tipo, numid, numero) VALUES (@tipo, @numid, @numero)")
+        cmd.Parameters.AddWithValue("@tipo", tipo)
+        cmd.Parameters.AddWithValue("@numid", numid)
+        cmd.Parameters.AddWithValue("@numero", numeroNuevo)
+        conexion.GrabacionBD(cmd)
     End Sub
 
     ' A click on a sale's statistics shows them (MostrarEstadisticas); on its payments, the payments
@@ -498,7 +515,10 @@ Partial Public Class frmClientes
 
     ' The months' totals of quotes, delivery notes or invoices, from the procedure that sums them.
     Private Sub MostrarGrafico(procedimiento As String, anyo As Integer, mes As Integer, grafico As DataVisualization.Charting.Chart)
-        grafico.DataSource = cBD.ConsultaBD_DataTable("EXEC " & procedimiento & " " & anyo & ", " & mes)
+        Dim cmd As New SqlClient.SqlCommand("EXEC " & procedimiento & " @anyo, @mes")
+        cmd.Parameters.AddWithValue("@anyo", anyo)
+        cmd.Parameters.AddWithValue("@mes", mes)
+        grafico.DataSource = cBD.ConsultaBD_DataTable(cmd)
         grafico.DataBind()
     End Sub
 
@@ -540,8 +560,12 @@ Partial Public Class frmClientes
     Private Const campoNumVentasxMeses As String = "NumVentas"
     Private Sub graficoMensual(campo As String, anyo As Integer, mes As Integer, grafico As DataVisualization.Charting.Chart, mostrar As Boolean)
         If Not mostrar Then Exit Sub
-        grafico.DataSource = cBD.ConsultaBD_DataTable("SELECT MONTH(Fecha) AS Mes, COUNT(*) AS " & campo & " FROM Facturas WHERE idCliente = " & codigo &
-                                                       " AND YEAR(Fecha) = " & anyo & " AND MONTH(Fecha) <= " & mes & " GROUP BY MONTH(Fecha) ORDER BY Mes")
+        Dim cmd As New SqlClient.SqlCommand("SELECT MONTH(Fecha) AS Mes, COUNT(*) AS " & campo & " FROM Facturas WHERE idCliente = @cliente" &
+                                            " AND YEAR(Fecha) = @anyo AND MONTH(Fecha) <= @mes GROUP BY MONTH(Fecha) ORDER BY Mes")
+        cmd.Parameters.AddWithValue("@cliente", codigo)
+        cmd.Parameters.AddWithValue("@anyo", anyo)
+        cmd.Parameters.AddWithValue("@mes", mes)
+        grafico.DataSource = cBD.ConsultaBD_DataTable(cmd)
         grafico.DataBind()
     End Sub
 
@@ -551,13 +575,17 @@ Partial Public Class frmClientes
     ' What the customer was invoiced, in sales or in corrective invoices, and what was collected of it.
     Private Function CalculoTotalFacturaVenta(cliente As Long, tipo As String) As Double
         Dim tabla As String = If(tipo = "Factura Rectificativa", "rectificativa_venta", "factura_venta")
-        Dim dt As DataTable = cBD.ConsultaBD_DataTable("SELECT ISNULL(SUM(Total), 0) FROM " & tabla & " WHERE borrado = 0 AND anulada = 0 AND cod_cliente = " & cliente)
+        Dim cmd As New SqlClient.SqlCommand("SELECT ISNULL(SUM(Total), 0) FROM " & tabla & " WHERE borrado = 0 AND anulada = 0 AND cod_cliente = @cliente")
+        cmd.Parameters.AddWithValue("@cliente", cliente)
+        Dim dt As DataTable = cBD.ConsultaBD_DataTable(cmd)
         Return CDbl(dt.Rows(0)(0))
     End Function
 
     Private Function CalculoTotalCobrosVenta(cliente As Long, tipo As String, bd As ConexionBD.ConexionBD) As Double
         Dim tabla As String = If(tipo = "Factura Rectificativa", "rectificativa_venta", "factura_venta")
-        Dim dt As DataTable = bd.ConsultaBD_DataTable("SELECT ISNULL(SUM(Cobros), 0) FROM " & tabla & " WHERE borrado = 0 AND anulada = 0 AND cod_cliente = " & cliente)
+        Dim cmd As New SqlClient.SqlCommand("SELECT ISNULL(SUM(Cobros), 0) FROM " & tabla & " WHERE borrado = 0 AND anulada = 0 AND cod_cliente = @cliente")
+        cmd.Parameters.AddWithValue("@cliente", cliente)
+        Dim dt As DataTable = bd.ConsultaBD_DataTable(cmd)
         Return CDbl(dt.Rows(0)(0))
     End Function
 End Class

@@ -44,7 +44,9 @@ Partial Public Class frmClientes
     ' The customer's code in this company's database is the one the copy was made under
     ' (ClienteVellerel); the phones and e-mails go to it.
     Private Function copiarClienteTelefono(cBDVellerel As ConexionBD.ConexionBD, campoCodigoCliente As String, codCliente As Long, ByRef codClienteTelefono As Long) As Boolean
-        Dim dr As DataTableReader = cBDVellerel.ConsultaBD_DataTableReader("SELECT ClienteVellerel FROM Clientes WHERE " & campoCodigoCliente & "=" & codCliente)
+        Dim cmd As New SqlClient.SqlCommand("SELECT ClienteVellerel FROM Clientes WHERE " & campoCodigoCliente & " = @codigo")
+        cmd.Parameters.AddWithValue("@codigo", codCliente)
+        Dim dr As DataTableReader = cBDVellerel.ConsultaBD_DataTableReader(cmd)
         If dr.Read AndAlso Not IsDBNull(dr(0)) Then codClienteTelefono = CLng(dr(0))
         dr.Close()
         Return codClienteTelefono > 0
@@ -52,9 +54,14 @@ Partial Public Class frmClientes
 
     ' The customer's further phones, as copiarListadoMailAdi copies the e-mails.
     Private Sub copiarListadoTelefonos(cBDVellerel As ConexionBD.ConexionBD, campoCodigoCliente As String, cod As Long, clienteTablaEmpresa As Long)
-        Dim dr As DataTableReader = cBDVellerel.ConsultaBD_DataTableReader("SELECT * FROM Clientes_ListadoTelefonos WHERE " & campoCodigoCliente & "=" & cod & " AND CodClienteUnico IS NULL")
+        Dim cmd As New SqlClient.SqlCommand("SELECT * FROM Clientes_ListadoTelefonos WHERE " & campoCodigoCliente & " = @codigo AND CodClienteUnico IS NULL")
+        cmd.Parameters.AddWithValue("@codigo", cod)
+        Dim dr As DataTableReader = cBDVellerel.ConsultaBD_DataTableReader(cmd)
         While dr.Read
-            cBD.Insert_BD_Local("Clientes_ListadoTelefonos", "CodCliente=" & clienteTablaEmpresa & ",Telefono='" & dr("Telefono").ToString().Replace("'", "''") & "'")
+            Dim alta As New SqlClient.SqlCommand("INSERT INTO Clientes_ListadoTelefonos (CodCliente, Telefono) VALUES (@cliente, @telefono)")
+            alta.Parameters.AddWithValue("@cliente", clienteTablaEmpresa)
+            alta.Parameters.AddWithValue("@telefono", dr("Telefono").ToString())
+            cBD.GrabacionBD(alta)
         End While
         dr.Close()
     End Sub
@@ -72,7 +79,9 @@ Partial Public Class frmClientes
     ' The charts of a customer's sales (frmClientes.47.vb): a customer with a credit limit is
     ' charted at its limited prices.
     Private Function clienteLimitado() As Boolean
-        Dim dt As DataTable = cBD.ConsultaBD_DataTable("SELECT limite FROM clientes WHERE codigo = " & codigo)
+        Dim cmd As New SqlClient.SqlCommand("SELECT limite FROM clientes WHERE codigo = @codigo")
+        cmd.Parameters.AddWithValue("@codigo", codigo)
+        Dim dt As DataTable = cBD.ConsultaBD_DataTable(cmd)
         Return dt.Rows.Count > 0 AndAlso Not IsDBNull(dt.Rows(0)(0)) AndAlso CDbl(dt.Rows(0)(0)) > 0
     End Function
 
@@ -85,14 +94,24 @@ Partial Public Class frmClientes
     ' An SMS promotion (frmClientes.36.vb, gridAzureNuevo's EnviarEmail): it is recorded, and the
     ' registration of the row is tied to it and shown with the promotion's licence.
     Private Function PromocionSMS(desde As Date, hasta As Date, tipo As Integer, descuento As String, horas As String, observaciones As String, empleado As String) As Long
-        cBD.Insert_BD_Local("PromocionesSMS", "desde='" & desde.ToString(FORMATO_FECHA_HORA) & "',hasta='" & hasta.ToString(FORMATO_FECHA_HORA) & "',tipo=" & tipo &
-                            ",descuento='" & descuento.Replace("'", "''") & "',horas='" & horas.Replace("'", "''") & "',observaciones='" & observaciones.Replace("'", "''") &
-                            "',empleado='" & empleado.Replace("'", "''") & "'")
+        Dim cmd As New SqlClient.SqlCommand("INSERT INTO PromocionesSMS (desde, hasta, tipo, descuento, horas, observaciones, empleado) " &
+                                            "VALUES (@desde, @hasta, @tipo, @descuento, @horas, @observaciones, @empleado)")
+        cmd.Parameters.AddWithValue("@desde", desde.ToString(FORMATO_FECHA_HORA))
+        cmd.Parameters.AddWithValue("@hasta", hasta.ToString(FORMATO_FECHA_HORA))
+        cmd.Parameters.AddWithValue("@tipo", tipo)
+        cmd.Parameters.AddWithValue("@descuento", descuento)
+        cmd.Parameters.AddWithValue("@horas", horas)
+        cmd.Parameters.AddWithValue("@observaciones", observaciones)
+        cmd.Parameters.AddWithValue("@empleado", empleado)
+        cBD.GrabacionBD(cmd)
         Return CLng(cBD.ConsultaBD_DataTable("SELECT MAX(codigo) FROM PromocionesSMS").Rows(0)(0))
     End Function
 
     Private Sub ActualizarSeleccionadoMasivo(fila As DataGridViewRow, codigoPromocion As Long, tipo As Integer, desde As Date, hasta As Date, descuento As String, horas As String)
-        cBD.Update_BD_Local("PromocionesSMS", "codigoRegistro=" & CLng(fila.Cells("Codigo").Value), "codigo=" & codigoPromocion)
+        Dim cmd As New SqlClient.SqlCommand("UPDATE PromocionesSMS SET codigoRegistro = @registro WHERE codigo = @codigo")
+        cmd.Parameters.AddWithValue("@registro", CLng(fila.Cells("Codigo").Value))
+        cmd.Parameters.AddWithValue("@codigo", codigoPromocion)
+        cBD.GrabacionBD(cmd)
         fila.Cells("CodTipoLicencia").Value = SMS.TiposLicencia.PromocionSMS
         fila.Cells("TipoLicencia").Value = SMS.TiposLicencia.PromocionSMS_DESC
     End Sub
@@ -162,10 +181,11 @@ Partial Public Class frmClientes
     Private Sub ModificarHistoricoBaja(idVehiculo As Long, tipoComprobacion As Integer, msg As String, tipoVehiculo As Integer, fechaVto As Date)
         Dim cn As OleDb.OleDbConnection = ConexionBaseDatos.AbrirConexion()
         If ConexionBaseDatos.ComprobarConexion(cn) Then
-            Dim cmd As New OleDb.OleDbCommand("UPDATE [Historico] SET [descripcion] = ?, [fecha_vto] = #" & fechaVto.ToString("MM/dd/yyyy") &
-                                              "#, [tipovehiculovarchar] = ? WHERE [idVehiculo] = " & idVehiculo & " AND [tipo] = ?", cn)
+            Dim cmd As New OleDb.OleDbCommand("UPDATE [Historico] SET [descripcion] = ?, [fecha_vto] = ?, [tipovehiculovarchar] = ? WHERE [idVehiculo] = ? AND [tipo] = ?", cn)
             cmd.Parameters.AddWithValue("@descripcion", msg)
+            cmd.Parameters.AddWithValue("@fecha_vto", fechaVto.Date)
             cmd.Parameters.AddWithValue("@tipovehiculovarchar", CStr(tipoVehiculo))
+            cmd.Parameters.AddWithValue("@idVehiculo", CInt(idVehiculo))
             cmd.Parameters.AddWithValue("@tipo", CStr(tipoComprobacion))
             cmd.ExecuteNonQuery()
             cmd.Dispose()

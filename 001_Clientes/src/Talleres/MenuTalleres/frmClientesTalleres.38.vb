@@ -156,7 +156,9 @@ Partial Public Class frmClientesTalleres
 
     ' Web page of the distributor the customer belongs to.
     Private Function ObtenerWebDistribuidorAdscrito(ByVal distribuidor As Object) As String
-        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader("SELECT Web FROM Clientes WHERE Codigo = " & CLng(distribuidor))
+        Dim cmd As New SqlClient.SqlCommand("SELECT Web FROM Clientes WHERE Codigo = @codigo")
+        cmd.Parameters.AddWithValue("@codigo", CLng(distribuidor))
+        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(cmd)
         Dim web As String = ""
         If dr.Read AndAlso Not IsDBNull(dr("Web")) Then web = CStr(dr("Web"))
         dr.Close()

@@ -31,7 +31,9 @@ Partial Public Class frmClientesTalleres
     ' Customer's data as the invoicing systems need them: tax code, names and address, joined
     ' with "|"; "" when the customer is not there.
     Private Function ObtenerDatosVeriFactuClienteXCodigo(ByVal cn As Object, ByVal codCliente As Long, ByRef cif As String, ByRef razonSocial As String, ByRef nombreComercial As String, ByRef direccion As String) As String
-        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader("SELECT Nif, Nombre, NCliente, DomicilioFiscal FROM Clientes WHERE Codigo = " & codCliente)
+        Dim cmd As New SqlClient.SqlCommand("SELECT Nif, Nombre, NCliente, DomicilioFiscal FROM Clientes WHERE Codigo = @codigo")
+        cmd.Parameters.AddWithValue("@codigo", codCliente)
+        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(cmd)
         Dim datos As String = ""
         If dr.Read Then
             cif = If(IsDBNull(dr("Nif")), "", CStr(dr("Nif")))
@@ -61,12 +63,17 @@ Partial Public Class frmClientesTalleres
 
     ' The customer's sales (budgets, orders and invoices), newest first.
     Private Sub CargarDatosVentas()
-        gridVentas.DataSource = cf.ConsultaBD_DataTable("SELECT * FROM ventas WHERE codCliente = " & codigo & " ORDER BY fecha DESC")
+        Dim cmd As New SqlClient.SqlCommand("SELECT * FROM ventas WHERE codCliente = @cliente ORDER BY fecha DESC")
+        cmd.Parameters.AddWithValue("@cliente", codigo)
+        gridVentas.DataSource = cf.ConsultaBD_DataTable(cmd)
     End Sub
 
     ' Saves the vehicle typed in the data panel for the customer.
     Private Sub crear_vehiculo()
-        cf.Insert_BD_Local("vehiculos", "idCliente=" & codigo & ",matricula='" & lblMatricula.Text.Replace("'", "''") & "'")
+        Dim cmd As New SqlClient.SqlCommand("INSERT INTO vehiculos (idCliente, matricula) VALUES (@cliente, @matricula)")
+        cmd.Parameters.AddWithValue("@cliente", codigo)
+        cmd.Parameters.AddWithValue("@matricula", lblMatricula.Text)
+        cf.GrabacionBD(cmd)
         CargarDatosVehiculo()
     End Sub
 

@@ -116,21 +116,32 @@ Partial Public Class frmClientesTalleres
 
     ' True when the invoice comes from delivery notes.
     Private Function comprobarAlbaranesDeFacturas(ByVal numFactura As Long) As Boolean
-        Dim dt As DataTable = cf.ConsultaBD_DataTable("SELECT NumAlbaran FROM FacturasAlbaranes WHERE NumFactura = " & numFactura)
+        Dim cmd As New SqlClient.SqlCommand("SELECT NumAlbaran FROM FacturasAlbaranes WHERE NumFactura = @factura")
+        cmd.Parameters.AddWithValue("@factura", numFactura)
+        Dim dt As DataTable = cf.ConsultaBD_DataTable(cmd)
         Return dt.Rows.Count > 0
     End Function
 
     Private Sub cargarRegistroAlbaranes(ByVal bd As ConexionBD.ConexionBD, ByVal tipoTienda As String, ByVal numFactura As Long, ByVal grid As DataGridView)
-        grid.DataSource = bd.ConsultaBD_DataTable("SELECT * FROM FacturasAlbaranes WHERE NumFactura = " & numFactura)
+        Dim cmd As New SqlClient.SqlCommand("SELECT * FROM FacturasAlbaranes WHERE NumFactura = @factura")
+        cmd.Parameters.AddWithValue("@factura", numFactura)
+        grid.DataSource = bd.ConsultaBD_DataTable(cmd)
     End Sub
 
     Private Sub cargarRegistroPagos(ByVal numFactura As String, ByVal tipoTienda As String)
-        gridPagos.DataSource = cf.ConsultaBD_DataTable("SELECT * FROM " & cBD_local & " WHERE NumFactura = " & Val(numFactura))
+        gridPagos.DataSource = PagosFactura(cf, Val(numFactura))
     End Sub
+
+    ' The payments of an invoice.
+    Private Shared Function PagosFactura(ByVal bd As ConexionBD.ConexionBD, ByVal numFactura As Object) As DataTable
+        Dim cmd As New SqlClient.SqlCommand("SELECT * FROM " & cBD_local & " WHERE NumFactura = @factura")
+        cmd.Parameters.AddWithValue("@factura", numFactura)
+        Return bd.ConsultaBD_DataTable(cmd)
+    End Function
 
     ' Payments of a document into the grid, their sum in pagado and the text of the balance.
     Private Sub getInfoSaldo(ByVal bd As ConexionBD.ConexionBD, ByVal tipo As String, ByVal numFactura As Long, ByVal grid As DataGridView, ByRef pagado As Double, ByRef texto As String)
-        Dim dt As DataTable = bd.ConsultaBD_DataTable("SELECT * FROM " & cBD_local & " WHERE NumFactura = " & numFactura)
+        Dim dt As DataTable = PagosFactura(bd, numFactura)
         grid.DataSource = dt
         pagado = 0
         For Each fila As DataRow In dt.Rows
@@ -197,7 +208,9 @@ Partial Public Class frmClientesTalleres
 
     ' Total invoiced to a customer, and what was paid of it.
     Private Function getTotalFacturado(ByVal codCliente As Long, ByVal tipo As String) As Double
-        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader("SELECT SUM(total) AS total FROM facturascab WHERE cliente = " & codCliente)
+        Dim cmd As New SqlClient.SqlCommand("SELECT SUM(total) AS total FROM facturascab WHERE cliente = @cliente")
+        cmd.Parameters.AddWithValue("@cliente", codCliente)
+        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(cmd)
         Dim total As Double = 0
         If dr.Read AndAlso Not IsDBNull(dr("total")) Then total = CDbl(dr("total"))
         dr.Close()
@@ -205,7 +218,9 @@ Partial Public Class frmClientesTalleres
     End Function
 
     Private Function getTotalCobrado(ByVal codCliente As Long, ByVal tipo As String, ByVal bd As ConexionBD.ConexionBD) As Double
-        Dim dr As DataTableReader = bd.ConsultaBD_DataTableReader("SELECT SUM(p.Importe) AS total FROM " & cBD_local & " p INNER JOIN facturascab f ON f.numero = p.NumFactura WHERE f.cliente = " & codCliente)
+        Dim cmd As New SqlClient.SqlCommand("SELECT SUM(p.Importe) AS total FROM " & cBD_local & " p INNER JOIN facturascab f ON f.numero = p.NumFactura WHERE f.cliente = @cliente")
+        cmd.Parameters.AddWithValue("@cliente", codCliente)
+        Dim dr As DataTableReader = bd.ConsultaBD_DataTableReader(cmd)
         Dim total As Double = 0
         If dr.Read AndAlso Not IsDBNull(dr("total")) Then total = CDbl(dr("total"))
         dr.Close()
@@ -274,7 +289,9 @@ Partial Public Class frmClientesTalleres
 
     ' The text of a message sent (historicoemails).
     Private Function RecuperaComunicacion(ByVal idComunicacion As Long) As String
-        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader("SELECT texto FROM historicoemails WHERE id = " & idComunicacion)
+        Dim cmd As New SqlClient.SqlCommand("SELECT texto FROM historicoemails WHERE id = @id")
+        cmd.Parameters.AddWithValue("@id", idComunicacion)
+        Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(cmd)
         Dim texto As String = ""
         If dr.Read AndAlso Not IsDBNull(dr("texto")) Then texto = CStr(dr("texto"))
         dr.Close()
@@ -291,7 +308,9 @@ Partial Public Class frmClientesTalleres
 
     ' Score of the customer: how many sales it has.
     Private Sub actualizaScoreCliente()
-        cf.Update_BD_Local("Clientes", "Score=" & cf.ConsultaBD_DataTable("SELECT * FROM ventas WHERE codCliente = " & codigo).Rows.Count, "codigo=" & codigo)
+        Dim cmd As New SqlClient.SqlCommand("UPDATE Clientes SET Score = (SELECT COUNT(*) FROM ventas WHERE codCliente = @codigo) WHERE codigo = @codigo")
+        cmd.Parameters.AddWithValue("@codigo", codigo)
+        cf.GrabacionBD(cmd)
     End Sub
 
     Private Sub CerrarPaneles()
@@ -328,7 +347,9 @@ Partial Public Class frmClientesTalleres
     Private Class GestionClientes
         Public ReadOnly drCliente As DataRow
         Public Sub New(ByVal bd As ConexionBD.ConexionBD, ByVal codigo As Long)
-            Dim dt As DataTable = bd.ConsultaBD_DataTable("SELECT * FROM Clientes WHERE Codigo = " & codigo)
+            Dim cmd As New SqlClient.SqlCommand("SELECT * FROM Clientes WHERE Codigo = @codigo")
+            cmd.Parameters.AddWithValue("@codigo", codigo)
+            Dim dt As DataTable = bd.ConsultaBD_DataTable(cmd)
             If dt.Rows.Count > 0 Then drCliente = dt.Rows(0)
         End Sub
     End Class
@@ -351,12 +372,20 @@ Partial Public Class frmClientesTalleres
 
     ' The workshop of a registration (its shop) goes into the customer's orders of that car.
     Private Sub CargarTallerEnPedidos(ByVal codCliente As Long, ByVal bastidor As Object, ByVal idTienda As Object)
-        cf.Update_BD_Local("clientespedidoliquidacion", "idtienda=" & CLng(idTienda), "idcliente=" & codCliente & " AND bastidor='" & CStr(bastidor).Replace("'", "''") & "'")
+        Dim cmd As New SqlClient.SqlCommand("UPDATE clientespedidoliquidacion SET idtienda = @tienda WHERE idcliente = @cliente AND bastidor = @bastidor")
+        cmd.Parameters.AddWithValue("@tienda", CLng(idTienda))
+        cmd.Parameters.AddWithValue("@cliente", codCliente)
+        cmd.Parameters.AddWithValue("@bastidor", CStr(bastidor))
+        cf.GrabacionBD(cmd)
     End Sub
 
     ' The spare parts of a customer's registrations of that shop.
     Private Sub BuscarRepuestos(ByVal codCliente As Long, ByVal idCliente As Object, ByVal tienda As Object)
-        gridRegistros.DataSource = cf.ConsultaBD_DataTable("SELECT * FROM RegistroAveriasTalleres WHERE codigo = " & codCliente & " AND idCliente = " & CLng(idCliente) & " AND tienda = " & CLng(tienda))
+        Dim cmd As New SqlClient.SqlCommand("SELECT * FROM RegistroAveriasTalleres WHERE codigo = @codigo AND idCliente = @idCliente AND tienda = @tienda")
+        cmd.Parameters.AddWithValue("@codigo", codCliente)
+        cmd.Parameters.AddWithValue("@idCliente", CLng(idCliente))
+        cmd.Parameters.AddWithValue("@tienda", CLng(tienda))
+        gridRegistros.DataSource = cf.ConsultaBD_DataTable(cmd)
     End Sub
 #End Region
 
