@@ -20,10 +20,13 @@ Public Class AnfitrionTests
         Ejecutar(Borrado)
     End Sub
 
-    Private Shared Function Ejecutar(ByVal sentencia As String) As Object
+    Private Shared Function Ejecutar(ByVal sentencia As String, ByVal ParamArray valores() As Object) As Object
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
             Using cmd As New SqlCommand(sentencia, cnn)
+                For i As Integer = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
                 Return cmd.ExecuteScalar()
             End Using
         Finally
@@ -32,7 +35,7 @@ Public Class AnfitrionTests
     End Function
 
     Private Shared Function Fila(ByVal nombre As String) As String
-        Dim r As Object = Ejecutar("SELECT CAST(codigo AS VARCHAR(20)) + '|' + CAST(impuesto AS VARCHAR(20)) + '|' + CAST(recargoequiv AS VARCHAR(20)) FROM configuracion_prod_recargo_equiv WHERE nombre = '" & nombre & "'")
+        Dim r As Object = Ejecutar("SELECT CAST(codigo AS VARCHAR(20)) + '|' + CAST(impuesto AS VARCHAR(20)) + '|' + CAST(recargoequiv AS VARCHAR(20)) FROM configuracion_prod_recargo_equiv WHERE nombre = @p0", nombre)
         Return If(r Is Nothing OrElse IsDBNull(r), Nothing, CStr(r))
     End Function
 

@@ -19,18 +19,18 @@ Public Class ChequesTests
         Principal.EmpCodigo = 951
         Principal.SucCodigo = 951
         Ejecutar(Borrado)
-        Ejecutar("INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9511, 951, 'G51', 'GUARANI', 0, 1)",
+        Ejecutar({"INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9511, 951, 'G51', 'GUARANI', 0, 1)",
                  "INSERT INTO SUCURSAL (CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES (951, 951, 'S51', 'SUCURSAL CINCUENTA')",
                  "INSERT INTO BANCO (CODBANCO, CODEMPRESA, NUMBANCO, DESBANCO) VALUES (9511, 951, 'B51', 'BANCO CINCUENTA')",
                  "INSERT INTO COBRADOR (CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES (9511, 951, 'C51', 'COBRADOR CINCUENTA')",
                  "INSERT INTO CLIENTES (CODCLIENTE, CODEMPRESA, NUMCLIENTE, APELLIDO, NOMBRE, CODCOBRADOR) VALUES (9511, 951, '9511', 'PRUEBA', 'CINCUENTA', 9511)",
                  "INSERT INTO ESTADOCHEQUE (CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES (9511, 951, 'E51', 'EN CARTERA', 1)",
-                 "INSERT INTO TIPOFORMACOBRO (CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO) VALUES (9511, 951, 'CH51', 'CHEQUE')")
+                 "INSERT INTO TIPOFORMACOBRO (CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO) VALUES (9511, 951, 'CH51', 'CHEQUE')"})
         For Each numero As Integer In New Integer() {1001, 1002}
-            Ejecutar("INSERT INTO COBRANZAS (CODCOBRANZA, CODEMPRESA, CODSUCURSAL, CODCLIENTE, CODCOBRADOR, CODFORCOBRO, CODMONEDA, MON_CODMONEDA, FECHACOBRO, FECHAPROCESO, IMPORTECOBRO) " &
-                     "VALUES (" & (9510000 + numero) & ", 951, 951, 9511, 9511, 9511, 9511, 9511, '2031-03-02', '2031-03-02', 100000)",
+            Ejecutar({"INSERT INTO COBRANZAS (CODCOBRANZA, CODEMPRESA, CODSUCURSAL, CODCLIENTE, CODCOBRADOR, CODFORCOBRO, CODMONEDA, MON_CODMONEDA, FECHACOBRO, FECHAPROCESO, IMPORTECOBRO) " &
+                     "VALUES (@p0, 951, 951, 9511, 9511, 9511, 9511, 9511, '2031-03-02', '2031-03-02', 100000)",
                      "INSERT INTO CHEQUERECIBIDO (NUMCHEQUE, CODBANCO, CODCOBRANZA, CODEMPRESA, CODSUCURSAL, CODESTADO, CODFORCOBRO, CODMONEDA, FECHAVCTO, IMPORTE, COTIZACION1, COTIZACION2, LIBRADOR) " &
-                     "VALUES ('" & numero & "', 9511, " & (9510000 + numero) & ", 951, 951, 9511, 9511, 9511, '2031-04-02', 100000, 1, 1, 'LIBRADOR " & numero & "')")
+                     "VALUES (@p1, 9511, @p0, 951, 951, 9511, 9511, 9511, '2031-04-02', 100000, 1, 1, @p2)"}, 9510000 + numero, CStr(numero), "LIBRADOR " & numero)
         Next
     End Sub
 
@@ -48,11 +48,14 @@ Public Class ChequesTests
         End Get
     End Property
 
-    Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
+    Private Shared Sub Ejecutar(ByVal sentencias() As String, ByVal ParamArray valores() As Object)
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
             For Each sentencia As String In sentencias
                 Using cmd As New SqlCommand(sentencia, cnn)
+                    For i As Integer = 0 To valores.Length - 1
+                        cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                    Next
                     cmd.ExecuteNonQuery()
                 End Using
             Next

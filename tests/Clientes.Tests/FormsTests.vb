@@ -20,7 +20,7 @@ Public Class FormsTests
         Principal.EmpDescripcion = "EMPRESA FORMS"
         Principal.UsuCodigo = 1
         Ejecutar(Borrado)
-        Ejecutar("INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9201, 920, 'G92', 'GUARANI', 0, 1)",
+        Ejecutar({"INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9201, 920, 'G92', 'GUARANI', 0, 1)",
                  "INSERT INTO COTIZACION (CODEMPRESA, CODMONEDA, FECHAMOVIMIENTO, COTIZACION1VENTA, COTIZACION1COMPRA, COTIZACION2VENTA, COTIZACION2COMPRA) VALUES (920, 9201, '2026-01-01', 1, 1, 1, 1)",
                  "INSERT INTO PLANCUENTAS (CODPLANCUENTA, CODEMPRESA, NUMPLANCUENTA, DESPLANCUENTA) VALUES (9201, 920, '1.1.01', 'DEUDORES')",
                  "INSERT INTO TIPOCOMPROBANTE (CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES (9201, 920, 'R92', 'RECIBO')",
@@ -51,7 +51,7 @@ Public Class FormsTests
                  "INSERT INTO CLIENTES (CODCLIENTE, CODEMPRESA, NUMCLIENTE, APELLIDO, NOMBRE, CODVENDEDOR, RUC, CODPLANCUENTA) VALUES (9203, 920, 'C3', 'TERCERO', 'EVA', 9201, '800-3', 9201)",
                  "INSERT INTO VENTAS (CODVENTA, CODEMPRESA, CODCLIENTE, CODVENDEDOR, CODMONEDA, NUMVENTA, FECHAVENTA) VALUES (9201, 920, 9203, 9201, 9201, '001-9201', '2026-03-02')",
                  "INSERT INTO FACTURACOBRAR (CODVENTA, CODEMPRESA, CODNUMEROCUOTA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES (9201, 920, 1, 150000, 50000, '2026-03-10')",
-                 "INSERT INTO FACTURACOBRAR (CODVENTA, CODEMPRESA, CODNUMEROCUOTA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES (9201, 920, 2, 150000, 150000, '2026-04-10')")
+                 "INSERT INTO FACTURACOBRAR (CODVENTA, CODEMPRESA, CODNUMEROCUOTA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES (9201, 920, 2, 150000, 150000, '2026-04-10')"})
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -71,11 +71,14 @@ Public Class FormsTests
         End Get
     End Property
 
-    Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
+    Private Shared Sub Ejecutar(ByVal sentencias() As String, ByVal ParamArray valores() As Object)
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
             For Each sentencia As String In sentencias
                 Using cmd As New SqlCommand(sentencia, cnn)
+                    For i As Integer = 0 To valores.Length - 1
+                        cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                    Next
                     cmd.ExecuteNonQuery()
                 End Using
             Next
@@ -145,7 +148,7 @@ Public Class FormsTests
             caja.SetText("1")
             cuentaDigitada = caja.Cuenta
         Next
-        Ejecutar("UPDATE PLANCUENTAS SET NUMPLANCUENTA = '" & cuentaDigitada & "' WHERE CODPLANCUENTA = 9201")
+        Ejecutar({"UPDATE PLANCUENTAS SET NUMPLANCUENTA = @p0 WHERE CODPLANCUENTA = 9201"}, cuentaDigitada)
         Return cuentaDigitada
     End Function
 
@@ -320,7 +323,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub ConfiguracionEmail_KeepsTheSettings()
-        Ejecutar("DELETE FROM CONFIGURACION_EMAIL")
+        Ejecutar({"DELETE FROM CONFIGURACION_EMAIL"})
         Dim t As System.Windows.Forms.Timer = CerrarMensajes()
         Try
             For Each host As String In New String() {"smtp.uno", "smtp.dos"}
@@ -338,7 +341,7 @@ Public Class FormsTests
             leida.Close()
         Finally
             t.Dispose()
-            Ejecutar("DELETE FROM CONFIGURACION_EMAIL")
+            Ejecutar({"DELETE FROM CONFIGURACION_EMAIL"})
         End Try
     End Sub
 End Class

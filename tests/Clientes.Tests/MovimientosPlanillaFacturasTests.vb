@@ -70,11 +70,14 @@ Public Class MovimientosPlanillaFacturasTests
         End Try
     End Sub
 
-    Private Shared Function Leer(ByVal sentencia As String) As DataTable
+    Private Shared Function Leer(ByVal sentencia As String, ByVal ParamArray valores() As Object) As DataTable
         Dim datos As New DataTable
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
             Using da As New SqlDataAdapter(sentencia, cnn)
+                For i As Integer = 0 To valores.Length - 1
+                    da.SelectCommand.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
                 da.Fill(datos)
             End Using
         Finally
@@ -164,7 +167,7 @@ Public Class MovimientosPlanillaFacturasTests
             Assert.Equal(1, lineas.Rows.Count)
             Assert.Equal(2D, CDec(lineas.Rows(0)("CODNUMEROCUOTA")))
             Assert.Equal(150000D, CDec(lineas.Rows(0)("IMPORTE")))
-            Dim pagare As DataTable = Leer("SELECT CODCLIENTE, SALDOPAGARE FROM PAGARE WHERE CODPAGARE = " & lineas.Rows(0)("CODPAGARE").ToString)
+            Dim pagare As DataTable = Leer("SELECT CODCLIENTE, SALDOPAGARE FROM PAGARE WHERE CODPAGARE = @p0", lineas.Rows(0)("CODPAGARE"))
             Assert.Equal(9091D, CDec(pagare.Rows(0)("CODCLIENTE")))
             Dim informe As DataTable = Informado()
             Assert.Equal("001-9091", informe.Rows.Cast(Of DataRow)().Single()("Campo5"))

@@ -17,10 +17,14 @@ Public Class TablasMovimientosTests
     End Sub
 
 #Region "Ayudas"
-    Private Shared Function Escalar(ByVal sql As String) As Object
+    Private Shared Function Escalar(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
-            Return New SqlCommand(sql, cnn).ExecuteScalar()
+            Dim cmd As New SqlCommand(sql, cnn)
+            For i As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            Return cmd.ExecuteScalar()
         Finally
             cnn.Close()
         End Try
@@ -112,7 +116,7 @@ Public Class TablasMovimientosTests
     End Function
 
     Private Shared Function Saldo(ByVal codventa As Long, ByVal cuota As Integer) As Decimal
-        Return CDec(Escalar("SELECT SALDOCUOTA FROM FACTURACOBRAR WHERE CODVENTA = " & codventa & " AND CODNUMEROCUOTA = " & cuota))
+        Return CDec(Escalar("SELECT SALDOCUOTA FROM FACTURACOBRAR WHERE CODVENTA = @p0 AND CODNUMEROCUOTA = @p1", codventa, cuota))
     End Function
 #End Region
 
@@ -175,7 +179,7 @@ Public Class TablasMovimientosTests
         Finally
             ' The company's default currency is given back to the one it had.
             Ejecutar("DELETE FROM MONEDA WHERE NUMMONEDA IN ('T8U', 'T8E')")
-            If Not IsDBNull(predeterminada) Then Ejecutar("UPDATE MONEDA SET PRIORIDAD = 1 WHERE CODMONEDA = " & predeterminada.ToString)
+            If Not IsDBNull(predeterminada) Then Escalar("UPDATE MONEDA SET PRIORIDAD = 1 WHERE CODMONEDA = @p0", predeterminada)
         End Try
     End Sub
 
@@ -355,7 +359,7 @@ Public Class TablasMovimientosTests
             ConfirmandoSi(Sub() Pulsar(f, "cmdEliminar"))
         End Using
         Assert.Equal(100000D, Saldo(venta1, 1))
-        Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM FACTURAAFECTADA WHERE CODVENTA = " & venta1)))
+        Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM FACTURAAFECTADA WHERE CODVENTA = @p0", venta1)))
         Assert.Equal(0L, CLng(Escalar("SELECT COUNT(*) FROM COBRANZAS WHERE NUMCOMPROBANTE = 'REC-0004'")))
     End Sub
 
@@ -394,7 +398,7 @@ Public Class TablasMovimientosTests
         End Using
         Assert.Equal(0D, Saldo(venta1, 1))
         Assert.Equal(20000D, Saldo(venta1, 2))
-        Assert.Equal(0D, CDec(Escalar("SELECT SALDOCOBRO FROM COBRANZAS WHERE CODCOBRANZA = " & anticipo)))
+        Assert.Equal(0D, CDec(Escalar("SELECT SALDOCOBRO FROM COBRANZAS WHERE CODCOBRANZA = @p0", anticipo)))
     End Sub
 #End Region
 

@@ -14,8 +14,18 @@ Public Class FuncionTests
         End Try
     End Sub
 
-    Private Shared Function Valor(ByVal sql As String) As Object
-        Return New Global.Funcion.Funcion().ExecuteScalar(sql)
+    Private Shared Function Valor(ByVal sql As String, ByVal ParamArray valores() As Object) As Object
+        Dim cnn As New SqlConnection
+        Call New BD.ABD().Abrir(cnn)
+        Try
+            Dim cmd As New SqlCommand(sql, cnn)
+            For i As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            Return cmd.ExecuteScalar()
+        Finally
+            cnn.Close()
+        End Try
     End Function
 
     <Fact>
@@ -77,9 +87,9 @@ Public Class FuncionTests
             Dim primera As Integer = iva.Insertar(1, "9904", "10", "IVA 10", "10", "1,1", "1")
             Dim segunda As Integer = iva.Insertar(1, "9904", "5", "IVA 5", "5", "1,05", "1")
             Assert.NotEqual(0, segunda)
-            Assert.Equal(0, CInt(Valor("SELECT PRIORIDAD FROM IVA WHERE CODIVA = " & primera)))
-            Assert.Equal(1, CInt(Valor("SELECT PRIORIDAD FROM IVA WHERE CODIVA = " & segunda)))
-            Assert.Equal(1, CInt(Valor("SELECT PRIORIDAD FROM IVA WHERE CODIVA = " & otraEmpresa)))
+            Assert.Equal(0, CInt(Valor("SELECT PRIORIDAD FROM IVA WHERE CODIVA = @p0", primera)))
+            Assert.Equal(1, CInt(Valor("SELECT PRIORIDAD FROM IVA WHERE CODIVA = @p0", segunda)))
+            Assert.Equal(1, CInt(Valor("SELECT PRIORIDAD FROM IVA WHERE CODIVA = @p0", otraEmpresa)))
         Finally
             Ejecutar(limpiar)
         End Try

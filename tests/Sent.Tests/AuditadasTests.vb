@@ -9,13 +9,13 @@ Public Class AuditadasTests
 
     Public Sub New()
         Limpiar(Emp, Tablas)
-        Ejecutar("DELETE FROM AUDITORIATABLAS WHERE EMPRESA = " & Emp,
-                 "INSERT INTO USUARIO(CODUSUARIO, CODEMPRESA, DESUSUARIO, NIVELCUENTA) VALUES(98131, " & Emp & ", 'ANA', 1)")
+        Ejecutar({"DELETE FROM AUDITORIATABLAS WHERE EMPRESA = @p0",
+                 "INSERT INTO USUARIO(CODUSUARIO, CODEMPRESA, DESUSUARIO, NIVELCUENTA) VALUES(98131, @p0, 'ANA', 1)"}, Emp)
     End Sub
 
     Private Shared Sub Terminar()
         Limpiar(Emp, Tablas)
-        Ejecutar("DELETE FROM AUDITORIATABLAS WHERE EMPRESA = " & Emp)
+        Ejecutar({"DELETE FROM AUDITORIATABLAS WHERE EMPRESA = @p0"}, Emp)
     End Sub
 
     Private Shared Function Codigo(ByVal dt As DataTable) As Long
@@ -25,8 +25,8 @@ Public Class AuditadasTests
 
     'Insert, change and delete each left one audit row, by the user's name.
     Private Shared Sub AuditoriaCompleta(ByVal tabla As String)
-        Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = " & Emp & " AND TABLA = '" & tabla & "' AND USUARIO = 'ANA'")))
-        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = " & Emp & " AND ELIMINAR = 1")))
+        Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = @p0 AND TABLA = @p1 AND USUARIO = 'ANA'", Emp, tabla)))
+        Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = @p0 AND ELIMINAR = 1", Emp)))
     End Sub
 
     <Fact>
@@ -85,7 +85,7 @@ Public Class AuditadasTests
         Dim v As New SentVendedor.SentVendedor
         Try
             Assert.True(New sentTipoVendedor.SentTipoVendedor().Insertar("EXT", "Externo", 98131, Emp))
-            Dim tipo As Long = CLng(Valor("SELECT CODTIPOVENDEDOR FROM TIPOVENDEDOR WHERE CODEMPRESA = " & Emp))
+            Dim tipo As Long = CLng(Valor("SELECT CODTIPOVENDEDOR FROM TIPOVENDEDOR WHERE CODEMPRESA = @p0", Emp))
             Assert.True(v.Insertar("V1", "Carlos Ruiz", "Palma 1", "021 000", "0981 000", tipo, 0, 0, "0", 0, 98131, Emp))
             Dim cod As Long = Codigo(v.DsRecorrerCodigo(Emp))
             Dim fila As DataRow = v.DsRecorrerDescripcion(cod).Rows(0)
@@ -127,12 +127,12 @@ Public Class AuditadasTests
     <Fact>
     Public Sub TipoListaPrecio_InsertReadChangeDelete()
         Dim t As New sentTipoListaPrecio.TipoListaPrecio
-        Ejecutar("INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98131, " & Emp & ", 'GS', 'Guaraníes', 0, 1)")
+        Ejecutar({"INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98131, @p0, 'GS', 'Guaraníes', 0, 1)"}, Emp)
         Try
             Assert.True(t.Insertar("L1", "Contado", "Lista de Precios", 98131, 0, "0", "0", 98131, Emp))
             Dim baseLista As Long = Codigo(t.DsRecorrerCodigo(Emp))
             Assert.True(t.Insertar("L2", "Crédito", "Lista de Precios", 98131, baseLista, "1", "10", 98131, Emp))
-            Dim cod As Long = CLng(Valor("SELECT CODLISTA FROM TIPOLISTA WHERE NUMLISTA = 'L2' AND CODEMPRESA = " & Emp))
+            Dim cod As Long = CLng(Valor("SELECT CODLISTA FROM TIPOLISTA WHERE NUMLISTA = 'L2' AND CODEMPRESA = @p0", Emp))
             Dim fila As DataRow = t.DsRecorrerDescripcion(cod).Rows(0)
             Assert.Equal("Crédito", fila("DESLISTA"))
             Assert.Equal("Guaraníes", fila("DESMONEDA"))
@@ -144,7 +144,7 @@ Public Class AuditadasTests
             Assert.Equal(15D, CDec(fila("PORCENTAJE")))
             Assert.True(t.Eliminar(cod, "L2", "Crédito 30 días", "Lista de Precios", 98131, Emp))
             Assert.Equal(0, t.DsRecorrerDescripcion(cod).Rows.Count)
-            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = " & Emp & " AND ELIMINAR = 1 AND TABLA = 'Lista de Precios'")))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = @p0 AND ELIMINAR = 1 AND TABLA = 'Lista de Precios'", Emp)))
         Finally
             Terminar()
         End Try
@@ -153,8 +153,8 @@ Public Class AuditadasTests
     <Fact>
     Public Sub Supervisor_InsertReadChangeDelete()
         Dim s As New sentSupervisor.sentSupervisor
-        Ejecutar("INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98131, " & Emp & ", '1', 'Casa central')",
-                 "INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98131, " & Emp & ", 'Z1', 'Norte')")
+        Ejecutar({"INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98131, @p0, '1', 'Casa central')",
+                 "INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98131, @p0, 'Z1', 'Norte')"}, Emp)
         Try
             Assert.True(s.Insertar("S1", "Mario Paz", 98131, "021 111", "0982 111", 98131, 98131, Emp))
             Dim cod As Long = Codigo(s.DsRecorrerCodigo(Emp))

@@ -7,18 +7,18 @@ Public Class BancosTests
 
     Public Sub New()
         Terminar()
-        Ejecutar("INSERT INTO BANCO(CODBANCO, CODEMPRESA, NUMBANCO, DESBANCO) VALUES(98191, " & Emp & ", 'B1', 'Banco Uno')",
-                 "INSERT INTO CUENTABANCARIA(CODBANCO, CODEMPRESA, CODMONEDA, NUMCUENTA, DESCRIPCION) VALUES(98191, " & Emp & ", 98191, '9819-01', 'Cuenta corriente')",
-                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98191, " & Emp & ", 'GS', 'Guaraníes', 0, 1)",
-                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98191, " & Emp & ", '1', 'Casa central')",
-                 "INSERT INTO TIPODEBITO(CODTIPODEBITO, CODEMPRESA, NUMTIPODEBITO, DESTIPODEBITO, IMPRIMECHEQUE) VALUES(98191, " & Emp & ", 'CH', 'Cheque', 1)",
-                 "INSERT INTO TIPOCHEQUE(CODTIPOCHEQUE, CODEMPRESA, NUMTIPOCHEQUE, DESTIPOCHEQUE) VALUES(98191, " & Emp & ", 'D', 'Diferido')")
+        Ejecutar({"INSERT INTO BANCO(CODBANCO, CODEMPRESA, NUMBANCO, DESBANCO) VALUES(98191, @p0, 'B1', 'Banco Uno')",
+                 "INSERT INTO CUENTABANCARIA(CODBANCO, CODEMPRESA, CODMONEDA, NUMCUENTA, DESCRIPCION) VALUES(98191, @p0, 98191, '9819-01', 'Cuenta corriente')",
+                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98191, @p0, 'GS', 'Guaraníes', 0, 1)",
+                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98191, @p0, '1', 'Casa central')",
+                 "INSERT INTO TIPODEBITO(CODTIPODEBITO, CODEMPRESA, NUMTIPODEBITO, DESTIPODEBITO, IMPRIMECHEQUE) VALUES(98191, @p0, 'CH', 'Cheque', 1)",
+                 "INSERT INTO TIPOCHEQUE(CODTIPOCHEQUE, CODEMPRESA, NUMTIPOCHEQUE, DESTIPOCHEQUE) VALUES(98191, @p0, 'D', 'Diferido')"}, Emp)
     End Sub
 
     Private Shared Sub Terminar()
         Limpiar(Emp, Tablas)
-        Ejecutar("DELETE FROM BANCO WHERE CODBANCO = 98191", "DELETE FROM TIPODEBITO WHERE CODTIPODEBITO = 98191",
-                 "DELETE FROM TIPOCHEQUE WHERE CODTIPOCHEQUE = 98191", "DELETE FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp)
+        Ejecutar({"DELETE FROM BANCO WHERE CODBANCO = 98191", "DELETE FROM TIPODEBITO WHERE CODTIPODEBITO = 98191",
+                 "DELETE FROM TIPOCHEQUE WHERE CODTIPOCHEQUE = 98191", "DELETE FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = @p0"}, Emp)
     End Sub
 
     <Fact>
@@ -46,10 +46,10 @@ Public Class BancosTests
             Assert.True(d.Eliminar(CLng(cod), "98191", "1", "1", "500000", 98191, "1002", 98191, "Pinturas del Sur SA", 98191, "15/03/2024", "05/04/2024",
                                    ordenes, "9819-01", 98191, 1, Emp))
             Assert.Equal(0, d.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
-            Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp & " AND MOVIMIENTO = 'Carga de Cheques'")))
+            Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = @p0 AND MOVIMIENTO = 'Carga de Cheques'", Emp)))
             'The audit rows name the branch, debit type, cheque type and bank of the company.
-            Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp & " AND SUCURSAL = 'Casa central' " &
-                                       "AND COMPROBANTE LIKE 'Tipo Débito = Cheque %Tipo de Cheque = Diferido' AND NUMERO LIKE '%Banco = Banco Uno%'")))
+            Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = @p0 AND SUCURSAL = 'Casa central' " &
+                                       "AND COMPROBANTE LIKE 'Tipo Débito = Cheque %Tipo de Cheque = Diferido' AND NUMERO LIKE '%Banco = Banco Uno%'", Emp)))
         Finally
             Terminar()
         End Try

@@ -9,19 +9,19 @@ Public Class ChequesTests
 
     Public Sub New()
         Terminar()
-        Ejecutar("INSERT INTO BANCO(CODBANCO, NUMBANCO, DESBANCO) VALUES(98151, 'B1', 'Banco Uno')",
-                 "INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98151, " & Emp & ", 'C1', 'Ana', 'Vera')",
-                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98151, " & Emp & ", 'GS', 'Guaraníes', 0, 1)",
-                 "INSERT INTO ESTADOCHEQUE(CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES(98151, " & Emp & ", 'CAR', 'En cartera', 1)",
-                 "INSERT INTO ESTADOCHEQUE(CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES(98152, " & Emp & ", 'DEP', 'Depositado', 0)",
-                 "INSERT INTO TIPOFORMACOBRO(CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD) VALUES(98151, " & Emp & ", 'CH', 'Cheque', '0')",
-                 "INSERT INTO COBRADOR(CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES(98151, " & Emp & ", 'K1', 'Juan Cobrador')",
-                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98151, " & Emp & ", '1', 'Casa central')")
+        Ejecutar({"INSERT INTO BANCO(CODBANCO, NUMBANCO, DESBANCO) VALUES(98151, 'B1', 'Banco Uno')",
+                 "INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98151, @p0, 'C1', 'Ana', 'Vera')",
+                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98151, @p0, 'GS', 'Guaraníes', 0, 1)",
+                 "INSERT INTO ESTADOCHEQUE(CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES(98151, @p0, 'CAR', 'En cartera', 1)",
+                 "INSERT INTO ESTADOCHEQUE(CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES(98152, @p0, 'DEP', 'Depositado', 0)",
+                 "INSERT INTO TIPOFORMACOBRO(CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD) VALUES(98151, @p0, 'CH', 'Cheque', '0')",
+                 "INSERT INTO COBRADOR(CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES(98151, @p0, 'K1', 'Juan Cobrador')",
+                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98151, @p0, '1', 'Casa central')"}, Emp)
     End Sub
 
     Private Shared Sub Terminar()
         Limpiar(Emp, Tablas)
-        Ejecutar("DELETE FROM BANCO WHERE CODBANCO = 98151")
+        Ejecutar({"DELETE FROM BANCO WHERE CODBANCO = 98151"})
     End Sub
 
     'A cheque of 1.500.000 Gs. entered through IngresoCheque, as the cheque entry screen saves it.
@@ -52,7 +52,7 @@ Public Class ChequesTests
             Assert.Equal("Depositado", fila("DESESTADO"))
             Assert.True(i.Eliminar(98151, "0012345", cobranza, 98151, 98151))
             Assert.Equal(0, i.DsRecorrerDescripcion("0012345", 98151, Emp).Tables(0).Rows.Count)
-            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM COBRANZAS WHERE CODEMPRESA = " & Emp)))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM COBRANZAS WHERE CODEMPRESA = @p0", Emp)))
         Finally
             Terminar()
         End Try

@@ -17,7 +17,7 @@ Public Class ClientesTests
     <Fact>
     Public Sub Clientes_InsertReadChangeDelete()
         Dim c As New SentClientes.Clientes
-        Ejecutar("INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98141, " & Emp & ", 'Z1', 'Centro')")
+        Ejecutar({"INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98141, @p0, 'Z1', 'Centro')"}, Emp)
         Try
             Dim cod As Integer = NuevoCliente()
             Assert.NotEqual(0, cod)
@@ -65,8 +65,8 @@ Public Class ClientesTests
     <Fact>
     Public Sub Codeudores_InsertReadChangeDelete()
         Dim c As New SentCodeudores.SentCodeudores
-        Ejecutar("INSERT INTO ESTADOCIVIL(CODCIVIL, CODEMPRESA, NUMCIVIL, DESCIVIL) VALUES(98141, " & Emp & ", 'S', 'Soltero')",
-                 "INSERT INTO ESTADOCIVIL(CODCIVIL, CODEMPRESA, NUMCIVIL, DESCIVIL) VALUES(98142, " & Emp & ", 'C', 'Casado')")
+        Ejecutar({"INSERT INTO ESTADOCIVIL(CODCIVIL, CODEMPRESA, NUMCIVIL, DESCIVIL) VALUES(98141, @p0, 'S', 'Soltero')",
+                 "INSERT INTO ESTADOCIVIL(CODCIVIL, CODEMPRESA, NUMCIVIL, DESCIVIL) VALUES(98142, @p0, 'C', 'Casado')"}, Emp)
         Try
             Assert.True(c.Insertar("3456789", "Luis", "Ortiz", "Brasil 300", New Date(1980, 3, 25), 98141, 1, Emp))
             Assert.Equal("3456789", c.DsRecorrerCodigo(Emp).Tables(0).Rows(0)("CEDULA"))
@@ -86,19 +86,19 @@ Public Class ClientesTests
     <Fact>
     Public Sub CircuitoVisitas_ReadsTheRouteAndItsVisitDays()
         Dim c As New sentCircuitoVisitas.sentCircuitoVisitas
-        Ejecutar("INSERT INTO CIRCUITO(CODCIRCUITO, CODEMPRESA, NUMCIRCUITO, DESCIRCUITO) VALUES(98141, " & Emp & ", 'R1', 'Ruta norte')",
-                 "INSERT INTO CIRCUITODIAS(CODDIAS, NUMDIAS, DESDIAS) VALUES(98141, 'LU', 'Lunes')")
+        Ejecutar({"INSERT INTO CIRCUITO(CODCIRCUITO, CODEMPRESA, NUMCIRCUITO, DESCIRCUITO) VALUES(98141, @p0, 'R1', 'Ruta norte')",
+                 "INSERT INTO CIRCUITODIAS(CODDIAS, NUMDIAS, DESDIAS) VALUES(98141, 'LU', 'Lunes')"}, Emp)
         Try
             Assert.Equal(98141L, CLng(c.DsRecorrerCodigo(Emp).Rows(0)("CODCIRCUITO")))
             Assert.Equal("Ruta norte", c.DsRecorrerDescripcion(98141, Emp).Rows(0)("DESCIRCUITO"))
             Assert.False(c.ExisteVisitas(98141, Emp))
-            Ejecutar("INSERT INTO CIRCUITOVISITAS(CODCIRCUITO, CODDIAS, CODEMPRESA) VALUES(98141, 98141, " & Emp & ")")
+            Ejecutar({"INSERT INTO CIRCUITOVISITAS(CODCIRCUITO, CODDIAS, CODEMPRESA) VALUES(98141, 98141, @p0)"}, Emp)
             Assert.True(c.ExisteVisitas(98141, Emp))
             Assert.True(c.ExisteDetalleVisitas(98141, 98141, Emp))
             Assert.Equal("Lunes", c.CargarVisitas(98141, Emp).Rows(0)("DESDIAS"))
         Finally
             Limpiar(Emp, Tablas)
-            Ejecutar("DELETE FROM CIRCUITODIAS WHERE CODDIAS = 98141")
+            Ejecutar({"DELETE FROM CIRCUITODIAS WHERE CODDIAS = 98141"})
         End Try
     End Sub
 

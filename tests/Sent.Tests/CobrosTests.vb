@@ -11,18 +11,18 @@ Public Class CobrosTests
 
     Public Sub New()
         Terminar()
-        Ejecutar("INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98161, " & Emp & ", 'C1', 'Ana', 'Vera')",
-                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98161, " & Emp & ", 'GS', 'Guaraníes', 0, 1)",
-                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98161, " & Emp & ", '1', 'Casa central')",
-                 "INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98161, " & Emp & ", 'ND', 'Nota de débito')",
-                 "INSERT INTO COBRADOR(CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES(98161, " & Emp & ", 'K1', 'Juan Cobrador')",
-                 "INSERT INTO TIPOFORMACOBRO(CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD) VALUES(98161, " & Emp & ", 'EF', 'Efectivo', '1')",
-                 "INSERT INTO VENDEDOR(CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES(98161, " & Emp & ", 'V1', 'Carlos Ruiz')")
+        Ejecutar({"INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98161, @p0, 'C1', 'Ana', 'Vera')",
+                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98161, @p0, 'GS', 'Guaraníes', 0, 1)",
+                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98161, @p0, '1', 'Casa central')",
+                 "INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98161, @p0, 'ND', 'Nota de débito')",
+                 "INSERT INTO COBRADOR(CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES(98161, @p0, 'K1', 'Juan Cobrador')",
+                 "INSERT INTO TIPOFORMACOBRO(CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO, PRIORIDAD) VALUES(98161, @p0, 'EF', 'Efectivo', '1')",
+                 "INSERT INTO VENDEDOR(CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES(98161, @p0, 'V1', 'Carlos Ruiz')"}, Emp)
     End Sub
 
     Private Shared Sub Terminar()
-        Ejecutar("DELETE FROM PAGARECUOTAS WHERE CODPAGARE IN (SELECT CODPAGARE FROM PAGARE WHERE CODEMPRESA = " & Emp & ")",
-                 "DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE IN (98161, 98162)", "DELETE FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp)
+        Ejecutar({"DELETE FROM PAGARECUOTAS WHERE CODPAGARE IN (SELECT CODPAGARE FROM PAGARE WHERE CODEMPRESA = @p0)",
+                 "DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE IN (98161, 98162)", "DELETE FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = @p0"}, Emp)
         Limpiar(Emp, Tablas)
     End Sub
 
@@ -38,7 +38,7 @@ Public Class CobrosTests
     End Function
 
     Private Shared Function Saldo(ByVal venta As Long, ByVal cuota As Integer) As Decimal
-        Return CDec(Valor("SELECT SALDOCUOTA FROM FACTURACOBRAR WHERE CODVENTA = " & venta & " AND CODNUMEROCUOTA = " & cuota))
+        Return CDec(Valor("SELECT SALDOCUOTA FROM FACTURACOBRAR WHERE CODVENTA = @p0 AND CODNUMEROCUOTA = @p1", venta, cuota))
     End Function
 
     <Fact>
@@ -59,11 +59,11 @@ Public Class CobrosTests
             fila = d.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)
             Assert.Equal("20/03/2024", fila("FECHAVENTA"))
             Assert.Equal(330000D, CDec(fila("totalgravada")))
-            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM FACTURACOBRAR WHERE CODVENTA = " & cod)))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM FACTURACOBRAR WHERE CODVENTA = @p0", cod)))
             Assert.Equal(330000D, Saldo(cod, 1))
             Assert.True(d.Eliminar(cod, 98161, Cuotas({1, "20/04/2024", "330.000"})))
             Assert.Equal(0, d.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
-            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM FACTURACOBRAR WHERE CODVENTA = " & cod)))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM FACTURACOBRAR WHERE CODVENTA = @p0", cod)))
         Finally
             Terminar()
         End Try
@@ -72,7 +72,7 @@ Public Class CobrosTests
     <Fact>
     Public Sub CobroRetencion_InsertReadChangeDelete()
         Dim c As New SentCobroRetencion.CobroRetencion
-        Ejecutar("INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA) VALUES(98161, 1, " & Emp & ", 100000, 100000)")
+        Ejecutar({"INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA) VALUES(98161, 1, @p0, 100000, 100000)"}, Emp)
         Dim pagos As New DataTable
         pagos.Columns.Add("cuota", GetType(Integer))
         pagos.Columns.Add("nro_debito", GetType(Long))
@@ -91,7 +91,7 @@ Public Class CobrosTests
             Assert.True(c.Modificar(cod, "0001", 1, Emp, 98161, 98161, 98161, 98161, 98161, 98161, "2", 30000, 0, 5000, 1, 1, "15/03/2024", pagos))
             Assert.Equal(5000D, CDec(c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows(0)("TOTALDESCUENTO")))
             Assert.Equal(50000D, Saldo(98161, 1))
-            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM FACTURAAFECTADA WHERE CODCOBRANZA = " & cod)))
+            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM FACTURAAFECTADA WHERE CODCOBRANZA = @p0", cod)))
             Assert.True(c.Eliminar(CStr(cod)))
             Assert.Equal(0, c.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
         Finally
@@ -102,8 +102,8 @@ Public Class CobrosTests
     <Fact>
     Public Sub Pagare_InsertReadDelete_MovesTheInvoiceBalanceAndBack()
         Dim p As New SentPagare.Pagare
-        Ejecutar("INSERT INTO VENTAS(CODVENTA, CODEMPRESA, CODCLIENTE, CODMONEDA, CODCOMPROBANTE, NUMVENTA, COTIZACION1, COTIZACION2) VALUES(98161, " & Emp & ", 98161, 98161, 98161, '77', 1, 1)",
-                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA) VALUES(98161, 1, " & Emp & ", 300000, 300000)")
+        Ejecutar({"INSERT INTO VENTAS(CODVENTA, CODEMPRESA, CODCLIENTE, CODMONEDA, CODCOMPROBANTE, NUMVENTA, COTIZACION1, COTIZACION2) VALUES(98161, @p0, 98161, 98161, 98161, '77', 1, 1)",
+                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA) VALUES(98161, 1, @p0, 300000, 300000)"}, Emp)
         Dim factura As New DataTable
         For Each c As String In {"Codventa", "CantidadDecimales", "CotizacionDia"}
             factura.Columns.Add(c)
@@ -141,8 +141,8 @@ Public Class CobrosTests
     <Fact>
     Public Sub DocumentosEntregados_InsertReadChangeDelete()
         Dim d As New SentDocumentosEntregados.SentDocumentosEntregados
-        Ejecutar("INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98162, " & Emp & ", 'PAG', 'Pagaré')",
-                 "INSERT INTO DETPC(CODEMPRESA, CODSUCURSAL, IP, CODCOMPROBANTE, ULTIMO) VALUES(" & Emp & ", 98161, '127.0.0.1', 98161, 6)")
+        Ejecutar({"INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98162, @p0, 'PAG', 'Pagaré')",
+                 "INSERT INTO DETPC(CODEMPRESA, CODSUCURSAL, IP, CODCOMPROBANTE, ULTIMO) VALUES(@p0, 98161, '127.0.0.1', 98161, 6)"}, Emp)
         Dim detalle As New DataTable
         For Each c As String In {"CodVenta", "NUMEROCUOTA", "Importe", "OBSERVACION"}
             detalle.Columns.Add(c)
@@ -156,19 +156,19 @@ Public Class CobrosTests
             Dim fila As DataRow = d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows(0)
             Assert.Equal("Juan Cobrador", fila("DESREPARTIDOR"))
             Assert.Equal("15/03/2024", fila("FECHAPLANILLA"))
-            Assert.Equal(7D, CDec(Valor("SELECT ULTIMO FROM DETPC WHERE CODEMPRESA = " & Emp)))
-            Dim pagare As Long = CLng(Valor("SELECT CODPAGARE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA = " & Emp))
-            Assert.Equal("P-7", CStr(Valor("SELECT NUMPAGARE FROM PAGARE WHERE CODPAGARE = " & pagare)).Trim)
+            Assert.Equal(7D, CDec(Valor("SELECT ULTIMO FROM DETPC WHERE CODEMPRESA = @p0", Emp)))
+            Dim pagare As Long = CLng(Valor("SELECT CODPAGARE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA = @p0", Emp))
+            Assert.Equal("P-7", CStr(Valor("SELECT NUMPAGARE FROM PAGARE WHERE CODPAGARE = @p0", pagare)).Trim)
             detalle.Rows.Add(98161, 2, "50.000", "")
             Assert.True(d.Modificar(CStr(Emp), "1", "98161", "98161", "7", "98161", 2, "Ruta centro", "", "", detalle, "1", "16/03/2024",
                                     98161, "P-7", "30/04/2024", "200.000", "98161", "98161", pagare))
             Assert.Equal(2, d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows.Count)
             Assert.Equal("16/03/2024", d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows(0)("FECHAPLANILLA"))
-            Assert.Equal(200000D, CDec(Valor("SELECT SALDOPAGARE FROM PAGARE WHERE CODPAGARE = " & pagare)))
+            Assert.Equal(200000D, CDec(Valor("SELECT SALDOPAGARE FROM PAGARE WHERE CODPAGARE = @p0", pagare)))
             Assert.True(d.Eliminar("98161", "7", Emp, 98161, 1, 98161, "16/03/2024", detalle))
             Assert.Equal(0, d.DsRecorrerDescripcion(98161, 7, Emp).Tables(0).Rows.Count)
-            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = " & Emp & " AND SUCURSAL = 'Casa central' " &
-                                       "AND COMPROBANTE = 'Nota de débito Cobrador = Juan Cobrador'")))
+            Assert.Equal(2, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = @p0 AND SUCURSAL = 'Casa central' " &
+                                       "AND COMPROBANTE = 'Nota de débito Cobrador = Juan Cobrador'", Emp)))
         Finally
             Terminar()
         End Try
@@ -176,9 +176,9 @@ Public Class CobrosTests
 
     <Fact>
     Public Sub SaldoCliente_SaldoFactura_ListsOnlyTheClientsOpenInstalments()
-        Ejecutar("INSERT INTO VENTAS(CODVENTA, CODEMPRESA, CODCLIENTE, CODMONEDA, CODCOMPROBANTE, NUMVENTA, COTIZACION1, COTIZACION2) VALUES(98161, " & Emp & ", 98161, 98161, 98161, '77', 1, 1)",
-                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES(98161, 1, " & Emp & ", 100000, 0, '2024-04-15')",
-                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES(98161, 2, " & Emp & ", 100000, 60000, '2024-05-15')")
+        Ejecutar({"INSERT INTO VENTAS(CODVENTA, CODEMPRESA, CODCLIENTE, CODMONEDA, CODCOMPROBANTE, NUMVENTA, COTIZACION1, COTIZACION2) VALUES(98161, @p0, 98161, 98161, 98161, '77', 1, 1)",
+                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES(98161, 1, @p0, 100000, 0, '2024-04-15')",
+                 "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODEMPRESA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES(98161, 2, @p0, 100000, 60000, '2024-05-15')"}, Emp)
         Dim dr As SqlDataReader = New SentSaldoCliente.SaldoCliente().SaldoFactura(98161, Emp)
         Try
             Assert.True(dr.Read())

@@ -8,13 +8,13 @@ Public Class MetasTests
     Public Sub New()
         Terminar()
         'The centre's number (7) differs from its code (98201), as codes are MAX + 1 and numbers are typed.
-        Ejecutar("INSERT INTO COMISIONADMINISTRATIVA(CODCOMISIONADMINISTRATIVA, CODEMPRESA, NUMCOMISIONADMINISTRATIVA, DESCOMISIONADMINISTRATIVA) VALUES(98201, " & Emp & ", '7', 'Centro Sur')",
-                 "INSERT INTO USUARIO(CODUSUARIO, CODEMPRESA, DESUSUARIO, NIVELCUENTA) VALUES(98201, " & Emp & ", 'ANA', 1)")
+        Ejecutar({"INSERT INTO COMISIONADMINISTRATIVA(CODCOMISIONADMINISTRATIVA, CODEMPRESA, NUMCOMISIONADMINISTRATIVA, DESCOMISIONADMINISTRATIVA) VALUES(98201, @p0, '7', 'Centro Sur')",
+                 "INSERT INTO USUARIO(CODUSUARIO, CODEMPRESA, DESUSUARIO, NIVELCUENTA) VALUES(98201, @p0, 'ANA', 1)"}, Emp)
     End Sub
 
     Private Shared Sub Terminar()
         Limpiar(Emp, Tablas)
-        Ejecutar("DELETE FROM AUDITORIATABLAS WHERE EMPRESA = " & Emp)
+        Ejecutar({"DELETE FROM AUDITORIATABLAS WHERE EMPRESA = @p0"}, Emp)
     End Sub
 
     'The grid of the targets screen: the centre column holds the centre's number as typed.
@@ -45,7 +45,7 @@ Public Class MetasTests
             Assert.Equal(1200000D, CDec(filas(1)("VERDE")))
             Assert.True(m.Eliminar(Detalle("1.200.000"), "2024", "98201", 98201, Emp))
             Assert.Equal(0, m.DsRecorrerDescripcion(2024, 98201, "").Tables(0).Rows.Count)
-            Assert.Equal(4, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = " & Emp & " AND USUARIO = 'ANA'")))
+            Assert.Equal(4, CInt(Valor("SELECT COUNT(*) FROM AUDITORIATABLAS WHERE EMPRESA = @p0 AND USUARIO = 'ANA'", Emp)))
         Finally
             Terminar()
         End Try

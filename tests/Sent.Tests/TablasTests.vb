@@ -59,7 +59,7 @@ Public Class TablasTests
     <Fact>
     Public Sub Cobrador_InsertReadChangeDelete()
         Dim c As New SentCobrador.Cobrador
-        Ejecutar("INSERT INTO USUARIO(CODUSUARIO, CODEMPRESA, DESUSUARIO, NIVELCUENTA) VALUES(7, " & Emp & ", 'MARTA', 3)")
+        Ejecutar({"INSERT INTO USUARIO(CODUSUARIO, CODEMPRESA, DESUSUARIO, NIVELCUENTA) VALUES(7, @p0, 'MARTA', 3)"}, Emp)
         Try
             Dim cod As Integer = c.Insertar(0, 1, CStr(Emp), "C1", "Juan Pérez", 0)
             Assert.Equal(CLng(cod), Codigo(c.DsRecorrerCodigo(Emp)))
@@ -163,8 +163,8 @@ Public Class TablasTests
     <Fact>
     Public Sub Sucursal_InsertReadChangeDelete()
         Dim s As New SentSucursal.Sucursal
-        Ejecutar("INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98121, " & Emp & ", 'Z1', 'Centro')",
-                 "INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98122, " & Emp & ", 'Z2', 'Este')")
+        Ejecutar({"INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98121, @p0, 'Z1', 'Centro')",
+                 "INSERT INTO ZONA(CODZONA, CODEMPRESA, NUMZONA, DESZONA) VALUES(98122, @p0, 'Z2', 'Este')"}, Emp)
         Try
             Assert.True(s.Insertar("1", "Casa central", "Palma 100", "98121", "021 100", 1, CStr(Emp)))
             Dim cod As Long = Codigo(s.DsRecorrerCodigo(Emp))

@@ -8,18 +8,18 @@ Public Class VentasTests
 
     Public Sub New()
         Terminar()
-        Ejecutar("INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98171, " & Emp & ", 'C1', 'Ana', 'Vera')",
-                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98171, " & Emp & ", 'GS', 'Guaraníes', 0, 1)",
-                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98171, " & Emp & ", '1', 'Casa central')",
+        Ejecutar({"INSERT INTO CLIENTES(CODCLIENTE, CODEMPRESA, NUMCLIENTE, NOMBRE, APELLIDO) VALUES(98171, @p0, 'C1', 'Ana', 'Vera')",
+                 "INSERT INTO MONEDA(CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES(98171, @p0, 'GS', 'Guaraníes', 0, 1)",
+                 "INSERT INTO SUCURSAL(CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES(98171, @p0, '1', 'Casa central')",
                  "INSERT INTO TIPOCOMPROBANTE(CODCOMPROBANTE, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES(98171, 'FC', 'Factura crédito')",
-                 "INSERT INTO DETPC(CODEMPRESA, CODSUCURSAL, IP, CODCOMPROBANTE, ULTIMO) VALUES(" & Emp & ", 98171, '127.0.0.1', 98171, 41)",
-                 "INSERT INTO VENDEDOR(CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES(98171, " & Emp & ", 'V1', 'Carlos Ruiz')",
-                 "INSERT INTO PRODUCTOS(CODPRODUCTO, CODEMPRESA, CODIGOBARRA, DESPRODUCTO, CODMONEDA, CODIVA) VALUES(98171, " & Emp & ", '7840001', 'Pintura blanca 4 l', 98171, 1)")
+                 "INSERT INTO DETPC(CODEMPRESA, CODSUCURSAL, IP, CODCOMPROBANTE, ULTIMO) VALUES(@p0, 98171, '127.0.0.1', 98171, 41)",
+                 "INSERT INTO VENDEDOR(CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR) VALUES(98171, @p0, 'V1', 'Carlos Ruiz')",
+                 "INSERT INTO PRODUCTOS(CODPRODUCTO, CODEMPRESA, CODIGOBARRA, DESPRODUCTO, CODMONEDA, CODIVA) VALUES(98171, @p0, '7840001', 'Pintura blanca 4 l', 98171, 1)"}, Emp)
     End Sub
 
     Private Shared Sub Terminar()
-        Ejecutar("DELETE FROM VENTASDETALLE WHERE CODPRODUCTO = 98171", "DELETE FROM PRODUCTOSUCURSAL WHERE CODPRODUCTO = 98171",
-                 "DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE = 98171")
+        Ejecutar({"DELETE FROM VENTASDETALLE WHERE CODPRODUCTO = 98171", "DELETE FROM PRODUCTOSUCURSAL WHERE CODPRODUCTO = 98171",
+                 "DELETE FROM TIPOCOMPROBANTE WHERE CODCOMPROBANTE = 98171"})
         Limpiar(Emp, Tablas)
     End Sub
 
@@ -58,7 +58,7 @@ Public Class VentasTests
             Assert.Equal("42", CStr(fila("numventa")).Trim)
             Assert.Equal("Vera, Ana", fila("nombrecliente"))
             Assert.Equal(New Date(2024, 3, 15), CDate(fila("fechaventa")))
-            Assert.Equal(42D, CDec(Valor("SELECT ULTIMO FROM DETPC WHERE CODEMPRESA = " & Emp)))
+            Assert.Equal(42D, CDec(Valor("SELECT ULTIMO FROM DETPC WHERE CODEMPRESA = @p0", Emp)))
             Assert.Equal(-2D, Stock())
             Dim dr As SqlDataReader = v.drDetalle(cod)
             Try
@@ -74,11 +74,11 @@ Public Class VentasTests
             Assert.Equal(New Date(2024, 3, 16), CDate(fila("fechaventa")))
             Assert.Equal(300000D, CDec(fila("totalgravada")))
             Assert.Equal(-3D, Stock())
-            Assert.Equal(330000D, CDec(Valor("SELECT SALDOCUOTA FROM FACTURACOBRAR WHERE CODVENTA = " & cod)))
+            Assert.Equal(330000D, CDec(Valor("SELECT SALDOCUOTA FROM FACTURACOBRAR WHERE CODVENTA = @p0", cod)))
             Assert.True(v.eliminar(cod, 98171, Lineas("3"), Cuotas("330.000")))
             Assert.Equal(0, v.DsRecorrerDescripcion(cod, Emp).Tables(0).Rows.Count)
             Assert.Equal(0D, Stock())
-            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM VENTASDETALLE WHERE CODVENTA = " & cod)))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM VENTASDETALLE WHERE CODVENTA = @p0", cod)))
         Finally
             Terminar()
         End Try

@@ -22,11 +22,14 @@ Public Class VerEstadisticasTests
         Ejecutar(Borrado)
     End Sub
 
-    Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
+    Private Shared Sub Ejecutar(ByVal sentencias() As String, ByVal ParamArray valores() As Object)
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
             For Each sentencia As String In sentencias
                 Using cmd As New SqlCommand(sentencia, cnn)
+                    For i As Integer = 0 To valores.Length - 1
+                        cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                    Next
                     cmd.ExecuteNonQuery()
                 End Using
             Next
@@ -40,10 +43,10 @@ Public Class VerEstadisticasTests
     <Fact>
     Public Sub VerEstadisticas_ChartsTheSalesOfTheProductMonthByMonth()
         Dim meses As Date() = Enumerable.Range(7, 5).Select(Function(n) Date.Now.AddMonths(n)).ToArray()
-        Ejecutar("INSERT INTO v_ventas_lineas (numventa, codproducto, concepto) VALUES (0, 'T9181', 'PRODUCTO 9181')",
+        Ejecutar({"INSERT INTO v_ventas_lineas (numventa, codproducto, concepto) VALUES (0, 'T9181', 'PRODUCTO 9181')",
                  "INSERT INTO v_ventas_tipo_mensual (idproducto, ano, mes, unidades_totales, ventas_totales) VALUES " &
-                 $"('T9181', {meses(0).Year}, {meses(0).Month}, 2, 1234.5), ('T9181', {meses(2).Year}, {meses(2).Month}, 1, 80), " &
-                 $"('T9181', {meses(2).Year}, {meses(2).Month}, 3, 20), ('T9182', {meses(1).Year}, {meses(1).Month}, 1, 999)")
+                 "('T9181', @p0, @p1, 2, 1234.5), ('T9181', @p2, @p3, 1, 80), " &
+                 "('T9181', @p2, @p3, 3, 20), ('T9182', @p4, @p5, 1, 999)"}, meses(0).Year, meses(0).Month, meses(2).Year, meses(2).Month, meses(1).Year, meses(1).Month)
         Dim f As Form = Global.Anfitrion.Anfitrion.Abrir("Clientes.frmVerEstadisticas")
         Try
             f.Show()
