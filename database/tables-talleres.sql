@@ -298,11 +298,13 @@ CREATE TABLE IF NOT EXISTS ventas_cabecera (numero numeric(18), codcliente numer
   fechaventa timestamp(3), total numeric(18,2), liquidado numeric(1) DEFAULT 0);
 CREATE TABLE IF NOT EXISTS clientestarifa (idcliente numeric(18), tienda numeric(18), valorirpf numeric(18,2),
   irpf numeric(18,2), valorrecequiv numeric(18,2), recargoequivalencia numeric(18,2), email1 citext);
--- frmEnviarMensajePrivado: the employees of the tablet, and the private messages.
+-- frmEnviarMensajePrivado: the employees of the tablet, the private messages (maquina is text: the screen
+-- reads it with LIKE '9999%' and writes it quoted) and the table its delete empties for the recipient.
 CREATE TABLE IF NOT EXISTS vistaempleadosdetablet (codempleado numeric(18), nombrevisible citext, activo numeric(1),
   idcliente numeric(18), tienda numeric(18));
-CREATE TABLE IF NOT EXISTS privado (maquina numeric(18), idempleadoquerecepciona numeric(18), mensaje citext,
+CREATE TABLE IF NOT EXISTS privado (maquina citext, idempleadoquerecepciona numeric(18), mensaje citext,
   idcliente numeric(18), tienda numeric(18));
+CREATE TABLE IF NOT EXISTS mensaje (idempleadoquerecepciona numeric(18));
 -- frmClientesTalleres: the customer's notes (RellenarObservaciones, gridObservaciones), its sent e-mails,
 -- its insurer (GuardarDatosAseguradora), the lists of the card, the company's data, the invoices of its
 -- statistics, and the workshop registrations (CargarFacturacionRegistros) with their payments.

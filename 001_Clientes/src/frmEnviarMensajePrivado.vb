@@ -57,10 +57,10 @@ Public Class frmEnviarMensajePrivado
 
         Dim maquina As Integer = Me.generarMACCliente
         Dim vConsulta As String = "INSERT INTO " & General.BASE_DATOS_LOCAL & ".privado (maquina, idEmpleadoQueRecepciona, mensaje) VALUES ('" & maquina & "'"
-        vConsulta = vConsulta & Modificaciones.CODIGO_EMPLEADO & Me.cbEmpleados.SelectedValue & "'"
+        vConsulta = vConsulta & ", '" & Me.cbEmpleados.SelectedValue & "'"
         ' Apostrophes are doubled so the message stays inside the SQL literal: "it's" becomes
         ' "it''s".
-        vConsulta = vConsulta & ", '" & Me.txtMensajeCorreo.Text.Replace("'", "''") & "'"
+        vConsulta = vConsulta & ", '" & Me.txtMensajeCorreo.Text.Replace("'", "''") & "')"
 
         ' Runs before the insert, so the recipient keeps only the new note; neither result is
         ' checked.

@@ -11,7 +11,7 @@ Public Module General
 End Module
 
 ' The condition on the recipient employee of a private message: frmEnviarMensajePrivado puts it
-' after the machine's value in its VALUES list and alone as the WHERE of its delete.
+' alone as the WHERE of its delete.
 Public Module Modificaciones
     Public Const CODIGO_EMPLEADO As String = "idEmpleadoQueRecepciona="
 End Module
@@ -58,9 +58,16 @@ Namespace EnvioEmail
             EnviarMensajeSimple(email, "Actualización " & tipo, contacto & vbCrLf & CStr(fecha), "")
         End Sub
 
+        ' The SMTP server on this machine that the host sends through: port 25, or the one that the
+        ' setting ELRIVO_SMTP_PORT (an environment variable) names.
+        Friend Shared Function Servidor() As System.Net.Mail.SmtpClient
+            Dim puerto As String = Environment.GetEnvironmentVariable("ELRIVO_SMTP_PORT")
+            Return New System.Net.Mail.SmtpClient("127.0.0.1", If(String.IsNullOrEmpty(puerto), 25, CInt(puerto)))
+        End Function
+
         ' Sends the sale's document (nomArchivo) to destinatario.
         Public Sub EnviarVenta(ByVal esFactura As Boolean)
-            Using smtp As New System.Net.Mail.SmtpClient("127.0.0.1", 25)
+            Using smtp As System.Net.Mail.SmtpClient = Servidor()
                 Using m As New System.Net.Mail.MailMessage("crm@localhost", destinatario, If(esFactura, "Factura", "Venta"), "")
                     m.Attachments.Add(New System.Net.Mail.Attachment(nomArchivo))
                     smtp.Send(m)
@@ -82,14 +89,30 @@ Namespace SMS
 End Namespace
 
 Namespace ImpresionVentas
-    ' The host's printout of a sale (its report layouts are not here): it shows nothing and makes
-    ' no file.
+    ' The host's printout of a sale (its report layouts are not here, nothing is rendered): the preview
+    ' is a plain window with its title; asked for a file, it writes there the report's data plainly,
+    ' the title and then each column of the sale (ventas_cabecera) as "name: value".
     Public Class MostrarReport
         Public Sub New(ByVal bd As ConexionBD.ConexionBD, ByVal titulo As String, ByVal idVenta As Long, ByVal rutaPdf As String, ByVal impresora As String, ByVal vistaPrevia As Boolean)
             If vistaPrevia Then
                 Dim v As New VentanaAnfitrionTalleres(titulo & " " & idVenta)
                 v.Show()
             End If
+            If rutaPdf = "" Then Exit Sub
+            Dim venta As New DataTable
+            Using da As New SqlClient.SqlDataAdapter("SELECT * FROM ventas_cabecera WHERE numero = @numero", bd.conexion)
+                da.SelectCommand.Parameters.AddWithValue("@numero", idVenta)
+                da.Fill(venta)
+            End Using
+            Dim texto As New Text.StringBuilder()
+            texto.AppendLine(titulo & " " & idVenta)
+            For Each fila As DataRow In venta.Rows
+                For Each columna As DataColumn In venta.Columns
+                    texto.AppendLine(columna.ColumnName & ": " & Convert.ToString(fila(columna)))
+                Next
+            Next
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(rutaPdf))
+            IO.File.WriteAllText(rutaPdf, texto.ToString())
         End Sub
     End Class
 End Namespace
@@ -110,11 +133,12 @@ Namespace VisorRegistros
 End Namespace
 
 Namespace ConexionODBC
-    ' The host's copy of a renewal to its Azure server (which can't be had here): nothing is copied.
+    ' The host's copy of a renewal to its licence server (which can't be had here): the server refuses
+    ' every call, so nothing is copied and the copy fails.
     Public Class frmEmailsDescargas
         Public Shared Function SincronizarRenovacionClienteAzureAsync(ByVal mostrarMensajes As Boolean, ByVal codCliente As Long, ByVal email As String,
                                                                      ByVal tipoCliente As String, ByVal tipoLicencia As String, ByVal fechaCompra As Date) As Threading.Tasks.Task
-            Return Threading.Tasks.Task.FromResult(False)
+            Return Threading.Tasks.Task.FromException(New InvalidOperationException("El servidor de licencias no está disponible: la renovación del cliente " & codCliente & " no se copió."))
         End Function
     End Class
 End Namespace

@@ -192,7 +192,7 @@ End Namespace
 
 Namespace EnvioEmail
 
-    ' The host's mail sender: sends through the SMTP server on this machine (port 25) and keeps a
+    ' The host's mail sender: sends through the SMTP server on this machine (Servidor) and keeps a
     ' history row of each message sent to a customer (historicoEnvios, the list frmClientes shows).
     Public Class EnviarCorreo
         Protected bd As ConexionBD.ConexionBD
@@ -204,7 +204,7 @@ Namespace EnvioEmail
         End Sub
 
         Public Sub EnviarMensajeSimple(destinatario As String, asunto As String, texto As String, remitente As String)
-            Using smtp As New System.Net.Mail.SmtpClient("127.0.0.1", 25)
+            Using smtp As System.Net.Mail.SmtpClient = Servidor()
                 smtp.Send(New System.Net.Mail.MailMessage("crm@localhost", destinatario, asunto, texto & vbCrLf & remitente))
             End Using
         End Sub
