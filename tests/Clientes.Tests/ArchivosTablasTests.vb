@@ -5,21 +5,32 @@ Imports Clientes
 
 ''' <summary>
 ''' Archivos > Tablas: each screen adds a row through its own Nuevo and Grabar and shows it back
-''' read from the database.
+''' read from the database; a seller is changed on rows of a company of its own (953), written in its
+''' test and removed before and after.
 ''' </summary>
 Public Class ArchivosTablasTests
     Implements IDisposable
 
     Private ReadOnly abiertos As New List(Of Form)
 
+    Private Shared ReadOnly Borrado As String() = {"DELETE FROM AUDITORIATABLAS WHERE EMPRESA = 953", "DELETE FROM VENDEDOR WHERE CODEMPRESA = 953", "DELETE FROM USUARIO WHERE CODEMPRESA = 953"}
+
     Public Sub New()
         Principal.Iniciar()
+        Ejecutar(Borrado)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each frm As Form In abiertos
             frm.Close()
             frm.Dispose()
+        Next
+        Ejecutar(Borrado)
+    End Sub
+
+    Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
+        For Each sentencia As String In sentencias
+            Principal.funcion.ExecuteScalar(sentencia)
         Next
     End Sub
 
@@ -198,6 +209,23 @@ Public Class ArchivosTablasTests
         Assert.Equal("0981 123456", frm.TextBox6.Text)
         Assert.Equal("DEPOSITO " & c, frm.Label12.Text)
         Assert.Equal("", frm.TextBox7.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Vendedor_ClearingTheUserSavesTheSellerWithNone()
+        Principal.EmpCodigo = 953
+        Ejecutar("INSERT INTO USUARIO (CODUSUARIO, CODEMPRESA, NUMUSUARIO, DESUSUARIO) VALUES (9531, 953, '9531', 'USUARIO CINCUENTA')",
+                 "INSERT INTO VENDEDOR (CODVENDEDOR, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR, USUARIO) VALUES (9531, 953, 'V53', 'VENDEDOR CINCUENTA', 9531)")
+        Dim frm As New Vendedor
+        abiertos.Add(frm)
+        frm.Show()
+        frm.cmdPrimero.PerformClick()
+        Assert.Equal("9531", frm.TextBox10.Text)
+        frm.cmdModificar.PerformClick()
+        frm.TextBox10.Text = ""
+        Assert.True(frm.ValidateChildren())
+        frm.cmdGrabar.PerformClick()
+        Assert.Equal(DBNull.Value, Principal.funcion.ExecuteScalar("SELECT USUARIO FROM VENDEDOR WHERE CODVENDEDOR = 9531"))
     End Sub
 
     <Fact>

@@ -8,7 +8,8 @@ Imports Clientes
 
 ''' <summary>
 ''' Movimientos, Planilla, Procesos and Informes > Facturas: each screen's job on rows of a company
-''' of its own (909), typed through the screen or written in the setup, in March 2031.
+''' of its own (909), typed through the screen or written in the setup, in March 2031; two tests on a
+''' company each of their own (951, 952), written in the test. All removed before and after.
 ''' </summary>
 Public Class MovimientosPlanillaFacturasTests
     Implements IDisposable
@@ -46,14 +47,14 @@ Public Class MovimientosPlanillaFacturasTests
 
     Private ReadOnly Property Borrado As String()
         Get
-            Return New String() {"DELETE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA = 909", "DELETE FROM DETPC WHERE CODEMPRESA = 909", "DELETE FROM DOCUMENTOSDEVUELTOS WHERE CODEMPRESA = 909",
-                "DELETE FROM PAGARECUOTAS WHERE CODPAGARE IN (SELECT CODPAGARE FROM PAGARE WHERE CODEMPRESA = 909)",
-                "DELETE FROM PAGAREFACTURA WHERE CODEMPRESA = 909", "DELETE FROM PAGAREDEUDORES WHERE CODEMPRESA = 909", "DELETE FROM PAGARE WHERE CODEMPRESA = 909",
-                "DELETE FROM CHEQUERECIBIDO WHERE CODEMPRESA = 909", "DELETE FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = 909",
-                "DELETE FROM FACTURACOBRAR WHERE CODEMPRESA = 909", "DELETE FROM VENTAS WHERE CODEMPRESA = 909",
-                "DELETE FROM CLIENTES WHERE CODEMPRESA = 909", "DELETE FROM VENDEDOR WHERE CODEMPRESA = 909", "DELETE FROM ZONA WHERE CODEMPRESA = 909", "DELETE FROM CIUDAD WHERE CODEMPRESA = 909", "DELETE FROM COTIZACION WHERE CODEMPRESA = 909", "DELETE FROM COBRADOR WHERE CODEMPRESA = 909", "DELETE FROM SUCURSAL WHERE CODEMPRESA = 909",
-                "DELETE FROM MONEDA WHERE CODEMPRESA = 909", "DELETE FROM COBRANZAS WHERE CODEMPRESA = 909", "DELETE FROM BANCO WHERE CODEMPRESA = 909",
-                "DELETE FROM ESTADOCHEQUE WHERE CODEMPRESA = 909", "DELETE FROM TIPOFORMACOBRO WHERE CODEMPRESA = 909", "DELETE FROM TIPOCOMPROBANTE WHERE CODEMPRESA = 909"}
+            Return New String() {"DELETE FROM DOCUMENTOSENTREGADOS WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM DETPC WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM DOCUMENTOSDEVUELTOS WHERE CODEMPRESA IN (909, 951, 952)",
+                "DELETE FROM PAGARECUOTAS WHERE CODPAGARE IN (SELECT CODPAGARE FROM PAGARE WHERE CODEMPRESA IN (909, 951, 952))",
+                "DELETE FROM PAGAREFACTURA WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM PAGAREDEUDORES WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM PAGARE WHERE CODEMPRESA IN (909, 951, 952)",
+                "DELETE FROM CHEQUERECIBIDO WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA IN (909, 951, 952)",
+                "DELETE FROM FACTURACOBRAR WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM VENTAS WHERE CODEMPRESA IN (909, 951, 952)",
+                "DELETE FROM CLIENTES WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM VENDEDOR WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM ZONA WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM CIUDAD WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM COTIZACION WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM COBRADOR WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM SUCURSAL WHERE CODEMPRESA IN (909, 951, 952)",
+                "DELETE FROM MONEDA WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM COBRANZAS WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM BANCO WHERE CODEMPRESA IN (909, 951, 952)",
+                "DELETE FROM ESTADOCHEQUE WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM TIPOFORMACOBRO WHERE CODEMPRESA IN (909, 951, 952)", "DELETE FROM TIPOCOMPROBANTE WHERE CODEMPRESA IN (909, 951, 952)"}
         End Get
     End Property
 
@@ -146,18 +147,26 @@ Public Class MovimientosPlanillaFacturasTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' Starts a new sheet, with the codes of its collector, its type and the invoice's type as their
+    ''' searches give them, types each "Control=value" and adds the instalment to the sheet.
+    ''' </summary>
+    Private Shared Sub NuevaPlanilla(ByVal planilla As Form, ByVal cobrador As Integer, ByVal tipo As Integer, ByVal factura As Integer, ByVal ParamArray valores() As String)
+        Pulsar(planilla, "cmdNuevo")
+        CType(Campo(planilla, "RadioButton1"), RadioButton).Checked = True
+        Campo(planilla, "TextBox2").Tag = cobrador
+        Campo(planilla, "TextBox3").Tag = tipo
+        Campo(planilla, "TextBox9").Tag = factura
+        Escribir(planilla, valores)
+        Pulsar(planilla, "CmdGrabar1")
+    End Sub
+
     <Fact>
     Public Sub DocumentosEntregados_SavesTheSheetWithItsNoteAndPrintsIt()
         Dim planilla As New DocumentosEntregados
         planilla.Show()
         Try
-            Pulsar(planilla, "cmdNuevo")
-            CType(Campo(planilla, "RadioButton1"), RadioButton).Checked = True
-            Campo(planilla, "TextBox2").Tag = 9091
-            Campo(planilla, "TextBox3").Tag = 9092
-            Campo(planilla, "TextBox9").Tag = 9091
-            Escribir(planilla, "TextBox2=C9", "TextBox3=PL9", "TextBox4=77", "Fecha1=02/03/2031", "TxtMoneda1=1", "TextBox9=F9", "TextBox6=001-9091", "TextBox5=2")
-            Pulsar(planilla, "CmdGrabar1")
+            NuevaPlanilla(planilla, 9091, 9092, 9091, "TextBox2=C9", "TextBox3=PL9", "TextBox4=77", "Fecha1=02/03/2031", "TxtMoneda1=1", "TextBox9=F9", "TextBox6=001-9091", "TextBox5=2")
             Assert.Equal(1, CType(CType(Campo(planilla, "dgDetalle"), DataGrid).DataSource, DataTable).Rows.Count)
             Campo(planilla, "TextBox12").Tag = 9091
             Escribir(planilla, "TextBox12=9091", "Fecha4=01/04/2031", "TxtMoneda2=150000")
@@ -174,6 +183,39 @@ Public Class MovimientosPlanillaFacturasTests
         Finally
             planilla.Close()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' With the currencies the program reads from its OndaNet.xml, on a company of its own (952) whose
+    ''' currencies are named as the seed's.
+    ''' </summary>
+    <Fact>
+    Public Sub DocumentosEntregados_SavesThePagareInTheLocalCurrency()
+        Principal.Iniciar()
+        Principal.EmpCodigo = 952
+        Principal.SucCodigo = 952
+        Principal.UsuCodigo = 952
+        Ejecutar("INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9521, 952, 'GS', 'GUARANIES', 0, 1)",
+                 "INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9522, 952, 'US$', 'DOLARES', 2, 0)",
+                 "INSERT INTO SUCURSAL (CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES (952, 952, 'S52', 'SUCURSAL CINCUENTA')",
+                 "INSERT INTO COBRADOR (CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES (9521, 952, 'C52', 'COBRADOR CINCUENTA')",
+                 "INSERT INTO CLIENTES (CODCLIENTE, CODEMPRESA, NUMCLIENTE, APELLIDO, NOMBRE, CODCOBRADOR) VALUES (9521, 952, '9521', 'PRUEBA', 'CINCUENTA', 9521)",
+                 "INSERT INTO TIPOCOMPROBANTE (CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES (9521, 952, 'F52', 'FACTURA CREDITO')",
+                 "INSERT INTO TIPOCOMPROBANTE (CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES (9522, 952, 'PL52', 'PLANILLA')",
+                 "INSERT INTO TIPOCOMPROBANTE (CODCOMPROBANTE, CODEMPRESA, NUMTIPOCOMPRO, DESCOMPROBANTE) VALUES (9523, 952, 'PAG', 'PAGARE')",
+                 "INSERT INTO VENTAS (CODVENTA, CODEMPRESA, CODSUCURSAL, CODCLIENTE, CODMONEDA, CODCOMPROBANTE, NUMVENTA, FECHAVENTA, COTIZACION1) VALUES (9521, 952, 952, 9521, 9521, 9521, '001-9521', '2031-03-02', 1)",
+                 "INSERT INTO FACTURACOBRAR (CODVENTA, CODEMPRESA, CODNUMEROCUOTA, IMPORTECUOTA, SALDOCUOTA, FECHAVCTO) VALUES (9521, 952, 1, 150000, 150000, '2031-04-10')")
+        Dim planilla As New DocumentosEntregados
+        planilla.Show()
+        Try
+            NuevaPlanilla(planilla, 9521, 9522, 9521, "TextBox2=C52", "TextBox3=PL52", "TextBox4=52", "Fecha1=02/03/2031", "TxtMoneda1=1", "TextBox9=F52", "TextBox6=001-9521", "TextBox5=1")
+            Campo(planilla, "TextBox12").Tag = 9521
+            Escribir(planilla, "TextBox12=9521", "Fecha4=01/04/2031", "TxtMoneda2=1")
+            Respondiendo(DialogResult.No, Sub() Pulsar(planilla, "cmdGrabar"))
+        Finally
+            planilla.Close()
+        End Try
+        Assert.Equal(9521D, CDec(Leer("SELECT CODMONEDA FROM PAGARE WHERE CODEMPRESA = 952").Rows(0)(0)))
     End Sub
 
     <Fact>
@@ -251,6 +293,40 @@ Public Class MovimientosPlanillaFacturasTests
             Pulsar(ingreso, "cmdPrimero")
             Assert.Equal("LIBRADOR NUEVE", Campo(ingreso, "TextBox7").Text)
             Assert.Equal("PRUEBA, NUEVE", Campo(ingreso, "Label22").Text)
+        Finally
+            ingreso.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Browsing, on a company of its own (951) with two cheques.
+    ''' </summary>
+    <Fact>
+    Public Sub IngresoCheques_FirstIsStillTheLowestNumberAfterItWasChanged()
+        Principal.EmpCodigo = 951
+        Principal.SucCodigo = 951
+        Ejecutar("INSERT INTO MONEDA (CODMONEDA, CODEMPRESA, NUMMONEDA, DESMONEDA, DECIMALES, PRIORIDAD) VALUES (9511, 951, 'G51', 'GUARANI', 0, 1)",
+                 "INSERT INTO SUCURSAL (CODSUCURSAL, CODEMPRESA, NUMSUCURSAL, DESSUCURSAL) VALUES (951, 951, 'S51', 'SUCURSAL CINCUENTA')",
+                 "INSERT INTO BANCO (CODBANCO, CODEMPRESA, NUMBANCO, DESBANCO) VALUES (9511, 951, 'B51', 'BANCO CINCUENTA')",
+                 "INSERT INTO COBRADOR (CODCOBRADOR, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR) VALUES (9511, 951, 'C51', 'COBRADOR CINCUENTA')",
+                 "INSERT INTO CLIENTES (CODCLIENTE, CODEMPRESA, NUMCLIENTE, APELLIDO, NOMBRE, CODCOBRADOR) VALUES (9511, 951, '9511', 'PRUEBA', 'CINCUENTA', 9511)",
+                 "INSERT INTO ESTADOCHEQUE (CODESTADO, CODEMPRESA, NUMESTADO, DESESTADO, PRIORIDAD) VALUES (9511, 951, 'E51', 'EN CARTERA', 1)",
+                 "INSERT INTO TIPOFORMACOBRO (CODFORCOBRO, CODEMPRESA, NUMFORCOBRO, DESFORCOBRO) VALUES (9511, 951, 'CH51', 'CHEQUE')",
+                 "INSERT INTO COBRANZAS (CODCOBRANZA, CODEMPRESA, CODSUCURSAL, CODCLIENTE, CODCOBRADOR, CODFORCOBRO, CODMONEDA, MON_CODMONEDA, FECHACOBRO, FECHAPROCESO, IMPORTECOBRO) " &
+                 "VALUES (9511001, 951, 951, 9511, 9511, 9511, 9511, 9511, '2031-03-02', '2031-03-02', 100000), (9511002, 951, 951, 9511, 9511, 9511, 9511, 9511, '2031-03-02', '2031-03-02', 100000)",
+                 "INSERT INTO CHEQUERECIBIDO (NUMCHEQUE, CODBANCO, CODCOBRANZA, CODEMPRESA, CODSUCURSAL, CODESTADO, CODFORCOBRO, CODMONEDA, FECHAVCTO, IMPORTE, COTIZACION1, COTIZACION2, LIBRADOR) " &
+                 "VALUES ('1001', 9511, 9511001, 951, 951, 9511, 9511, 9511, '2031-04-02', 100000, 1, 1, 'LIBRADOR 1001'), ('1002', 9511, 9511002, 951, 951, 9511, 9511, 9511, '2031-04-02', 100000, 1, 1, 'LIBRADOR 1002')")
+        Dim ingreso As New IngresoCheques
+        ingreso.Show()
+        Try
+            Pulsar(ingreso, "cmdPrimero")
+            Assert.Equal("1001", Campo(ingreso, "TextBox2").Text)
+            Pulsar(ingreso, "cmdModificar")
+            Campo(ingreso, "TextBox7").Text = "LIBRADOR CAMBIADO"
+            Pulsar(ingreso, "cmdGrabar")
+            Pulsar(ingreso, "cmdPrimero")
+            Assert.Equal("1001", Campo(ingreso, "TextBox2").Text)
+            Assert.Equal("LIBRADOR CAMBIADO", Campo(ingreso, "TextBox7").Text)
         Finally
             ingreso.Close()
         End Try

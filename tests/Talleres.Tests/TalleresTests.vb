@@ -1,38 +1,51 @@
 Imports System.Data.SqlClient
+Imports System.Diagnostics
 Imports System.Globalization
+Imports System.Net
+Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
 ''' The jobs of the "Talleres" family's small screens and licence controls, through their own code as
-''' the example Anfitrion opens them (with the host's objects), on rows 9161-9179 of the family's own
-''' tables, written here and removed before and after.
+''' the example Anfitrion opens them (with the host's objects), on rows 9161-9189 of the family's own
+''' tables, the rates of the example's customer 0 and the sends to consumo@talleres.test, written here
+''' and removed before and after. Among them the family's sends: a private message to an employee, a
+''' ticket of the consumption history by mail (to the mail server on this machine), and a renewal's
+''' copy to the licence server (which refuses).
 ''' </summary>
 Public Class TalleresTests
     Implements IDisposable
 
+    Private Const Direccion As String = "consumo@talleres.test"
+
     Private Shared ReadOnly Borrado As String() = {
         "DELETE FROM t_clientes WHERE codigo BETWEEN 9161 AND 9179", "DELETE FROM clientes_baja WHERE codigo BETWEEN 9161 AND 9179",
         "DELETE FROM albaranes_ventas_auxiliar WHERE id_ventas BETWEEN 9161 AND 9179 OR cliente BETWEEN 9161 AND 9179", "DELETE FROM total_albaranes WHERE idventa BETWEEN 9161 AND 9179",
-        "DELETE FROM albaranes_ventas WHERE numero BETWEEN 9161 AND 9179", "DELETE FROM programas WHERE codprograma BETWEEN 9161 AND 9179",
-        "DELETE FROM fac_clientes WHERE idcliente BETWEEN 9161 AND 9179", "DELETE FROM clientes WHERE codigo BETWEEN 9161 AND 9179",
-        "DELETE FROM clientes_procesados WHERE codcliente BETWEEN 9161 AND 9179", "DELETE FROM vehiculos WHERE idcliente BETWEEN 9161 AND 9179",
-        "DELETE FROM ventas_cabecera WHERE codcliente BETWEEN 9161 AND 9179", "DELETE FROM clientestarifa WHERE idcliente BETWEEN 9161 AND 9179"}
+        "DELETE FROM albaranes_ventas WHERE numero BETWEEN 9161 AND 9179", "DELETE FROM programas WHERE codprograma BETWEEN 9161 AND 9189",
+        "DELETE FROM fac_clientes WHERE idcliente BETWEEN 9161 AND 9179", "DELETE FROM clientes WHERE codigo BETWEEN 9161 AND 9189",
+        "DELETE FROM clientes_procesados WHERE codcliente BETWEEN 9161 AND 9189", "DELETE FROM vehiculos WHERE idcliente BETWEEN 9161 AND 9179",
+        "DELETE FROM ventas_cabecera WHERE codcliente BETWEEN 9161 AND 9179 OR numero BETWEEN 9181 AND 9189", "DELETE FROM clientestarifa WHERE idcliente BETWEEN 9161 AND 9179 OR idcliente = 0",
+        "DELETE FROM vistaempleadosdetablet WHERE codempleado BETWEEN 9181 AND 9189", "DELETE FROM privado WHERE idempleadoquerecepciona BETWEEN 9181 AND 9189",
+        "DELETE FROM historicoenvios WHERE email = @p0"}
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-PY")
-        Ejecutar(Borrado)
+        Ejecutar(Borrado, Direccion)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Ejecutar(Borrado)
+        Ejecutar(Borrado, Direccion)
     End Sub
 
-    Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
+    Private Shared Sub Ejecutar(ByVal sentencias() As String, ByVal ParamArray valores() As Object)
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
             For Each sentencia As String In sentencias
                 Using cmd As New SqlCommand(sentencia, cnn)
+                    For i As Integer = 0 To valores.Length - 1
+                        cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                    Next
                     cmd.ExecuteNonQuery()
                 End Using
             Next
@@ -41,10 +54,13 @@ Public Class TalleresTests
         End Try
     End Sub
 
-    Private Shared Function Valor(ByVal consulta As String) As Object
+    Private Shared Function Valor(ByVal consulta As String, ByVal ParamArray valores() As Object) As Object
         Dim cnn As SqlConnection = New BD.ABD().Abrir()
         Try
             Using cmd As New SqlCommand(consulta, cnn)
+                For i As Integer = 0 To valores.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
                 Return cmd.ExecuteScalar()
             End Using
         Finally
@@ -72,6 +88,19 @@ Public Class TalleresTests
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New DataGridViewCellEventArgs(grid.Columns(columna).Index, fila)})
     End Sub
 
+    ' The bote as the host places it (on a plain window, with its objects), shown with the renewals due
+    ' in the next ten days.
+    Private Shared Function Renovaciones(ByVal ventana As Form) As Clientes.BoteLicencias
+        Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
+        Dim bote As New Clientes.BoteLicencias With {.conLocal = Global.Anfitrion.Anfitrion.bd, .objUtilidades = Global.Anfitrion.Anfitrion.ut}
+        ventana.Controls.Add(bote)
+        ventana.Show()
+        CType(Control(bote, "dtpDesde"), DateTimePicker).Value = Date.Today
+        CType(Control(bote, "dtpHasta"), DateTimePicker).Value = Date.Today.AddDays(10)
+        Pulsar(Control(bote, "btnAceptar"))
+        Return bote
+    End Function
+
     ' Closes the message boxes and dialogs the screen opens, keeping their texts.
     Private Shared Function Cerrar(ByVal vistos As List(Of String)) As System.Windows.Forms.Timer
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
@@ -89,8 +118,8 @@ Public Class TalleresTests
 
     <Fact>
     Public Sub BuscarClientes_FindsTheCustomersOfTheName()
-        Ejecutar("INSERT INTO t_clientes (codigo, nombre, telefono, email) VALUES (9161, 'TALLERES 9161 PEREZ', '600916100', 'a@talleres.test'), " &
-                 "(9162, 'TALLERES 9162 PEREZ', '600916200', 'b@talleres.test'), (9163, 'TALLERES 9163 GOMEZ', '600916300', 'c@talleres.test')")
+        Ejecutar({"INSERT INTO t_clientes (codigo, nombre, telefono, email) VALUES (9161, 'TALLERES 9161 PEREZ', '600916100', 'a@talleres.test'), " &
+                  "(9162, 'TALLERES 9162 PEREZ', '600916200', 'b@talleres.test'), (9163, 'TALLERES 9163 GOMEZ', '600916300', 'c@talleres.test')"})
         Dim f As Form = Abrir("frmBuscarClientes")
         Try
             Control(f, "txtNombre").Text = "916_ PEREZ"
@@ -107,7 +136,7 @@ Public Class TalleresTests
 
     <Fact>
     Public Sub RecuperarCliente_ListsAndReturnsTheCustomerTakenOff()
-        Ejecutar("INSERT INTO clientes_baja (codigo, descripcion) VALUES (9164, 'TALLERES 9164')")
+        Ejecutar({"INSERT INTO clientes_baja (codigo, descripcion) VALUES (9164, 'TALLERES 9164')"})
         Dim vistos As New List(Of String)
         Dim t As System.Windows.Forms.Timer = Cerrar(vistos)
         Dim f As Form = Abrir("frmRecuperarCliente")
@@ -127,8 +156,8 @@ Public Class TalleresTests
 
     <Fact>
     Public Sub AlbaranesBorrados_ListsTheDeletedDeliveryNote()
-        Ejecutar("INSERT INTO albaranes_ventas_auxiliar (id_ventas, ref_externa, cliente, fecha_auxiliar, modificado, num_albaran) VALUES (9165, 9165, 9161, CURRENT_DATE - 2, CURRENT_DATE - 2, 9165)",
-                 "INSERT INTO total_albaranes (idventa, total) VALUES (9165, 120.50)", "INSERT INTO albaranes_ventas (numero, num_albaran, visto) VALUES (9165, 9165, 0)")
+        Ejecutar({"INSERT INTO albaranes_ventas_auxiliar (id_ventas, ref_externa, cliente, fecha_auxiliar, modificado, num_albaran) VALUES (9165, 9165, 9161, CURRENT_DATE - 2, CURRENT_DATE - 2, 9165)",
+                  "INSERT INTO total_albaranes (idventa, total) VALUES (9165, 120.50)", "INSERT INTO albaranes_ventas (numero, num_albaran, visto) VALUES (9165, 9165, 0)"})
         Dim f As Form = Abrir("frmAlbaranesBorrados")
         Try
             Pulsar(Control(f, "cmdComprobarAlbaranes"))
@@ -144,8 +173,8 @@ Public Class TalleresTests
     ' Restoring answers Yes to the screen's question: both tables mark the note as seen.
     <Fact>
     Public Sub AlbaranesBorrados_RestoresTheDeliveryNote()
-        Ejecutar("INSERT INTO albaranes_ventas_auxiliar (id_ventas, ref_externa, cliente, tienda, fecha_auxiliar, modificado, num_albaran, num_venta) VALUES (9165, 9165, 9161, 0, CURRENT_DATE - 2, CURRENT_DATE - 2, 9165, 9165)",
-                 "INSERT INTO total_albaranes (idventa, total) VALUES (9165, 120.50)", "INSERT INTO albaranes_ventas (numero, num_albaran, visto) VALUES (9165, 9165, 0)")
+        Ejecutar({"INSERT INTO albaranes_ventas_auxiliar (id_ventas, ref_externa, cliente, tienda, fecha_auxiliar, modificado, num_albaran, num_venta) VALUES (9165, 9165, 9161, 0, CURRENT_DATE - 2, CURRENT_DATE - 2, 9165, 9165)",
+                  "INSERT INTO total_albaranes (idventa, total) VALUES (9165, 120.50)", "INSERT INTO albaranes_ventas (numero, num_albaran, visto) VALUES (9165, 9165, 0)"})
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
@@ -168,7 +197,7 @@ Public Class TalleresTests
 
     <Fact>
     Public Sub SelPrograma_ReturnsTheProgramPressed()
-        Ejecutar("INSERT INTO programas (codprograma, programa) VALUES (9166, 'TALLERES 9166'), (9167, 'TALLERES 9167')")
+        Ejecutar({"INSERT INTO programas (codprograma, programa) VALUES (9166, 'TALLERES 9166'), (9167, 'TALLERES 9167')"})
         Dim f As Form = Abrir("frmSelPrograma")
         Try
             Dim boton As Control = f.Controls.Find("panelProgramas", True)(0).Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.Cast(Of Control)()).
@@ -185,7 +214,7 @@ Public Class TalleresTests
 
     <Fact>
     Public Sub ClientesRenovacion_ChangesTheMailOfTheCustomer()
-        Ejecutar("INSERT INTO fac_clientes (idcliente, email, enviados) VALUES (9168, 'viejo@talleres.test', 0)")
+        Ejecutar({"INSERT INTO fac_clientes (idcliente, email, enviados) VALUES (9168, 'viejo@talleres.test', 0)"})
         Dim vistos As New List(Of String)
         Dim t As System.Windows.Forms.Timer = Cerrar(vistos)
         Dim f As Form = Abrir("frmClientesRenovacion")
@@ -203,7 +232,7 @@ Public Class TalleresTests
 
     <Fact>
     Public Sub ClientesActualizacion_ChangesTheMailOfTheCustomerNotYetTold()
-        Ejecutar("INSERT INTO clientes (codigo, nombre, apellido1, apellido2, email, enviados) VALUES (9177, 'TALLERES', '9177', 'ACT', 'viejo@talleres.test', '0')")
+        Ejecutar({"INSERT INTO clientes (codigo, nombre, apellido1, apellido2, email, enviados) VALUES (9177, 'TALLERES', '9177', 'ACT', 'viejo@talleres.test', '0')"})
         Dim vistos As New List(Of String)
         Dim t As System.Windows.Forms.Timer = Cerrar(vistos)
         Dim f As Form = Abrir("frmClientesActualizacion")
@@ -238,8 +267,8 @@ Public Class TalleresTests
     ' The program the host hands (as frmClientes does after frmSelPrograma) chooses the customers.
     <Fact>
     Public Sub ClientesActualizacion_ListsTheCustomersOfTheProgramHanded()
-        Ejecutar("INSERT INTO clientes (codigo, nombre, apellido1, apellido2, email, enviados, programa) VALUES " &
-                 "(9178, 'TALLERES', '9178', 'ACT', 'a@talleres.test', '0', 9178), (9179, 'TALLERES', '9179', 'ACT', 'b@talleres.test', '0', 9179)")
+        Ejecutar({"INSERT INTO clientes (codigo, nombre, apellido1, apellido2, email, enviados, programa) VALUES " &
+                  "(9178, 'TALLERES', '9178', 'ACT', 'a@talleres.test', '0', 9178), (9179, 'TALLERES', '9179', 'ACT', 'b@talleres.test', '0', 9179)"})
         Dim f As Form = Abrir("frmClientesActualizacion", "_codProg=9178")
         Try
             Dim grid As DataGridView = CType(Control(f, "gridRegistros"), DataGridView)
@@ -252,7 +281,7 @@ Public Class TalleresTests
     ' As frmClientesTalleres opens it for a customer's new document.
     <Fact>
     Public Sub SelVehiculo_ReturnsTheVehicleChosen()
-        Ejecutar("INSERT INTO vehiculos (idvehiculo, idcliente, matricula, marca, modelo) VALUES (9171, 9171, '9171AAA', 'SEAT', 'IBIZA'), (9172, 9171, '9172BBB', 'SEAT', 'LEON')")
+        Ejecutar({"INSERT INTO vehiculos (idvehiculo, idcliente, matricula, marca, modelo) VALUES (9171, 9171, '9171AAA', 'SEAT', 'IBIZA'), (9172, 9171, '9172BBB', 'SEAT', 'LEON')"})
         Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
         Dim f As New Clientes.frmSelVehiculo(Global.Anfitrion.Anfitrion.bd, Global.Anfitrion.Anfitrion.ut, "Pre", 9171)
         Try
@@ -270,8 +299,8 @@ Public Class TalleresTests
 
     <Fact>
     Public Sub HistoricoConsumo_ListsTheCustomersOpenTickets()
-        Ejecutar("INSERT INTO ventas_cabecera (numero, codcliente, tienda, fechaventa, total, liquidado) VALUES (9173, 9173, 0, CURRENT_DATE, 15, 0), (9174, 9173, 0, CURRENT_DATE, 20, 1)",
-                 "INSERT INTO clientestarifa (idcliente, tienda, email1) VALUES (9173, 0, 'cliente@talleres.test')")
+        Ejecutar({"INSERT INTO ventas_cabecera (numero, codcliente, tienda, fechaventa, total, liquidado) VALUES (9173, 9173, 0, CURRENT_DATE, 15, 0), (9174, 9173, 0, CURRENT_DATE, 20, 1)",
+                  "INSERT INTO clientestarifa (idcliente, tienda, email1) VALUES (9173, 0, 'cliente@talleres.test')"})
         Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
         Dim f As New Clientes.frmHistoricoConsumo(Global.Anfitrion.Anfitrion.bd, Global.Anfitrion.Anfitrion.ut, 9173)
         Try
@@ -287,18 +316,12 @@ Public Class TalleresTests
     ' elsewhere selects the customer for the host; the host marks the renewal through the bote.
     <Fact>
     Public Sub BoteLicencias_ListsTheRenewalDueAndMarksIt()
-        Ejecutar("INSERT INTO programas (codprograma, programa, procesable, renovablecliente) VALUES (9166, 'TALLERES 9166', '1', '1')",
-                 "INSERT INTO clientes (codigo, codcliente, numero, estado, codtipocliente, codprograma, email, f_ultcompra, f_bajaproducto, renovado) " &
-                 "VALUES (9170, 9170, 9170, 'A', 5, 9166, 'bote@talleres.test', CURRENT_DATE + 5 - INTERVAL '1 year', CURRENT_DATE + 30, '0')")
-        Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
-        Dim bote As New Clientes.BoteLicencias With {.conLocal = Global.Anfitrion.Anfitrion.bd, .objUtilidades = Global.Anfitrion.Anfitrion.ut}
+        Ejecutar({"INSERT INTO programas (codprograma, programa, procesable, renovablecliente) VALUES (9166, 'TALLERES 9166', '1', '1')",
+                  "INSERT INTO clientes (codigo, codcliente, numero, estado, codtipocliente, codprograma, email, f_ultcompra, f_bajaproducto, renovado) " &
+                  "VALUES (9170, 9170, 9170, 'A', 5, 9166, 'bote@talleres.test', CURRENT_DATE + 5 - INTERVAL '1 year', CURRENT_DATE + 30, '0')"})
         Dim ventana As New Form
-        ventana.Controls.Add(bote)
         Try
-            ventana.Show()
-            CType(Control(bote, "dtpDesde"), DateTimePicker).Value = Date.Today
-            CType(Control(bote, "dtpHasta"), DateTimePicker).Value = Date.Today.AddDays(10)
-            Pulsar(Control(bote, "btnAceptar"))
+            Dim bote As Clientes.BoteLicencias = Renovaciones(ventana)
             Dim grid As DataGridView = CType(Control(bote, "gridRegistros"), DataGridView)
             Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("codCliente").Value) = "9170")
             PulsarCelda(grid, "Seleccionar", fila.Index)
@@ -318,9 +341,9 @@ Public Class TalleresTests
     ' Named to the example, the user control opens on a window, with the host's connection.
     <Fact>
     Public Sub BoteLicencias_OpensOnAWindowAndListsTheRenewalDue()
-        Ejecutar("INSERT INTO programas (codprograma, programa, procesable, renovablecliente) VALUES (9166, 'TALLERES 9166', '1', '1')",
-                 "INSERT INTO clientes (codigo, codcliente, numero, estado, codtipocliente, codprograma, email, f_ultcompra, f_bajaproducto, renovado) " &
-                 "VALUES (9170, 9170, 9170, 'A', 5, 9166, 'bote@talleres.test', CURRENT_DATE + 5 - INTERVAL '1 year', CURRENT_DATE + 30, '0')")
+        Ejecutar({"INSERT INTO programas (codprograma, programa, procesable, renovablecliente) VALUES (9166, 'TALLERES 9166', '1', '1')",
+                  "INSERT INTO clientes (codigo, codcliente, numero, estado, codtipocliente, codprograma, email, f_ultcompra, f_bajaproducto, renovado) " &
+                  "VALUES (9170, 9170, 9170, 'A', 5, 9166, 'bote@talleres.test', CURRENT_DATE + 5 - INTERVAL '1 year', CURRENT_DATE + 30, '0')"})
         Dim f As Form = Abrir("BoteLicencias")
         Try
             Dim bote As Control = f.Controls.OfType(Of Clientes.BoteLicencias)().Single()
@@ -337,7 +360,7 @@ Public Class TalleresTests
     ' The program of a registration is chosen from the programs open to registration.
     <Fact>
     Public Sub RegistroAzure_ChoosesTheProgram()
-        Ejecutar("INSERT INTO programas (codprograma, programa, registrar) VALUES (9167, 'TALLERES 9167', 'Altas')")
+        Ejecutar({"INSERT INTO programas (codprograma, programa, registrar) VALUES (9167, 'TALLERES 9167', 'Altas')"})
         Global.Anfitrion.Anfitrion.Abrir("Clientes.frmSelPrograma").Dispose()
         Dim registro As New Clientes.RegistroAzure With {.conexionBD = Global.Anfitrion.Anfitrion.bd, .util = Global.Anfitrion.Anfitrion.ut,
             .permisos = Global.Anfitrion.Anfitrion.permisos}
@@ -371,6 +394,97 @@ Public Class TalleresTests
             Pulsar(Control(registro, "cmdBasica"))
             Assert.Equal("", Control(registro, "lblNumRegistro").Text)
         Finally
+            ventana.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EnviarMensajePrivado_StoresTheMessageForTheEmployeeChosen()
+        Ejecutar({"INSERT INTO vistaempleadosdetablet (codempleado, nombrevisible, activo) VALUES (9181, 'ENVIOS 9181', 1), (9182, 'ENVIOS 9182', 1)"})
+        Dim f As Form = Abrir("frmEnviarMensajePrivado")
+        Try
+            Dim empleados As ComboBox = CType(Control(f, "cbEmpleados"), ComboBox)
+            empleados.SelectedIndex = empleados.FindStringExact("ENVIOS 9182")
+            Control(f, "txtMensajeCorreo").Text = "Llamar al cliente de las 10"
+            Pulsar(Control(f, "cmdEnviarEmail"))
+            Assert.Equal("Llamar al cliente de las 10", CStr(Valor("SELECT mensaje FROM privado WHERE idempleadoquerecepciona = 9182")))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM privado WHERE idempleadoquerecepciona = 9181")))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    ' The host's sender goes to the SMTP server on this machine that ELRIVO_SMTP_PORT names: here
+    ' ServidorCorreo (netDumbster), as the example's Emailer starts it. The ticket's file is made
+    ' beside the program (in the screen's temp folder, removed after when empty) and removed before and after.
+    <Fact>
+    Public Sub HistoricoConsumo_MailsTheTicketAndRecordsTheSend()
+        Ejecutar({"INSERT INTO ventas_cabecera (numero, codcliente, tienda, fechaventa, total, liquidado) VALUES (9181, 0, 0, CURRENT_DATE, 15, 0)",
+                  "INSERT INTO clientestarifa (idcliente, tienda, email1) VALUES (0, 0, @p0)"}, Direccion)
+        Dim archivo As String = Application.StartupPath & "\temp\9181.pdf"
+        If IO.File.Exists(archivo) Then IO.File.Delete(archivo)
+        Dim libre As New TcpListener(IPAddress.Loopback, 0)
+        libre.Start()
+        Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port
+        libre.Stop()
+        Dim inicio As New ProcessStartInfo("dotnet", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServidorCorreo", "ServidorCorreo.dll") & """ " & puerto) With
+            {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
+        Using servidor As Process = Process.Start(inicio)
+            Dim f As Form = Nothing
+            Try
+                Assert.Equal("LISTO", servidor.StandardOutput.ReadLine())
+                Environment.SetEnvironmentVariable("ELRIVO_SMTP_PORT", CStr(puerto))
+                f = Abrir("frmHistoricoConsumo")
+                Dim grid As DataGridView = CType(Control(f, "gridVentas"), DataGridView)
+                PulsarCelda(grid, "Enviar", grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("numero").Value) = "9181").Index)
+                Dim linea As Tasks.Task(Of String) = servidor.StandardOutput.ReadLineAsync()
+                Assert.True(linea.Wait(10000), "el servidor de correo no recibió nada")
+                Dim m As MimeKit.MimeMessage = MimeKit.MimeMessage.Load(New IO.MemoryStream(Convert.FromBase64String(linea.Result.Substring(8))))
+                Assert.Equal(Direccion, m.To.Mailboxes.Single().Address)
+                Dim adjunto As MimeKit.MimePart = CType(m.Attachments.Single(), MimeKit.MimePart)
+                Assert.Equal("9181.pdf", adjunto.FileName)
+                Using s As New IO.StreamReader(adjunto.Content.Open())
+                    Assert.Contains("numero: 9181", s.ReadToEnd())
+                End Using
+                Assert.Equal("Envio Presupuesto nº 9181", CStr(Valor("SELECT descripcion FROM historicoenvios WHERE email = @p0", Direccion)))
+            Finally
+                Environment.SetEnvironmentVariable("ELRIVO_SMTP_PORT", Nothing)
+                If IO.File.Exists(archivo) Then IO.File.Delete(archivo)
+                If IO.Directory.Exists(IO.Path.GetDirectoryName(archivo)) AndAlso Not IO.Directory.EnumerateFileSystemEntries(IO.Path.GetDirectoryName(archivo)).Any() Then IO.Directory.Delete(IO.Path.GetDirectoryName(archivo))
+                If f IsNot Nothing Then f.Close()
+                servidor.StandardInput.Close()
+                servidor.WaitForExit(5000)
+            End Try
+        End Using
+    End Sub
+
+    ' Procesado copies the renewal to the licence server: it refuses, so the user is told and the
+    ' renewal is neither marked nor kept as processed.
+    <Fact>
+    Public Sub BoteLicencias_RenewalRefusedByTheServerIsNotProcessed()
+        Ejecutar({"INSERT INTO programas (codprograma, programa, procesable, renovablecliente) VALUES (9181, 'ENVIOS 9181', '1', '1')",
+                  "INSERT INTO clientes (codigo, codcliente, numero, estado, codtipocliente, codprograma, email, f_ultcompra, f_bajaproducto, renovado) " &
+                  "VALUES (9181, 9181, 9181, 'A', 5, 9181, 'bote@talleres.test', CURRENT_DATE - INTERVAL '1 year', CURRENT_DATE + 30, '0')"})
+        Dim ventana As New Form
+        Dim avisos As New List(Of String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
+                                   avisos.Add(d.Text)
+                                   d.Close()
+                               Next
+                           End Sub
+        Try
+            t.Start()
+            Dim bote As Clientes.BoteLicencias = Renovaciones(ventana)
+            Dim grid As DataGridView = CType(Control(bote, "gridRegistros"), DataGridView)
+            Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("codCliente").Value) = "9181")
+            PulsarCelda(grid, "Procesado", fila.Index)
+            Assert.Equal({"¡ERROR!"}, avisos)
+            Assert.NotEqual("SI", Convert.ToString(fila.Cells("Procesado").Value))
+            Assert.Equal(0, CInt(Valor("SELECT COUNT(*) FROM clientes_procesados WHERE codcliente = 9181")))
+        Finally
+            t.Dispose()
             ventana.Close()
         End Try
     End Sub
