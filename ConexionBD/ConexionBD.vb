@@ -25,10 +25,7 @@ Public Class ConexionBD
         Dim dt As New DataTable
         ' An empty statement asks for nothing: no rows.
         If sql.Trim() = "" Then Return dt
-        Using da As New SqlDataAdapter(sql, conexion)
-            da.Fill(dt)
-        End Using
-        Return dt
+        Return ConsultaBD_DataTable(New SqlCommand(sql))
     End Function
 
     Public Function ConsultaBD_DataTableReader(ByVal sql As String) As DataTableReader
