@@ -5,11 +5,12 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
+Imports System.Windows.Forms.DataVisualization.Charting
 
 ''' <summary>
 ''' The jobs of the "Talleres" family's small screens and licence controls, through their own code as
 ''' the example Anfitrion opens them (with the host's objects), on rows 9161-9189 of the family's own
-''' tables, the rates of the example's customer 0 and the sends to consumo@talleres.test, written here
+''' tables, the rates of the example's customer 0, the monthly sales of products T918x (sale 0's) and the sends to consumo@talleres.test, written here
 ''' and removed before and after. Among them the family's sends: a private message to an employee, a
 ''' ticket of the consumption history by mail (to the mail server on this machine), and a renewal's
 ''' copy to the licence server (which refuses).
@@ -27,7 +28,8 @@ Public Class TalleresTests
         "DELETE FROM clientes_procesados WHERE codcliente BETWEEN 9161 AND 9189", "DELETE FROM vehiculos WHERE idcliente BETWEEN 9161 AND 9179",
         "DELETE FROM ventas_cabecera WHERE codcliente BETWEEN 9161 AND 9179 OR numero BETWEEN 9181 AND 9189", "DELETE FROM clientestarifa WHERE idcliente BETWEEN 9161 AND 9179 OR idcliente = 0",
         "DELETE FROM vistaempleadosdetablet WHERE codempleado BETWEEN 9181 AND 9189", "DELETE FROM privado WHERE idempleadoquerecepciona BETWEEN 9181 AND 9189",
-        "DELETE FROM historicoenvios WHERE email = @p0"}
+        "DELETE FROM historicoenvios WHERE email = @p0", "DELETE FROM v_ventas_lineas WHERE numventa = 0",
+        "DELETE FROM v_ventas_tipo_mensual WHERE idproducto LIKE 'T918_'"}
 
     Public Sub New()
         Thread.CurrentThread.CurrentCulture = New CultureInfo("es-PY")
@@ -486,6 +488,26 @@ Public Class TalleresTests
         Finally
             t.Dispose()
             ventana.Close()
+        End Try
+    End Sub
+
+    ' frmVerEstadisticas as the example opens it (its sale number is then 0) charts the five months it
+    ' names (seven to eleven months ahead): each month's sales of the sale's product (summed; none is
+    ' 0), not those of another product.
+    <Fact>
+    Public Sub VerEstadisticas_ChartsTheSalesOfTheProductMonthByMonth()
+        Dim meses As Date() = Enumerable.Range(7, 5).Select(Function(n) Date.Now.AddMonths(n)).ToArray()
+        Ejecutar({"INSERT INTO v_ventas_lineas (numventa, codproducto, concepto) VALUES (0, 'T9181', 'PRODUCTO 9181')",
+                 "INSERT INTO v_ventas_tipo_mensual (idproducto, ano, mes, unidades_totales, ventas_totales) VALUES " &
+                 "('T9181', @p0, @p1, 2, 1234.5), ('T9181', @p2, @p3, 1, 80), " &
+                 "('T9181', @p2, @p3, 3, 20), ('T9182', @p4, @p5, 1, 999)"}, meses(0).Year, meses(0).Month, meses(2).Year, meses(2).Month, meses(1).Year, meses(1).Month)
+        Dim f As Form = Abrir("frmVerEstadisticas")
+        Try
+            Dim ventas As Series = CType(f.Controls.Find("chartComparativa", True)(0), Chart).Series(1)
+            Assert.Equal(meses.Select(Function(m) Microsoft.VisualBasic.MonthName(m.Month, True)), ventas.Points.Select(Function(p) p.AxisLabel))
+            Assert.Equal({1234.5, 0, 100, 0, 0}, ventas.Points.Select(Function(p) p.YValues(0)))
+        Finally
+            f.Close()
         End Try
     End Sub
 
