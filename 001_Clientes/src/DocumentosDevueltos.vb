@@ -152,6 +152,9 @@ Public Class DocumentosDevueltos
         If Val(TextBox3.Tag) = 0 Or TextBox4.Text.Trim = "" Then Exit Sub
         Dim cnn As SqlConnection = ser.Abrir
         Try
+            ' Mono's DataGrid, read-only over an empty list, fails on the first row added to it and
+            ' then keeps its current cell on line 1 for good: the lines are added with the grid unbound.
+            dgDetalle.DataSource = Nothing
             Dim cmd As New SqlCommand("SELECT RTRIM(TC.NUMTIPOCOMPRO) AS NUMTIPOCOMPRO, RTRIM(V.NUMVENTA) AS NUMVENTA, ISNULL(DE.CODNUMEROCUOTA, 0) AS NUMEROCUOTA," &
                 " RTRIM(C.APELLIDO) + ' ' + RTRIM(C.NOMBRE) AS CLIENTE, DE.IMPORTE, DE.CODVENTA, ISNULL(RTRIM(CO.DESCOBRADOR), ISNULL(RTRIM(CH.DESCHOFER), '')) AS ENTREGADO," &
                 " (SELECT COUNT(*) FROM DOCUMENTOSDEVUELTOS DD WHERE DD.CODEMPRESA = DE.CODEMPRESA AND DD.CODCOMPROBANTE_ENTREGA = DE.CODCOMPROBANTE AND DD.NUMEROPLANILLA_ENTREGA = DE.NUMEROPLANILLA" &
@@ -177,7 +180,11 @@ Public Class DocumentosDevueltos
             dr.Close()
         Finally
             cnn.Close()
+            dgDetalle.DataSource = detDevueltos
         End Try
+        ' A new DataGridBoolColumn of Mono's takes line 1 for the one it edits, and shows it unticked
+        ' whatever it holds, until an edit of it ends: one is ended there, unsaved.
+        If detDevueltos.Rows.Count > 0 Then dgDetalle.EndEdit(dgDetalle.TableStyles(0).GridColumnStyles(0), 0, True)
         If detDevueltos.Rows.Count = 0 Then Mensaje("La Planilla no tiene Documentos pendientes de Devolución...")
     End Sub
 

@@ -133,6 +133,38 @@ Public Class MovimientosPlanillaFacturasTests
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(boton, New Object() {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Clicks twice on the Devuelto box of the line of the screen's grid, as a user ticks it, and
+    ''' leaves the grid, as a click on a button does.
+    ''' </summary>
+    Private Shared Sub Marcar(ByVal pantalla As Form, ByVal fila As Integer)
+        Dim grilla As DataGrid = CType(Campo(pantalla, "dgDetalle"), DataGrid)
+        Dim celda As Drawing.Rectangle = grilla.GetCellBounds(fila, 0)
+        Dim clic As New MouseEventArgs(MouseButtons.Left, 1, celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2, 0)
+        For vez As Integer = 1 To 2
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grilla, New Object() {clic})
+        Next
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grilla, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Whether the grid draws a tick in the Devuelto box of the line: dark pixels in the middle of its cell.
+    ''' </summary>
+    Private Shared Function Marcada(ByVal pantalla As Form, ByVal fila As Integer) As Boolean
+        Dim grilla As DataGrid = CType(Campo(pantalla, "dgDetalle"), DataGrid)
+        Dim celda As Drawing.Rectangle = grilla.GetCellBounds(fila, 0)
+        Using imagen As New Drawing.Bitmap(grilla.Width, grilla.Height)
+            grilla.DrawToBitmap(imagen, New Drawing.Rectangle(0, 0, grilla.Width, grilla.Height))
+            Dim oscuros As Integer = 0
+            For x As Integer = celda.X + celda.Width \ 2 - 3 To celda.X + celda.Width \ 2 + 3
+                For y As Integer = celda.Y + celda.Height \ 2 - 3 To celda.Y + celda.Height \ 2 + 3
+                    If imagen.GetPixel(x, y).GetBrightness() < 0.3 Then oscuros += 1
+                Next
+            Next
+            Return oscuros > 0
+        End Using
+    End Function
+
     Private Shared Sub Tecla(ByVal pantalla As Form, ByVal nombre As String, ByVal tecla As Char)
         GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Campo(pantalla, nombre), New Object() {New KeyPressEventArgs(tecla)})
     End Sub
@@ -442,16 +474,26 @@ Public Class MovimientosPlanillaFacturasTests
             Campo(devolucion, "TextBox3").Tag = 9092
             Escribir(devolucion, "TextBox1=PL9", "TextBox2=6", "Fecha1=06/03/2031", "TextBox3=PL9", "TextBox4=5")
             Tecla(devolucion, "TextBox4", ChrW(13))
-            Dim lineas As DataTable = CType(CType(Campo(devolucion, "dgDetalle"), DataGrid).DataSource, DataTable)
-            Assert.Equal(2, lineas.Rows.Count)
-            lineas.Rows(0)("Devuelto") = True
+            Marcar(devolucion, 0)
             Pulsar(devolucion, "cmdGrabar")
-            Dim devueltas As DataTable = Leer("SELECT CODNUMEROCUOTA, NUMEROPLANILLA_ENTREGA, CODCOBRADOR FROM DOCUMENTOSDEVUELTOS WHERE CODEMPRESA = 909 AND NUMEROPLANILLA = '6'")
-            Assert.Equal(1D, CDec(devueltas.Rows.Cast(Of DataRow)().Single()("CODNUMEROCUOTA")))
+            ' The save shows the lines again on the read-only grid; the second is ticked after that.
+            Pulsar(devolucion, "cmdModificar")
+            Marcar(devolucion, 1)
+            Pulsar(devolucion, "cmdGrabar")
+            Dim devueltas As DataTable = Leer("SELECT CODNUMEROCUOTA, NUMEROPLANILLA_ENTREGA, CODCOBRADOR FROM DOCUMENTOSDEVUELTOS WHERE CODEMPRESA = 909 AND NUMEROPLANILLA = '6' ORDER BY CODNUMEROCUOTA")
+            Assert.Equal(New String() {"1", "2"}, Columna(devueltas, "CODNUMEROCUOTA"))
             Assert.Equal("5", devueltas.Rows(0)("NUMEROPLANILLA_ENTREGA").ToString)
             Assert.Equal(9091D, CDec(devueltas.Rows(0)("CODCOBRADOR")))
         Finally
             devolucion.Close()
+        End Try
+        Dim otra As New DocumentosDevueltos
+        otra.Show()
+        Try
+            Pulsar(otra, "cmdPrimero")
+            Assert.Equal(New Boolean() {True, True}, New Boolean() {Marcada(otra, 0), Marcada(otra, 1)})
+        Finally
+            otra.Close()
         End Try
     End Sub
 
