@@ -155,13 +155,12 @@ Public Class MovimientosPlanillaFacturasTests
         Dim celda As Drawing.Rectangle = grilla.GetCellBounds(fila, 0)
         Using imagen As New Drawing.Bitmap(grilla.Width, grilla.Height)
             grilla.DrawToBitmap(imagen, New Drawing.Rectangle(0, 0, grilla.Width, grilla.Height))
-            Dim oscuros As Integer = 0
             For x As Integer = celda.X + celda.Width \ 2 - 3 To celda.X + celda.Width \ 2 + 3
                 For y As Integer = celda.Y + celda.Height \ 2 - 3 To celda.Y + celda.Height \ 2 + 3
-                    If imagen.GetPixel(x, y).GetBrightness() < 0.3 Then oscuros += 1
+                    If imagen.GetPixel(x, y).GetBrightness() < 0.3 Then Return True
                 Next
             Next
-            Return oscuros > 0
+            Return False
         End Using
     End Function
 
