@@ -83,16 +83,16 @@ namespace Emailer
 
             // The WMF bytes become a GDI metafile handle so CopyMetaFile can write them to a file.
             IntPtr hmf = SetMetaFileBitsEx(bufferSize, buffer);
-            // The temporary file is read back but never deleted, so each call leaves one behind in
-            // the temp folder.
+            // The temporary file is read back and then deleted.
             string tempFilenameWmf = Path.GetTempFileName();
-            CopyMetaFile(hmf, tempFilenameWmf);
+            DeleteMetaFile(CopyMetaFile(hmf, tempFilenameWmf));
             DeleteMetaFile(hmf);
             // Both native handles are released here; an exception earlier in the method leaks
             // them.
             DeleteEnhMetaFile(emfHenhMetafile);
 
             Byte[] bytes = File.ReadAllBytes(tempFilenameWmf);
+            File.Delete(tempFilenameWmf);
 
             return new MemoryStream(bytes);
         }
@@ -129,11 +129,12 @@ namespace Emailer
 
             IntPtr hmf = SetMetaFileBitsEx(bufferSize, buffer);
             string tempFilenameWmf = Path.GetTempFileName();
-            CopyMetaFile(hmf, tempFilenameWmf);
+            DeleteMetaFile(CopyMetaFile(hmf, tempFilenameWmf));
             DeleteMetaFile(hmf);
             DeleteEnhMetaFile(emfHenhMetafile);
             MemoryStream imgStream = new MemoryStream();
             byte[] bytesWmf = File.ReadAllBytes(tempFilenameWmf);
+            File.Delete(tempFilenameWmf);
 
             return bytesWmf;
         }
