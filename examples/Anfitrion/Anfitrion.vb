@@ -140,8 +140,8 @@ Public Module Anfitrion
 
     ' Sends one mail with an attachment through Correo.Enviar to the SMTP server ServidorCorreo
     ' (netDumbster) started here on a free port of this machine, and returns the message as the
-    ' server received it.
-    Public Function EnviarCorreo() As MimeKit.MimeMessage
+    ' server received it. Correo.Enviar deletes the attachment afterwards when eliminarAdjuntos is set.
+    Public Function EnviarCorreo(Optional ByVal eliminarAdjuntos As Boolean = True) As MimeKit.MimeMessage
         Dim libre As New TcpListener(IPAddress.Loopback, 0)
         libre.Start()
         Dim puerto As Integer = CType(libre.LocalEndpoint, IPEndPoint).Port
@@ -158,7 +158,7 @@ Public Module Anfitrion
                 Dim configuracion As New Emailer.ConfiguracionCorreo With {.host = "127.0.0.1", .puerto = puerto,
                     .CredencialMail = "anfitrion", .CredencialPassword = "anfitrion", .CorreoDeEnvio = "anfitrion@elrivo.example"}
                 Dim log As String = ""
-                correo.Enviar(configuracion, log, True)
+                correo.Enviar(configuracion, log, eliminarAdjuntos)
                 Dim linea As String = servidor.StandardOutput.ReadLine()
                 If linea Is Nothing OrElse Not linea.StartsWith("MENSAJE ") Then Throw New InvalidOperationException("el servidor SMTP no recibió el correo: " & log)
                 Return MimeKit.MimeMessage.Load(New MemoryStream(Convert.FromBase64String(linea.Substring(8))))

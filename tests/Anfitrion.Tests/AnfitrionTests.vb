@@ -152,4 +152,15 @@ Public Class AnfitrionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Emailer_KeepsTheAttachmentWhenNotToldToDeleteIt()
+        Dim adjunto As String = IO.Path.Combine(IO.Path.GetTempPath(), "Anfitrion-adjunto.txt")
+        Try
+            Global.Anfitrion.Anfitrion.EnviarCorreo(False)
+            Assert.True(IO.File.Exists(adjunto))
+        Finally
+            IO.File.Delete(adjunto)
+        End Try
+    End Sub
+
 End Class

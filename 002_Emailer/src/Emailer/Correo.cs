@@ -24,8 +24,9 @@ namespace Emailer
                EmailerMailKit.EmailSender emailSender = new EmailerMailKit.EmailSender(client, _configuracionCorreo.CorreoDeEnvio);
 
                 emailSender.SendEmail(Destinatario, Asunto, Body, CC, BCC, Adjuntos, ref log);
-                // Attachments are deleted whatever the value of eliminarAdjuntos. A null Adjuntos
+                // Attachments are deleted only when eliminarAdjuntos is true. A null Adjuntos
                 // throws here, and a send failure skips the deletion.
+                if (eliminarAdjuntos)
                 foreach (String s in Adjuntos)
                 {
                     try
@@ -53,6 +54,7 @@ namespace Emailer
                 EmailerMailKit.EmailSender emailSender = new EmailerMailKit.EmailSender(client, _configuracionCorreo.CorreoDeEnvio);
                 string log = "";
                 emailSender.SendEmail(Destinatario, Asunto, Body, CC, BCC, Adjuntos, ref log);
+                if (eliminarAdjuntos)
                 foreach (String s in Adjuntos)
                 {
                     try
