@@ -63,9 +63,8 @@ namespace EmailerMailKit
                 //conexion para que no marque erro de timeout
                 emailClient.Timeout = 10000; // 10 seconds
 
-                // Port 0 lets MailKit pick the port from the chosen security option, so the
-                // configured port is ignored in this overload.
-                emailClient.Connect(_smtpClient.Host, 0, MailKit.Security.SecureSocketOptions.Auto);
+                // Connects on the port configured in the SmtpClient.
+                emailClient.Connect(_smtpClient.Host, _smtpClient.Port, MailKit.Security.SecureSocketOptions.Auto);
                 emailClient.Authenticate(_smtpClient.Credentials.GetCredential(_smtpClient.Host,_smtpClient.Port,null).UserName, _smtpClient.Credentials.GetCredential(_smtpClient.Host, _smtpClient.Port, null).Password);
 
                 emailClient.Send(email);
@@ -79,8 +78,8 @@ namespace EmailerMailKit
         }
         /// <summary>
         /// Sends the message and appends a line to log for each step. A bad CC or BCC entry is
-        /// logged and skipped, but a connect, authentication or send failure is thrown to the
-        /// caller.
+        /// logged and skipped, but an attachment, connect, authentication or send failure is thrown
+        /// to the caller.
         /// </summary>
         public void SendEmail(string emailTo, string subject, string message, string[] cc, string[] bcc, String[] attachment,ref string log)
         {
@@ -151,8 +150,8 @@ namespace EmailerMailKit
                 }
 
             }
-            // A null attachment array throws here. The first attachment that fails stops the
-            // remaining ones from being added.
+            // A null attachment array throws here. An attachment that fails is logged and thrown to
+            // the caller, so no mail goes out without it.
             if (attachment.Length > 0)
             {
                 try {
@@ -166,7 +165,7 @@ namespace EmailerMailKit
                     // The logged text names bcc and prints the cc array, but the failure comes
                     // from an attachment.
                     log = log + "--Error al agregar bcc= " + cc + e + "  \n";
-
+                    throw;
                 }
 
             }
