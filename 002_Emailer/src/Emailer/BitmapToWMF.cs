@@ -132,7 +132,6 @@ namespace Emailer
             DeleteMetaFile(CopyMetaFile(hmf, tempFilenameWmf));
             DeleteMetaFile(hmf);
             DeleteEnhMetaFile(emfHenhMetafile);
-            MemoryStream imgStream = new MemoryStream();
             byte[] bytesWmf = File.ReadAllBytes(tempFilenameWmf);
             File.Delete(tempFilenameWmf);
 

@@ -103,12 +103,11 @@ namespace EmailerMailKit
             {
                 foreach (String ccs in cc)
                 {
-                        string cc2 = ccs;
-                    if (!cc2.Trim().Equals(""))
+                    if (!ccs.Trim().Equals(""))
                     {
                         try
                         {
-                            foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(cc2))
+                            foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(ccs))
                             {
                                 email.Cc.Add(emailFrom);
                             }
@@ -118,7 +117,7 @@ namespace EmailerMailKit
                         }
                         catch (Exception e)
                         {
-                            log = log + "--Error al agregar con copia= " + cc2 + e + "  \n";
+                            log = log + "--Error al agregar con copia= " + ccs + e + "  \n";
 
                         }
                     }
@@ -130,20 +129,18 @@ namespace EmailerMailKit
             {
                 foreach (String ccs in bcc)
                 {
-                        string cc3 = ccs;
-
-                    if (!cc3.Trim().Equals(""))
+                    if (!ccs.Trim().Equals(""))
                     {
                         try
                         {
-                            foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(cc3))
+                            foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(ccs))
                             {
                                 email.Bcc.Add(emailFrom);
                             }
                         }
                         catch (Exception e)
                         {
-                            log = log + "--Error al agregar bcc= " + cc3 + e + "  \n";
+                            log = log + "--Error al agregar bcc= " + ccs + e + "  \n";
 
                         }
                     }
@@ -157,8 +154,7 @@ namespace EmailerMailKit
                 try {
                     foreach (String file in attachment)
                     {
-                        string archivo = file;
-                        bodyBuilder.Attachments.Add(archivo);
+                        bodyBuilder.Attachments.Add(file);
                     }
                 } catch (Exception e)
                 {
