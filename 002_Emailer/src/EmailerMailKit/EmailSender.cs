@@ -32,15 +32,15 @@ namespace EmailerMailKit
 
             if (!cc.Trim().Equals(""))
             { 
-                foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(cc))
+                foreach (MimeKit.InternetAddress address in MimeKit.InternetAddressList.Parse(cc))
                 {
-                    email.Cc.Add(emailFrom);
+                    email.Cc.Add(address);
                 }
             }
             if (!bcc.Trim().Equals("")) {
-                foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(bcc))
+                foreach (MimeKit.InternetAddress address in MimeKit.InternetAddressList.Parse(bcc))
                 {
-                    email.Bcc.Add(emailFrom);
+                    email.Bcc.Add(address);
                 }
             }
            
@@ -87,9 +87,9 @@ namespace EmailerMailKit
             email.From.Add(new MimeKit.MailboxAddress("", _emailFrom));
 
             // emailTo may list several addresses; a parse error here is not caught.
-            foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(emailTo))
+            foreach (MimeKit.InternetAddress address in MimeKit.InternetAddressList.Parse(emailTo))
             {
-                email.To.Add(emailFrom);
+                email.To.Add(address);
             }
             log = log+ "Para = " + email.To.ToString(true) + "  \n";
             
@@ -101,15 +101,15 @@ namespace EmailerMailKit
            if( cc != null)
              if( cc.Length > 0)
             {
-                foreach (String ccs in cc)
+                foreach (String entry in cc)
                 {
-                    if (!ccs.Trim().Equals(""))
+                    if (!entry.Trim().Equals(""))
                     {
                         try
                         {
-                            foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(ccs))
+                            foreach (MimeKit.InternetAddress address in MimeKit.InternetAddressList.Parse(entry))
                             {
-                                email.Cc.Add(emailFrom);
+                                email.Cc.Add(address);
                             }
                             // Logs every Cc address collected so far, not just those from this
                             // entry.
@@ -117,7 +117,7 @@ namespace EmailerMailKit
                         }
                         catch (Exception e)
                         {
-                            log = log + "--Error al agregar con copia= " + ccs + e + "  \n";
+                            log = log + "--Error al agregar con copia= " + entry + e + "  \n";
 
                         }
                     }
@@ -127,20 +127,20 @@ namespace EmailerMailKit
             if (bcc != null)
                 if (bcc.Length > 0)
             {
-                foreach (String ccs in bcc)
+                foreach (String entry in bcc)
                 {
-                    if (!ccs.Trim().Equals(""))
+                    if (!entry.Trim().Equals(""))
                     {
                         try
                         {
-                            foreach (MimeKit.InternetAddress emailFrom in MimeKit.InternetAddressList.Parse(ccs))
+                            foreach (MimeKit.InternetAddress address in MimeKit.InternetAddressList.Parse(entry))
                             {
-                                email.Bcc.Add(emailFrom);
+                                email.Bcc.Add(address);
                             }
                         }
                         catch (Exception e)
                         {
-                            log = log + "--Error al agregar bcc= " + ccs + e + "  \n";
+                            log = log + "--Error al agregar bcc= " + entry + e + "  \n";
 
                         }
                     }
