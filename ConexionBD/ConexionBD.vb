@@ -91,7 +91,7 @@ Public Class ConexionBD
         cmd.Parameters.AddWithValue("@clave", clave)
         cmd.Parameters.AddWithValue("@campo", campo)
         cmd.Parameters.AddWithValue("@valor", valor)
-        cmd.Parameters.AddWithValue("@tipo", CStr(tipo))
+        cmd.Parameters.AddWithValue("@tipo", tipo)
         cmd.Parameters.AddWithValue("@empleado", codigoEmpleado)
         cmd.Parameters.AddWithValue("@texto", texto)
         cmd.Parameters.AddWithValue("@idCliente", idCliente)
