@@ -17,14 +17,12 @@ Public Class ConexionBD
     End Sub
 
     Public Shared Function AbrirConexion() As ConexionBD
-        Dim abd As New BD.ABD
-        Return New ConexionBD(abd.Abrir())
+        Return New ConexionBD(New BD.ABD().Abrir())
     End Function
 
     Public Function ConsultaBD_DataTable(ByVal sql As String) As DataTable
-        Dim dt As New DataTable
         ' An empty statement asks for nothing: no rows.
-        If sql.Trim() = "" Then Return dt
+        If sql.Trim() = "" Then Return New DataTable
         Return ConsultaBD_DataTable(New SqlCommand(sql))
     End Function
 
@@ -78,8 +76,7 @@ Public Class ConexionBD
     End Function
 
     Public Function Delete_BD_Local(ByVal tabla As String, ByVal condicion As String) As Integer
-        Dim cmd As New SqlCommand("DELETE FROM " & tabla & Donde(condicion))
-        Return Ejecutar(cmd)
+        Return Ejecutar(New SqlCommand("DELETE FROM " & tabla & Donde(condicion)))
     End Function
 
     ' Records who did what to which table (INCIDENCIAS).

@@ -25,8 +25,7 @@ Public Class PermisosEmpleado
 
     ' True when the employee may modify in that form of that program (no 'Modificar' restriction).
     Public Function ObtenerRestriccionModificar(ByVal bd As ConexionBD.ConexionBD, ByVal formulario As String, ByVal programa As String) As Boolean
-        Dim sql As String = "SELECT sistema FROM RESTRICCIONES_EMPLEADO WHERE codigo_empleado = @codigo AND sistema = @sistema AND accion = 'Modificar' AND control = @control"
-        Return Restricciones(bd, sql, programa, formulario).Rows.Count = 0
+        Return Restricciones(bd, "SELECT sistema FROM RESTRICCIONES_EMPLEADO WHERE codigo_empleado = @codigo AND sistema = @sistema AND accion = 'Modificar' AND control = @control", programa, formulario).Rows.Count = 0
     End Function
 
     Private Function Restricciones(ByVal bd As ConexionBD.ConexionBD, ByVal sql As String, ByVal sistema As String, ByVal control As String) As DataTable

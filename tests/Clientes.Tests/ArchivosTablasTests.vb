@@ -48,8 +48,7 @@ Public Class ArchivosTablasTests
 
     ' A row the screen under test looks up, with the next key of its table; returns the key.
     Private Shared Function Fila(ByVal tabla As String, ByVal clave As String, ByVal columnas As String, ByVal ParamArray valores() As Object) As Long
-        Dim ser As New BD.ABD
-        Dim cnn As SqlConnection = ser.Abrir
+        Dim cnn As SqlConnection = New BD.ABD().Abrir
         Try
             Dim codigo As Long = Principal.funcion.MaximoMas1(clave, tabla, cnn)
             Dim nombres() As String = columnas.Split(","c)

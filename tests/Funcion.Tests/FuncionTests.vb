@@ -97,8 +97,7 @@ Public Class FuncionTests
 
     <Fact>
     Public Sub AFailedInsertInsideATransaction_LeavesNoAuditRowBehind()
-        Dim limpiar As String = "DELETE FROM AUDITORIATABLAS WHERE EMPRESA = 9906"
-        Ejecutar(limpiar)
+        Ejecutar("DELETE FROM AUDITORIATABLAS WHERE EMPRESA = 9906")
         Dim cnn As New SqlConnection
         Call New BD.ABD().Abrir(cnn)
         Try
