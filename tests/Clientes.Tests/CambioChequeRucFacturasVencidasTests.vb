@@ -10,7 +10,7 @@ Imports Clientes
 ''' the screen's own code, on rows of a company of their own (930) written here and removed
 ''' afterwards.
 ''' </summary>
-Public Class Forms2Tests
+Public Class CambioChequeRucFacturasVencidasTests
     Implements IDisposable
 
     Public Sub New()
