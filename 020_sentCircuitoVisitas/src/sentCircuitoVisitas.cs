@@ -116,13 +116,13 @@ namespace sentCircuitoVisitas
             return this.dtDescripcion;
         }
         
-        public bool ExisteVisitas(long CodCliente, long CodEmpresa)
+        public bool ExisteVisitas(long CodCircuito, long CodEmpresa)
         {
             this.ser.Abrir(ref this.sqlc);
             this.sql = "";
             // The CASE yields the text 'True' or 'False'; a count above zero gives 'True', and
-            // zero gives 'False'. The route code passes in CodCliente.
-            this.sql = "select case when (SELECT count(*) as cantidad FROM CIRCUITOVISITAS where codempresa = " + (CodEmpresa + (" and codcircuito = " + (CodCliente + ") <= 0  then \'False\' when (SELECT count(*) as cantidad FROM CIRCUITOVISITAS where codempresa = " + (CodEmpresa + (" and codcircuito = " + (CodCliente + ") > 0  then \'True\' end as Existe "))))));
+            // zero gives 'False'.
+            this.sql = "select case when (SELECT count(*) as cantidad FROM CIRCUITOVISITAS where codempresa = " + (CodEmpresa + (" and codcircuito = " + (CodCircuito + ") <= 0  then \'False\' when (SELECT count(*) as cantidad FROM CIRCUITOVISITAS where codempresa = " + (CodEmpresa + (" and codcircuito = " + (CodCircuito + ") > 0  then \'True\' end as Existe "))))));
             this.cmd.CommandText = this.sql;
             this.cmd.Connection = this.sqlc;
             // The reader is opened before the try block, so if ExecuteReader throws, the finally
@@ -150,12 +150,12 @@ namespace sentCircuitoVisitas
             return false;
         }
         
-        public bool ExisteDetalleVisitas(long CodCliente, long CodDias, long CodEmpresa)
+        public bool ExisteDetalleVisitas(long CodCircuito, long CodDias, long CodEmpresa)
         {
             this.ser.Abrir(ref this.sqlc);
             this.sql = "";
             // This is the same count check as ExisteVisitas, narrowed to one day by CODDIAS.
-            this.sql = "SELECT CASE WHEN (SELECT COUNT(*) AS CANTIDAD FROM CIRCUITOVISITAS WHERE CODEMPRESA = " + (CodEmpresa + (" AND CODDIAS = " + (CodDias + (" AND CODCIRCUITO = " + (CodCliente + ") <= 0  THEN \'False\' WHEN (SELECT COUNT(*) AS CANTIDAD FROM CIRCUITOVISITAS WHERE CODEMPRESA = " + (CodEmpresa + (" AND CODDIAS = " + (CodDias + (" AND CODCIRCUITO = " + (CodCliente + ") > 0  THEN \'True\' END AS Existe "))))))))));
+            this.sql = "SELECT CASE WHEN (SELECT COUNT(*) AS CANTIDAD FROM CIRCUITOVISITAS WHERE CODEMPRESA = " + (CodEmpresa + (" AND CODDIAS = " + (CodDias + (" AND CODCIRCUITO = " + (CodCircuito + ") <= 0  THEN \'False\' WHEN (SELECT COUNT(*) AS CANTIDAD FROM CIRCUITOVISITAS WHERE CODEMPRESA = " + (CodEmpresa + (" AND CODDIAS = " + (CodDias + (" AND CODCIRCUITO = " + (CodCircuito + ") > 0  THEN \'True\' END AS Existe "))))))))));
             this.cmd.CommandText = this.sql;
             this.cmd.Connection = this.sqlc;
             // Here too the reader opens outside the try block, so a failure at this point skips
@@ -181,7 +181,7 @@ namespace sentCircuitoVisitas
             return false;
         }
         
-        public System.Data.DataTable CargarVisitas(long codCliente, long empcodigo)
+        public System.Data.DataTable CargarVisitas(long codCircuito, long empcodigo)
         {
             this.dt.Rows.Clear();
             this.ser.Abrir(ref this.sqlc);
@@ -191,7 +191,7 @@ namespace sentCircuitoVisitas
             this.sql = " SELECT V.CODCIRCUITO AS CODCIRCUITO, V.CODDIAS AS CODDIAS, RTRIM(D.NUMDIAS) AS NUMDIAS, " +
                         " RTRIM(D.DESDIAS) AS DESDIAS  " +
                         " FROM CIRCUITOVISITAS V INNER JOIN CIRCUITODIAS D ON V.CODDIAS = D.CODDIAS " +
-                        " WHERE V.CODCIRCUITO = " + (codCliente + (" AND V.CODEMPRESA = " + (empcodigo + " ")));
+                        " WHERE V.CODCIRCUITO = " + (codCircuito + (" AND V.CODEMPRESA = " + (empcodigo + " ")));
             try
             {
                 this.cmd.Connection = this.sqlc;

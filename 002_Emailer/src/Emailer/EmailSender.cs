@@ -44,17 +44,17 @@ namespace Emailer
             if (cc.Length > 0)
             {
                 
-                foreach (String file in cc)
+                foreach (String address in cc)
                 {
-                    email.CC.Add(new MailAddress(file));
+                    email.CC.Add(new MailAddress(address));
                 }
             }
             if (bcc.Length > 0)
             {
                 
-                foreach (String file in bcc)
+                foreach (String address in bcc)
                 {
-                    email.Bcc.Add(new MailAddress(file));
+                    email.Bcc.Add(new MailAddress(address));
                 }
             }
             if (attachment.Length > 0)
