@@ -37,7 +37,6 @@ sealed class Batch
         var stmts = Lexer.Statements(tokens);
         for (int i = 0; i < stmts.Count;)
         {
-            string pgSql = null;
             try
             {
                 i = Step(stmts, i, true, vars, tr, w, names, doneToken);
@@ -56,7 +55,7 @@ sealed class Batch
                     };
                 }
                 else if (e is TsqlException te) number = te.Number;
-                Console.Error.WriteLine($"error {number}: {msg}\n  T-SQL: {sql}\n  PG: {pgSql ?? LastPg}");
+                Console.Error.WriteLine($"error {number}: {msg}\n  T-SQL: {sql}\n  PG: {LastPg}");
                 w.Error(number, msg, cls);
                 w.Done(doneToken, 0x02 | 0x01, 0, 0);
                 if (!inProc) w.Done(0xFD, 0x02, 0, 0);

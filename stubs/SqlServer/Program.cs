@@ -255,8 +255,6 @@ sealed class Session
     }
 
     // ---- transactions ----
-    long Descriptor => tranId;
-
     public void Exec(string sql)
     {
         using var cmd = new NpgsqlCommand(sql, pg);
