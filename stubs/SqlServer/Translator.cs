@@ -415,7 +415,7 @@ sealed class Translator
 
     static string PartName(Tok k)
     {
-        string p = (k.Kind == K.Str ? k.Text : k.Text).ToLowerInvariant();
+        string p = k.Text.ToLowerInvariant();
         return p switch
         {
             "yy" or "yyyy" or "year" => "year", "qq" or "q" or "quarter" => "quarter", "mm" or "m" or "month" => "month",
