@@ -265,9 +265,9 @@ Partial Public Class frmClientes
 
         If mostrarRegistros Then
             frRegistros.Visible = True
-            gridVentas.Height = frRegistros.Top - gridVentas.Top - 6
+            gridVentas.Height = frRegistros.Top - gridVentas.Top - MARGEN_GRID_VENTAS
         End If
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 6
+        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - MARGEN_GRID_VENTAS
 
         CambiarTamañoBoton(sender)
 
@@ -300,9 +300,9 @@ Partial Public Class frmClientes
 
         If mostrarRegistros Then
             frRegistros.Visible = True
-            gridVentas.Height = frRegistros.Top - gridVentas.Top - 6
+            gridVentas.Height = frRegistros.Top - gridVentas.Top - MARGEN_GRID_VENTAS
         End If
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 6
+        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - MARGEN_GRID_VENTAS
 
         CambiarTamañoBoton(sender)
 

@@ -42,7 +42,7 @@ Partial Public Class frmClientes
             End If
             ' This replaces the height set in Pintar_FrameBuscarTicket, keeping a 6 px gap above
             ' the pending box.
-            gridVentas.Height = txtPendiente.Top - gridVentas.Top - 6
+            gridVentas.Height = txtPendiente.Top - gridVentas.Top - MARGEN_GRID_VENTAS
         End If
 
         Call CambiarTamañoBoton(sender)
@@ -54,7 +54,7 @@ Partial Public Class frmClientes
         frBuscaPresupuesto.Visible = VISIBLES
 
         ' The grid starts 6 px below the search button.
-        gridVentas.Top = cmdBuscarVenta.Top + cmdBuscarVenta.Height + 6
+        gridVentas.Top = cmdBuscarVenta.Top + cmdBuscarVenta.Height + MARGEN_GRID_VENTAS
 
         gridVentas.Height = frPresupuestos.Height - gridVentas.Top
 

@@ -282,7 +282,7 @@ Partial Public Class frmClientes
     ' The sales panel under the lower buttons: the grid fills it below the search button.
     Private Sub Pintar_FramePresupuestos()
         frPresupuestos.Visible = True
-        gridVentas.Top = cmdBuscarVenta.Top + cmdBuscarVenta.Height + 6
+        gridVentas.Top = cmdBuscarVenta.Top + cmdBuscarVenta.Height + MARGEN_GRID_VENTAS
     End Sub
 
     Private Sub MostrarGridObservaciones()
