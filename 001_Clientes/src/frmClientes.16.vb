@@ -70,9 +70,8 @@ Partial Public Class frmClientes
 
         ' Screen position over frTab, nudged one pixel on each axis.
         Dim Point As New Point(Me.Left + frTab.Left + tOffset - 1, Me.Top + Panel3.Top + frTab.Top + 1)
-        Dim tSize As Size = frTab.Size
         Dim msgE As String = mens & row.Cells("CodigoCliente").Value & "-" & row.Cells("CodigoCuenta").Value & "-" & row.Cells("descCliente").Value
-        Dim frmE As New frmEliminar(Point, tSize, "Seleccionó el Cliente: " & cClaveAux, "¿Eliminarlo?", msgE)
+        Dim frmE As New frmEliminar(Point, frTab.Size, "Seleccionó el Cliente: " & cClaveAux, "¿Eliminarlo?", msgE)
 
         ' Any result other than OK returns False.
         If frmE.ShowDialog = DialogResult.OK Then

@@ -108,8 +108,7 @@ Partial Public Class frmClientes
             Dim IndexGrid As Integer = (Me.Width - ClientSize.Width) / 2
 
             Dim localizacion As Point = New Point((Me.Left) + (frTab.Left) + IndexGrid - 3, (Me.Top) + (Panel3.Top) + frTab.Top + 1)
-            Dim frm As Size = frTab.Size
-            Dim frm_Eliminar As New frmEliminar(localizacion, frm, "Seguro que desea eliminar la llamada?", "eliminar llamada", gridLlamadas.Rows(e.RowIndex).Cells("id").Value)
+            Dim frm_Eliminar As New frmEliminar(localizacion, frTab.Size, "Seguro que desea eliminar la llamada?", "eliminar llamada", gridLlamadas.Rows(e.RowIndex).Cells("id").Value)
             If frm_Eliminar.ShowDialog() = DialogResult.OK Then
 
                 MyCliente.Delete_BD_Local("ObservacionesLlamadas", "id=" & gridLlamadas.Rows(e.RowIndex).Cells("Diferencia").Value)

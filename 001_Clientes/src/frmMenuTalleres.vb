@@ -278,9 +278,8 @@ Partial Public Class frmMenuTalleres
     ''' </summary>
     Private Function obtenerPartesdelMenu(ByVal RUTAMENU As String, ByVal parte As Integer) As String
         If RUTAMENU.Length > 2 Then
-            Dim cadena As String = RUTAMENU
             Dim delimitadores() As Char = {"="c}
-            Dim separadas() As String = cadena.Split(delimitadores)
+            Dim separadas() As String = RUTAMENU.Split(delimitadores)
             If separadas.Length > parte Then
                 Return separadas(parte)
             Else
