@@ -46,10 +46,10 @@ Partial Public Class frmClientes
         ' stays empty. It is added first, so it opens the running balance.
         If dtRRaux.Read Then
             Dim drow As DataRow = dt_aux.NewRow
-            drow("Abonos") = Math.Round(dtRRaux.Item("importe"), Var_Aux, Var_Round)
+            drow("Abonos") = Math.Round(dtRRaux.Item("importe"), Var_Decimales, Var_Round)
             drow("id") = dtRRaux.Item("id")
             drow("fecha") = Format(dtRRaux.Item("fecha"), "dd/MM/yyyy")
-            drow("Importe") = Math.Round(0D, Var_Aux, Var_Round)
+            drow("Importe") = Math.Round(0D, Var_Decimales, Var_Round)
             drow("formas_pago") = 0
             drow("Tipo") = 1
             dt_aux.Rows.Add(drow)
@@ -96,8 +96,8 @@ Partial Public Class frmClientes
             Dim drow As DataRow = dt_aux.NewRow
             drow("id") = dtRRaux.Item("id")
             drow("fecha") = Format(dtRRaux.Item("fecha"), "dd/MM/yyyy")
-            drow("abonos") = Math.Round(dtRRaux.Item("abonos"), Var_Aux, Var_Round)
-            drow("Importe") = Math.Round(dtRRaux.Item("Importe"), Var_Aux, Var_Round)
+            drow("abonos") = Math.Round(dtRRaux.Item("abonos"), Var_Decimales, Var_Round)
+            drow("Importe") = Math.Round(dtRRaux.Item("Importe"), Var_Decimales, Var_Round)
             drow("Saldo") = dtRRaux.Item("saldo")
             drow("Referencia") = dtRRaux.Item("Referencia")
             drow("canal") = dtRRaux.Item("canal")
@@ -124,7 +124,7 @@ Partial Public Class frmClientes
             End If
             ' This overwrites the Saldo read from the database on every row. A row with null
             ' abonos repeats the previous balance.
-            Fila("saldo") = Math.Round(Saldo, Var_Aux, Var_Round)
+            Fila("saldo") = Math.Round(Saldo, Var_Decimales, Var_Round)
             If IsDBNull(Fila("codigo_cliente")) = False Then Fila("cliente") = NombreCliente(CLng(Fila("codigo_cliente")))
         Next
 

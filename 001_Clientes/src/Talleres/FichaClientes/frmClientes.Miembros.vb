@@ -40,7 +40,7 @@ Partial Public Class frmClientes
     Private Const FACTURAS As String = "F", RECIBOS As String = "R", TablaCarritoPendiente As String = "CarritoPendiente"
     Private Const scID As String = "id=", scserie As String = "serie=", scContador As String = "contador=", scTexto As String = "texto=", ScSemiComa As String = ","
     Private Const FORMATO_FECHA As String = "yyyy-MM-dd", FORMATO_FECHA_HORA_BD As String = "yyyy-MM-dd HH:mm:ss", formatoFechaAnyoMesDiaMinusculas As String = "yyyy-MM-dd"
-    Private Const Var_Aux As Integer = 2, Var_Round As MidpointRounding = MidpointRounding.AwayFromZero
+    Private Const Var_Decimales As Integer = 2, Var_Round As MidpointRounding = MidpointRounding.AwayFromZero
     Private Const tablaMaestra As String = "clientes", textoEnvio As String = "", firmaEnvio As String = ""
     Private Const cadenaImprimirNuevoCliente As String = "¿Imprimir el contrato del nuevo cliente?", tituloPreguntas As String = "Clientes"
 
