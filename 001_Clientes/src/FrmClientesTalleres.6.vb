@@ -138,7 +138,6 @@ Partial Public Class frmClientesTalleres
 
         ' -1 makes the first row always start a new note.
         Dim nCliente As Long = -1
-        Dim nFecha As Date = Date.Now
 
         Dim dr As DataTableReader = empresaVersion.ConsultaBD_DataTableReader(sSQL)
         If dr.Read Then

@@ -128,7 +128,6 @@ Partial Public Class frmClientes
         ' the customer condition.
         Sql &= ")) ORDER BY fecha DESC"
         Dim idObservacion As Long = 0
-        Dim miFecha As Date = Date.Now
         Dim reg As DataTableReader = cnxWeb.ConsultaBD_DataTableReader(Sql)
         ' "fecha" is the observation's NUMREG, not a date. The LEFT JOIN with avisos repeats an
         ' observation once per linked aviso. Because the query orders by it, those repeats arrive

@@ -128,7 +128,6 @@ Partial Public Class frmClientes
     ''' </summary>
     Public Sub EnviarTicketBai(numeronuevo As Long, esboleta As Boolean)
         Dim seriejamarcada As Boolean = FALSO
-        Dim esboleta_a_enviar As Boolean = CERO
         Dim seriedefinitiva As Long = CERO
         Dim otra As New FacturacionElectronicaPV.ConexionNet(conexion.conexion)
         If BASCOENVIO = VERDADERO Then
@@ -160,7 +159,6 @@ Partial Public Class frmClientes
     ''' </summary>
     Public Sub EnviarVerifactu(numeronuevo As Long, esboleta As Boolean)
         Dim seriejamarcada As Boolean = FALSO
-        Dim esboleta_a_enviar As Boolean = CERO
         Dim seriedefinitiva As Long = CERO
         Dim otra As New FacturacionElectronicaPV.ConexionNet(conexion.conexion)
         If BASVERIFACTUENVIO = VERDADERO Then

@@ -24,7 +24,6 @@ Partial Public Class frmClientes
     Private Function DuplicarVenta(ByVal historia As String, ByVal numVentaOrigen As Long, ByRef numVentaNueva As Long) As Boolean
         Dim formatoFecha As String = ""
         Dim ok As Boolean = True
-        Dim existe As Boolean = False
         Dim tabla As String = ""
         If historia = "" Then
             tabla = ""

@@ -155,10 +155,6 @@ Partial Public Class frmClientes
         lblNumFacturaCobro.Text = CStr(numeroFac)
 
         Dim Importe As Double = 0
-        Dim ImporteCobrado As Double = 0
-        Dim ImporteDevuelto As Double = 0
-        Dim pendienteEntregar As Double = 0
-        Dim pendienteDevolver As Double = 0
 
         lblInfoPendiente.Visible = False
         txtPendiente.Visible = False

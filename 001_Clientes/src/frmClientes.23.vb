@@ -39,7 +39,6 @@ Partial Public Class frmClientes
         If serie.Length > 0 And fecha_hora.Length > 0 And importe.Length > 0 And numerofactura.Length > 0 Then
             resultado = True
         Else
-            Dim ancho_borde As Integer = (Me.Width - Me.ClientSize.Width) / 2
             ' The warning covers the right half of this form at full height. For example, a
             ' 1024-pixel-wide form gives x = 512 and width 512.
             Dim localizacionFormularioAviso As New Point(Me.Width / 2, 0)
@@ -130,7 +129,6 @@ Partial Public Class frmClientes
         If serie.Length > 0 And fecha_hora.Length > 0 Then
             resultado = True
         Else
-            Dim ancho_borde As Integer = (Me.Width - Me.ClientSize.Width) / 2
             Dim localizacionFormularioAviso As New Point(Me.Width / 2, 0)
             Dim tamanioFormularioAviso As New Size(Me.Width / 2, Me.Height)
             Dim frAvisoClienteIncompleto As frmAvisoClienteIncompleto

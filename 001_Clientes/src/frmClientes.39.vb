@@ -149,7 +149,6 @@ Partial Public Class frmClientes
     End Function
 
     Private Sub btnGuardarBoteAct_Click(sender As Object, e As EventArgs) Handles btnGuardarBoteAct.Click
-        Dim sqlComprobar As String = "SELECT * FROM cajonDinero WHERE codCliente=" & codigo
 
         If existeCliente(codigo) Then
             ' The new shop code comes from the button's Tag, and it is written only after

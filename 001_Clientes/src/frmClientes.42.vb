@@ -26,7 +26,6 @@ Partial Public Class frmClientes
     Private Function InsertarVentaVellerel(c1 As ConexionBD.ConexionBD, CodFactura As String, NumVenta As Long, ByRef IDRef As Long) As Boolean
         Dim F As String = "yyyy-MM-dd"
         Dim InsertCorrecto As Boolean = True
-        Dim EsVentaAccesorios As Boolean = False
         Dim SerieFactura As String = "B"
         ' Invoice code picks the table: F to B, R to H, S to R; any other code falls back to B.
         If CodFactura = "F" Then
@@ -112,7 +111,6 @@ Partial Public Class frmClientes
                         If CodFactura = "S" Then
                             DescMovimiento = "Venta servicio técnico"
                         End If
-                        Dim ImporteMovimiento As Double = 0
                         GuardarMovimientoVentaVellerel(c1, CodFactura, NumVenta, IDRef)
                         CopiarRegistrosLicenciasVellerel(c1, KilometrosVentaTaller)
                     End If

@@ -142,7 +142,6 @@ Partial Public Class frmClientesTalleres
         If strValoresCliente.Length > 0 And razonSocialCliente.Length > 0 Then
             resultadoVerifactu = True
         Else
-            Dim intAjusteXWindows10 As Integer = (Me.Width - ClientSize.Width) / 2
             ' The notice takes half this form's width and starts a quarter in, so it is centred
             ' horizontally; a 1200-wide form gives x 300 and width 600.
             Dim punto As Drawing.Point = New Drawing.Point((Me.Width / 4), 160)
@@ -194,7 +193,6 @@ Partial Public Class frmClientesTalleres
         If (strValoresCliente.Length > 0 And razonSocialCliente.Length > 0) And (nombreComercialCliente.Length > 0 And direccionCliente.Length > 0) Then
             resultadoVerifactu = True
         Else
-            Dim intAjusteXWindows10 As Integer = (Me.Width - ClientSize.Width) / 2
             Dim punto As Drawing.Point = New Drawing.Point((Me.Width / 4), 200)
             Dim tamano As Drawing.Size = New Drawing.Size(Me.Width / 2, Me.Height)
             Dim mAvisoIncompleto As FacturacionElectronicaPV.frmAvisoClienteIncompleto = New FacturacionElectronicaPV.frmAvisoClienteIncompleto(bd.conexion, C_ut.disco_num, C_ut.proc, "", punto, tamano, codigo)

@@ -91,7 +91,6 @@ Partial Public Class frmClientesTalleres
     Public Sub EnviarTicketBai(numeronuevo As Long, esboleta As Boolean)
 
         Dim bcorreo As Boolean = True
-        Dim bponercorreo As Boolean = False
         Dim liquidacion As Long = 0
 
         Dim Conexion As New FacturacionElectronicaPV.ConexionNet(conTalleres.conexion)
@@ -126,7 +125,6 @@ Partial Public Class frmClientesTalleres
     Public Sub EnviarVerifactu(numeronuevo As Long, esboleta As Boolean)
 
         Dim bcorreo As Boolean = True
-        Dim bponercorreo As Boolean = False
         Dim liquidacion As Long = 0
 
         Dim Conexion As New FacturacionElectronicaPV.ConexionNet(conTalleres.conexion)
