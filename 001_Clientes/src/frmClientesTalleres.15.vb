@@ -261,7 +261,7 @@ Partial Public Class frmClientesTalleres
                 LimpiarTodo()
 
                 ' -1 marks a client that has no stored id yet.
-                codigo = -1
+                codigo = datoNulo
                 ' This is set after LimpiarTodo, so the mode is NUEVO whatever clearing the fields
                 ' may have triggered.
                 IdNuevoRegistro = "NUEVO"
