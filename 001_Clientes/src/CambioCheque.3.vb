@@ -410,7 +410,6 @@ Partial Public Class CambioCheque
     ''' </summary>
     Public Sub buscar_producto()
         Dim nuevo_Busqueda As New BuscarCodigo
-        Dim funcion_nueva As New Funcion.Funcion
         ' Reset first so a cancelled dialog leaves 0.
         Campo_clave_tablas = 0
         CodigoBus = "P.CODPRODUCTO"

@@ -1035,7 +1035,6 @@ Public Class CambioEstadoChequeRecibido2018
         ' "*" opens the drawer lookup and fills the code, number, description and free-text
         ' drawer.
         If Keyascii = 42 Then
-            Dim miDs As New DataSet
             MdBuscador.Buscar_Tabla_Ultimo("LIBRADOR", "DESLIBRADOR", "CODLIBRADOR", "NUMLIBRADOR", "Libradores", "", "", "", "", "", "", "", "", "", "", "")
             TextBox12.Tag = MdBuscador.Campo_clave_tablas
             TextBox12.Text = sentfuncion.Descripcion_Tabla("NUMLIBRADOR", "LIBRADOR", "CODLIBRADOR", MdBuscador.Campo_clave_tablas, Principal.EmpCodigo)

@@ -1112,7 +1112,6 @@ Public Class CambioEstadoComisionChequeRecibido
             cmdGrabar.Focus()
         End If
         If AsciiChar = 42 Then
-            Dim DS2 As New DataSet
             Buscar_Tabla_Ultimo("LIBRADOR", "DESLIBRADOR", "CODLIBRADOR", "NUMLIBRADOR", "Libradores", "", "", "", "", "", "", "", "", "", "", "")
 
             TextBox12.Tag = MdBuscador.Campo_clave_tablas

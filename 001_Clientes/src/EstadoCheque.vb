@@ -560,7 +560,6 @@ Partial Public Class EstadoCheque
         End If
         If tecla = 42 Then
             Dim BuscarCuenta As New BuscarCuenta
-            Dim sentfuncion As New Funcion.Funcion
             BuscarCuenta.Text = "BuscarCodigo cuenta contable"
             'Solo cuentas asentables
             BuscarCuenta.CargarConoSinAsentables("  and asentable = 1")

@@ -561,7 +561,6 @@ Partial Public Class ImpresionPagare
         If key = 42 Then
 
             Dim myformbuscador As New BuscarCodigo
-            Dim f1 As New Funcion.Funcion
             Dim par As Parametros
             Dim varTabla As String
             Dim varCampoClave As String

@@ -346,7 +346,6 @@ Partial Public Class ImprimirChequesCambiados
                  ByVal nombre_campo_numcodigo As String, _
                  Optional ByVal ordenbusqueda As Long = 0)
         Dim buscador As New BuscarCodigo
-        Dim MiFuncion As New Funcion.Funcion
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo
         NumCodigoBus = nombre_campo_numcodigo

@@ -1639,7 +1639,6 @@ Public Class Metas
 
         ElseIf KeyAscii = 42 Then
 
-            Dim re As New DataSet
             Buscar_cuenta()
 
         End If

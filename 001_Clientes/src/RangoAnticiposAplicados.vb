@@ -343,7 +343,6 @@ Public Class RangoAnticiposAplicados
     ''' </summary>
     Sub Buscar(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal orden As Long = 0)
         Dim xBusc As New BuscarCodigo
-        Dim Fx As New Funcion.Funcion
 
         'Buscar la Descripcion de la tabla
 

@@ -233,7 +233,6 @@ Public Class RangoClientesVendedor
     ''' </summary>
     Public Sub BuscarCodigo(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal ordenbusqueda As Long = 0)
         Dim FormBuscarCodigo As New BuscarCodigo
-        Dim sentFuncion As New Funcion.Funcion
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo
         NumCodigoBus = nombre_campo_numcodigo

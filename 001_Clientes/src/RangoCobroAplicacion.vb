@@ -285,7 +285,6 @@ Public Class RangoCobroAplicacion
     ''' </summary>
     Public Sub Buscar(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal orden As Long = 0)
         Dim frmBuscarCodigo As New BuscarCodigo
-        Dim objfun As New Funcion.Funcion
         Dim Parametros As Parametros
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo
@@ -749,7 +748,6 @@ Public Class RangoCobroAplicacion
         Dim Archivo As New Funcion.Sistema
         Dim RutaFuente As String
         Dim CrystalReportLibro As Reportes.InfCobroAplicacionPendiente
-        Dim ver As New VerInformes
         RutaFuente = Archivo.AppPath(False)
 
         Try

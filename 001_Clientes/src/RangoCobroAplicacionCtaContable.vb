@@ -274,7 +274,6 @@ Public Class RangoCobroAplicacionCtaContable
     ''' </summary>
     Sub Buscar(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal orden As Long = 0)
         Dim buscacodigo As New BuscarCodigo
-        Dim sentFuncion As New Funcion.Funcion
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo
         NumCodigoBus = nombre_campo_numcodigo
@@ -745,7 +744,6 @@ Public Class RangoCobroAplicacionCtaContable
     Sub InformeCobroAdelantado()
         Dim Ubica As String
         Dim f As New Funcion.Sistema
-        Dim Miforminf As New VerInformes
         Ubica = f.AppPath(False)
         Try
             Dim subdirectorio As String

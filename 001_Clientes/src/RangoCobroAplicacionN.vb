@@ -301,7 +301,6 @@ Public Class RangoCobroAplicacionN
     Sub Buscar(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal orden As Long = 0)
 
         Dim objBuscar_Codigo As New BuscarCodigo
-        Dim objFuncion As New Funcion.Funcion
 
         Dim resultadoBusqueda As Parametros
 

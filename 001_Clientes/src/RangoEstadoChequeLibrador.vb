@@ -392,7 +392,6 @@ Public Class RangoEstadoChequeLibrador
     ''' </summary>
     Public Sub BuscarCodigo(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal ordenbusqueda As Long = 0)
         Dim midato As New BuscarCodigo
-        Dim sentFuncion As New Funcion.Funcion
         Dim AA As Parametros
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo
@@ -410,7 +409,6 @@ Public Class RangoEstadoChequeLibrador
 
     Public Sub Buscar_tabla(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal where As String = "", Optional ByVal ordenbusqueda As Long = 0)
         Dim midato As New BuscarCodigo
-        Dim sentFuncion As New Funcion.Funcion
         Dim AA As Parametros
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo

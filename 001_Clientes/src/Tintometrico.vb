@@ -635,8 +635,6 @@ Partial Public Class Tintometrico
         Dim Path As String
 
         Dim funcion As New Funcion.Sistema
-        Dim Informe As New SentInformes.Informes
-        Dim VInforme As New VerInformes
         Path = funcion.AppPath(False)
         Dim Base As Integer
         Dim Marca As Integer
