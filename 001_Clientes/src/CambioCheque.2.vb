@@ -46,7 +46,7 @@ Partial Public Class CambioCheque
         ' TextBox28.Tag holds CODCAMBIO_REF, bound only by AsignarDataBindsBuscarCodigo.
         ' VentasAfectadas runs only when that reference is nonzero and sistema is not 1, but
         ' dtVentasAfectadas is passed to the insert either way.
-        If (sistema <> 1) And (TextBox28.Tag <> 0) Then
+        If (sistema <> SistemaTransferencia.administrativo) And (TextBox28.Tag <> 0) Then
             VentasAfectadas()
         End If
 

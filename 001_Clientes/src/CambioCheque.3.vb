@@ -270,9 +270,9 @@ Partial Public Class CambioCheque
     Private Sub RadioButton1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
         If Me.cmdGrabar.Enabled = True Then
             If RadioButton1.Checked = False Then
-                sistema = 1
+                sistema = SistemaTransferencia.administrativo
             Else
-                sistema = 2
+                sistema = SistemaTransferencia.ventas
             End If
         End If
     End Sub
@@ -280,9 +280,9 @@ Partial Public Class CambioCheque
     Private Sub RadioButton2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If Me.cmdGrabar.Enabled = True Then
             If RadioButton2.Checked = False Then
-                sistema = 2
+                sistema = SistemaTransferencia.ventas
             Else
-                sistema = 1
+                sistema = SistemaTransferencia.administrativo
             End If
         End If
     End Sub
