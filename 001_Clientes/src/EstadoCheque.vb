@@ -45,9 +45,7 @@ Partial Public Class EstadoCheque
         Dim miStringLocalizacionEXE As String
         miEnsamblado = Assembly.GetExecutingAssembly
         miStringLocalizacionEXE = miEnsamblado.Location
-        Dim filename As String = miStringLocalizacionEXE
-
-        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(filename)
+        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(miStringLocalizacionEXE)
 
         fileConfig = New System.IO.FileInfo(miStringLocalizacionEXE & "\ElriVo.xml")
         Dim docXML As New Xml.XmlDocument
@@ -82,9 +80,7 @@ Partial Public Class EstadoCheque
         Dim miStringLocalizacionEXE As String
         miEnsamblado = Assembly.GetExecutingAssembly
         miStringLocalizacionEXE = miEnsamblado.Location
-        Dim filename As String = miStringLocalizacionEXE
-
-        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(filename)
+        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(miStringLocalizacionEXE)
         fileConfig = New System.IO.FileInfo(miStringLocalizacionEXE & "\ElriVo.xml")
 
         Dim docXML As New XmlDocument

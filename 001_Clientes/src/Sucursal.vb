@@ -41,9 +41,7 @@ Partial Public Class Sucursal
         Dim miStringLocalizacionEXE As String
         miEnsamblado = Assembly.GetExecutingAssembly
         miStringLocalizacionEXE = miEnsamblado.Location
-        Dim filename As String = miStringLocalizacionEXE
-
-        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(filename)
+        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(miStringLocalizacionEXE)
 
         fileConfig = New System.IO.FileInfo(miStringLocalizacionEXE & "\ElriVo.xml")
         Dim docXML As New Xml.XmlDocument
@@ -78,9 +76,7 @@ Partial Public Class Sucursal
         Dim miStringLocalizacionEXE As String
         miEnsamblado = Assembly.GetExecutingAssembly
         miStringLocalizacionEXE = miEnsamblado.Location
-        Dim filename As String = miStringLocalizacionEXE
-
-        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(filename)
+        miStringLocalizacionEXE = System.IO.Path.GetDirectoryName(miStringLocalizacionEXE)
         fileConfig = New System.IO.FileInfo(miStringLocalizacionEXE & "\ElriVo.xml")
 
         Dim docXML As New XmlDocument
