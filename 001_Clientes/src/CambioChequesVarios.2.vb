@@ -158,7 +158,7 @@ Partial Public Class CambioChequesVarios
                      "", "", "", "", "")
         If Campo_clave_tablas = "0" Then Exit Sub
         For Each fila As DataRow In detCambioChequesCA.Rows
-            If fila("CodBanco") = CStr(Campo_clave_tablas) AndAlso fila("NumCheque") = CStr(Campo_numero_tablas).Trim Then
+            If fila("CodBanco") = Campo_clave_tablas AndAlso fila("NumCheque") = Campo_numero_tablas.Trim Then
                 Mensaje("Cheque ya existe en el detalle")
                 Exit Sub
             End If
