@@ -391,37 +391,37 @@ Public Class RangoEstadoChequeLibrador
     ''' Campo_clave_tablas at 0.
     ''' </summary>
     Public Sub BuscarCodigo(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal ordenbusqueda As Long = 0)
-        Dim midato As New BuscarCodigo
-        Dim AA As Parametros
+        Dim buscador As New BuscarCodigo
+        Dim resultado As Parametros
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo
         NumCodigoBus = nombre_campo_numcodigo
         DescripcionBus = nombre_campo_descripcion
         NombreTablaBus = nombre_tabla
-        midato.Text = nombre_tabla
-        midato.ShowDialog()
-        If midato.DialogResult = Windows.Forms.DialogResult.OK Then
-            AA = midato.ResultadoBusqueda
-            Campo_clave_tablas = AA.CodBuscar
+        buscador.Text = nombre_tabla
+        buscador.ShowDialog()
+        If buscador.DialogResult = Windows.Forms.DialogResult.OK Then
+            resultado = buscador.ResultadoBusqueda
+            Campo_clave_tablas = resultado.CodBuscar
         End If
-        midato.Dispose()
+        buscador.Dispose()
     End Sub
 
     Public Sub Buscar_tabla(ByVal nombre_tabla As String, ByVal nombre_campo_descripcion As String, ByVal nombre_campo_codigo As String, ByVal nombre_campo_numcodigo As String, Optional ByVal where As String = "", Optional ByVal ordenbusqueda As Long = 0)
-        Dim midato As New BuscarCodigo
-        Dim AA As Parametros
+        Dim buscador As New BuscarCodigo
+        Dim resultado As Parametros
         Campo_clave_tablas = 0
         CodigoBus = nombre_campo_codigo
         NumCodigoBus = nombre_campo_numcodigo
         DescripcionBus = nombre_campo_descripcion
         NombreTablaBus = nombre_tabla
-        midato.Text = nombre_tabla
-        midato.ShowDialog()
-        If midato.DialogResult = Windows.Forms.DialogResult.OK Then
-            AA = midato.ResultadoBusqueda
-            Campo_clave_tablas = AA.CodBuscar
+        buscador.Text = nombre_tabla
+        buscador.ShowDialog()
+        If buscador.DialogResult = Windows.Forms.DialogResult.OK Then
+            resultado = buscador.ResultadoBusqueda
+            Campo_clave_tablas = resultado.CodBuscar
         End If
-        midato.Dispose()
+        buscador.Dispose()
     End Sub
     ''' <summary>
     ''' Enter moves to the next box. "*" (42) opens the salesperson lookup and loads the chosen

@@ -59,8 +59,8 @@ Public Class SaldoClientesCtaContable
     ''' a missing element or a missing attribute throws.
     ''' </summary>
     Public Sub Configuraciones()
-        Dim hej As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
-        Dim path As String = hej.Location
+        Dim ensamblado As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
+        Dim path As String = ensamblado.Location
         Dim oFile As System.IO.FileInfo
         oFile = New System.IO.FileInfo(System.IO.Path.GetDirectoryName(path) & "\OndaNet.xml")
         Dim xmlNode As Xml.XmlNode
@@ -92,8 +92,8 @@ Public Class SaldoClientesCtaContable
     ''' never saved.
     ''' </summary>
     Private Sub ResumenSaldoClienteses_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim hej As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
-        Dim path As String = hej.Location
+        Dim ensamblado As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
+        Dim path As String = ensamblado.Location
         Dim oFile As System.IO.FileInfo
         oFile = New System.IO.FileInfo(System.IO.Path.GetDirectoryName(path) & "\OndaNet.xml")
         Dim xmlNode As Xml.XmlNode
