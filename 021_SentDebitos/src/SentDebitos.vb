@@ -52,7 +52,7 @@ Public Class SentDebitos
         If Val(codCaja2) = 0 Then
             codCaja2 = "NULL"
         End If
-        Dim Cpxngresos As String = "NULL"
+        Dim CodIngreso As String = "NULL"
 
         Dim cmd As SqlCommand = cnn.CreateCommand
         Dim CodigoDeDebito As Long
@@ -209,7 +209,7 @@ Public Class SentDebitos
                 drORD = cmd.ExecuteReader
                 Try
                     drORD.Read()
-                    Cpxngresos = drORD.Item("CODIGO")
+                    CodIngreso = drORD.Item("CODIGO")
                 Catch ex As Exception
                     MsgBox(ex.ToString)
                 Finally
@@ -219,7 +219,7 @@ Public Class SentDebitos
 
             End If
 
-            auditoria.InsertarMovimiento("Carga de Cheques", sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", codsucursal, codempresa), "Tipo Débito = " & sentfuncion.Descripcion_Tabla("DESTIPODEBITO", "TIPODEBITO", "CODTIPODEBITO", CodtipoDebito, codempresa) & " Beneficiario = " & nombrebene & " Tipo de Cheque = " & sentfuncion.Descripcion_Tabla("DESTIPOCHEQUE", "TIPOCHEQUE", "CODTIPOCHEQUE", tipocheque, codempresa), numboleta & " Cuenta = " & numcuenta & " Banco = " & sentfuncion.Descripcion_Tabla("DESBANCO", "BANCO", "CODBANCO", Codbanco, codempresa) & " Fecha Vencimiento = " & fechavencimiento, sentfuncion.Descripcion_Tabla("DESMONEDA", "MONEDA", "CODMONEDA", codmoneda, codempresa), cotizacion1, cotizacion2, FECHA, FECHA, "Ingreso Nº: " & Cpxngresos.ToString, Importe, detordenpago.Rows.Count, 1, 0, 0, codusuario, codempresa, cmd)
+            auditoria.InsertarMovimiento("Carga de Cheques", sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", codsucursal, codempresa), "Tipo Débito = " & sentfuncion.Descripcion_Tabla("DESTIPODEBITO", "TIPODEBITO", "CODTIPODEBITO", CodtipoDebito, codempresa) & " Beneficiario = " & nombrebene & " Tipo de Cheque = " & sentfuncion.Descripcion_Tabla("DESTIPOCHEQUE", "TIPOCHEQUE", "CODTIPOCHEQUE", tipocheque, codempresa), numboleta & " Cuenta = " & numcuenta & " Banco = " & sentfuncion.Descripcion_Tabla("DESBANCO", "BANCO", "CODBANCO", Codbanco, codempresa) & " Fecha Vencimiento = " & fechavencimiento, sentfuncion.Descripcion_Tabla("DESMONEDA", "MONEDA", "CODMONEDA", codmoneda, codempresa), cotizacion1, cotizacion2, FECHA, FECHA, "Ingreso Nº: " & CodIngreso.ToString, Importe, detordenpago.Rows.Count, 1, 0, 0, codusuario, codempresa, cmd)
             myTrans.Commit()
             Insertar = True
 
@@ -343,7 +343,7 @@ Public Class SentDebitos
         If Val(codCaja2) = "0" Then
             codCaja2 = "NULL"
         End If
-        Dim Cpxngresos As String = "NULL"
+        Dim CodIngreso As String = "NULL"
 
         b = Date.Parse(Now, formato)
         strFecha = b
@@ -385,7 +385,7 @@ Public Class SentDebitos
                   "CODEMPRESAORDEN = " & empOrden & ",  " & _
                   "DEBITADO = " & debitado & ",  " & _
                   "CODCAJA = " & codCaja & ",CODCAJA2 = " & codCaja2 & ", " & "" & _
-                  "CODINGRESO = " & Cpxngresos & ",CODINGRESO2 = " & Cpxngresos & ", NUMBOLETA = " & numBoleta & "  " & _
+                  "CODINGRESO = " & CodIngreso & ",CODINGRESO2 = " & CodIngreso & ", NUMBOLETA = " & numBoleta & "  " & _
                   "WHERE CODDEBITO = " & Coddebito & " AND CODEMPRESA = " & codempresa & " "
             cmd.CommandText = sql
             cmd.Parameters.AddWithValue("@NUMCEDULA", If(numcedula, ""))
@@ -498,7 +498,7 @@ Public Class SentDebitos
                 dr = cmd.ExecuteReader
                 Try
                     dr.Read()
-                    Cpxngresos = dr.Item("CODIGO")
+                    CodIngreso = dr.Item("CODIGO")
                 Catch ex As Exception
                 Finally
                     dr.Close()
@@ -507,7 +507,7 @@ Public Class SentDebitos
 
             End If
 
-            auditoria.InsertarMovimiento("Carga de Cheques", sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", codsucursal, codempresa), "Tipo Débito = " & sentfuncion.Descripcion_Tabla("DESTIPODEBITO", "TIPODEBITO", "CODTIPODEBITO", CodTipoDebito, codempresa) & " Beneficiario = " & nombrebene & " Tipo de Cheque = " & sentfuncion.Descripcion_Tabla("DESTIPOCHEQUE", "TIPOCHEQUE", "CODTIPOCHEQUE", tipocheque, codempresa), numBoleta & " Cuenta = " & numcuenta & " Banco = " & sentfuncion.Descripcion_Tabla("DESBANCO", "BANCO", "CODBANCO", Codbanco, codempresa) & " Fecha Vencimiento = " & fechavencimiento, sentfuncion.Descripcion_Tabla("DESMONEDA", "MONEDA", "CODMONEDA", codmoneda, codempresa), cotizacion1, cotizacion2, fecha, fecha, "Ingreso Nº: " & Cpxngresos.ToString, importe, detordenpago.Rows.Count, 0, 1, 0, codusuario, codempresa, cmd)
+            auditoria.InsertarMovimiento("Carga de Cheques", sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", codsucursal, codempresa), "Tipo Débito = " & sentfuncion.Descripcion_Tabla("DESTIPODEBITO", "TIPODEBITO", "CODTIPODEBITO", CodTipoDebito, codempresa) & " Beneficiario = " & nombrebene & " Tipo de Cheque = " & sentfuncion.Descripcion_Tabla("DESTIPOCHEQUE", "TIPOCHEQUE", "CODTIPOCHEQUE", tipocheque, codempresa), numBoleta & " Cuenta = " & numcuenta & " Banco = " & sentfuncion.Descripcion_Tabla("DESBANCO", "BANCO", "CODBANCO", Codbanco, codempresa) & " Fecha Vencimiento = " & fechavencimiento, sentfuncion.Descripcion_Tabla("DESMONEDA", "MONEDA", "CODMONEDA", codmoneda, codempresa), cotizacion1, cotizacion2, fecha, fecha, "Ingreso Nº: " & CodIngreso.ToString, importe, detordenpago.Rows.Count, 0, 1, 0, codusuario, codempresa, cmd)
             myTrans.Commit()
             Modificar = True
 
