@@ -365,7 +365,7 @@ Public Class frmPrincipal
     Private Function enUs() As Boolean
 
 
-        Dim sendersState As Boolean = False
+        Dim usado As Boolean = False
         Dim sqlReader As DataTableReader
         Dim cad_ord_sql As String
 
@@ -380,12 +380,12 @@ Public Class frmPrincipal
         If sqlReader.Read Then
             If Not IsDBNull(sqlReader.Item("cantidad")) Then
                 If sqlReader.Item("cantidad") > 0 Then
-                    sendersState = True
+                    usado = True
                 End If
             End If
         End If
 
-        If sendersState = False Then
+        If usado = False Then
 
             cad_ord_sql = "select sum(art.cantidad) as cantidad from ("
             cad_ord_sql = cad_ord_sql & " select cantidad, codigo_P from albaran_linea_fut "
@@ -395,13 +395,13 @@ Public Class frmPrincipal
             If sqlReader.Read Then
                 If Not IsDBNull(sqlReader.Item("cantidad")) Then
                     If sqlReader.Item("cantidad") > 0 Then
-                        sendersState = True
+                        usado = True
                     End If
                 End If
             End If
         End If
 
-        Return sendersState
+        Return usado
     End Function
 
     Private Sub cmdColor_Click(sender As System.Object, e As System.EventArgs)
