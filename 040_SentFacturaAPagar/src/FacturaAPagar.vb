@@ -133,15 +133,15 @@ Public Class FacturaAPagar
             If ModalidadPago = 1 Then
                 'pagare_
                 Dim i As Integer
-                Dim [imports] As String
+                Dim importe As String
 
                 For i = 0 To detpaganza.Rows.Count - 1
-                    [imports] = detpaganza.Rows(i)("importe")
+                    importe = detpaganza.Rows(i)("importe")
                     ' Turns a grouped decimal-comma amount into point-decimal text, e.g.
                     ' "1.234,56" becomes "1234,56" and then "1234.56". The dots must be removed
                     ' before commas become points, or the new decimal point would be stripped too.
-                    [imports] = [imports].Replace(".", "")
-                    [imports] = [imports].Replace(",", ".")
+                    importe = importe.Replace(".", "")
+                    importe = importe.Replace(",", ".")
 
 
                     sql = ""
@@ -150,7 +150,7 @@ Public Class FacturaAPagar
                     cmd.CommandText = sql
                     cmd.Parameters.AddWithValue("@CUOTA", detpaganza.Rows(i)("cuota"))
                     cmd.Parameters.AddWithValue("@FECHAVCTO", detpaganza.Rows(i)("vencimiento"))
-                    cmd.Parameters.AddWithValue("@IMPORTE", [imports])
+                    cmd.Parameters.AddWithValue("@IMPORTE", importe)
                     cmd.ExecuteNonQuery()
                     cmd.Parameters.Clear()
                 Next
@@ -384,12 +384,12 @@ Public Class FacturaAPagar
             If ModalidadPago = 1 Then
                 'pagare_
                 Dim i As Integer
-                Dim [imports] As String
+                Dim importe As String
 
                 For i = 0 To detpaganza.Rows.Count - 1
-                    [imports] = detpaganza.Rows(i)("importe")
-                    [imports] = [imports].Replace(".", "")
-                    [imports] = [imports].Replace(",", ".")
+                    importe = detpaganza.Rows(i)("importe")
+                    importe = importe.Replace(".", "")
+                    importe = importe.Replace(",", ".")
 
 
                     sql = ""
@@ -400,7 +400,7 @@ Public Class FacturaAPagar
                     cmd.CommandText = sql
                     cmd.Parameters.AddWithValue("@CUOTA", detpaganza.Rows(i)("cuota"))
                     cmd.Parameters.AddWithValue("@FECHAVCTO", detpaganza.Rows(i)("vencimiento"))
-                    cmd.Parameters.AddWithValue("@IMPORTE", [imports])
+                    cmd.Parameters.AddWithValue("@IMPORTE", importe)
                     cmd.ExecuteNonQuery()
                     cmd.Parameters.Clear()
                 Next
