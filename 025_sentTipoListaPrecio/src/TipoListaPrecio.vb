@@ -19,7 +19,7 @@ Public Class TipoListaPrecio
     Private dr As SqlDataReader
     Private da As SqlDataAdapter
 
-    Public Function Insertar(ByVal codigo As String, ByVal descripcion As String, ByVal producto1 As String, ByVal codmoneda As Long, ByVal codlistabase As Long, ByVal redondeo As String, ByVal porcentaje As String, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
+    Public Function Insertar(ByVal codigo As String, ByVal descripcion As String, ByVal tabla As String, ByVal codmoneda As Long, ByVal codlistabase As Long, ByVal redondeo As String, ByVal porcentaje As String, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
         ser.Abrir(sqlc)
         Dim movmoneda As String
         ' A currency code of 0 means "none" and becomes the SQL literal NULL. Any other value goes
@@ -55,7 +55,7 @@ Public Class TipoListaPrecio
             cmd.Parameters.Clear()
             ' The three flags differ per method: 1,0,0 here, 0,1,0 in Modificar and 0,0,1 in
             ' Eliminar.
-            auditoria.InsertarTabla(If(producto1 Is Nothing, "", producto1), codigo, descripcion, 1, 0, 0, codUsuario, codEmpresa, cmd)
+            auditoria.InsertarTabla(If(tabla Is Nothing, "", tabla), codigo, descripcion, 1, 0, 0, codUsuario, codEmpresa, cmd)
             myTrans.Commit()
             Return True
         Catch ex As Exception
@@ -75,7 +75,7 @@ Public Class TipoListaPrecio
             ser.Cerrar(sqlc)
         End Try
     End Function
-    Public Function Modificar(ByVal codigo As Long, ByVal numcodigo As String, ByVal descripcion As String, ByVal producto1 As String, ByVal codmoneda As Long, ByVal codlistabase As Long, ByVal redondeo As String, ByVal porcentaje As String, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
+    Public Function Modificar(ByVal codigo As Long, ByVal numcodigo As String, ByVal descripcion As String, ByVal tabla As String, ByVal codmoneda As Long, ByVal codlistabase As Long, ByVal redondeo As String, ByVal porcentaje As String, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
         ser.Abrir(sqlc)
         Dim movmoneda As String
         If codmoneda = 0 Then movmoneda = codmoneda.ToString : movmoneda = "NULL" Else movmoneda = codmoneda
@@ -101,7 +101,7 @@ Public Class TipoListaPrecio
             cmd.ExecuteNonQuery()
             cmd.Parameters.Clear()
 
-            auditoria.InsertarTabla(If(producto1 Is Nothing, "", producto1), numcodigo, descripcion, 0, 1, 0, codUsuario, codEmpresa, cmd)
+            auditoria.InsertarTabla(If(tabla Is Nothing, "", tabla), numcodigo, descripcion, 0, 1, 0, codUsuario, codEmpresa, cmd)
             myTrans.Commit()
             Return True
         Catch ex As Exception
@@ -121,7 +121,7 @@ Public Class TipoListaPrecio
         End Try
     End Function
 
-    Public Function Eliminar(ByVal codigo As Long, ByVal numcodigo As String, ByVal descripcion As String, ByVal producto1 As String, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
+    Public Function Eliminar(ByVal codigo As Long, ByVal numcodigo As String, ByVal descripcion As String, ByVal tabla As String, ByVal codUsuario As Long, ByVal codEmpresa As Long) As Boolean
 
         ser.Abrir(sqlc)
         myTrans = sqlc.BeginTransaction(IsolationLevel.ReadCommitted, "EliminarTipoListaPrecio")
@@ -134,7 +134,7 @@ Public Class TipoListaPrecio
 
             cmd.CommandText = sql
             cmd.ExecuteNonQuery()
-            auditoria.InsertarTabla(If(producto1 Is Nothing, "", producto1), numcodigo, descripcion, 0, 0, 1, codUsuario, codEmpresa, cmd)
+            auditoria.InsertarTabla(If(tabla Is Nothing, "", tabla), numcodigo, descripcion, 0, 0, 1, codUsuario, codEmpresa, cmd)
             myTrans.Commit()
             Return True
         Catch ex As Exception
