@@ -191,14 +191,14 @@ Partial Public Class frmPrincipal
     ''' Visibility is set before the permission is reread, so SetClientPanelsVisible(False) acts on
     ''' the previous _canModify value.
     ''' </summary>
-    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+    Private Sub OnCancelClick(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         ClearFields()
         actualizarCampos()
         SetClientPanelsVisible(False)
         _canModify = _permissions.ObtenerRestriccionModificar(_database, Name, Programa)
     End Sub
 
-    Private Sub OnEditClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+    Private Sub OnFieldTextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
         txtObservaciones.TextChanged, txtNombre.TextChanged, txtTelefono.TextChanged, txtDNI.TextChanged, txtCP.TextChanged, _
         txtProvincia.TextChanged, txtPoblacion.TextChanged, txtDireccion.TextChanged, txtApellidos.TextChanged, txtClave.TextChanged, _
         txtMovil.TextChanged, txtSwift.TextChanged, txtCuenta.TextChanged, txtIBAN.TextChanged, txtNomBanco.TextChanged, _
@@ -213,14 +213,14 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub OnAddClick(sender As Object, e As EventArgs) Handles chkAgenda.CheckedChanged
+    Private Sub OnAgendaCheckedChanged(sender As Object, e As EventArgs) Handles chkAgenda.CheckedChanged
         If _isEditing = False Then
             Exit Sub
         End If
         SetClientPanelsVisible(True)
     End Sub
 
-    Private Sub OnEmployeeSelectionChanged(sender As Object, e As EventArgs) Handles picClientesEmpleado.Click
+    Private Sub OnShowClientListClick(sender As Object, e As EventArgs) Handles picClientesEmpleado.Click
         ' A Long compared with Nothing is compared with 0, so this skips when no employee code is
         ' set.
         If codigo = Nothing Then
@@ -247,7 +247,7 @@ Partial Public Class frmPrincipal
         Process.Start("https://www.youtube.com/watch?v=vUJ8gSrE0-Y")
     End Sub
 
-    Private Sub OnCancelEditClick(sender As Object, e As EventArgs) Handles chkActivo.CheckedChanged
+    Private Sub OnActivoCheckedChanged(sender As Object, e As EventArgs) Handles chkActivo.CheckedChanged
         If _isEditing = False Then
             Exit Sub
         End If
@@ -275,14 +275,14 @@ Partial Public Class frmPrincipal
         SetClientPanelsVisible(True)
     End Sub
 
-    Private Sub OnUndoClick(sender As Object, e As EventArgs) Handles chkControlHorario.CheckedChanged
+    Private Sub OnControlHorarioCheckedChanged(sender As Object, e As EventArgs) Handles chkControlHorario.CheckedChanged
         If _isEditing = False Then
             Exit Sub
         End If
         SetClientPanelsVisible(True)
     End Sub
 
-    Private Sub OnDiscardClick(sender As Object, e As EventArgs) Handles chkNivelAcceso.CheckedChanged
+    Private Sub OnNivelAccesoCheckedChanged(sender As Object, e As EventArgs) Handles chkNivelAcceso.CheckedChanged
         If _isEditing = False Then
             Exit Sub
         End If
