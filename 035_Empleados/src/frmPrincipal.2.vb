@@ -12,14 +12,14 @@ Partial Public Class frmPrincipal
         codigo = 0
         _lastSearch = ""
         _canModify = False
-        _isDeleting = False
+        _desdeGastos = False
         _isNew = False
-        _colorName = ResourceStringReader.ReadString(8559)
+        _servidor = ResourceStringReader.ReadString(8559)
         _database = _bd
         _utilities = _ut
 
-        ' Set after the defaults above, so the caller's argument decides _isDeleting.
-        _isDeleting = _vieneDeGastos
+        ' Set after the defaults above, so the caller's argument decides _desdeGastos.
+        _desdeGastos = _vieneDeGastos
 
         ApplyLayoutAndColors()
 
@@ -32,9 +32,9 @@ Partial Public Class frmPrincipal
         codigo = 0
         _lastSearch = ""
         _canModify = False
-        _isDeleting = False
+        _desdeGastos = False
         _isNew = False
-        _colorName = ResourceStringReader.ReadString(8559)
+        _servidor = ResourceStringReader.ReadString(8559)
         ' Without an injected connection, the form opens its own and builds the utilities over it.
         _database = ConexionBD.ConexionBD.AbrirConexion()
         _utilities = New Utilidades.Utilidades1(_database.conexion,
@@ -172,7 +172,7 @@ Partial Public Class frmPrincipal
 
         cmdYoutube.Visible = False
 
-        If _colorName = ResourceStringReader.ReadString(338) Then cmdYoutube.Visible = True
+        If _servidor = ResourceStringReader.ReadString(338) Then cmdYoutube.Visible = True
 
     End Sub
 
@@ -326,7 +326,7 @@ Partial Public Class frmPrincipal
                 _canModify = True
                 ClearFields()
                 txtNombre.Focus()
-                SetClientPanelsVisible(False)
+                SetOkCancelVisible(False)
             End If
         Else
             Dim fmLimiteLicType As New Avisos.frmAvisoLimite(ResourceStringReader.ReadString(2599))
@@ -379,7 +379,7 @@ Partial Public Class frmPrincipal
         LoadEmployees()
         rellenarCampos()
 
-        SetClientPanelsVisible(False)
+        SetOkCancelVisible(False)
 
     End Sub
 

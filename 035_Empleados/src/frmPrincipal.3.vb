@@ -94,7 +94,7 @@ Partial Public Class frmPrincipal
         End If
 
         ' Runs even when the dialog is cancelled, so the OK/Cancel panel appears either way.
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Private Sub OnPickColorClick(sender As Object, e As EventArgs) Handles lblEjemploColor.Click, picColor.Click
@@ -115,7 +115,7 @@ Partial Public Class frmPrincipal
         Else
         End If
 
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Private Function IsFileSizeValid(ByVal rutaArchivo As String) As Boolean
@@ -177,7 +177,7 @@ Partial Public Class frmPrincipal
 
 
     '   ********************* LISTA DE CLIENTES IMPUTADOS A UN EMPLEADO **************************
-    Private Sub SetClientPanelsVisible(ByVal b As Boolean)
+    Private Sub SetOkCancelVisible(ByVal b As Boolean)
         ' Without modify permission nothing changes. Showing the OK/Cancel panel also hides the
         ' client list.
         If _canModify Then
@@ -188,13 +188,13 @@ Partial Public Class frmPrincipal
 
 
     ''' <summary>
-    ''' Visibility is set before the permission is reread, so SetClientPanelsVisible(False) acts on
+    ''' Visibility is set before the permission is reread, so SetOkCancelVisible(False) acts on
     ''' the previous _canModify value.
     ''' </summary>
     Private Sub OnCancelClick(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         ClearFields()
         actualizarCampos()
-        SetClientPanelsVisible(False)
+        SetOkCancelVisible(False)
         _canModify = _permissions.ObtenerRestriccionModificar(_database, Name, Programa)
     End Sub
 
@@ -209,7 +209,7 @@ Partial Public Class frmPrincipal
         End If
 
         If _canModify Then
-            SetClientPanelsVisible(True)
+            SetOkCancelVisible(True)
         End If
     End Sub
 
@@ -217,7 +217,7 @@ Partial Public Class frmPrincipal
         If _isEditing = False Then
             Exit Sub
         End If
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Private Sub OnShowClientListClick(sender As Object, e As EventArgs) Handles picClientesEmpleado.Click
@@ -252,7 +252,7 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
 
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Private Sub OnResetColorClick(sender As Object, e As EventArgs) Handles cmdQuitarColor.Click
@@ -262,7 +262,7 @@ Partial Public Class frmPrincipal
 
         Me.picColor.BackColor = Color.FromArgb(-4144960)
         Me.picColor.Tag = ""
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Private Sub OnClearPhotoClick(sender As Object, e As EventArgs) Handles cmdQuitarImagen.Click
@@ -272,21 +272,21 @@ Partial Public Class frmPrincipal
 
         Me.picFoto.Image = Nothing
         Me.picFoto.Tag = ""
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Private Sub OnControlHorarioCheckedChanged(sender As Object, e As EventArgs) Handles chkControlHorario.CheckedChanged
         If _isEditing = False Then
             Exit Sub
         End If
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Private Sub OnNivelAccesoCheckedChanged(sender As Object, e As EventArgs) Handles chkNivelAcceso.CheckedChanged
         If _isEditing = False Then
             Exit Sub
         End If
-        SetClientPanelsVisible(True)
+        SetOkCancelVisible(True)
     End Sub
 
     Public Shared ReadOnly Property Instance(ByVal _bd As ConexionBD.ConexionBD, ByVal _ut As Utilidades.Utilidades1, Optional ByVal vieneDeGastos As Boolean = False) As frmPrincipal
@@ -316,12 +316,12 @@ Partial Public Class frmPrincipal
         ' The first match wins. The first two checks compare in upper case, the last in lower
         ' case, and only the last branch sets _isNew.
         If UCase(_database.conexion.ConnectionString).Contains("RALVONO") Then
-            _colorName = "RALVONO"
+            _servidor = "RALVONO"
         ElseIf UCase(_database.conexion.ConnectionString).Contains("BRIRATOR") Then
-            _colorName = "BriraTor"
+            _servidor = "BriraTor"
         ElseIf (LCase(_database.conexion.ConnectionString).Contains("ralnelix") = True Or LCase(_database.conexion.ConnectionString).Contains("ixlatec") = True) Then
             _isNew = True
-            _colorName = "RALVONO"
+            _servidor = "RALVONO"
         End If
     End Sub
 End Class

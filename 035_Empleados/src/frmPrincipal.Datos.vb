@@ -163,7 +163,7 @@ Partial Public Class frmPrincipal
             End If
         Next
         rellenarCampos()
-        SetClientPanelsVisible(False)
+        SetOkCancelVisible(False)
 
     End Sub
 

@@ -10,7 +10,7 @@ Partial Public Class frmPrincipal
 
     ''' <summary>
     ''' These three are separate Booleans, all False at first. Nothing in their types stops
-    ''' _isEditing, _isNew and _isDeleting from being True at the same time.
+    ''' _isEditing, _isNew and _desdeGastos from being True at the same time.
     ''' </summary>
     Private _isEditing As Boolean
     ''' <summary>
@@ -33,10 +33,10 @@ Partial Public Class frmPrincipal
     ''' called PermisosEmpleado.
     ''' </summary>
     Private _permissions As PermisosEmpleado.PermisosEmpleado
-    Private _isDeleting As Boolean
+    Private _desdeGastos As Boolean
     Private _utilities As Utilidades1
     Private _isNew As Boolean
-    Private _colorName As String
+    Private _servidor As String
     Private _colorizer As Colorear
     ''' <summary>
     ''' Because this field is Shared, every frmPrincipal in the process reads and writes the same
