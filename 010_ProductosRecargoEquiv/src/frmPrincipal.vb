@@ -334,7 +334,6 @@ Public Class frmPrincipal
 
 
     Private Sub txtBuscaNombre_TextChanged(sender As Object, e As System.EventArgs) Handles txtBuscaNombre.TextChanged
-        Dim sendor As TextBox = CType(sender, TextBox)
         Filtrar_DataGridView(sender.text, "nombre", gridSecciones)
     End Sub
 

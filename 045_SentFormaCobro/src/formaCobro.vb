@@ -77,7 +77,6 @@ Public Class formaCobro
                 ' transaction. Every path through this handler returns False.
                 myTrans.Rollback("TipoFormaCobroInsertar")
             Catch ex1 As SqlException
-                Dim e As SqlException = CType(ex1, SqlException)
                 If Not myTrans.Connection Is Nothing Then
                     Return False
                 End If
@@ -118,7 +117,6 @@ Public Class formaCobro
             Try
                 myTrans.Rollback("FormaCobroEliminar")
             Catch ex1 As SqlException
-                Dim e As SqlException = CType(ex1, SqlException)
                 If Not myTrans.Connection Is Nothing Then
                     Return False
                 End If
@@ -178,7 +176,6 @@ Public Class formaCobro
             Try
                 myTrans.Rollback("FormaCobroModificar")
             Catch ex1 As SqlException
-                Dim e As SqlException = CType(ex1, SqlException)
                 If Not myTrans.Connection Is Nothing Then
                     Return False
                 End If
