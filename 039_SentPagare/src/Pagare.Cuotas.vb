@@ -17,8 +17,7 @@ Partial Public Class Pagare
                 " FROM FACTURACOBRAR FC LEFT JOIN VENTAS V ON V.CODVENTA = FC.CODVENTA AND V.CODEMPRESA = @EMPRE" &
                 " WHERE FC.CODEMPRESA = @EMPRE AND FC.CODVENTA IN (" & lista & ") ORDER BY FC.CODVENTA"
             Dim datos As New DataSet
-            Dim adaptador As New SqlClient.SqlDataAdapter(comando)
-            adaptador.Fill(datos)
+            Call New SqlClient.SqlDataAdapter(comando).Fill(datos)
             Return datos
         Finally
             conexion.Close()

@@ -51,8 +51,7 @@ Partial Public Class CobroRetencion
     ''' eliminar the payment itself is deleted as well.
     ''' </summary>
     Public Function Desaplicar(ByVal codcobranza As Long, ByVal eliminar As Boolean) As Boolean
-        Dim clasebd As New BD.ABD
-        cnn = clasebd.Abrir()
+        cnn = New BD.ABD().Abrir()
         Dim cmd As SqlCommand = cnn.CreateCommand
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "CobranzasDesaplicar")
         cmd.Transaction = myTrans
@@ -86,8 +85,7 @@ Partial Public Class CobroRetencion
     End Function
 
     Private Function Leer(ByVal consulta As String, ByVal ParamArray parametros() As Object) As DataTable
-        Dim clasebd As New BD.ABD
-        cnn = clasebd.Abrir()
+        cnn = New BD.ABD().Abrir()
         da = New SqlDataAdapter(consulta, cnn)
         For i As Integer = 0 To parametros.Length - 2 Step 2
             da.SelectCommand.Parameters.AddWithValue(parametros(i), parametros(i + 1))
