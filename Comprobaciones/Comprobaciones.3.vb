@@ -1,4 +1,4 @@
-' Members of Comprobaciones that frmClientes (001_Clientes/src/frmClientes*.vb) calls, written from its callers.
+' Members of Comprobaciones that frmClientes (Clientes/src/frmClientes*.vb) calls, written from its callers.
 Partial Public Class Comprobaciones
 
     Public Function textoNumericoDosDecimales(ByVal caracter As Char, ByVal sender As Object) As Char

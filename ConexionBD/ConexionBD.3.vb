@@ -1,4 +1,4 @@
-' Members of ConexionBD that frmClientes (001_Clientes/src/frmClientes*.vb) calls, written from its callers.
+' Members of ConexionBD that frmClientes (Clientes/src/frmClientes*.vb) calls, written from its callers.
 Imports System.Data.SqlClient
 
 Partial Public Class ConexionBD

@@ -1,4 +1,4 @@
-' Members of ConexionBD that frmClientesTalleres (001_Clientes/src) calls, written from its callers.
+' Members of ConexionBD that frmClientesTalleres (Clientes/src) calls, written from its callers.
 Partial Public Class ConexionBD
 
     ' The name of the connection's database (the registrations' child tables are read through it).

@@ -1,5 +1,5 @@
-' ConexionBD: the maker's data-access class that the form libraries (010 ProductosRecargoEquiv,
-' 035 Empleados) are handed by their host or open for themselves. Written from its callers: only
+' ConexionBD: the maker's data-access class that the form libraries (ProductosRecargoEquiv,
+' Empleados) are handed by their host or open for themselves. Written from its callers: only
 ' the members they call. The connection is the one BD.ABD opens (Total.xml beside BD).
 Imports System.Data.SqlClient
 Imports System.Globalization

@@ -1,4 +1,4 @@
-' Members of PermisosEmpleado that the "Talleres" family's small screens call (001_Clientes/src:
+' Members of PermisosEmpleado that the "Talleres" family's small screens call (Clientes/src:
 ' frmEnviarEmail, frmAvisosTalleres sign their mails with it), written from their callers.
 Partial Public Class PermisosEmpleado
 

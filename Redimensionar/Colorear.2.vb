@@ -1,4 +1,4 @@
-' Members of Colorear that the "Talleres" family's small screens call (001_Clientes/src:
+' Members of Colorear that the "Talleres" family's small screens call (Clientes/src:
 ' frmComprobarDatosCliente.vb), written from their callers.
 Partial Public Class Colorear
 

@@ -1,4 +1,4 @@
-' Members of Colorear that frmClientesTalleres (001_Clientes/src) calls, written from its callers.
+' Members of Colorear that frmClientesTalleres (Clientes/src) calls, written from its callers.
 Partial Public Class Colorear
 
     ' The colour of the control that has the focus.

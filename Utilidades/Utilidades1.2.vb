@@ -1,4 +1,4 @@
-' Members of Utilidades1 that the "Talleres" family's licence controls call (001_Clientes/src:
+' Members of Utilidades1 that the "Talleres" family's licence controls call (Clientes/src:
 ' RegistroGarraVio.4.vb), written from their callers.
 Partial Public Class Utilidades1
 

@@ -1,5 +1,5 @@
 ' Members of the maker's Utilidades that frmClientesTalleres and frmBuscarClientesTalleres call
-' (001_Clientes/src), written from their callers. Those screens reach Idioma, CadenasTexto and
+' (Clientes/src), written from their callers. Those screens reach Idioma, CadenasTexto and
 ' Licencia through their Utilidades1 field, so Utilidades1 hands them out too.
 
 Partial Public Class Utilidades1

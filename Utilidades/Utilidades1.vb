@@ -1,5 +1,5 @@
-' Utilidades1: the maker's utilities object that the form libraries (010 ProductosRecargoEquiv,
-' 035 Empleados) are handed by their host or build for themselves. Written from its callers: only
+' Utilidades1: the maker's utilities object that the form libraries (ProductosRecargoEquiv,
+' Empleados) are handed by their host or build for themselves. Written from its callers: only
 ' the members they call. The maker's licence cannot be had and no key is made for it: without a
 ' licence the type is the expired one and no item may be added, so the licence checks stay in force.
 Imports System.Data.SqlClient

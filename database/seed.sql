@@ -1,5 +1,5 @@
 -- Rows the program needs to start and to check menu permissions: one company, one branch, one
--- user (code 1, as 001_Clientes/src/OndaNet.xml names it) with every right on every module of the
+-- user (code 1, as Clientes/src/OndaNet.xml names it) with every right on every module of the
 -- Clientes system (NUMSISTEMAS 1), the currencies and the IVA rates the screens look up.
 -- No business data.
 INSERT INTO empresa (codempresa, numempresa, desempresa, ruc, direccion, telefono, codusuario, fecgra)

@@ -1,4 +1,4 @@
--- Tables of 010 ProductosRecargoEquiv (the form the example in examples/Anfitrion opens), which
+-- Tables of ProductosRecargoEquiv (the form the example in examples/Anfitrion opens), which
 -- schema.sql lacks. Same conventions as schema.sql; loaded after it.
 
 -- The sections with their tax and equivalence surcharge (frmPrincipal: add, change, delete, search).

@@ -119,7 +119,7 @@ CREATE TABLE IF NOT EXISTS infsistema (fecha citext, hora citext, cliente citext
 CREATE TABLE IF NOT EXISTS datoshw (idcliente numeric, "Tipo Disco Duro" citext, cpu citext, "Licencia 1" citext);
 
 -- frmClientes
--- The customer screen of the other program (001_Clientes/src/frmClientes*.vb), only what its SQL
+-- The customer screen of the other program (Clientes/src/frmClientes*.vb), only what its SQL
 -- names. Its pieces read the customer under other column names than the ones its save writes
 -- (frmClientes.9.vb reads nombreCliente, nif ...; frmClientes.21.vb writes nombre, cif ...): the
 -- names it reads are the written columns, as generated columns. The values it writes come quoted,
@@ -248,7 +248,7 @@ CREATE TABLE IF NOT EXISTS promocionessms (codigo serial, desde timestamp(3), ha
 -- frmClientesTalleres: the attention flags of a customer (guardarAtencion writes them as they change).
 CREATE TABLE IF NOT EXISTS clientes_avisos (id_cliente numeric(18), no_atender citext, cliente_muerto citext, vip citext);
 
--- The small screens and licence controls (001_Clientes/src/Talleres/Talleres.vbproj): only what their SQL names.
+-- The small screens and licence controls (Clientes/src/Talleres/Talleres.vbproj): only what their SQL names.
 -- The programs: BoteLicencias reads codprograma/programa, frmSelPrograma codprogramas/programa (ordered by
 -- the 2nd and 3rd columns), RegistroAzure idprograma/descripcion: the same columns under their names.
 CREATE TABLE IF NOT EXISTS programas (codprograma numeric(18), programa citext, registrar citext, procesable citext,

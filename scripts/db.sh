@@ -4,7 +4,7 @@
 # row order's tables-orden.sql last) and database/seed.sql when new) and the SQL Server
 # stand-in (stubs/SqlServer), which speaks TDS on 127.0.0.1 and hands the T-SQL on to PostgreSQL.
 #   scripts/db.sh start | stop | status | reset (drops the cluster, so the next start loads the schema anew)
-# Ports: ELRIVO_SQL_PORT (TDS, default 1433, the one 014_BD/src/Total.xml names),
+# Ports: ELRIVO_SQL_PORT (TDS, default 1433, the one BD/src/Total.xml names),
 #        ELRIVO_PG_PORT (PostgreSQL, default 54329, 127.0.0.1 only); ELRIVO_RUN (default run/).
 set -euo pipefail
 ROOT="$(cd "$(dirname "$0")/.." && pwd)"

@@ -5,6 +5,6 @@ set -eu
 cd "$(dirname "$0")/.."
 dotnet build Elrivo.sln -nologo -v q
 scripts/db.sh start
-cd 001_Clientes/src/bin/Debug
+cd Clientes/src/bin/Debug
 export MONO_IOMAP=all LANG=es_PY.UTF-8
 if [ -n "${DISPLAY:-}" ]; then exec mono Clientes.exe "$@"; else exec xvfb-run -a -s "-screen 0 1280x1024x24" mono Clientes.exe "$@"; fi

@@ -1,5 +1,5 @@
 ' Stand-in for the host program of the "Talleres" family (see TalleresHost.vbproj): the names of the
-' host that the family's small screens and licence controls call (001_Clientes/src: BoteLicencias,
+' host that the family's small screens and licence controls call (Clientes/src: BoteLicencias,
 ' REGISTROAZURE, RegistroGarraVio, frmAvisosTalleres, frmHistoricoConsumo, frmSelVehiculo ...).
 ' Called members only. The host's own windows are not rebuilt: each is a plain window with its title.
 

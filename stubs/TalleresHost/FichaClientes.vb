@@ -1,5 +1,5 @@
 ' Stand-in for the host program of the "Talleres" family (see TalleresHost.vbproj): the names of the
-' host that only frmClientes (001_Clientes/src/frmClientes*.vb) calls. Called members only. The
+' host that only frmClientes (Clientes/src/frmClientes*.vb) calls. Called members only. The
 ' host's own windows (viewers, mail, statistics, sales) are not rebuilt: each is a plain window.
 
 ' The host's names of its tables, columns and documents.

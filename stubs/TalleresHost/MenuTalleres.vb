@@ -1,5 +1,5 @@
 ' Stand-in for the host program of the "Talleres" family (see TalleresHost.vbproj): the names of the
-' host that only frmMenuTalleres, frmClientesTalleres and frmBuscarClientesTalleres call (001_Clientes/src).
+' host that only frmMenuTalleres, frmClientesTalleres and frmBuscarClientesTalleres call (Clientes/src).
 ' Called members only. The host's own windows (sales histories, reprints, vehicles ...) are not
 ' rebuilt: each is a plain window with its title that lets the screens' code run; a search window
 ' of the host returns Cancel, as it does when nothing is chosen.

@@ -3,8 +3,8 @@ Imports System.Globalization
 Imports System.Threading
 
 ''' <summary>
-''' 010's jobs through its form as the example Anfitrion opens it (with the host's objects), on
-''' sections 951-954 written here and removed afterwards; and 002's mail as the example sends it.
+''' ProductosRecargoEquiv's jobs through its form as the example Anfitrion opens it (with the host's objects), on
+''' sections 951-954 written here and removed afterwards; and Emailer's mail as the example sends it.
 ''' </summary>
 Public Class AnfitrionTests
     Implements IDisposable
