@@ -123,7 +123,7 @@ Public Class BoteLicencias
             RellenarGrid_Registros()
             lblPrograma.Text = ProgramaActivo
             frProgramas.Visible = False
-            Button1.Visible = False
+            Button1.Visible = True
         End If
     End Sub
 
@@ -374,8 +374,8 @@ Public Class BoteLicencias
         Dim dr As DataTableReader = conLocal.ConsultaBD_DataTableReader(strSql)
         ' If no customer is found, the name, email and program from the previous read are used.
         If dr.Read Then
-            NombreCliente = CStr(dr("Cliente"))
-            EmailOriginalCliente = CStr(dr("email"))
+            NombreCliente = CStr(IIf(IsDBNull(dr("Cliente")), "", dr("Cliente")))
+            EmailOriginalCliente = CStr(IIf(IsDBNull(dr("email")), "", dr("email")))
             ProgramaActivo = CStr(IIf(IsDBNull(dr("Programa")), "", dr("Programa")))
         End If
     End Sub
