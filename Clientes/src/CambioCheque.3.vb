@@ -201,7 +201,7 @@ Partial Public Class CambioCheque
             If Me.cmdGrabar.Text = "&Grabar" Or Me.cmdGrabar.Text = "&GrabarMod." Then
                 TextBox7.Text = TextBox7.Text.ToUpper
                 Label29.Text = ""
-                Mensaje(sentFuncion.validacion_codigo_tabla_dependiente(Me.cmdGrabar, TextBox7, Label29, "CODVENDEDOR", "VENDEDOR", "DESVENDEDOR", "NUMVENDEDOR", EmpCodigo))
+                Mensaje(sentFuncion.validacion_codigo_tabla_dependiente(Me.cmdGrabar, TextBox7, Label29, "CODLIBRADOR", "LIBRADOR", "DESLIBRADOR", "NUMLIBRADOR", EmpCodigo))
             End If
         End If
     End Sub
@@ -238,7 +238,7 @@ Partial Public Class CambioCheque
                 TextBox11.Text = 0
             End If
         Else
-            If Me.cmdGrabar.Text = "&Grabar" And Me.cmdGrabar.Text = "&GrabarMod." Then
+            If Me.cmdGrabar.Text = "&Grabar" Or Me.cmdGrabar.Text = "&GrabarMod." Then
                 If detCambioCheques.Rows.Count > 0 Then
                     Mensaje("Solo puede definir antes de cargar el detalle...")
                 End If
@@ -254,7 +254,7 @@ Partial Public Class CambioCheque
                 TextBox11.Text = 1
             End If
         Else
-            If Me.cmdGrabar.Text = "&Grabar" And Me.cmdGrabar.Text = "&GrabarMod." Then
+            If Me.cmdGrabar.Text = "&Grabar" Or Me.cmdGrabar.Text = "&GrabarMod." Then
                 If detCambioCheques.Rows.Count > 0 Then
                     Mensaje("Solo puede definir antes de cargar el detalle...")
                 End If
@@ -374,8 +374,8 @@ Partial Public Class CambioCheque
         End If
         ' Formatted with the invariant culture so the SQL text always gets a dot as decimal mark.
         cotizacion = valorCotizacion.ToString(CultureInfo.InvariantCulture)
-        ' A rate of "0" is sent as 1, so the price is divided by 1 rather than by zero.
-        If cotizacion = "0" Then
+        ' A rate of zero is sent as 1, so the price is divided by 1 rather than by zero.
+        If valorCotizacion = 0 Then
             cotizacion = "1"
         End If
 
@@ -388,7 +388,7 @@ Partial Public Class CambioCheque
         ' date settings are.
         Dim fecha As String = valorFecha.ToString("yyyy-MM-ddTHH:mm:ss", CultureInfo.InvariantCulture)
 
-        Dim incremento As String
+        Dim incremento As String = "0"
         ' Every column is aggregated (MAX, SUM) because the joins return one row per branch and
         ' per price. The quantity is the stock summed over all branches. A price in another
         ' currency is multiplied by that currency's latest rate at the date and divided by the
@@ -566,11 +566,11 @@ Partial Public Class CambioCheque
                         Me.WindowState = FormWindowState.Normal
                     End If
                 End If
-                If m_node.Attributes.GetNamedItem("key").Value = "CambioChequeColor1" Then
+                If m_node.Attributes.GetNamedItem("key").Value = "CambioChequesColor1" Then
                     ' The colour is stored by name and read back with Color.FromName.
                     TopLeftColor.Color = System.Drawing.Color.FromName(m_node.Attributes.GetNamedItem("value").Value.ToString)
                 End If
-                If m_node.Attributes.GetNamedItem("key").Value = "CambioChequeColor2" Then
+                If m_node.Attributes.GetNamedItem("key").Value = "CambioChequesColor2" Then
                     BottomRightColor.Color = System.Drawing.Color.FromName(m_node.Attributes.GetNamedItem("value").Value.ToString)
                 End If
 
