@@ -93,6 +93,7 @@ Partial Public Class CambioCheque
                         Mensaje("No puede otorgar descuentos, hay productos en oferta")
                         porcen = 0
                         TxtMoneda17.Text = "0"
+                        TxtMoneda17_Validated(sender, e)
                         TxtMoneda17.Focus()
                     Else
                     End If
