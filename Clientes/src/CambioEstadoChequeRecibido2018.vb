@@ -433,6 +433,8 @@ Public Class CambioEstadoChequeRecibido2018
         ' This reloads ds and binds its current row, so after Cancelar the form shows a record
         ' instead of staying blank.
         VerificarDatos()
+        aux_estado = TextBox8.Tag
+        aux_vcto = TextBox7.Text
         cmdModificar.Focus()
 
     End Sub
@@ -486,8 +488,8 @@ Public Class CambioEstadoChequeRecibido2018
         Else
             opcion = 2
         End If
-        ' Only state tags 2 and 3 set estadoconf, to 3 and 4. Any other tag leaves the value from
-        ' the previous save, or 0 before the first one.
+        ' Only state tags 2 and 3 set estadoconf, to 3 and 4. Any other tag sends 0.
+        estadoconf = 0
         If TextBox8.Tag = 2 Then
             estadoconf = 3
         ElseIf TextBox8.Tag = 3 Then
