@@ -42,7 +42,8 @@ Public Class CambioEstadoComisionChequeRecibido
     Private Sub ColorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TopLeftColor.ColorChanged, _
                                                                                              BottomRightColor.ColorChanged
         Me.Refresh()
-        ' Color.Name gives the text that Configuraciones later passes back to Color.FromName.
+        ' Color.Name gives the text that Configuraciones later turns back into a colour, by name
+        ' or by its hexadecimal ARGB value.
         color1 = TopLeftColor.Color.Name.ToString
         color2 = BottomRightColor.Color.Name.ToString
     End Sub
@@ -70,6 +71,14 @@ Public Class CambioEstadoComisionChequeRecibido
     Private Sub CambioEstadoChequeRecibido_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Me.Refresh()
     End Sub
+    Private Function ColorDesdeNombre(ByVal nombre As String) As System.Drawing.Color
+        Dim argb As Integer
+        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(nombre)
+        If Not c.IsKnownColor AndAlso Integer.TryParse(nombre, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, argb) Then
+            c = System.Drawing.Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
     ''' <summary>
     ''' Reads the add entries under configuration/Usuario in ElriVo.xml, next to the assembly.
     ''' CambioEstadoChequera "1" maximises the window, and the two Color keys set the gradient ends.
@@ -103,10 +112,10 @@ Public Class CambioEstadoComisionChequeRecibido
                     End If
                 End If
                 If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor1" Then
-                    TopLeftColor.Color = System.Drawing.Color.FromName(ruta_foxXmlNode.Attributes.GetNamedItem("value").Value.ToString)
+                    TopLeftColor.Color = ColorDesdeNombre(ruta_foxXmlNode.Attributes.GetNamedItem("value").Value.ToString)
                 End If
                 If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor2" Then
-                    BottomRightColor.Color = System.Drawing.Color.FromName(ruta_foxXmlNode.Attributes.GetNamedItem("value").Value.ToString)
+                    BottomRightColor.Color = ColorDesdeNombre(ruta_foxXmlNode.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         End While
@@ -463,9 +472,9 @@ Public Class CambioEstadoComisionChequeRecibido
         Limpiar()
         HabilitarBotones()
         CargarDatos = True
-        aux_estado = 0
-        aux_vcto = ""
         VerificarDatos()
+        aux_estado = TextBox8.Tag
+        aux_vcto = TextBox7.Text
         cmdModificar.Focus()
 
     End Sub
@@ -528,17 +537,19 @@ Public Class CambioEstadoComisionChequeRecibido
             comisionable = 1
         End If
 
-        ' State code 2 maps to estadoconf 3, and code 3 maps to 4. Any other code leaves
-        ' estadoconf at the value from the previous save on this form, which starts at 0. It is a
-        ' field and is not reset here.
+        ' State code 2 maps to estadoconf 3, and code 3 maps to 4. Any other code sends
+        ' estadoconf 0.
         If TextBox8.Tag = 2 Then
             estadoconf = 3
         ElseIf TextBox8.Tag = 3 Then
             estadoconf = 4
+        Else
+            estadoconf = 0
         End If
         ' Changing the state requires a new due date. For example, a cheque loaded with state 2
         ' and due date 10/05, switched to state 3 while TextBox7 still reads 10/05, is refused.
-        ' aux_estado and aux_vcto are the baseline taken in BuscarCheque or at the last save.
+        ' aux_estado and aux_vcto are the baseline taken in BuscarCheque, in Cancelar or at the
+        ' last save.
         If TextBox8.Tag <> aux_estado Then
             If CDate(TextBox7.Text) = CDate(aux_vcto) Then
                 Mensaje("Favor ingrese una nueva fecha de vencimiento del cheque")
@@ -552,8 +563,9 @@ Public Class CambioEstadoComisionChequeRecibido
             Exit Sub
         End If
 
-        ' The first argument is TextBox2.Tag, the cheque number as picked in BuscarCheque, not the
-        ' edited text. The change date is sent in the control's string form.
+        ' The first argument is TextBox2.Tag, the cheque number as picked in BuscarCheque or as
+        ' loaded by AsignarDataBinds, not the edited text. The change date is sent in the
+        ' control's string form.
         If sentCambioEstado2018.Modificar2018(TextBox2.Tag, Val(TextBox1.Tag), Val(TextBox8.Tag), Principal.UsuCodigo, estadoconf, EmpCodigo, cobroestado, Fecha1.FechaCadena, TextBox2.Text, TextBox7.Text, TextBox9.Text, Val(TextBox12.Tag), comisionable) = True Then
             Mensaje("Registro Modificado")
         Else
@@ -610,6 +622,7 @@ Public Class CambioEstadoComisionChequeRecibido
         DsMover.Dispose()
         DsMover.Clear()
         DsMover = sentCambioEstado2018.DsRecorrerDescripcion(TextBox2.Text.Trim, Val(TextBox1.Tag), EmpCodigo, cobroestado)
+        TextBox2.Tag = TextBox2.Text.Trim
 
 
         TextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", DsMover, "Table.NUMBANCO"))
