@@ -182,21 +182,22 @@ Public Class CambioPoseedorCheque
             ' A click on the header gives row -1.
             If Not e.RowIndex < 0 Then
 
-                ' The table row is found by grid index, so this relies on the grid showing
-                ' dtCheques in its own order.
-                If dtCheques.Rows(e.RowIndex)("Convertir") = 1 Then
-                    dtCheques.Rows(e.RowIndex)("Convertir") = 0
+                ' The table row is taken from the grid row's bound item, so any sort order of the
+                ' grid is followed.
+                Dim fila As DataRow = CType(dgCheques.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
+                If fila("Convertir") = 1 Then
+                    fila("Convertir") = 0
 
                 Else
-                    dtCheques.Rows(e.RowIndex)("Convertir") = 1
+                    fila("Convertir") = 1
 
                 End If
 
                 ' The total is rebuilt from all marked rows on every click rather than adjusted.
-                Dim tot As Integer = 0
+                Dim tot As Decimal = 0
                 For Each rw As DataRow In dtCheques.Rows
                     If rw("Convertir") = 1 Then
-                        tot += rw("Monto")
+                        tot += Convert.ToDecimal(rw("Monto"))
                         ContadorChequesMarcados += 1
                     End If
                 Next
