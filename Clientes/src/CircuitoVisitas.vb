@@ -210,7 +210,7 @@ Public Class CircuitoVisitas
     Sub Limpiar()
         TextBox2.Text = ""
         TextBox3.Text = ""
-        Label3.Text = ""
+        Label3.Text = "Circuito"
         Label4.Text = ""
         dGCircuito.DataSource = Nothing
         TextBox2.Focus()
@@ -317,6 +317,7 @@ Public Class CircuitoVisitas
                 Mensaje("Registro no fue Eliminado")
             End If
         End If
+        frm.Dispose()
     End Sub
     Sub Cancelar()
         TextBox2.ReadOnly = False
@@ -615,11 +616,13 @@ Public Class CircuitoVisitas
         If frm.DialogResult = Windows.Forms.DialogResult.Yes Then
             If TextBox3.Text = "" Then
                 Mensaje("No ha elegido un Día a eliminar")
+                frm.Dispose()
                 Exit Sub
             End If
 
             If TextBox2.Text = "" Then
                 Mensaje("No ha seleccionado un circuito")
+                frm.Dispose()
                 Exit Sub
             End If
 
