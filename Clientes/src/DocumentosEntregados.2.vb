@@ -118,9 +118,9 @@ Partial Public Class DocumentosEntregados
         cmdNuevo.Focus()
     End Sub
     Public Sub Eliminar()
-        ' Both the type key and the number must be missing to count as no selection; either one
-        ' alone lets the delete go on.
-        If TextBox3.Tag = 0 And TextBox4.Text.Trim.Length = 0 Then
+        ' A missing type key or a missing number counts as no selection; both are needed for
+        ' the delete to go on.
+        If TextBox3.Tag = 0 Or TextBox4.Text.Trim.Length = 0 Then
             Mensaje("No ha seleccionado registro para eliminar...")
             Exit Sub
         End If
