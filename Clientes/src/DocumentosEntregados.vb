@@ -590,7 +590,10 @@ Partial Public Class DocumentosEntregados
             TextBox5.ReadOnly = False
             TextBox11.ReadOnly = False
             TextBox2.Focus()
-        Catch : Finally : End Try
+        Catch ex As Exception
+            Call HabilitarBotones()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Nuevo Registro")
+        Finally : End Try
     End Sub
 
 	Public Sub Modificar()
