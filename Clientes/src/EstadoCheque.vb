@@ -354,10 +354,10 @@ Partial Public Class EstadoCheque
             TextBox2.ReadOnly = False
             HabilitarBotones()
             cmdNuevo.Focus()
-            CargarDatos = True
             If (cmdGrabar.Text = "&Grabar Mod.") Then
                 cmdGrabar.Text = "&Grabar"
             Else
+                CargarDatos = True
                 Limpiar()
                 VerificarDatos()
                 Me.BindingContext(ds, "Table").Position = Me.BindingContext(ds, "Table").Count - 1
@@ -370,10 +370,10 @@ Partial Public Class EstadoCheque
         TextBox2.ReadOnly = False
         HabilitarBotones()
         cmdNuevo.Focus()
-        CargarDatos = True
         If (cmdGrabar.Text = "&Grabar Mod.") Then
             cmdGrabar.Text = "&Grabar"
         Else
+            CargarDatos = True
             Limpiar()
             VerificarDatos()
         End If
@@ -394,6 +394,7 @@ Partial Public Class EstadoCheque
                     Mensaje("Registro no fue Eliminado")
                 End If
             End If
+            dlg.Dispose()
         End If
         cmdNuevo.Focus()
     End Sub
