@@ -235,7 +235,6 @@ Partial Public Class frmClientesTalleres
         End If
 
 
-        Dim nb As Integer = gridObservaciones.Rows.Add
     End Sub
 
     ''' <summary>
