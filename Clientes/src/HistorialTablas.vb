@@ -30,7 +30,7 @@ Public Class HistorialTablas
     Private Sub ColorChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TopLeftColor.ColorChanged, BottomRightColor.ColorChanged
         Me.Refresh()
         ' The colour names are kept so that _Closing can save them; Configuraciones reads them
-        ' back with Color.FromName, so they must be names it accepts.
+        ' back as a colour name or, for a custom colour, as its hexadecimal ARGB value.
         Me.Color1 = TopLeftColor.Color.Name.ToString
         Me.Color2 = BottomRightColor.Color.Name.ToString
     End Sub
@@ -75,14 +75,23 @@ Public Class HistorialTablas
         For Each cr In xd("configuration")("Usuario")
             If cr.Name = "add" Then
                 If cr.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color1" Then
-                    TopLeftColor.Color = System.Drawing.Color.FromName(cr.Attributes.GetNamedItem("value").Value.ToString)
+                    TopLeftColor.Color = ColorDesdeTexto(cr.Attributes.GetNamedItem("value").Value.ToString)
                 End If
                 If cr.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color2" Then
-                    BottomRightColor.Color = System.Drawing.Color.FromName(cr.Attributes.GetNamedItem("value").Value.ToString)
+                    BottomRightColor.Color = ColorDesdeTexto(cr.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         Next
     End Sub
+
+    Private Function ColorDesdeTexto(ByVal texto As String) As System.Drawing.Color
+        Dim color As System.Drawing.Color = System.Drawing.Color.FromName(texto)
+        Dim argb As Integer
+        If Not color.IsKnownColor AndAlso Integer.TryParse(texto, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, argb) Then
+            Return System.Drawing.Color.FromArgb(argb)
+        End If
+        Return color
+    End Function
 
     Private Sub _Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim assembly1 As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
