@@ -334,8 +334,8 @@ Partial Public Class ImpresionPagare
             End If
             MonedaCotizacion()
 
-        Catch
-
+        Catch ex As Exception
+            Mensaje(ex.Message)
         Finally
             If Me.TextBox4.Text = "" Then
                 Mensaje("No existe una moneda predeterminada, por favor ingrese una")
@@ -447,6 +447,10 @@ Partial Public Class ImpresionPagare
             Mensaje("La fecha no es valida")
             TextBox10.Focus()
             Exit Sub
+        ElseIf Not (IsDate(TextBox3.Text.Trim)) Then
+            Mensaje("La fecha del pagare no es valida")
+            TextBox3.Focus()
+            Exit Sub
         Else
             If (CDate(TextBox10.Text.Trim) < CDate(TextBox3.Text.Trim)) Then
                 Mensaje("Esta fecha no puede ser menor a la fecha del pagare")
@@ -471,7 +475,7 @@ Partial Public Class ImpresionPagare
         End If
         If (Me.TextBox11.Text.Trim = "") Then
             Mensaje("Debe Ingresar un Numero de Cedula")
-            TextBox1.Focus()
+            TextBox11.Focus()
             Exit Sub
         End If
 
@@ -594,6 +598,7 @@ Partial Public Class ImpresionPagare
                 Me.TextBox1.Text = par.CodBuscar
 
                 If TextBox1.Text.Trim = "" Then
+                    myformbuscador.Dispose()
                     Exit Sub
                 End If
 
