@@ -101,17 +101,26 @@ Partial Public Class ImprimirChequesCambiados
                     End If
                 End If
                 If hijo.Attributes.GetNamedItem("key").Value = "RangoEstadoChequesClienteColor1" Then
-                    ' Colours are stored by name and rebuilt with Color.FromName.
-                    Me.TopLeftColor.Color = System.Drawing.Color.FromName(hijo.Attributes.GetNamedItem("value").Value.ToString)
+                    ' Colours are stored by name; a hex name is rebuilt as an ARGB value.
+                    Me.TopLeftColor.Color = ColorDesdeNombre(hijo.Attributes.GetNamedItem("value").Value.ToString)
 
                 End If
                 If hijo.Attributes.GetNamedItem("key").Value = "RangoEstadoChequesClienteColor2" Then
-                    Me.BottomRightColor.Color = System.Drawing.Color.FromName(hijo.Attributes.GetNamedItem("value").Value.ToString)
+                    Me.BottomRightColor.Color = ColorDesdeNombre(hijo.Attributes.GetNamedItem("value").Value.ToString)
 
                 End If
             End If
         Next
     End Sub
+
+    Private Function ColorDesdeNombre(ByVal nombre As String) As System.Drawing.Color
+        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(nombre)
+        Dim argb As Integer
+        If Not c.IsKnownColor AndAlso Integer.TryParse(nombre, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, argb) Then
+            c = System.Drawing.Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
     ''' <summary>
     ''' Overwrites only the keys already in the file; a missing key is not added. The whole document
     ''' is saved back over the original.
@@ -385,8 +394,8 @@ Partial Public Class ImprimirChequesCambiados
             ' The lookup hands back its results through shared variables. "0" means nothing was
             ' picked, and then the box is left as it was.
             If Campo_clave_tablas <> "0" Then
-                TextBox1.Tag = Campo_clave_tablas
                 TextBox1.Text = Campo1_clave
+                TextBox1.Tag = Campo_clave_tablas
                 Label2.Text = Campo2_clave
                 label4.text = Campo_descripcion_tablas
                 TextBox1.Font = New Font("Microsoft Sans Serif", 12, FontStyle.Bold)
@@ -456,7 +465,7 @@ Partial Public Class ImprimirChequesCambiados
 
     ''' <summary>
     ''' The lookup runs only while Tag is 0, that is, when the number was typed rather than picked
-    ''' with '*'. A nonzero Tag stays until LimpiarNuevo or a payment mode change resets it.
+    ''' with '*'. A nonzero Tag stays until the text changes, LimpiarNuevo or a payment mode change resets it.
     ''' </summary>
     Private Sub TextBox1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.Validated
 
@@ -556,7 +565,7 @@ Partial Public Class ImprimirChequesCambiados
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-
+        TextBox1.Tag = 0
     End Sub
     ''' <summary>
     ''' Changing the payment mode drops the chosen exchange, because each mode looks it up in a
