@@ -106,6 +106,7 @@ Partial Public Class MDI
         ' ShowDialog blocks until the form is closed, so the button permissions must be applied
         ' before this call. Otherwise the user works with the buttons as the form created them.
         cobro.ShowDialog()
+        cobro.Dispose()
 
     End Sub
 
@@ -131,6 +132,7 @@ Partial Public Class MDI
         ' Same order as the credits entry: permissions are applied before the modal ShowDialog,
         ' because nothing after that call runs until the form closes.
         DebitoCliente.ShowDialog()
+        DebitoCliente.Dispose()
 
     End Sub
 
