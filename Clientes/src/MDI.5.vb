@@ -58,6 +58,7 @@ Partial Public Class MDI
             ' The form is shown even when the permission call returned False, with whatever button
             ' state that call left.
             formulario.ShowDialog()
+            formulario.Dispose()
         End If
 
     End Sub
@@ -309,6 +310,7 @@ Partial Public Class MDI
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             End If
             formulario.ShowDialog()
+            formulario.Dispose()
         End If
 
     End Sub
