@@ -35,6 +35,7 @@ Partial Public Class MDI
 		Dim frminterfaz As AcercaDe = New AcercaDe
 		' The About dialog opens modally with no access or permission check.
 		frminterfaz.ShowDialog()
+		frminterfaz.Dispose()
 	End Sub
 	Private Sub MenuItem79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 		Dim frminterfaz As RangoTipoFormadeCobro = New RangoTipoFormadeCobro
@@ -157,6 +158,7 @@ Partial Public Class MDI
 			' it to affect the buttons the user sees. A False result only shows a message; the
 			' dialog still opens.
 			frminterfaz.ShowDialog()
+			frminterfaz.Dispose()
 		End If
 	End Sub
 
@@ -173,6 +175,7 @@ Partial Public Class MDI
 			' The form opens modally only after permissions are applied, as in the
 			' delivered-documents handler.
 			frminterfaz.ShowDialog()
+			frminterfaz.Dispose()
 		End If
 	End Sub
 
