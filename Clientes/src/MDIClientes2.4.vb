@@ -93,6 +93,7 @@ Partial Public Class MDIClientes2
         ' applied before this call. Moving it above the check would leave the buttons unrestricted
         ' while the form is open.
         obj.ShowDialog()
+        obj.Dispose()
     End Sub
 
     Private Sub CodeudoresToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CodeudoresToolStripMenuItem.Click
@@ -159,6 +160,7 @@ Partial Public Class MDIClientes2
         If Not sentFuncion.Otorgarpermisos_sin_reporte(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", obj.cmdAnterior, obj.cmdPrimero, obj.cmdSiguiente, obj.cmdUltimo, obj.cmdEliminar, obj.cmdBuscar, obj.cmdNuevo, obj.cmdModificar, EmpCodigo) Then _
             MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Error")
         obj.ShowDialog()
+        obj.Dispose()
     End Sub
 
     Private Sub CotizaciónDeMonedasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CotizaciónDeMonedasToolStripMenuItem.Click
