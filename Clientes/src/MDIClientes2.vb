@@ -75,6 +75,7 @@ Partial Class MDIClientes2
             MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
         Else
             AbreForm(FrmProceso)
+            If FrmProceso.IsDisposed Then Exit Sub
             ' Permissions are applied only after AbreForm, and to the instance created in this
             ' handler. The button arguments must stay in the order the call expects: navigation
             ' buttons, then delete, search, new and modify.
