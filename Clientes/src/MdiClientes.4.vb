@@ -82,6 +82,7 @@ Partial Public Class MdiClientes
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             End If
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
@@ -106,6 +107,7 @@ Partial Public Class MdiClientes
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             End If
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
