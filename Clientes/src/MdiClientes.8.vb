@@ -82,10 +82,10 @@ Partial Public Class MdiClientes
         ' Cancel or an empty entry returns "", which skips the save below and keeps the current
         ' IpMaquina.
         Dim InBox As String = InputBox("Ingrese el Número de PC", "Configuración de PC", IpMaquina)
-        If InBox.Length > 3 Then
+        While InBox.Length > 3
             MessageBox.Show("Solo se permiten 3 digitos")
             InBox = InputBox("Ingrese el Número de PC", "Configuración de PC", IpMaquina)
-        End If
+        End While
 
         If InBox <> "" Then
             ' IpMaquina changes in memory before the file is read, so it stays changed even if
