@@ -507,6 +507,7 @@ Public Class Metas
                 cmdGrabar.Text = "&Grabar"
             Else
                 Mensaje("Registro no se ha modificado")
+                cmdGrabar.Text = "&Grabar"
             End If
         End If
 
@@ -968,7 +969,7 @@ Public Class Metas
 
 
         Dim AnhoLin As New DataGridTextBoxColumn
-        AnhoLin.MappingName = "Anho"
+        AnhoLin.MappingName = "CodAnho"
         AnhoLin.HeaderText = "Anho"
         AnhoLin.Width = 60
         AnhoLin.ReadOnly = True
@@ -976,7 +977,7 @@ Public Class Metas
 
 
         Dim DesMoneda As New DataGridTextBoxColumn
-        DesMoneda.MappingName = "Centro de Costo"
+        DesMoneda.MappingName = "CodCentro"
         DesMoneda.HeaderText = "Centro de Costo"
         ' This column takes the width the fixed columns leave. A form 760 pixels wide gives it 430
         ' pixels.
@@ -1250,7 +1251,7 @@ Public Class Metas
     Private Sub CargarLinea()
 
         TextBox2.Text = metasBI.Rows(Linea - 1)("CODANHO")
-        TextBox3.Text = metasBI.Rows(Linea - 1)("CODCOMISIONADMINISTRATIVA")
+        TextBox3.Text = metasBI.Rows(Linea - 1)("CODCENTRO")
         FlatComboBox1.Text = metasBI.Rows(Linea - 1)("MES")
         Label9.Text = metasBI.Rows(Linea - 1)("DESMES")
         TxtMoneda5.Text = CType(metasBI.Rows(Linea - 1)("VERDE"), Decimal)
@@ -1314,11 +1315,12 @@ Public Class Metas
                 End While
                 dr.Close()
             Catch ex As Exception
-
+                metasBI.Rows.Clear()
+                Mensaje(ex.Message)
             End Try
 
         Finally
-            ' Runs even if the query threw, whose error is swallowed above. The grid is therefore
+            ' Runs even if the query threw, after the message above. The grid is therefore
             ' always restyled and rebound to the current METAS table.
             MakeDataStyle()
 
@@ -1381,7 +1383,7 @@ Public Class Metas
         cmdNuevo.Focus()
     End Sub
     Private Sub CmdCargar1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdCargar1.Click
-        CargarColumnas(Me.TextBox1.Text, Me.TextBox8.Text)
+        CargarColumnas(Val(Me.TextBox2.Text.Trim), Val(Me.TextBox3.Tag))
 
     End Sub
 
@@ -1412,7 +1414,7 @@ Public Class Metas
     Sub agregarDetalle()
         FlatComboBox1_Validated(Nothing, Nothing)
         If Me.cmdGrabar.Text = "&Grabar" Then
-            If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODANHO", Me.TextBox2.Text, EmpCodigo) > 0 Then
+            If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODANHO", Me.TextBox2.Text, EmpCodigo & " and CODCOMISIONADMINISTRATIVA = " & Val(TextBox3.Tag) & " and DESMES = '" & Label9.Text.Replace("'", "''") & "'") > 0 Then
                 If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODCOMISIONADMINISTRATIVA", TextBox3.Tag, EmpCodigo) > 0 Then
                     If sentFuncion.Validar_Tabla("CODANHO", "METAS", "DESMES", Label9.Text, EmpCodigo) > 0 Then
                         Mensaje("La meta ya fue definida en este mes. Verificar!!!")
@@ -1544,10 +1546,13 @@ Public Class Metas
         f.ShowDialog()
         If f.DialogResult = DialogResult.Yes Then
             ' The server-side delete runs first. The local row is removed only when that call
-            ' reports success, so an unsuccessful delete leaves the grid as it was. Removing a row
-            ' does not renumber the Lin values of the rows after it.
+            ' reports success, so an unsuccessful delete leaves the grid as it was. The remaining
+            ' rows are renumbered so Lin stays their 1-based position.
             If j.EliminarDet(Me.TextBox2.Text, Me.TextBox3.Tag, Me.FlatComboBox1.Text, UsuCodigo, EmpCodigo) Then
                 metasBI.Rows.RemoveAt(Linea - 1)
+                For i As Integer = 0 To metasBI.Rows.Count - 1
+                    metasBI.Rows(i)("Lin") = i + 1
+                Next
                 Linea = -1
                 Mensaje("Registro eliminado correctamente")
                 TextBox2.Text = ""
@@ -1729,7 +1734,7 @@ Public Class Metas
         ' goal skips it.
         If Me.cmdGrabar.Enabled = True Then
             If Me.cmdGrabar.Text = "&Grabar" Then
-                If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODANHO", Me.TextBox2.Text, EmpCodigo) > 0 Then
+                If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODANHO", Me.TextBox2.Text, EmpCodigo & " and CODCOMISIONADMINISTRATIVA = " & Val(TextBox3.Tag) & " and DESMES = '" & Label9.Text.Replace("'", "''") & "'") > 0 Then
                     If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODCOMISIONADMINISTRATIVA", TextBox3.Tag, EmpCodigo) > 0 Then
                         If sentFuncion.Validar_Tabla("CODANHO", "METAS", "DESMES", Label9.Text, EmpCodigo) > 0 Then
                             Mensaje("La meta ya fue definida en este mes. Verificar!!!")
@@ -1907,7 +1912,7 @@ Public Class Metas
         codigos = Me.TextBox3.Text.Trim
         ' Single quotes are doubled before the text is concatenated into the SQL literal, so a
         ' quote in the text stays inside the string.
-        codigo_cod = sentFuncion.ExecuteScalar("SELECT CODCOMISIONADMINISTRATIVA FROM COMISIONADMINISTRATIVA WHERE CODCOMISIONADMINISTRATIVA = '" & codigos.Replace("'", "''") & "' ")
+        codigo_cod = sentFuncion.ExecuteScalar("SELECT CODCOMISIONADMINISTRATIVA FROM COMISIONADMINISTRATIVA WHERE NUMCOMISIONADMINISTRATIVA = '" & codigos.Replace("'", "''") & "' ")
 
 
         If Me.cmdGrabar.Text = "&Grabar" Then
