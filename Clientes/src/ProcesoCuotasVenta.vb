@@ -168,6 +168,8 @@ Public Class ProcesoCuotasVenta
             ' Run the date defaulting and checks here too, so an empty first due date gets today's
             ' date before it is sent.
             Fecha1_Validated(Nothing, Nothing)
+            Dim fechaVenta As String = sentFuncion.Descripcion_Tabla("CONVERT(VARCHAR(10),FECHAVENTA,103)", "VENTAS", "CODVENTA", Val(TextBox4.Tag), EmpCodigo)
+            If IsDate(fechaVenta) AndAlso CDate(Fecha1.Text) < CDate(fechaVenta) Then Exit Sub
 
             ' Any FACTURAAFECTADA row for this sale means payments were applied, so the
             ' instalments are left as they are. This check runs on the database at confirm time,
@@ -370,7 +372,7 @@ Public Class ProcesoCuotasVenta
     End Sub
 
     Private Sub NumericUpDown1_Validated(sender As Object, e As EventArgs) Handles NumericUpDown1.Validated
-        If NumericUpDown1.Value > 0 Then
+        If NumericUpDown1.Value > 0 AndAlso TxtMoneda4.Text <> "" Then
             ' The instalment amount is the total divided by the count. For example, 145000 / 3 =
             ' 48333.33 before TextoSQL formats it. The designer sets no Minimum or Maximum, so the
             ' count runs from 0 to 100.
