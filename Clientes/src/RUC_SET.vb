@@ -83,16 +83,25 @@ Partial Public Class RUC_SET
         For Each config In configXml.Item("configuration").Item("Usuario")
             If config.Name = "add" Then
                 If config.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color1" Then
-                    TopLeftColor.Color = System.Drawing.Color.FromName(config.Attributes.GetNamedItem("value").Value.ToString)
+                    TopLeftColor.Color = ColorDesdeNombre(config.Attributes.GetNamedItem("value").Value.ToString)
                 End If
 
                 If config.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color2" Then
-                    BottomRightColor.Color = System.Drawing.Color.FromName(config.Attributes.GetNamedItem("value").Value.ToString)
+                    BottomRightColor.Color = ColorDesdeNombre(config.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         Next
 
     End Sub
+
+    Private Function ColorDesdeNombre(ByVal nombre As String) As System.Drawing.Color
+        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(nombre)
+        If Not c.IsKnownColor Then
+            Dim argb As Integer
+            If Integer.TryParse(nombre, System.Globalization.NumberStyles.HexNumber, Nothing, argb) Then c = System.Drawing.Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
 
     Private Sub _Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim assembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
@@ -196,7 +205,10 @@ Partial Public Class RUC_SET
             TextBox4.Focus()
         Else
             Call BuscarCoinsidencias(TextBox4.Text.Trim)
-            If TextBox2.Text.Trim = "" And TextBox3.Text.Trim = "" Then Mensaje("No se encontraron coinsidencias", win)
+            If TextBox2.Text.Trim = "" And TextBox3.Text.Trim = "" Then
+                TextBox4.Focus()
+                Exit Sub
+            End If
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
@@ -366,7 +378,12 @@ Partial Public Class RUC_SET
 
     Private Sub TextBox4_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox4.Validated
         If TextBox4.Text.Trim = "" Then Exit Sub
-        Call BuscarCoinsidencias(TextBox4.Text.Trim)
+        If funcion.Descripcion_Tabla("RUC", TABLACONSUTARUC, "RUC", TextBox4.Text.Trim, EmpCodigo) = "0" Then
+            Call BuscarCoinsidencias(TextBox4.Text.Trim)
+        Else
+            MsgBox("La persona " + funcion.Descripcion_Tabla("rtrim(ltrim(apellido)) + ' ' + rtrim(ltrim(nombre))", TABLACONSUTARUC, "RUC", TextBox4.Text.Trim, EmpCodigo) + " ya fue ingresado al sistema ")
+            Limpiar()
+        End If
     End Sub
 
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
