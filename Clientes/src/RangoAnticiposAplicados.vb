@@ -936,9 +936,9 @@ Public Class RangoAnticiposAplicados
 
         If TextBox3.Text.Trim.Length() <> 0 And TextBox4.Text.Trim.Length() <> 0 Then
 
-            ' This is a text comparison, not numeric. "9" against "10" fails because "9" sorts
-            ' after "1", even though ArmarCondicion filters customers numerically.
-            If (TextBox3.Text.Trim() > TextBox4.Text.Trim()) Then
+            ' This is a numeric comparison, read the same way ArmarCondicion reads the customer
+            ' numbers for its filter.
+            If (Val(TextBox3.Text.Trim()) > Val(TextBox4.Text.Trim())) Then
                 Mensaje("El Hasta no puede ser menor al desde. Favor Verifique....")
                 SeleccionaTexto(TextBox4)
                 Return (False)
