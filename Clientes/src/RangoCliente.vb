@@ -156,7 +156,7 @@ Public Class RangoCliente
             Me.FlatComboBox1.SelectedIndex = Me.FlatComboBox1.Items.Count - 1
             Me.FlatComboBox2.SelectedIndex = Me.FlatComboBox2.Items.Count - 1
         Catch ex As Exception
-
+            Call Principal.Mensaje(ex.Message)
         End Try
         Me.FlatRadioButton1.Checked = True
         Me.FlatRadioButton4.Checked = True
@@ -195,7 +195,7 @@ Public Class RangoCliente
     Private Sub _Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Texto()
         ' Texto must run before Limpiar. Texto creates dtZona and DtZona2, which CargarZona1 and
-        ' CargarZona2 read. Without them, the Try in Limpiar would swallow the error and leave
+        ' CargarZona2 read. Without them, the Try in Limpiar would catch the error and leave
         ' both zone lists unfilled.
         Limpiar()
         Principal.AsignarEventos(Me)
@@ -673,10 +673,10 @@ Public Class RangoCliente
         If zona1 <> "" And zona2 <> "" Then
             condicion = condicion & "AND Z.NUMZONA >= '" & zona1 & "' AND Z.NUMZONA <= '" & zona2 & "' "
         End If
-        If Me.FlatComboBox1.SelectedIndex <> -1 And Me.FlatComboBox2.SelectedIndex = -1 Then
+        If zona1 <> "" And zona2 = "" Then
             condicion = condicion & "AND Z.NUMZONA >= '" & zona1 & "' "
         End If
-        If Me.FlatComboBox1.SelectedIndex = -1 And Me.FlatComboBox2.SelectedIndex <> -1 Then
+        If zona1 = "" And zona2 <> "" Then
             condicion = condicion & "AND Z.NUMZONA <= '" & zona2 & "' "
         End If
         'tipoclientes
@@ -836,7 +836,6 @@ Public Class RangoCliente
         Catch ex As Exception
             zona1 = ""
             desZona1 = ""
-            desZona2 = ""
         End Try
     End Sub
     'SELECCIONA LA ZONA HASTA
