@@ -336,6 +336,7 @@ Public Class RangoClientesDeuda
     End Sub
     Private Sub cmdlimpiar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLimpiar.Click
         Limpiar()
+        Texto()
     End Sub
     Private Sub TextBox17_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox17.KeyPress
         Dim Tecla As Short
