@@ -85,14 +85,29 @@ Public Class RangoClientesVendedor
                     End If
                 End If
                 If Elemento.Attributes.GetNamedItem("key").Value = "RangoClientesVendedorColor1" Then
-                    TopLeftColor.Color = Color.FromName(Elemento.Attributes.GetNamedItem("value").Value.ToString)
+                    TopLeftColor.Color = ColorDesdeNombre(Elemento.Attributes.GetNamedItem("value").Value.ToString)
                 End If
                 If Elemento.Attributes.GetNamedItem("key").Value = "RangoClientesVendedorColor2" Then
-                    BottomRightColor.Color = Color.FromName(Elemento.Attributes.GetNamedItem("value").Value.ToString)
+                    BottomRightColor.Color = ColorDesdeNombre(Elemento.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' Turns a saved colour name back into a colour. Custom colours are saved as their ARGB hex
+    ''' name, which FromName does not recognise.
+    ''' </summary>
+    Private Function ColorDesdeNombre(ByVal nombre As String) As Color
+        Dim c As Color = Color.FromName(nombre)
+        If Not c.IsKnownColor Then
+            Try
+                Return Color.FromArgb(Convert.ToInt32(nombre, 16))
+            Catch
+            End Try
+        End If
+        Return c
+    End Function
 
     ''' <summary>
     ''' Writes the window state and colour names back to the same "add" entries and saves the file.
