@@ -209,6 +209,15 @@ Public Class RangoCobroAplicacionCtaContable
         TextBox12.Text = ""
         TextBox13.Text = ""
 
+        TxtConta1.Cuenta = "0"
+        TxtConta1.Text = ""
+        TxtConta1.Mask = TxtConta1.Mask
+        TxtConta1.Tag = 0
+        TxtConta2.Cuenta = "0"
+        TxtConta2.Text = ""
+        TxtConta2.Mask = TxtConta2.Mask
+        TxtConta2.Tag = 0
+
         Label7.Text = ""
         Label16.Text = ""
         Label15.Text = ""
@@ -592,6 +601,7 @@ Public Class RangoCobroAplicacionCtaContable
         If Fecha2.FechaCadena = "" Then
             Fecha2.Text = Today.ToShortDateString
         End If
+        MonedaCotizacion()
     End Sub
     Private Sub TextBox12_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox12.Validated
         If TextBox12.Text.Trim.Length > 0 Then
@@ -707,13 +717,13 @@ Public Class RangoCobroAplicacionCtaContable
             condiciones = condiciones & " AND TC.NUMTIPOCOMPRO  <= '" & TextBox13.Text.Trim.Replace("'", "''") & "' "
         End If
         ''--Cuenta Contable
-        If TxtConta1.Cuenta <> "" And TxtConta2.Cuenta <> "" Then
+        If TxtConta1.Cuenta <> "" And TxtConta1.Cuenta <> "0" And TxtConta2.Cuenta <> "" And TxtConta2.Cuenta <> "0" Then
             condiciones = condiciones & "AND PL.NUMPLANCUENTA >= '" & TxtConta1.Cuenta.Replace("'", "''") & "' AND PL.NUMPLANCUENTA <= '" & TxtConta2.Cuenta.Replace("'", "''") & "' "
         End If
-        If TxtConta1.Cuenta <> "" And TxtConta2.Cuenta = "" Then
+        If TxtConta1.Cuenta <> "" And TxtConta1.Cuenta <> "0" And (TxtConta2.Cuenta = "" Or TxtConta2.Cuenta = "0") Then
             condiciones = condiciones & "AND PL.NUMPLANCUENTA >= '" & TxtConta1.Cuenta.Replace("'", "''") & "' "
         End If
-        If TxtConta1.Cuenta = "" And TxtConta2.Cuenta <> "" Then
+        If (TxtConta1.Cuenta = "" Or TxtConta1.Cuenta = "0") And TxtConta2.Cuenta <> "" And TxtConta2.Cuenta <> "0" Then
             condiciones = condiciones & "AND PL.NUMPLANCUENTA <= '" & TxtConta2.Cuenta.Replace("'", "''") & "' "
         End If
 
@@ -838,8 +848,8 @@ Public Class RangoCobroAplicacionCtaContable
         Catch ex As Exception
             MsgBox("Error" & vbCrLf & ex.Message)
         Finally
-            ' The rate belongs to Fecha2's date but is looked up only when the currency is reset
-            ' or validated. Changing the date alone does not refresh it.
+            ' The rate belongs to Fecha2's date and is looked up when the currency is reset or
+            ' validated, or when the date is validated.
             If Me.TxtMoneda1.Text.Length = 0 Then mensaje("No existe una cotización cargada para la fecha " & Fecha2.FechaCadena & " , por favor ingrese una")
         End Try
     End Sub
