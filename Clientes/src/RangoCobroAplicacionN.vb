@@ -1087,7 +1087,8 @@ Public Class RangoCobroAplicacionN
             ' shows NUMMONEDA. Only the first row of "Table" is shown through the bindings.
             TextBox5.DataBindings.Add(New Binding("Tag", Ds, "Table.CODMONEDA"))
             MonedaCotizacion()
-        Catch
+        Catch ex As Exception
+            MsgBox("Error" & vbCrLf & ex.Message)
         Finally
             ' This runs even when the lookup throws, so an empty currency box always ends in the
             ' popup.
