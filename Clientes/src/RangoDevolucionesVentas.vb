@@ -74,10 +74,10 @@ Public Class RangoDevolucionesVentas
                         WindowState = FormWindowState.Normal
                     End If
                 End If
-                If nodo.Attributes.GetNamedItem("key").Value = "RangoResumenFacturasColor1" Then
+                If nodo.Attributes.GetNamedItem("key").Value = "DevolucionColor1" Then
                     TopLeftColor.Color = Color.FromName(nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
-                If nodo.Attributes.GetNamedItem("key").Value = "RangoResumenFacturasColor2" Then
+                If nodo.Attributes.GetNamedItem("key").Value = "DevolucionColor2" Then
                     BottomRightColor.Color = Color.FromName(nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
@@ -444,7 +444,7 @@ Public Class RangoDevolucionesVentas
 
         If Keyascii = 13 Then TextBox19.Focus()
         If Keyascii = 42 Then
-            Mensaje(Fecha1.Mensaje)
+            Mensaje(Fecha2.Mensaje)
         End If
     End Sub
 
