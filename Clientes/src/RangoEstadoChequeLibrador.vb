@@ -297,19 +297,21 @@ Public Class RangoEstadoChequeLibrador
     ''' Tag keeps "0" unless a row has PRIORIDAD = 1. If several rows do, the last one read wins.
     ''' </summary>
     Private Sub cargarcombobox5()
+        Dim indice As Integer = 0
         dr = sentFuncion.lista_moneda(EmpCodigo)
         ComboBox5.Tag = "0"
         While dr.Read
             ComboBox5.Items.Add(dr("DESMONEDA"))
             If dr("PRIORIDAD") = 1 Then
                 ComboBox5.Tag = dr("CODMONEDA")
+                indice = ComboBox5.Items.Count - 1
             End If
         End While
         dr.Close()
         ' With no rows this assignment throws. If the combo raises SelectedIndexChanged here, its
-        ' handler replaces Tag with the code of the first listed currency and reloads decimals and
+        ' handler replaces Tag with the code of the selected currency and reloads decimals and
         ' rate.
-        ComboBox5.SelectedIndex = 0
+        ComboBox5.SelectedIndex = indice
     End Sub
 
     Public Sub texto()
@@ -864,6 +866,7 @@ Public Class RangoEstadoChequeLibrador
                         Call Mensaje("La fecha Hasta debe ser mayor")
                         TextBox16.Text = ""
                         TextBox16.Focus()
+                        Exit Sub
                     End If
                     ' The range must stay within one calendar year, compared on the last four
                     ' characters of both boxes.
