@@ -523,16 +523,24 @@ Public Class RangoGeografia
         For Each Nodo In Documento.Item("configuration").Item("Usuario")
             If Nodo.Name = "add" Then
                 If Nodo.Attributes.GetNamedItem("key").Value = "RangoGeografiaColor1" Then
-                    ' Color.FromName recognises known colour names, so the saved value has to be
-                    ' one for the gradient to come back as stored.
-                    Me.TopLeftColor.Color = System.Drawing.Color.FromName(Nodo.Attributes.GetNamedItem("value").Value.ToString)
+                    ' Color.FromName recognises known colour names; a custom colour is saved as its
+                    ' ARGB hex name and is read back from that.
+                    Me.TopLeftColor.Color = LeerColor(Nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
                 If Nodo.Attributes.GetNamedItem("key").Value = "RangoGeografiaColor2" Then
-                    Me.BottomRightColor.Color = System.Drawing.Color.FromName(Nodo.Attributes.GetNamedItem("value").Value.ToString)
+                    Me.BottomRightColor.Color = LeerColor(Nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         Next
     End Sub
+    Private Function LeerColor(ByVal valor As String) As System.Drawing.Color
+        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(valor)
+        Dim argb As Integer
+        If Not c.IsKnownColor AndAlso valor.Length = 8 AndAlso Integer.TryParse(valor, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, argb) Then
+            c = System.Drawing.Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
     'Muestra los Informes 
     Private Sub cmdRango_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRango.Click
         ' Both checks run independently. Once a department has been committed both reports open,
@@ -553,6 +561,7 @@ Public Class RangoGeografia
     ''' </summary>
     Private Sub ComboBox1_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectionChangeCommitted
         ComboBox2.Enabled = True
+        ComboBox3.Enabled = False
         Cargar_Departamento()
 
     End Sub
