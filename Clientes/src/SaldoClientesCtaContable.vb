@@ -395,6 +395,7 @@ Public Class SaldoClientesCtaContable
     Private Sub ResumenSaldoClienteses_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AsignarEventos(Me)
         Limpiar()
+        DecimalMoneda()
         texto()
         Configuraciones()
         TextBox1.Focus()
@@ -692,15 +693,15 @@ Public Class SaldoClientesCtaContable
         End If
 
 
-        ' A Cuenta of "0", as set after a failed validation, is not empty and still produces a
+        ' A Cuenta of "0", as for an empty box or after a failed validation, produces no
         ' bound.
-        If TxtConta1.Cuenta <> "" And TxtConta2.Cuenta <> "" Then
+        If TxtConta1.Cuenta <> "0" And TxtConta2.Cuenta <> "0" Then
             condiciones &= "AND PL.NUMPLANCUENTA >= '" & TxtConta1.Cuenta.Replace("'", "''") & "' AND PL.NUMPLANCUENTA <= '" & TxtConta2.Cuenta.Replace("'", "''") & "' "
         End If
-        If TxtConta1.Cuenta <> "" And TxtConta2.Cuenta = "" Then
+        If TxtConta1.Cuenta <> "0" And TxtConta2.Cuenta = "0" Then
             condiciones &= "AND PL.NUMPLANCUENTA >= '" & TxtConta1.Cuenta.Replace("'", "''") & "' "
         End If
-        If TxtConta1.Cuenta = "" And TxtConta2.Cuenta <> "" Then
+        If TxtConta1.Cuenta = "0" And TxtConta2.Cuenta <> "0" Then
             condiciones &= "AND PL.NUMPLANCUENTA <= '" & TxtConta2.Cuenta.Replace("'", "''") & "' "
         End If
 
@@ -841,8 +842,8 @@ Public Class SaldoClientesCtaContable
 
     Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox3.KeyPress
         Dim Tecla As Short = Asc(e.KeyChar)
-        ' Allowed keys are "/", digits, Backspace, Enter and space. Anything else is swallowed.
-        Dim digitos As Object = "/0123456789" & Chr(8) & Chr(13) & Chr(32)
+        ' Allowed keys are "/", digits, Backspace, Enter, space and "*". Anything else is swallowed.
+        Dim digitos As Object = "/0123456789" & Chr(8) & Chr(13) & Chr(32) & Chr(42)
         If InStr(digitos, Chr(Tecla)) = 0 Then
             Tecla = 0
         Else
