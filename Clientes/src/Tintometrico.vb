@@ -96,11 +96,11 @@ Partial Public Class Tintometrico
                     End If
 
                     If nodo.Attributes.GetNamedItem("key").Value = Me.Name.ToString + "Color1" Then
-                        ' Colours are stored as Color.Name text and read back with Color.FromName.
-                        TopLeftColor.Color = Color.FromName(nodo.Attributes.GetNamedItem("value").Value.ToString)
+                        ' Colours are stored as Color.Name text and read back with LeerColor.
+                        TopLeftColor.Color = LeerColor(nodo.Attributes.GetNamedItem("value").Value.ToString)
                     End If
                     If nodo.Attributes.GetNamedItem("key").Value = Me.Name.ToString + "Color2" Then
-                        BottomRightColor.Color = Color.FromName(nodo.Attributes.GetNamedItem("value").Value.ToString)
+                        BottomRightColor.Color = LeerColor(nodo.Attributes.GetNamedItem("value").Value.ToString)
                     End If
                 End If
             End While
@@ -109,6 +109,20 @@ Partial Public Class Tintometrico
                 TryCast(enum1, IDisposable).Dispose()
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Turns Color.Name text back into a colour: known names directly, otherwise as hex ARGB.
+    ''' </summary>
+    Private Function LeerColor(ByVal valor As String) As Color
+        Dim c As Color = Color.FromName(valor)
+        If Not c.IsKnownColor Then
+            Dim argb As Integer
+            If Integer.TryParse(valor, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, argb) Then
+                c = Color.FromArgb(argb)
+            End If
+        End If
+        Return c
+    End Function
 
     ''' <summary>
     ''' Rewrites only add entries already in the file; a key that is absent is not created. The file
@@ -473,6 +487,7 @@ Partial Public Class Tintometrico
 
         ' Discards unsaved input by reloading the list and showing its first row.
         TextBox1.ReadOnly = False
+        cmdGrabar.Text = "&Grabar"
         HabilitarBotones()
         CargarDatos = True
         Limpiar()
@@ -756,6 +771,7 @@ Partial Public Class Tintometrico
         ' values stay on screen.
         If cmdGrabar.Text = "&Grabar Mod." Then
             cmdGrabar.Text = "&Grabar"
+            TextBox1.ReadOnly = False
             HabilitarBotones()
             Exit Sub
         Else
@@ -788,7 +804,7 @@ Partial Public Class Tintometrico
         ' TextBox4, TextBox6 and back to TextBox1.
         Select Case e.KeyCode
             Case Keys.Up
-                TextBox4.Focus()
+                TextBox6.Focus()
             Case Keys.Down
                 TextBox3.Focus()
         End Select
