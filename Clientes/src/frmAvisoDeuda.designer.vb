@@ -93,7 +93,7 @@ Partial Class frmAvisoDeuda
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmAvisoDeuda"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "frmAvisoDeuda"
         Me.TopMost = True
         Me.Panel1.ResumeLayout(False)
