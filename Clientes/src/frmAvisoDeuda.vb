@@ -43,6 +43,7 @@ Public Class frmAvisoDeuda
         ' Vertical gradient from white at the top to the panel's own color at the bottom.
         Dim myLinearGradientBrush As New Drawing2D.LinearGradientBrush(New Point(posicionX, posicionY), New Point(posicionX, posicionY + altoPanel), primercolor, segundoColor)
         e.Graphics.FillRectangle(myLinearGradientBrush, posicionX, posicionY, anchoPanel, altoPanel) ' este es el rectangulo degradado.
+        myLinearGradientBrush.Dispose()
         posicionY += (altoPanel + 10)
     End Sub
 
