@@ -113,7 +113,7 @@ Public Class frmAvisosTalleres
     Public Sub CargarGridAlertas()
         ' Dates are wrapped in # because that is Access date-literal syntax. Between includes both
         ' ends, and rows come out in revision-date order.
-        Dim sSQL As String = "SELECT nomcliente, matricula, codrevision, nomrevision, codcliente, codtiporevision" _
+        Dim sSQL As String = "SELECT nomcliente, matricula, codrevision, nomrevision, codcliente, codtiporevision, email, movil" _
              & " FROM[Clientes] INNER JOIN [Refrevisiones] " _
              & " ON Clientes.[codcliente] = Refrevisiones.[codcliente] " _
              & " WHERE fecharevision Between #" + Format(dtpDesde.Value, formatoFecha) _
@@ -223,7 +223,7 @@ Public Class frmAvisosTalleres
         mensaje = My.Resources.msgEnvio + nomCliente + My.Resources.msgEnvio2 + nomRevision
         Dim enviado As Boolean = EnviarNotificacionEmail(bd, ut, email, mensaje)
         If enviado Then
-            Dim sSQL As String = My.Resources.sSelect + "*" + My.Resources.sFrom + My.Resources.nombreTablaAvisos & My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) & My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & "Revision"
+            Dim sSQL As String = My.Resources.sSelect + "*" + My.Resources.sFrom + My.Resources.nombreTablaAvisos & My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) & My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'"
             Dim drav As DataTableReader = bd.ConsultaBD_DataTableReader(sSQL)
             If drav.Read Then
                 ' A null count is taken as 0, so the first send stores 1. For example, a stored 2
@@ -232,16 +232,16 @@ Public Class frmAvisosTalleres
                 ' The date and time are written with the current culture's short formats.
                 sSQL = sSQL + My.Resources.sComa + "fechaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortDateString + "'"
                 sSQL = sSQL + My.Resources.sComa + "horaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortTimeString + "'"
-                bd.Update_BD_Local(My.Resources.nombreTablaAvisos, sSQL, My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) + My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & "Revision")
+                bd.Update_BD_Local(My.Resources.nombreTablaAvisos, sSQL, My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) + My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'")
             Else
                 Dim sSQLInsert As String = ""
                 sSQLInsert = "codcliente = " & My.Resources.comillaSimple & CStr(codcliente) & "'"
                 sSQLInsert &= My.Resources.sComa
                 sSQLInsert = sSQLInsert & "codrevision = " & My.Resources.comillaSimple & CStr(codrevision) & "'"
-                sSQLInsert = sSQLInsert & "" & CStr(0) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa
                 sSQLInsert = sSQLInsert & "fechaenvioemail = " & My.Resources.comillaSimple & CStr(1) & "'"
-                sSQLInsert = sSQLInsert & "fechaenviosms = " & My.Resources.comillaSimple & CStr(0) & "'"
-                sSQLInsert = sSQLInsert & "fechaenviowhatsapp = " & My.Resources.comillaSimple & CStr(0) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviosms = " & My.Resources.comillaSimple & CStr(0) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviowhatsapp = " & My.Resources.comillaSimple & CStr(0) & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortDateString & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "horaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortTimeString & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "codtiporevision = " & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'"
@@ -262,22 +262,22 @@ Public Class frmAvisosTalleres
         mensaje = My.Resources.msgEnvio + nomCliente + My.Resources.msgEnvio2 + nomRevision
         Dim enviado As Boolean = EnviarNotificacionSMS(bd, ut, email, codcliente, mensaje)
         If enviado Then
-            Dim sSQL As String = My.Resources.sSelect + "*" + My.Resources.sFrom + My.Resources.nombreTablaAvisos & My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) & My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & "Revision"
+            Dim sSQL As String = My.Resources.sSelect + "*" + My.Resources.sFrom + My.Resources.nombreTablaAvisos & My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) & My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'"
             Dim drav As DataTableReader = bd.ConsultaBD_DataTableReader(sSQL)
             If drav.Read Then
                 sSQL = "fechaenviosms = " & My.Resources.comillaSimple & (IIf(IsDBNull(drav.Item("fechaenviosms")), 0, drav.Item("fechaenviosms")) + 1) & "'"
                 sSQL = sSQL + My.Resources.sComa + "fechaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortDateString + "'"
                 sSQL = sSQL + My.Resources.sComa + "horaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortTimeString + "'"
-                bd.Update_BD_Local(My.Resources.nombreTablaAvisos, sSQL, My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) + My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & "Revision")
+                bd.Update_BD_Local(My.Resources.nombreTablaAvisos, sSQL, My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) + My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'")
             Else
                 Dim sSQLInsert As String = ""
                 sSQLInsert = "codcliente = " & My.Resources.comillaSimple & CStr(codcliente) & "'"
                 sSQLInsert &= My.Resources.sComa
                 sSQLInsert = sSQLInsert & "codrevision = " & My.Resources.comillaSimple & CStr(codrevision) & "'"
-                sSQLInsert = sSQLInsert & "" & CStr(0) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa
                 sSQLInsert = sSQLInsert & "fechaenvioemail = " & My.Resources.comillaSimple & CStr(0) & "'"
-                sSQLInsert = sSQLInsert & "fechaenviosms = " & My.Resources.comillaSimple & CStr(1) & "'"
-                sSQLInsert = sSQLInsert & "fechaenviowhatsapp = " & My.Resources.comillaSimple & CStr(0) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviosms = " & My.Resources.comillaSimple & CStr(1) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviowhatsapp = " & My.Resources.comillaSimple & CStr(0) & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortDateString & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "horaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortTimeString & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "codtiporevision = " & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'"
@@ -295,22 +295,22 @@ Public Class frmAvisosTalleres
         mensaje = My.Resources.msgEnvio + nomCliente + My.Resources.msgEnvio2 + nomRevision
         Dim enviado As Boolean = EnviarNotificacionWhatsApp(bd, ut, email, codcliente, mensaje)
         If enviado Then
-            Dim sSQL As String = My.Resources.sSelect + "*" + My.Resources.sFrom + My.Resources.nombreTablaAvisos & My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) & My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & "Revision"
+            Dim sSQL As String = My.Resources.sSelect + "*" + My.Resources.sFrom + My.Resources.nombreTablaAvisos & My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) & My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'"
             Dim drav As DataTableReader = bd.ConsultaBD_DataTableReader(sSQL)
             If drav.Read Then
                 sSQL = "fechaenviowhatsapp = " & My.Resources.comillaSimple & (IIf(IsDBNull(drav.Item("fechaenviowhatsapp")), 0, drav.Item("fechaenviowhatsapp")) + 1) & "'"
                 sSQL = sSQL + My.Resources.sComa + "fechaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortDateString + "'"
                 sSQL = sSQL + My.Resources.sComa + "horaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortTimeString + "'"
-                bd.Update_BD_Local(My.Resources.nombreTablaAvisos, sSQL, My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) + My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & "Revision")
+                bd.Update_BD_Local(My.Resources.nombreTablaAvisos, sSQL, My.Resources.sWhere + "codrevision" & My.Resources.sIgual + CStr(codrevision) + My.Resources.YCampo + "codcliente" & My.Resources.sIgual + CStr(codcliente) + My.Resources.YCampo + "codtiporevision=" & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'")
             Else
                 Dim sSQLInsert As String = ""
                 sSQLInsert = "codcliente = " & My.Resources.comillaSimple & CStr(codcliente) & "'"
                 sSQLInsert &= My.Resources.sComa
                 sSQLInsert = sSQLInsert & "codrevision = " & My.Resources.comillaSimple & CStr(codrevision) & "'"
-                sSQLInsert = sSQLInsert & "" & CStr(0) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa
                 sSQLInsert = sSQLInsert & "fechaenvioemail = " & My.Resources.comillaSimple & CStr(0) & "'"
-                sSQLInsert = sSQLInsert & "fechaenviosms = " & My.Resources.comillaSimple & CStr(0) & "'"
-                sSQLInsert = sSQLInsert & "fechaenviowhatsapp = " & My.Resources.comillaSimple & CStr(1) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviosms = " & My.Resources.comillaSimple & CStr(0) & "'"
+                sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviowhatsapp = " & My.Resources.comillaSimple & CStr(1) & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "fechaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortDateString & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "horaenviovto = " & My.Resources.comillaSimple & DateTime.Now.ToShortTimeString & "'"
                 sSQLInsert = sSQLInsert & My.Resources.sComa + "codtiporevision = " & My.Resources.comillaSimple & Replace(codtiporevision, "'", "''") & "'"
@@ -331,11 +331,11 @@ Public Class frmAvisosTalleres
         If email.Length > 0 Then
             If My.Settings.anymail = True Then
                 Dim servicio As New ServicioCorreos.EnviarCorreo(bd, ut)
-                servicio.EnviarMensajeSimple(email, My.Resources.msgAsuntoEmail, mensaje, empleadoAcceso.nombre)
+                servicio.EnviarMensajeSimple(email, My.Resources.msgAsuntoEmail, mensaje, If(empleadoAcceso IsNot Nothing, empleadoAcceso.nombre, ""))
                 enviado = 1
             Else
                 Dim servicio As New Global.EnvioEmail.EnviarCorreo(bd, ut)
-                servicio.EnviarMensajeSimple(email, My.Resources.msgAsuntoEmail, mensaje, empleadoAcceso.nombre)
+                servicio.EnviarMensajeSimple(email, My.Resources.msgAsuntoEmail, mensaje, If(empleadoAcceso IsNot Nothing, empleadoAcceso.nombre, ""))
                 enviado = 1
             End If
         Else
@@ -354,6 +354,7 @@ Public Class frmAvisosTalleres
             Dim frmMsg As New EnvioMensajes.frmMensaje(bd, ut, codCliente, mensaje)
             ' ShowDialog blocks until the dialog closes.
             Dim loadResult As Integer = frmMsg.ShowDialog
+            frmMsg.Dispose()
             If loadResult = DialogResult.OK Then
 
                 enviado = 1
@@ -374,6 +375,7 @@ Public Class frmAvisosTalleres
         If email.Length > 0 Then
             Dim frmMsg As New Global.SMS.frmEnvioIndividual(bd, ut, New Point(0, 0), New Size(Screen.PrimaryScreen.WorkingArea.Width, Screen.PrimaryScreen.WorkingArea.Height), codCliente, mensaje)
             Dim loadResult As Integer = frmMsg.ShowDialog
+            frmMsg.Dispose()
             If loadResult = DialogResult.OK Then
 
                 enviado = 1
