@@ -188,7 +188,7 @@ Partial Public Class frmClientes
         Sql &= ")) ORDER BY fecha DESC"
         Dim idObservacion As Long = 0
         Dim txtObs As String = ""
-        Dim miFecha As Date = Date.Now
+        Dim miFecha As Object = ""
         Dim reg As DataTableReader = cnxWeb.ConsultaBD_DataTableReader(Sql)
         ' Offline, rows with the same NUMREG are joined into one note with no separator. A row is
         ' written only when NUMREG changes. For example, 57 "A" and 57 "B" become one row "AB".
