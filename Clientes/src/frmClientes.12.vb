@@ -60,7 +60,7 @@ Partial Public Class frmClientes
                 ' example, 10 in stock plus a line of -3 stores 7.
                 Dim stock As Double = ObtenerStock(Me.conBD, idArtBD)
                 Me.conBD.Update_BD_Local("Stock0", "Stock=" + CStr(stock + cantBD), "ID=" + CStr(idArtBD))
-                If (esNuevoCliente = 1) Then
+                If (esNuevoCliente = True) Then
                     Dim strAltaMovimientoStock As String = ""
                     strAltaMovimientoStock += "IDArticulo = " + CStr(idArtBD)
                     strAltaMovimientoStock += ",Fecha = '" + System.DateTime.Now.ToString(sFormato_Fecha) + "'"
