@@ -78,10 +78,11 @@ Partial Public Class frmClientes
                         Dim concepto As String = ""
                         If historia = "Presupuesto" Then concepto = ""
                         Dim pagado As Double = 0
-                        If pagado = 0 Then GuardarMovimientoVenta(bd, historia, numVenta, fecha, 0, concepto, CLng(EmpleadoMod.codigo), CDbl(IIf(IsDBNull(dr("")), 0, dr(""))), 0, CStr(IIf(IsDBNull(dr("")), "", dr(""))), 0)
+                        If pagado = 0 Then GuardarMovimientoVenta(bd, historia, numVenta, fecha, 0, concepto, If(EmpleadoMod Is Nothing, 0L, CLng(EmpleadoMod.codigo)), CDbl(IIf(IsDBNull(dr("")), 0, dr(""))), 0, CStr(IIf(IsDBNull(dr("")), "", dr(""))), 0)
                     End If
                 End If
             End If
+            dr.Close()
         End If
         Return ok
     End Function
