@@ -75,10 +75,10 @@ Partial Public Class frmClientes
             listaMeses30.Add(11)
             listaMeses30.Add(29)
 
-            ' February is clamped to the 28th even in leap years. A day 29 in a leap year never
-            ' reaches this, since New Date accepts it. Example: day 30, month 2 gives 28 February.
+            ' February is clamped to its last day, the 29th in leap years. A day 29 in a leap year never
+            ' reaches this, since New Date accepts it. Example: day 30, month 2 gives 28 February, or 29 in a leap year.
             If cMes = 2 And cDia > 28 Then
-                dFechaResul = New Date(cAño, cMes, 28)
+                dFechaResul = New Date(cAño, cMes, Date.DaysInMonth(cAño, cMes))
             ElseIf listaMeses30.Contains(cMes) And cDia = 31 Then
                 dFechaResul = New Date(cAño, cMes, 30)
             End If
@@ -91,9 +91,9 @@ Partial Public Class frmClientes
         Dim numVenta As Long = 0
         Dim campoTipoVenta As String = ""
         If tipoVenta = "Albaran Factura" Then
-            campoTipoVenta = "Contador_Presupuestos"
-        ElseIf tipoVenta = "Presupuesto" Then
             campoTipoVenta = "Contador_Albaranes"
+        ElseIf tipoVenta = "Presupuesto" Then
+            campoTipoVenta = "Contador_Presupuestos"
         ElseIf tipoVenta = "Reparacion" Then
             campoTipoVenta = "Contador_Facturas"
         ElseIf tipoVenta = "Revision" Then
@@ -102,13 +102,14 @@ Partial Public Class frmClientes
             campoTipoVenta = "Contador_Devoluciones"
         End If
 
-        Dim consulta As String = "Select " + campoTipoVenta + " From BDD_TABLA_FACTURAS_ALBARANES_PRESUPUESTOS"
+        Dim filtro As String = ""
         If bd.idCliente > 0 Then
-            consulta = consulta + " where idClienteTaller=" + CStr(bd.idCliente)
+            filtro = " where idClienteTaller=" + CStr(bd.idCliente)
             If bd.tienda > 0 Then
-                consulta = consulta + " and idTienda=" + CStr(bd.tienda)
+                filtro = filtro + " and idTienda=" + CStr(bd.tienda)
             End If
         End If
+        Dim consulta As String = "Select " + campoTipoVenta + " From BDD_TABLA_FACTURAS_ALBARANES_PRESUPUESTOS" + filtro
 
         ' Consultamos en local si existe ya el contador
         Dim reader As DataTableReader
@@ -116,7 +117,7 @@ Partial Public Class frmClientes
         If reader.Read Then 'Si existe, se suma +1 y se actualiza
             ' Returns the stored counter as it is and saves counter + 1 for the next call.
             numVenta = reader(campoTipoVenta)
-            bd.Update_BD_Local("BDD_TABLA_FACTURAS_ALBARANES_PRESUPUESTOS", campoTipoVenta + "=" + CStr(numVenta + 1), " where idClienteTaller=" + CStr(bd.idCliente) + " and idTienda=" + CStr(bd.tienda))
+            bd.Update_BD_Local("BDD_TABLA_FACTURAS_ALBARANES_PRESUPUESTOS", campoTipoVenta + "=" + CStr(numVenta + 1), filtro)
         Else ' Si no existe, se inserta fila con cont + 1
             Dim consultaInsert As String = "INSERT INTO BDD_TABLA_FACTURAS_ALBARANES_PRESUPUESTOS (idClienteTaller, idTienda, " + campoTipoVenta + ")"
             consultaInsert = consultaInsert + " Values ( " + CStr(bd.idCliente) + ", " + CStr(bd.tienda) + ", " + CStr(numVenta + 1) + ")"
