@@ -49,9 +49,9 @@ Partial Public Class frmClientes
         If Not ClientesEsEmpresa Then
             ' "=*" is the legacy SQL Server right outer join, so invoices are kept even when no
             ' matching client row exists.
-            st(4) = " FROM Facturas, clientes WHERE clientes.idcliente =*  Facturas.ClienteEmisora AND clientes.tienda =* Facturas.TiendaEmisora AND clientes.empresa =* Facturas.EmpresaEmisora "
+            st(4) = " FROM Facturas, clientes WHERE clientes.idcliente =*  Facturas.ClienteEmisora AND clientes.tienda =* Facturas.TiendaEmisora AND clientes.empresa =* Facturas.EmpresaEmisora AND Facturas.ClienteEmisora=" & cliente & " "
         Else
-            st(4) = " FROM Facturas, clientes WHERE clientes.idcliente =*  Facturas.EmpresaEmisora AND clientes.tienda =* Facturas.TiendaEmisora AND clientes.empresa =* Facturas.EmpresaEmisora "
+            st(4) = " FROM Facturas, clientes WHERE clientes.idcliente =*  Facturas.EmpresaEmisora AND clientes.tienda =* Facturas.TiendaEmisora AND clientes.empresa =* Facturas.EmpresaEmisora AND Facturas.EmpresaEmisora=" & cliente & " "
         End If
         ' This opens a parenthesis that st(7) closes, so the company filter in st(6) falls inside
         ' it.
@@ -78,7 +78,7 @@ Partial Public Class frmClientes
             tienda = "TiendaCliente"
         End If
 
-        Dim SQL As String = "SELECT SUM(Total_Factura) FROM Facturas WHERE " & tienda & "=" & cfg.tienda & " AND DependienteCodigo=" & cliente
+        Dim SQL As String = "SELECT SUM(Total_Factura) AS Precio FROM Facturas WHERE " & tienda & "=" & cfg.tienda & " AND DependienteCodigo=" & cliente
         Dim LiEmpleados As DataTableReader = cfg.ConsultaBD_DataTableReader(SQL)
 
         ' SUM over no rows is NULL, which is returned as 0.
@@ -102,7 +102,7 @@ Partial Public Class frmClientes
             EsCliente = "EmpresaCliente"
         End If
 
-        Dim SQL As String = "SELECT SUM(Total_Factura) FROM Facturas WHERE " & EsCliente & "=" & cliente
+        Dim SQL As String = "SELECT SUM(Total_Factura) AS Precio FROM Facturas WHERE " & EsCliente & "=" & cliente
 
         If cfg.idCliente > 0 Then
 
