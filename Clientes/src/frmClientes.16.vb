@@ -3,7 +3,7 @@ Partial Public Class frmClientes
     Private Function ComprobarDatosEnviadosMolestarCliente(pClave As String) As Boolean
         Dim resultado As Boolean = False
         If pClave.Length > "43" Then
-            If pClave.Contains("_") Then
+            If Split(pClave, "_").Length > 2 Then
                 Dim auxClave1 As String = Split(pClave, "_")(1)
                 Dim auxClave2 As String = Split(pClave, "_")(2)
 
