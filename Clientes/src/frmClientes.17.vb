@@ -117,8 +117,13 @@ Partial Public Class frmClientes
         dataLineas = bd.ConsultaBD_DataTableReader(query)
         While dataLineas.Read()
             ' New stock is the current stock plus the line quantity, for example 5 + 2 = 7.
+            Dim filtroStock As String = "codinterno = " & dataLineas("codinterno")
+            If (bd.idCliente > 0) Then
+                filtroStock = filtroStock & " and " & config.descCampoCodigo(1) & " = " & CStr(bd.idCliente)
+                If (bd.Tienda > 0) Then filtroStock = filtroStock & " and " & config.descCampoCodigo(9) & " = " & CStr(bd.Tienda)
+            End If
             bd.Update_BD_Local("Articulos_Tienda", "stock = '" & (ObtenerStock(bd, dataLineas("codinterno")) + dataLineas(config.descCampoCodigo(4))) & "'",
-                               "codinterno = " & dataLineas("codinterno"))
+                               filtroStock)
         End While
         dataLineas.Close()
     End Sub
