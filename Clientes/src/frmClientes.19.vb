@@ -60,9 +60,9 @@ Partial Public Class frmClientes
 
         Dim Condicion_Usuario As String = " UsuarioAlta like '%'"
         If MyCliente.idCliente > 0 Then
-            Condicion_Usuario = Condicion_Usuario & " and idClienteTlf = " & MyCliente.idCliente
+            Condicion_Usuario = Condicion_Usuario & " and idclienteconllamada = " & MyCliente.idCliente
             If MyCliente.tienda > 0 Then
-                Condicion_Usuario = Condicion_Usuario & " and tiendaclientetlf = " & MyCliente.tienda
+                Condicion_Usuario = Condicion_Usuario & " and tiendaclienteconllamada = " & MyCliente.tienda
             End If
         End If
 
@@ -172,7 +172,7 @@ Partial Public Class frmClientes
     Private Function GetDiferenciaRegistro() As Long
         GetDiferenciaRegistro = 0
 
-        Dim cadena As String = "select min(Diferencia) as Diferencia from ObservacionesLlamadas"
+        Dim cadena As String = "select max(Diferencia) as Diferencia from ObservacionesLlamadas"
         If MyCliente.idCliente > 0 Then
             cadena = cadena & " where idclienteconllamada=" & MyCliente.idCliente
             If MyCliente.tienda > 0 Then
