@@ -256,13 +256,14 @@ Partial Public Class frmClientes
         ' True while the licence lets one more customer be added; otherwise the notice is shown.
         If U1.ComprobarLimiteItems("Clientes") = True Then
             If ConsultarStock(cmdNuevo.Name) Then
-                ' While this is False, ModoCambios leaves the screen unchanged. Saving a new
-                ' record or cancelling reads it again from the permissions.
+                ' While this is False, ModoCambios leaves the screen unchanged. It is read again
+                ' from the permissions below, before the new record enters edit mode.
                 permisoEliminar = False
                 PrepararFactura()
 
                 codigo = 0
                 modificando = "NUEVO"
+                permisoEliminar = Permisos.ObtenerRestriccionModificar(bd, Me.Name, "cmdEliminar")
                 ModoCambios()
                 Me.txtNombre.Focus()
 
