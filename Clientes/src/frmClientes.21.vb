@@ -108,7 +108,7 @@ Partial Public Class frmClientes
                 sql &= ", r_equiv='" & vFalso & "'"
             ElseIf optREquiv.Checked Then
                 sql &= ", recargo='" & IIf(txtRecargo.Text.Length = 0, vCeroDecimal, txtRecargo.Text) & "'"
-                sql &= ", r_equiv='" & vFalso & "'"
+                sql &= ", r_equiv='" & vCierto & "'"
             End If
 
             If TieneHonorarios Then
@@ -117,11 +117,15 @@ Partial Public Class frmClientes
             sql &= ", es_extranjero='" & chkEsExtranjero.Checked & "'"
 
             If codigo = vNullInt Then
-                codigo = ProximoCod()
-                sql &= ", codigo='" & codigo & "'"
+                ' The new code is kept only once the insert has not thrown, so a save after a failed
+                ' insert inserts the customer again instead of updating a row that does not exist.
+                Dim codigoNuevo As Long = ProximoCod()
+                sql &= ", codigo='" & codigoNuevo & "'"
                 sql &= ", fecha_alta= '" & Date.Now.ToString(formatoFechaAnyoMesDiaMinusculas) & "'"
 
-                If conect.Insert_BD_Local(ConstantesVentas.tablas.clientes, sql, "") = vCeroEntero Then
+                Dim filasInsertadas As Integer = conect.Insert_BD_Local(ConstantesVentas.tablas.clientes, sql, "")
+                codigo = codigoNuevo
+                If filasInsertadas = vCeroEntero Then
                     Dim sql_incidencia As String = "fecha_alta='" & Date.Now.ToString(formatoFechaAnyoMesDiaMinusculas) & "'"
                     sql_incidencia &= ", hora='" & Date.Now.ToShortTimeString & "'"
                     sql_incidencia &= ", descripcion='" & txtNombre.Text & "'"
