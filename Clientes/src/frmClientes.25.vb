@@ -179,9 +179,9 @@ Partial Public Class frmClientes
 
     Private Sub tmrNoAtender_Tick(sender As Object, e As EventArgs) Handles tmrNoAtender.Tick
         ' Moves one pixel per tick, reversing when the notice reaches a panel edge.
-        If frMensaje.Left + frMensaje.Width < Panel3.Width Then
+        If frMensaje.Left + frMensaje.Width >= Panel3.Width Then
             sentido = False
-        ElseIf frMensaje.Left > 0 Then
+        ElseIf frMensaje.Left <= 0 Then
             sentido = True
         End If
         frMensaje.Left += IIf(sentido, 1, -1)
@@ -225,7 +225,7 @@ Partial Public Class frmClientes
                 sql = sql & " or clientePadre = " & cliAzure.idCliente & " and idCliente = " & cliAzure.idCliente
             End If
             If cliAzure.tienda > 0 Then
-                sql = sql & " and tienda = " & cliAzure.tienda & " or tiendaPadre = " & cliAzure.tienda
+                sql = sql.Replace("where (", "where ((") & ") and (tienda = " & cliAzure.tienda & " or tiendaPadre = " & cliAzure.tienda & ")"
             End If
         End If
         ' Newest sends first.
