@@ -20,12 +20,12 @@ Partial Public Class frmClientes
     ''' Else branch and can call ModoCambios.
     ''' </summary>
     Private Sub txtVenc3_TextChanged(sender As Object, e As EventArgs) Handles txtVenc3.TextChanged
-        ' The txtVenc1 check runs first, so when both boxes are full its message is the one shown.
-        If (txtVenc3.Text.Length > 0) And (txtVenc1.Text.Length = 4) Then
+        ' The txtVenc1 check runs first, so when both boxes are empty its message is the one shown.
+        If (txtVenc3.Text.Length > 0) And (txtVenc1.Text.Length = 0) Then
             txtVenc3.Text = ""
             MsgBox("Por favor escriba primero el MES en el que vence la tarjeta", MsgBoxStyle.Exclamation, "Información")
             txtVenc1.Focus()
-        ElseIf (txtVenc3.Text.Length > 0) And (txtVenc2.Text.Length = 2) Then
+        ElseIf (txtVenc3.Text.Length > 0) And (txtVenc2.Text.Length = 0) Then
             txtVenc3.Text = ""
             Dim ls As MsgBoxResult = MsgBox("Por favor escriba primero el AÑO en el que vence la tarjeta", MsgBoxStyle.Exclamation, "Información")
             txtVenc2.Focus()
