@@ -52,7 +52,7 @@ Partial Public Class frmClientes
             Else
                 fila.Cells("comparteWeb").Style.BackColor = Color.White
             End If
-            If fila.Cells("telefonos").Value = "null" Then fila.Cells("telefonos").Value = ""
+            If IsDBNull(fila.Cells("telefonos").Value) OrElse fila.Cells("telefonos").Value = "null" Then fila.Cells("telefonos").Value = ""
             If fila.Cells("nombreWeb").Value = "" Then
                 WebLicenciaCliente(codigo, fila.Cells.Item("entidad").Value, CInt(fila.Cells.Item("tienda").Value))   'GUARDAR DATOS DE LA LICENCIA EN "BBDD.config"
             Else
