@@ -61,7 +61,7 @@ Partial Public Class frmClientes
         End If
 
         If gridRegistros.Rows.Count > 0 Then
-            lista = lista.Substring(4)
+            lista = lista.Substring(vbCrLf.Length)
             Dim centroCliente As String = gridRegistros.Rows(0).Cells("Codigo").Value
             Dim tiendaCliente As Integer = gridRegistros.Rows(0).Cells("Tienda").Value
 
