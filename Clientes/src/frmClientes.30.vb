@@ -219,8 +219,8 @@ Partial Public Class frmClientes
     End Sub
 
     Private Sub Label75_Click(sender As Object, e As EventArgs) Handles Label75.Click
-        ' The help form opens only when EsControlRestringido returns True.
-        If EsControlRestringido(sender.Name) Then 'show help
+        ' The help form opens only when EsControlRestringido returns False.
+        If Not EsControlRestringido(sender.Name) Then 'show help
             Dim frm As GestionConocimiento.frmAyuda = GestionConocimiento.frmAyuda.Instance(myConexion, myUtilidades, oPermisos, codigo)
             frm.Show()
         End If
