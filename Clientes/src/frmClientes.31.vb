@@ -306,7 +306,7 @@ Partial Public Class frmClientes
         regSM.util = NuestraConexion
 
         regSM.Visible = True
-        regAz.Visible = True
+        regAz.Visible = False
 
 
     End Sub
