@@ -139,7 +139,11 @@ Partial Public Class frmClientes
                 ' leaves frVisor unchanged.
                 If frm001_SelPrograma.ShowDialog = Windows.Forms.DialogResult.OK Then
                     frVisor = New VisorRegistros.frmVisorRegistros(cBD, permisosEmpleado, frm001_SelPrograma.codPrograma, frm001_SelPrograma.nomPrograma, frm001_SelPrograma.versionPrograma)
-                    AddHandler frVisor.SeleccionaCliente, AddressOf frVisor_SeleccionaCliente
+                    Dim visorActual As VisorRegistros.frmVisorRegistros = frVisor
+                    AddHandler frVisor.SeleccionaCliente, Sub()
+                                                              codigo = visorActual.codCliente
+                                                              ConsultaClientes()
+                                                          End Sub
                     frVisor.Show()
                 End If
             End If
