@@ -22,8 +22,8 @@ Partial Public Class frmClientes
             If numero_a_buscar.Contains("FACTURA") Then
                 Dim pedido As String() = numero_a_buscar.Split(New Char() {" "c})
                 ' Takes the second space-separated token, so "FACTURA 123 ..." gives "123". A
-                ' value without a space throws here.
-                numero_a_buscar = pedido(1)
+                ' value without a space keeps the whole cell text.
+                If pedido.Length > 1 Then numero_a_buscar = pedido(1)
                 ' LCase makes this test case-insensitive.
                 If LCase(fila.Cells("Nº pedido").Value.ToString).Contains("licencias") = True Then Localizador = True
 
