@@ -19,14 +19,14 @@ Partial Public Class frmClientes
                 Dim drEmpresa As DataRow = Buscardemos.dtEmpresa
 
 
-                ' A DBNull in any of these columns makes the conversion to String throw.
-                txtNombre.Text = drEmpresa("Nombre")
-                txtNomComercial.Text = drEmpresa("Nombre")
-                txtEmail.Text = drEmpresa("Email")
-                txtTelefono.Text = drEmpresa("Telefono")
-                txtPobFact.Text = drEmpresa("poblacion")
-                txtDirFact.Text = drEmpresa("Direccion")
-                cbPais_Fact.Text = drEmpresa("Pais")
+                ' A DBNull in any of these columns is shown as an empty string.
+                txtNombre.Text = drEmpresa("Nombre").ToString()
+                txtNomComercial.Text = drEmpresa("Nombre").ToString()
+                txtEmail.Text = drEmpresa("Email").ToString()
+                txtTelefono.Text = drEmpresa("Telefono").ToString()
+                txtPobFact.Text = drEmpresa("poblacion").ToString()
+                txtDirFact.Text = drEmpresa("Direccion").ToString()
+                cbPais_Fact.Text = drEmpresa("Pais").ToString()
                 ' Must be set here because the search below uses it as its first criterion.
                 cbTipoCliente.SelectedValue = drEmpresa("TipoDemo")
 
