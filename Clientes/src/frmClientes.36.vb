@@ -43,6 +43,7 @@ Partial Public Class frmClientes
                                 ' The same row object backs the With block, so the type code must
                                 ' be written before the Select below reads it.
                                 sender.Rows(e.RowIndex).Cells("CodEstado").Value = frm.txtEstado.Tag
+                                sender.Rows(e.RowIndex).Cells("Estado").Value = frm.txtEstado.Text
                                 sender.Rows(e.RowIndex).Cells("CodTipoLicencia").Value = frm.txtTipoLicencia.Tag
                                 ' Codes not listed here leave the existing description unchanged.
                                 Select Case .Cells("CodTipoLicencia").Value
@@ -62,8 +63,8 @@ Partial Public Class frmClientes
                                         CType(sender.Rows(e.RowIndex), DataGridViewRow).Cells("TipoLicencia").Value = TiposLicencia.PromocionSMS_DESC
                                 End Select
 
-                                ' The Estado text is not rewritten here, so the colour follows the
-                                ' cell's current text. Other states keep their colour.
+                                ' The Estado text is rewritten above, so the colour follows the
+                                ' new state text. Other states keep their colour.
                                 Select Case .Cells("Estado").Value
                                     Case "Pendiente envio"
                                         .Cells("Estado").Style.BackColor = Color.Yellow
@@ -120,15 +121,15 @@ Partial Public Class frmClientes
 
     ''' <summary>
     ''' The returned code is the current maximum, while cod + 1 is written back. For example, a
-    ''' maximum of 41 returns 41 and passes "Codigo=42". -1 is returned only when the reader yields
-    ''' no row.
+    ''' maximum of 41 returns 41 and passes "Codigo=42". -1 is returned when the reader yields
+    ''' no row or the maximum is null.
     ''' </summary>
     Private Function getCodigoEstadistica() As Long
         Dim cod As Long = -1
         Dim sql As String = "SELECT MAX(codigo) AS codigo FROM Estadisticas"
         Dim drg As DataTableReader = conexion.ConsultaBD_DataTableReader(sql)
 
-        If drg.Read Then
+        If drg.Read AndAlso Not IsDBNull(drg("codigo")) Then
             cod = CType(drg("codigo"), Long)
             conexion.Update_BD_Local(Tablas.estadisticas, "Codigo=" & (cod + 1), sql)
         End If
