@@ -48,6 +48,7 @@ Partial Public Class frmClientes
         Dim ok As Boolean = False
         Dim newid As Long = 0
         Dim _objConexion As OleDb.OleDbConnection = ConexionBaseDatos.AbrirConexion()
+        Try
         If ConexionBaseDatos.ComprobarConexion(_objConexion) Then
             ok = True
         End If
@@ -90,8 +91,10 @@ Partial Public Class frmClientes
                 End If
             End If
         End If
+        Finally
         _objConexion.Close()
         _objConexion.Dispose()
+        End Try
         ' Stays 0 when the connection check fails, no row is inserted, or no id is read.
         Return newid
     End Function
