@@ -77,9 +77,9 @@ Partial Public Class frmClientes
             btnEnviarRenovaciones.BackColor = Color.Yellow
             Dim buclear As Boolean = True
 
-            ' Only renewals dated today are read, at most 50 per press, so a larger batch needs
-            ' more presses.
-            Dim sqlRenovaciones As String = "Select TOP(50) * from renovaciones where CONVERT(DATE,'" & DateTime.Now.ToString(FORMATO_FECHA) & "')= fechaRenovacion"
+            ' Only renewals dated today and not yet stamped are read, at most 50 per press, so a
+            ' larger batch needs more presses.
+            Dim sqlRenovaciones As String = "Select TOP(50) * from renovaciones where CONVERT(DATE,'" & DateTime.Now.ToString(FORMATO_FECHA) & "')= fechaRenovacion AND renovado IS NULL"
             Dim tbRenovaciones As DataTableReader = conectado.ConsultaBD_DataTableReader(sqlRenovaciones)
             Dim emailSoft, tipoCliente, nombreContacto As String
             Dim codCliente As Long
@@ -215,7 +215,7 @@ Partial Public Class frmClientes
         ' NumLlamadas plus one.
         Dim llamadas As Long = ObtenerNumLlamadas()
         llamadas += 1
-        Dim sqlActualizar As String = "UPDATE clientes SET NumLlamadas=" & llamadas & ""
+        Dim sqlActualizar As String = "NumLlamadas=" & llamadas & ""
         ' The label changes only when at least one clientes row was updated.
         If conectado.Update_BD_Local("clientes", sqlActualizar, "codigo=" & codigo) > 0 Then
             lblNumLlamadas.Text = llamadas
