@@ -45,7 +45,7 @@ Partial Public Class frmClientes
 
 #Region "Gráfica"
     Public Sub CargarCombo(ByVal numventa As Long)
-        Dim ConsultaSQL As String = "SELECT LI00CODLINEA, li00NOMBRE as 'PRODUCTO' from LI00LINEASP WHERE LI00CODLINEA IN (SELECT LI00CODLINEA FROM LP00PROFLINEA WHERE PR00CODPERFIL =" & numventa
+        Dim ConsultaSQL As String = "SELECT LI00CODLINEA, li00NOMBRE as 'PRODUCTO' from LI00LINEASP WHERE LI00CODLINEA IN (SELECT LI00CODLINEA FROM LP00PROFLINEA WHERE PR00CODPERFIL =" & numventa & ")"
         Dim dt As DataTable = BD.ConsultaBD_DataTable(ConsultaSQL)
 
         If dt.Rows.Count > 0 Then
@@ -53,7 +53,7 @@ Partial Public Class frmClientes
             cbProductos.DisplayMember = "PRODUCTO"
             cbProductos.ValueMember = "LI00CODLINEA"
             cbProductos.SelectedIndex = 0
-            cargargrafico(cbProductos.SelectedItem("PRODUCTO"))
+            cargargrafico(cbProductos.SelectedItem("LI00CODLINEA"))
 
         End If
     End Sub
@@ -113,7 +113,7 @@ Partial Public Class frmClientes
 
             If dataReader2.Read() Then
                 Gastos += IIf(IsDBNull(dataReader2.Item("Gasto")), 0, dataReader2.Item("Gasto"))
-                Dim Gasto = FormatNumber(IIf(IsDBNull(dataReader2.Item("Gasto")), "0", dataReader2.Item("Gasto")), , TriState.True, TriState.True, TriState.True).Replace(",", ".")
+                Dim Gasto = FormatNumber(IIf(IsDBNull(dataReader2.Item("Gasto")), "0", dataReader2.Item("Gasto")), , TriState.True, TriState.True, TriState.False).Replace(",", ".")
 
                 chartComparativa.Series("Gastos").Points.AddXY(MesPaso, Gasto)
             Else
@@ -154,7 +154,7 @@ Partial Public Class frmClientes
         If MostrarDatos = True Then
 
             If cbProductos.Items.Count > 0 Then
-                cargargrafico(cbProductos.SelectedItem("PRODUCTO"))
+                cargargrafico(cbProductos.SelectedItem("LI00CODLINEA"))
             End If
         End If
     End Sub
