@@ -9,19 +9,21 @@ Partial Public Class frmClientes
 
     Private Sub tmrMensajePrivado_Tick(sender As Object, e As EventArgs) Handles tmrMensajePrivado.Tick
         Dim SQL As String
-        ' Min() collapses the pending messages to a single row, so one message is shown per tick.
-        SQL = "SELECT Min(CodMensajePrivado), MensajePrivado FROM MensajesPrivados WHERE (Atendido IS NULL OR Atendido = False) AND CodEmpleadoDestino =" & permisosEmp.codigo
+        ' TOP 1 with ORDER BY picks the lowest pending code as a single row, so one message is shown per tick.
+        SQL = "SELECT TOP 1 CodMensajePrivado, MensajePrivado FROM MensajesPrivados WHERE (Atendido IS NULL OR Atendido = False) AND CodEmpleadoDestino =" & permisosEmp.codigo
         ' Site filter applies only when idCliente is positive. With idCliente 3 and tienda 5 it
         ' adds "Sede IS NULL OR Sede = 3 OR Sede = -5"; a shop number is matched as its negative.
         If cBD.idCliente > 0 Then
             SQL = SQL & " AND (Sede IS NULL OR Sede = " & cBD.idCliente
             If cBD.tienda > 0 Then
-                SQL = SQL & " OR Sede = -" & cBD.tienda & ")"
+                SQL = SQL & " OR Sede = -" & cBD.tienda
             End If
+            SQL = SQL & ")"
         End If
+        SQL = SQL & " ORDER BY CodMensajePrivado"
         Dim dr = cBD.ConsultaBD_DataTableReader(SQL)
         If dr.Read Then
-            If frMensaje.Visible = True Then
+            If frMensaje.Visible = False Then
                 frMensaje.Visible = True
                 tmrNoAtender.Enabled = False
             End If
