@@ -72,7 +72,7 @@ Partial Public Class frmClientes
                 ' The record is built as "field=value;" pairs, e.g. IDPresupuesto 12 gives
                 ' "idventa=12;".
                 FechaEmision += "idventa=" & IDPresupuesto & ";"
-                FechaEmision += "fecha=" & DR(7) & ";"
+                FechaEmision += "fecha=" & FechaVenta & ";"
                 FechaEmision += "fecha_entrada=" & IIf(IsDBNull(DR(22)), Date.Now.ToString("dd/MM/yyyy HH:mm"), DR(22)) & ";"
                 FechaEmision += "kilometros=" & KilometrosVentaTaller & ";"
                 FechaEmision += "descripcion=" & DescCliente & ";"
