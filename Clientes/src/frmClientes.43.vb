@@ -17,7 +17,7 @@ Partial Public Class frmClientes
             tabla = "movimientos_tpv_pendiente"
             campo = "NUMPEDIDO_M"
         End If
-        Dim dtMovimientosVenta As DataTableReader =
+        Using dtMovimientosVenta As DataTableReader =
         bdGarravio.ConsultaBD_DataTableReader("SELECT * FROM " & tabla & " WHERE " & campo & " = " & numeroFactura)
 
         While dtMovimientosVenta.Read()
@@ -36,5 +36,6 @@ Partial Public Class frmClientes
 
             cBDLog.Insert_BD_Local(tabla, sqlInsert, "")
         End While
+        End Using
     End Sub
 End Class
