@@ -100,7 +100,7 @@ Partial Public Class frmClientes
 
 			titulo = titulo & " en " & MonthName(CInt(campo), True) & " del año " & tittle
 
-			Dim dias As Integer = Date.DaysInMonth(Date.Now.Year, Date.Now.Month)
+			Dim dias As Integer = Date.DaysInMonth(CInt(tittle), CInt(campo))
 			Dim dia As Integer
 			For dia = 1 To dias
 
@@ -127,7 +127,7 @@ Partial Public Class frmClientes
 
 			If limitado And LCase(tipo) = "facturado" Then
 
-				Dim diasLimitado As Integer = Date.DaysInMonth(Date.Now.Year, Date.Now.Month)
+				Dim diasLimitado As Integer = Date.DaysInMonth(CInt(tittle), CInt(campo))
 				For diaLimitado As Integer = 1 To diasLimitado
 
 					sql = "SELECT Day(v.fechahora) AS Dia, SUM(lv." & campoLimitado & ") AS Total FROM lineasVenta AS lv" &
@@ -146,8 +146,8 @@ Partial Public Class frmClientes
 						v += IIf(IsDBNull(resultado("Total")), 0, resultado("Total"))
 						Dim valor As String = FormatNumber(IIf(IsDBNull(resultado("Total")), 0, resultado("Total")), , TriState.False, TriState.False, TriState.False)
 						Dim row As DataRow() = dt.Select("Meses='" & diaLimitado & "'")
-						Dim entero As Double = CDbl(row(0)("Total")) + CDbl(valor)
-						row(0)("Total") = entero
+						Dim entero As Double = Double.Parse(CStr(row(0)("Total")), System.Globalization.CultureInfo.InvariantCulture) + CDbl(valor)
+						row(0)("Total") = entero.ToString(System.Globalization.CultureInfo.InvariantCulture)
 					End If
 				Next
 			End If
@@ -195,8 +195,8 @@ Partial Public Class frmClientes
 						v += IIf(IsDBNull(resultado("Total")), 0, resultado("Total"))
 						Dim valor As String = FormatNumber(IIf(IsDBNull(resultado("Total")), 0, resultado("Total")), , TriState.False, TriState.False, TriState.False)
 						Dim row As DataRow() = dt.Select("Meses='" & MonthName(x, True) & "'")
-						Dim entero As Double = CDbl(row(0)("Total")) + CDbl(valor)
-						row(0)("Total") = entero
+						Dim entero As Double = Double.Parse(CStr(row(0)("Total")), System.Globalization.CultureInfo.InvariantCulture) + CDbl(valor)
+						row(0)("Total") = entero.ToString(System.Globalization.CultureInfo.InvariantCulture)
 					Else
 
 					End If
