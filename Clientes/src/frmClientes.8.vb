@@ -156,6 +156,8 @@ Partial Public Class frmClientes
             If f.NuevoCliente = True Then cmdNuevo_Click(cmdNuevo, EventArgs.Empty)
         End If
 
+        f.Dispose()
+
     End Sub
 
 
