@@ -121,18 +121,18 @@ Partial Public Class frmClientes
             ' If both columns are null or both are ACTIVO_NO, no surcharge applies. Otherwise the
             ' recargoEquivalencia test runs before the exento test, so it decides first which
             ' option is checked.
-            If (IsDBNull(rowCliente("recargoEquivalencia")) And IsDBNull(rowCliente("exento"))) Or (rowCliente("recargoEquivalencia") = ACTIVO_NO And rowCliente("exento") = ACTIVO_NO) Then
+            If (IsDBNull(rowCliente("recargoEquivalencia")) AndAlso IsDBNull(rowCliente("exento"))) OrElse (Not IsDBNull(rowCliente("recargoEquivalencia")) AndAlso Not IsDBNull(rowCliente("exento")) AndAlso rowCliente("recargoEquivalencia") = ACTIVO_NO AndAlso rowCliente("exento") = ACTIVO_NO) Then
                 optNingunRecargo.Checked = CHECK_MARCAR
                 txtRecargo.Text = ""
                 txtRecargo.Tag = ""
-            ElseIf IsDBNull(rowCliente("recargoEquivalencia")) Or rowCliente("recargoEquivalencia") = ACTIVO_SI Then
+            ElseIf IsDBNull(rowCliente("recargoEquivalencia")) OrElse rowCliente("recargoEquivalencia") = ACTIVO_SI Then
                 optIRPF.Checked = CHECK_MARCAR
                 txtRecargo.Text = rowCliente("exento")
                 ' lblRecargo.Tag records which column txtRecargo shows. txtRecargo.Tag keeps the
                 ' value as it was loaded.
                 lblRecargo.Tag = "exento"
                 txtRecargo.Tag = rowCliente("exento")
-            ElseIf IsDBNull(rowCliente("exento")) Or rowCliente("exento") = ACTIVO_SI Then
+            ElseIf IsDBNull(rowCliente("exento")) OrElse rowCliente("exento") = ACTIVO_SI Then
                 optREquiv.Checked = CHECK_MARCAR
                 txtRecargo.Text = rowCliente("recargoEquivalencia")
                 lblRecargo.Tag = "recargoEquivalencia"
@@ -159,7 +159,7 @@ Partial Public Class frmClientes
 
             If chkVip.Checked Then
                 frMensaje.Visible = CLIENTE_VIP_MOTRAR_MENSAJE_AL_ENTRAR
-                tmrNoAtender.Enabled = CLIENTE_MALPAGADOR_MOSTRAR_MENSAJE_AL_ENTRAR
+                tmrNoAtender.Enabled = CLIENTE_VIP_MOTRAR_MENSAJE_AL_ENTRAR
                 Label43.Text = "VIP"
                 frMensaje.BackColor = Color.LightGreen
 
