@@ -90,9 +90,9 @@ Partial Public Class frmClientes
                         End If
                         Dim numero As Int64 = gridPagos.Rows(e.RowIndex).Cells("CodPago").Value
 
-                        BD.Delete_BD_Local(var_Numero, " Where " & numero & " " & igual & " And [Num_Factura] = " & lblNumFacturaCobro.Text)
+                        BD.Delete_BD_Local(var_Numero, " Where " & var_Numero & " " & igual & " " & numero & " And [Num_Factura] = " & lblNumFacturaCobro.Text)
 
-                        If TipoVenta = "albaran" Then
+                        If TipoVenta.ToLower <> "albaran" Then
                             BD.Update_BD_Local("[PAGOS_FACTURAS]", "ESTADO = 'pendiente'", " where [Num_Factura] = " & lblNumFacturaCobro.Text)
                         Else
                             Dim estActualizado As Integer = BD.Update_BD_Local("[PAGOS_ALBARANES]", "ESTADO = 'pendiente'", " where [Num_Factura] = " & lblNumFacturaCobro.Text)
