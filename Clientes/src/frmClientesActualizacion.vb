@@ -61,7 +61,7 @@ Public Class frmClientesActualizacion
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If codClientes > 0 Then
             If ValidarEmail(txtEmail.Text) Then
-                If conBase.Update_BD_Local("CLIENTES", "EMAIL=" & txtEmail.Text, "COD_CLIENTE=" & codClientes) <> 0 Then
+                If conBase.Update_BD_Local("CLIENTES", "EMAIL='" & txtEmail.Text.Replace("'", "''") & "'", "COD_CLIENTE=" & codClientes) <> 0 Then
                     MsgBox("Email actualizado correctamente", MsgBoxStyle.Information)
                     CargarRegistros()
                 End If
