@@ -34,7 +34,7 @@ Partial Public Class frmClientesTalleres
         ' For the Valencia sales user, the join and filter test IDDEPENDEN='1' instead of
         ' EsTaller='S'.
         If (usuario = EmpleadoActual.VENTAS_VALENCIA) Then
-            campo = "clientes_talleres.IDDEPENDEN"
+            campo = "IDDEPENDEN"
             valorTrue = "1"
             where = "IDDEPENDEN"
         End If
@@ -164,7 +164,7 @@ Partial Public Class frmClientesTalleres
         Dim campo As String = "EsTaller"
         Dim valorTrue As String = "S"
         If (usuario = EmpleadoActual.VENTAS_VALENCIA) Then
-            campo = "clientes_talleres.IDDEPENDEN"
+            campo = "IDDEPENDEN"
             valorTrue = "1"
         End If
 
