@@ -89,12 +89,13 @@ Partial Public Class frmClientesTalleres
         Dim SizeBusqueda As System.Drawing.Size = frTab.Size
         Dim txtBusqueda As String = valueTitulo & ": " & ROW.Cells("Nombre").Value & " " & ROW.Cells("Apellidos").Value & " " & ROW.Cells("DNI").Value
 
-        Dim FormEliminar As New frmEliminar(Point, SizeBusqueda, "Baja " & valueTitulo, My.Resources.delete_icon, txtBusqueda)
-        ' A result of 1 is DialogResult.OK, so only a confirmed dialog lets the row be
-        ' removed.
-        If FormEliminar.ShowDialog() = 1 Then
-            mResult = True
-        End If
+        Using FormEliminar As New frmEliminar(Point, SizeBusqueda, "Baja " & valueTitulo, My.Resources.delete_icon, txtBusqueda)
+            ' A result of 1 is DialogResult.OK, so only a confirmed dialog lets the row be
+            ' removed.
+            If FormEliminar.ShowDialog() = 1 Then
+                mResult = True
+            End If
+        End Using
 
         Return mResult
     End Function
