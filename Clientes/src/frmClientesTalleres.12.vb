@@ -14,7 +14,7 @@ Partial Public Class frmClientesTalleres
         Dim tabla As String = ""
         Dim campo As String = "cod"
         If orden = "UPDATE" Then
-            tabla = "Carrito_Avisos"
+            tabla = "Carrito"
         ElseIf orden = "Tal" Then
             tabla = "Carrito_Talleres"
         ElseIf orden = "Caj" Then
@@ -56,10 +56,10 @@ Partial Public Class frmClientesTalleres
                 Loop
                 ' cerramos reader
                 dr.Close()
-            End If
-            ' This delete runs whether or not RegistroAbierto allowed the copy above.
-            If bd.Delete_BD_Local(tabla, campo & " = " & codinterno) > 0 Then
-                completado = True
+                ' This delete runs only after RegistroAbierto allowed the copy above.
+                If bd.Delete_BD_Local(tabla, campo & " = " & codinterno) > 0 Then
+                    completado = True
+                End If
             End If
         Catch ex As Exception
         End Try
