@@ -116,7 +116,7 @@ Partial Public Class frmClientesTalleres
             End If
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show(ex.Message, pTablaConsulta & " Id " & pId, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
 
         Return pResultado
