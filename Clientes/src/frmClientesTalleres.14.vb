@@ -118,9 +118,9 @@ Partial Public Class frmClientesTalleres
             sql = Idioma.getstring(14444) & Date.Now.ToString(formatoFecha) & Idioma.getstring(5631)
             sql += Idioma.getstring(10564) & Date.Now.ToShortTimeString & Idioma.getstring(5631)
             If frNuevaLlamada.Tag = True Then ' llamada Nosotros
-                sql += Idioma.getstring(57556) & txtNombre.Text & Idioma.getstring(5631)
+                sql += Idioma.getstring(57556) & txtNombre.Text.Replace("'", "''") & Idioma.getstring(5631)
             Else
-                sql += Idioma.getstring(57641) & txtNombre.Text & Idioma.getstring(5631)
+                sql += Idioma.getstring(57641) & txtNombre.Text.Replace("'", "''") & Idioma.getstring(5631)
             End If
             sql += Idioma.getstring(10476) & _PermisoEmpleado.codigo & Idioma.getstring(5631)
 
@@ -192,7 +192,7 @@ Partial Public Class frmClientesTalleres
         If frmobs.ShowDialog = vbOK Then
             Dim sql As String = Idioma.getstring(14444) & Date.Now.ToString(formatoFecha) & Idioma.getstring(5631)
             sql += Idioma.getstring(10564) & Date.Now.ToShortTimeString & Idioma.getstring(5631)
-            sql += Idioma.getstring(58210) & txtNombre.Text & Idioma.getstring(5631)
+            sql += Idioma.getstring(58210) & txtNombre.Text.Replace("'", "''") & Idioma.getstring(5631)
             sql += Idioma.getstring(10476) & _PermisoEmpleado.codigo & Idioma.getstring(5631)
 
             Dim idAccion As Integer = conexion.Insert_BD_Local(Idioma.getstring(57734), sql, "")
@@ -206,7 +206,7 @@ Partial Public Class frmClientesTalleres
             If frmobs.ShowDialog = vbOK Then
                 Dim sql As String = Idioma.getstring(14444) & Date.Now.ToString(formatoFecha) & Idioma.getstring(5631)
                 sql += Idioma.getstring(10564) & Date.Now.ToShortTimeString & Idioma.getstring(5631)
-                sql += Idioma.getstring(58305) & txtNombre.Text & Idioma.getstring(5631)
+                sql += Idioma.getstring(58305) & txtNombre.Text.Replace("'", "''") & Idioma.getstring(5631)
                 sql += Idioma.getstring(10476) & _PermisoEmpleado.codigo & Idioma.getstring(5631)
 
                 conexion.Insert_BD_Local(Idioma.getstring(57734), sql, "")
