@@ -312,8 +312,8 @@ Partial Public Class frmClientesTalleres
 
         Dim ret As Integer = dbLocal.Update_BD_Local("clientes_avisos", SentenciaUpdate, "Id_Cliente=" & codigo)
 
-        frMensaje.Visible = True
-        tmrNoAtender.Enabled = True
+        frMensaje.Visible = False
+        tmrNoAtender.Enabled = False
 
         ' Each later check overwrites the text and colour. Precedence is therefore Cliente Muerto,
         ' then No Atender, then discount, then VIP.
@@ -327,7 +327,8 @@ Partial Public Class frmClientesTalleres
         ' Texts of one character or fewer are skipped. The comparison converts the text to a
         ' number at run time.
         If Not txtDescuento.Text.Length <= 1 Then
-            If txtDescuento.Text > 2000 Then
+            Dim valorDescuento As Double
+            If Double.TryParse(txtDescuento.Text, valorDescuento) AndAlso valorDescuento > 30 Then
                 frMensaje.Visible = True
                 tmrNoAtender.Enabled = True
                 Label43.Text = "Descuento: " & txtDescuento.Text & "%"
