@@ -138,7 +138,7 @@ Partial Public Class frmClientesTalleres
                 sql = sql & "tanto_po_recargo='" & IIf(txtRecargo.Text.Length = datoNulo, CStr(datoNulo), txtRecargo.Text) & "',"
             ElseIf optREquiv.Checked Then
                 sql = sql & "tanto_po_recargo='" & IIf(txtRecargo.Text.Length = datoNulo, CStr(datoNulo), txtRecargo.Text) & "',"
-                sql = sql & "tanto_po_recargo='" & CStr(datoNulo) & "',"
+                sql = sql & "op_ningun_recargo='False',"
             End If
 
             sql = sql & "es_extranjero='" & chkEsExtranjero.Checked & "',"
@@ -221,7 +221,7 @@ Partial Public Class frmClientesTalleres
 
             End If
 
-            If EnviarEmailDatosBancarios = True Then
+            If Resultado = True AndAlso EnviarEmailDatosBancarios = True Then
 
 
                 Dim e As New EnviarCorreo(conservar_bd, c_cgEmpresa)
