@@ -56,7 +56,7 @@ Partial Public Class frmClientesTalleres
     Private Function ExisteDNI() As Boolean
         Dim existepersonalAdmin As Boolean = False
         Dim sql As String
-        sql = "SELECT CASE WHEN NOT EXISTS (SELECT 1 FROM clientes where (cif = '" & txtTelefono.Text.Replace("'", "''") & "' or cif = '" & txtCif.Text.Replace("'", "''") & "'"
+        sql = "SELECT 1 FROM clientes where cif = '" & txtCif.Text.Replace("'", "''") & "'"
         Dim reader = BD.ConsultaBD_DataTableReader(sql)
         If reader.Read Then
             existepersonalAdmin = True
@@ -70,7 +70,7 @@ Partial Public Class frmClientesTalleres
     'Devuelve el codigo siguiente al del ultimo cliente
     Private Function DevuelveUltCodigoCliente() As Long
         Dim codigo As Long = 0
-        Dim sql As String = "SELECT TOP 1 codigo from clientes order by codigo desc"
+        Dim sql As String = "SELECT TOP 1 codigo as ult_cod_cli from clientes order by codigo desc"
         Dim reader = BD.ConsultaBD_DataTableReader(sql)
         If reader.Read Then
             codigo = IIf(IsDBNull(reader("ult_cod_cli")), 1, reader("ult_cod_cli"))
@@ -118,6 +118,7 @@ Partial Public Class frmClientesTalleres
             Dim result As MsgBoxResult = MsgBox("El nombre tiene que tener mas de 2 caracteres", vbOKOnly + vbInformation, "Aviso")
             txtNombre.Focus()
         End If
+        Dim camposBasicosOk As Boolean = canGoBack
         If ComprobarEsEmpresa Then
             canGoBack = False
             If txtCif.Text.Length <> 9 Then
@@ -128,7 +129,7 @@ Partial Public Class frmClientesTalleres
             Else
                 If txtDirFact.Text.Length > 2 Then
                     If txtCPFact.Text.Length > 0 Then
-                        canGoBack = True
+                        canGoBack = camposBasicosOk
                     Else
                         Dim result As MsgBoxResult = MsgBox("El cp de fact. no puede estar vacio", vbOKOnly + vbInformation, "Aviso")
                         txtCPFact.Focus()
