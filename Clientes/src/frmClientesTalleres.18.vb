@@ -95,8 +95,8 @@ Partial Public Class frmClientesTalleres
             End If
         End If
         cbVencimientos.DataSource = bd.ConsultaBD_DataTable(sqlstring)
-        cbVencimientos.ValueMember = "Codigo"
-        cbVencimientos.DisplayMember = "FPago"
+        cbVencimientos.ValueMember = "COD_VENCI"
+        cbVencimientos.DisplayMember = "VENCIMIENTO"
     End Sub
     Private Sub carga_combo_Transportista()
         Dim sqlstring As String = "select * From TRANSPORTISTA"
