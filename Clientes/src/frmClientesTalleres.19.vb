@@ -49,11 +49,12 @@ Partial Public Class frmClientesTalleres
         '-------------------------------------------------------------------
         If APLICA_INFLADO_Y_TICKETBAY Then
             If FormOrigen = Constantes.VentasString Or FormOrigen = Constantes.VentaTalleresString Then
-                ' Because of AndAlso, the customer is checked only when the Ticketbai setup itself
-                ' is incomplete. DatosIncompletosTicketbai shows its own warning before returning
-                ' True.
-                If DatosIncompletosTicketbai() = True AndAlso
-                   ClienteIncompletoTicketbai(codigo) = True Then
+                ' Because of OrElse, the customer is checked only when the Ticketbai setup itself
+                ' is complete. DatosIncompletosTicketbai shows its own warning before returning
+                ' True; ClienteIncompletoTicketbai returns True when the customer's data are
+                ' complete or its notice is accepted.
+                If DatosIncompletosTicketbai() = True OrElse
+                   ClienteIncompletoTicketbai(codigo) = False Then
                     continuar = False
                 End If
             End If
@@ -65,9 +66,9 @@ Partial Public Class frmClientesTalleres
         If APLICA_VERIFACTU Then
             If FormOrigen = Constantes.VentasString Or FormOrigen = Constantes.VentaTalleresString Then
                 ' The same short-circuit rule applies here: the customer is checked only when the
-                ' Verifactu setup is incomplete.
-                If DatosIncompletosVerifactu() = True AndAlso
-                   ClienteIncompletoVerifactu(codigo) = True Then
+                ' Verifactu setup is complete.
+                If DatosIncompletosVerifactu() = True OrElse
+                   ClienteIncompletoVerifactu(codigo) = False Then
                     continuar = False
                 End If
             End If
@@ -233,13 +234,12 @@ Partial Public Class frmClientesTalleres
         End If
         Dim rdC As DataTableReader = bd.ConsultaBD_DataTableReader(quesql)
         If rdC.Read Then
-            ' Uses And, so the row is flagged only when all six fields are empty; any one filled
-            ' field counts as complete.
-            If String.IsNullOrEmpty(rdC.Item("domicilio")) = True And
-                    String.IsNullOrEmpty(rdC.Item("Run_up")) = True And
-                    String.IsNullOrEmpty(rdC.Item("Provincia")) = True And
-                    String.IsNullOrEmpty(rdC.Item("Poblacion")) = True And
-                    String.IsNullOrEmpty(rdC.Item("codigoPostal")) = True And
+            ' Uses Or, so the row is flagged when any of the six fields is empty.
+            If String.IsNullOrEmpty(rdC.Item("domicilio")) = True Or
+                    String.IsNullOrEmpty(rdC.Item("Run_up")) = True Or
+                    String.IsNullOrEmpty(rdC.Item("Provincia")) = True Or
+                    String.IsNullOrEmpty(rdC.Item("Poblacion")) = True Or
+                    String.IsNullOrEmpty(rdC.Item("codigoPostal")) = True Or
                     String.IsNullOrEmpty(rdC.Item("tlf")) = True Then
                 datosIncompletos = True
                 tlf_cliente = rdC.Item("Run_up")
