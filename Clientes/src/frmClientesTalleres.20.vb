@@ -32,7 +32,7 @@ Partial Public Class frmClientesTalleres
                 tablaVenta = "LiteralesVentas"
                 sentido = "Tienda"
                 If cajaActiva AndAlso conexion.idCliente = 1 Then
-                    tipoFiltro = "Venta a otros clientes"
+                    tipoFiltro = ", 'Venta a otros clientes' AS TipoFiltro"
                 End If
                 gridVentas.Columns.Item("Teléfono/Expediente").Visible = False
             ElseIf tipoCliente = "Terminales" Then
@@ -69,9 +69,12 @@ Partial Public Class frmClientesTalleres
             ' Gives one row per date, newest first.
             consulta = consulta & " GROUP BY Fecha ORDER BY Fecha DESC"
             Dim dt As DataTable = conexion.ConsultaBD_DataTable(consulta)
+            If Not dt.Columns.Contains("Teléfono/Expediente") Then
+                dt.Columns.Add("Teléfono/Expediente", GetType(String))
+            End If
             For Each sr As DataRow In dt.Rows
                 Dim lineas As String = ""
-                consulta = "SELECT Referencia FROM " & sentido & " WHERE idCliente = '" & Convert.ToString(sr("Cliente")).Replace("'", "''") & "'"
+                consulta = "SELECT Referencia FROM " & sentido & " WHERE idCliente = " & codigo
                 Dim dtLoc As DataTableReader = conexion.ConsultaBD_DataTableReader(consulta)
                 While dtLoc.Read()
                     lineas = lineas & dtLoc("Referencia") & ", "
@@ -79,7 +82,7 @@ Partial Public Class frmClientesTalleres
                 dtLoc.Close()
                 ' Drops the trailing ", " the loop leaves; for example "A, B, " becomes "A,
                 ' B".
-                sr("Teléfono/Expediente") = lineas.Substring(0, lineas.Length - 2)
+                sr("Teléfono/Expediente") = If(lineas.Length >= 2, lineas.Substring(0, lineas.Length - 2), "")
                 ' Caja codes are relabelled only for till users on connection client 1, and
                 ' only for business customers.
                 If cajaActiva AndAlso conexion.idCliente = 1 Then
