@@ -40,6 +40,7 @@ Partial Public Class frmClientesTalleres
                         SQLStr += " AND tiendas_codigo=" & conn.tienda
                     End If
                 End If
+                SQLStr += ") AS t"
                 Dim dr As DataTableReader = conn.ConsultaBD_DataTableReader(SQLStr)
                 ' Income is held as a whole number, while the other sums keep their fractions.
                 Dim Ingresos As Integer = 0
@@ -185,11 +186,11 @@ Partial Public Class frmClientesTalleres
     End Sub
 
     Private Sub tmrNoAtender_Tick(sender As Object, e As EventArgs) Handles tmrNoAtender.Tick
-        If (frMensaje.Left + frMensaje.Width) < Panel3.Width = True Then
-            bDirection1 = True
+        If (frMensaje.Left + frMensaje.Width) >= Panel3.Width = True Then
+            bDirection1 = False
         Else
-            If frMensaje.Left > 0 = True Then
-                bDirection1 = False
+            If frMensaje.Left <= 0 = True Then
+                bDirection1 = True
             End If
 
         End If
@@ -227,7 +228,7 @@ Partial Public Class frmClientesTalleres
             If FacturaBorrador Then
                 Where = Where & " AND conta_cod_conexion=" & conn.idCliente
             Else
-                Where = Where & " AND conta_cod_conexion=" & conn.idCliente & " OR facturascli.Clientes_Ventas_Id=" & conn.idCliente
+                Where = Where & " AND (conta_cod_conexion=" & conn.idCliente & " OR facturascli.Clientes_Ventas_Id=" & conn.idCliente & ")"
             End If
             If conn.tienda > 0 Then
                 Where = Where & " AND tiendas_codigo=" & conn.tienda & " AND facturascli.tiendas_codigo=" & conn.tienda
