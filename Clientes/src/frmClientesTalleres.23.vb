@@ -16,9 +16,13 @@ Partial Public Class frmClientesTalleres
             MsgBox("Fecha no válida.", MsgBoxStyle.Information, "Datos de la tarjeta")
             txtVenc1.Focus()
         ElseIf txtVenc3.Text.Length > 1 And txtVenc2.Text.Length = 2 Then
-            txtVenc3.Text = ""
             Dim resp As MsgBoxResult = MsgBox("¿Es correcta la fecha de la tarjeta?", MsgBoxStyle.YesNoCancel, "Datos de la tarjeta")
-            txtVenc2.Focus()
+            If resp = MsgBoxResult.Yes Then
+                If bFormCargado Then ModoCambios()
+            Else
+                txtVenc3.Text = ""
+                txtVenc2.Focus()
+            End If
         Else
             If bFormCargado Then ModoCambios()
         End If
