@@ -20,6 +20,7 @@ Partial Public Class frmClientesTalleres
                     "pedliq.pedido, " &
                     "pedliq.bastidor AS PedidoLiq, " &
                     "cliser.bastidor AS ClienteServicio, " &
+                    "cliser.bastidor, " &
                     "cliser.clase, " &
                     "cliser.idtipochequeo, " &
                     "tip.tipochequeoabreviado, " &
@@ -107,7 +108,7 @@ Partial Public Class frmClientesTalleres
 
             ' Orders with no workshop-vehicle id are passed to CargarTallerEnPedidos with
             ' customer, chassis and store.
-            If rowReg.Cells("idclientevehiculotaller").Value = "" Then
+            If Convert.ToString(rowReg.Cells("idclientevehiculotaller").Value) = "" Then
                 CargarTallerEnPedidos(codigo, rowReg.Cells("bastidor").Value, rowReg.Cells("idtienda").Value)
             Else
                 If bastidor.Length = 0 Then
