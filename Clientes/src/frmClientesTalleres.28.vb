@@ -32,7 +32,7 @@ Partial Public Class frmClientesTalleres
         ' Joins each registry record to its linked row, aliased with the _Hijo suffix, through
         ' DestIdRegistro; the selected value comes from that linked row.
         consulta = " select " & codTabla & "_Hijo." & campoIdCliente &
-                        " From " & codTabla & " inner join " & codTabla & zServidor & "." & bd.nombre & "." & codTabla & " as " & codTabla & "_Hijo " &
+                        " From " & codTabla & " inner join " & zServidor & "." & bd.nombre & "." & codTabla & " as " & codTabla & "_Hijo " &
                         " on " & codTabla & ".DestIdRegistro = " & codTabla & "_Hijo.ID " &
                         " where " & codTabla & ".IdRegistro = " & idCliente
 
@@ -53,7 +53,7 @@ Partial Public Class frmClientesTalleres
         DTR = bd.ConsultaBD_DataTableReader(consulta)
         ' Only the first matching row is used; no match or a NULL value returns an empty string.
         If DTR.Read Then
-            res = IIf(IsDBNull(DTR.Item("idCliente")), "", DTR.Item("idCliente"))
+            res = IIf(IsDBNull(DTR.Item(campoIdCliente)), "", DTR.Item(campoIdCliente))
         End If
         DTR.Close()
 
@@ -76,23 +76,19 @@ Partial Public Class frmClientesTalleres
 
                 Dim frmSel As New VisorRegistros.frmSelPrograma(bd, permisos)
                 If frmSel.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    ' The viewer is kept in a field so the selection handler can read its customer
-                    ' code after this non-modal Show returns.
-                    frmVisor = New VisorRegistros.frmVisorRegistros(bd, permisos, CInt(frmSel.codPrograma), frmSel.nomPrograma, frmSel.versionPrograma)
-                    AddHandler frmVisor.SeleccionaCliente, AddressOf frmVisor_SeleccionaCliente
-                    frmVisor.Show()
+                    ' Each viewer's selection handler reads the customer code of that same viewer
+                    ' after this non-modal Show returns.
+                    Dim visor As New VisorRegistros.frmVisorRegistros(bd, permisos, CInt(frmSel.codPrograma), frmSel.nomPrograma, frmSel.versionPrograma)
+                    frmVisor = visor
+                    AddHandler visor.SeleccionaCliente, Sub()
+                                                            codigo = visor.codCliente
+                                                            CargaCliente()
+                                                        End Sub
+                    visor.Show()
                 End If
             End If
         End If
 
-    End Sub
-
-    ''' <summary>
-    ''' This reads the most recently opened viewer held in frmVisor.
-    ''' </summary>
-    Private Sub frmVisor_SeleccionaCliente()
-        codigo = frmVisor.codCliente
-        CargaCliente()
     End Sub
 
     '-------------------------------------------------------------------------------------------------------------------------------------------------
