@@ -43,9 +43,9 @@ Partial Public Class frmClientesTalleres
     Private Sub gridPagos_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridPagos.CellClick
 
 
-        ' Header clicks arrive with RowIndex -1. They are ignored, along with any row index not
-        ' above cte_cero.
-        If e.RowIndex > cte_cero Then
+        ' Header clicks arrive with RowIndex -1. They are ignored, along with any row index
+        ' below cte_cero.
+        If e.RowIndex >= cte_cero Then
             If e.ColumnIndex = Me.gridPagos.Columns(cNum).Index Then
                 ' Azure stores never open delivery notes; they only get the notice.
                 If tipo_tienda.ToLower <> Base_De_Datos.cAzure Then
@@ -77,7 +77,7 @@ Partial Public Class frmClientesTalleres
                 End If
 
             ElseIf e.ColumnIndex = Me.gridPagos.Columns(cEliminar).Index Then
-                If e.RowIndex > cte_cero Then
+                If e.RowIndex >= cte_cero Then
                     ' No is the default button, so pressing Enter does not delete the payment.
                     Dim resp As MsgBoxResult = MsgBox(elim_pago, MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, accion_eliminar)
                     If resp = MsgBoxResult.Yes Then
