@@ -27,10 +27,10 @@ Partial Public Class frmClientesTalleres
         End If
         Dim consultaWS_ As String = ""
         Dim consultaCodTienda As String = My.Resources.ResourceManager.GetString("consultaTiendaDireccion")
-        ' The client filter is added only above 1, and the store filter only above 44.
+        ' The client filter is added only above 1, and the store filter only when tienda is above 0.
         If clienteBD.idCliente > 1 Then
             consultaCodTienda &= My.Resources.ResourceManager.GetString("idCliente") & Me.clienteBD.idCliente
-            If clienteBD.idCliente > 44 Then consultaCodTienda &= My.Resources.ResourceManager.GetString("consultaTiendaChecked") & clienteBD.tienda
+            If clienteBD.tienda > 0 Then consultaCodTienda &= My.Resources.ResourceManager.GetString("consultaTiendaChecked") & clienteBD.tienda
         End If
 
         Dim joinTienda As String = listaEmpresa & My.Resources.ResourceManager.GetString("AND_listaTienda_") & listaTienda & My.Resources.ResourceManager.GetString("joinTiendaOn") & listaEmpresa & My.Resources.ResourceManager.GetString("joinTiendaFin")
@@ -64,15 +64,15 @@ Partial Public Class frmClientesTalleres
 
     Private Sub VerificarBotonesTalleres(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegresar.Click
         frPagos.Visible = True
-        frRegistroAlbaranes.Visible = True
+        frRegistroAlbaranes.Visible = False
     End Sub
 
     Private Sub cmdActualizarRegistrosNuevo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdActualizarRegistrosNuevo.Click
         ActualizarFacturas()
-        ' The refresh runs first, then the new grid takes the old grid's position. Both grids end
-        ' up visible.
+        ' The refresh runs first, then the new grid takes the old grid's position. Only the new
+        ' grid stays visible.
         gridAzureNuevo.Location = gridAzure.Location
         gridAzureNuevo.Visible = True
-        gridAzure.Visible = True
+        gridAzure.Visible = False
     End Sub
 End Class
