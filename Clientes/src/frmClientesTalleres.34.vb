@@ -10,7 +10,7 @@ Partial Public Class frmClientesTalleres
     Dim cUtilidades As Utilidades1
     Dim RDM As Redimensionar.Colorear
     Dim cbd As ConexionBD.ConexionBD
-    Dim indVehiculoActual As Integer
+    Dim indVehiculoActual As Integer = -1
     Dim bsVehiculos As BindingSource
 
     Public Sub ImprimirContratoConfi(conexionInformes As OleDbConnection, codigo As Long)
@@ -106,8 +106,8 @@ Partial Public Class frmClientesTalleres
     End Sub
     Public Sub CargarDatosVehiculo()
         ' Reloading replaces the table, so the old row index and plate label no longer apply.
-        ' Index 0 means nothing is selected.
-        indVehiculoActual = 0
+        ' Index -1 means nothing is selected.
+        indVehiculoActual = -1
         lblMatricula.Visible = 1 = 0
         lblMatricula.Text = ""
 
@@ -166,8 +166,8 @@ Partial Public Class frmClientesTalleres
         Return 0
     End Function
     Private Sub btnCitaVehiculo_Click(sender As Object, e As EventArgs) Handles btnCitaVehiculo.Click
-        ' Only rows with an index above 0 count as a selection.
-        If indVehiculoActual > 0 Then
+        ' Only rows with an index of 0 or above count as a selection.
+        If indVehiculoActual >= 0 Then
             Dim matricula As String = gridVehiculos.Rows(indVehiculoActual).Cells("matricula").Value
 
 
@@ -181,7 +181,7 @@ Partial Public Class frmClientesTalleres
     Private Sub gridVehiculos_Click(sender As Object, e As DataGridViewCellEventArgs) Handles gridVehiculos.CellClick
 
         ' resaltar fila
-        If e.RowIndex > 0 Then
+        If e.RowIndex >= 0 Then
             indVehiculoActual = e.RowIndex
 
             lblMatricula.Visible = 1 = 1
@@ -200,7 +200,7 @@ Partial Public Class frmClientesTalleres
 
     End Sub
     Private Sub cmdHistorico_Click(sender As Object, e As EventArgs) Handles cmdHistorico.Click, cmdHistoricoTrabajos.Click
-        If indVehiculoActual > 0 Then
+        If indVehiculoActual >= 0 Then
             Dim matricula As String = gridVehiculos.Rows(indVehiculoActual).Cells("matricula").Value
 
             Label92.Text = "Clientes con vehículo Matrícula: " & matricula
