@@ -52,8 +52,9 @@ Partial Public Class frmClientesTalleres
         If verVentas = True Then
             frRegistros.Visible = True
             gridVentas.Height = frRegistros.Top - gridVentas.Top - 5
+        Else
+            gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 5
         End If
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 5
         CambiarTamañoBoton(CType(sender, Button))
     End Sub
 
@@ -83,8 +84,9 @@ Partial Public Class frmClientesTalleres
         If verVentas = True Then
             frRegistros.Visible = True
             gridVentas.Height = frRegistros.Top - gridVentas.Top - 5
+        Else
+            gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 5
         End If
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 5
         CambiarTamañoBoton(CType(sender, Button))
     End Sub
 
