@@ -133,6 +133,7 @@ Partial Public Class frmClientesTalleres
         Else
             If b.NuevoCliente Then cmdNuevo_Click(cmdNuevo, System.EventArgs.Empty)
         End If
+        b.Dispose()
     End Sub
 
 End Class
