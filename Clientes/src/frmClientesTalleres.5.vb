@@ -100,11 +100,11 @@ Partial Public Class frmClientesTalleres
             End If
 
             txtContacto.Text = Trim(IIf(IsDBNull(RC.Item("Contacto")), "", RC.Item("Contacto")))
-            ' A NULL in ClienteMuerto, NoAtender or Vips reads as True, so that customer gets
-            ' the warnings further down.
-            chkClienteMuerto.Checked = IIf(IsDBNull(RC.Item("ClienteMuerto")), True, RC.Item("ClienteMuerto"))
-            chkNoAtender.Checked = IIf(IsDBNull(RC.Item("NoAtender")), True, RC.Item("NoAtender"))
-            chkVip.Checked = IIf(IsDBNull(RC.Item("Vips")), True, RC.Item("Vips"))
+            ' A NULL in ClienteMuerto, NoAtender or Vips reads as False, so that customer gets
+            ' none of the warnings further down.
+            chkClienteMuerto.Checked = IIf(IsDBNull(RC.Item("ClienteMuerto")), False, RC.Item("ClienteMuerto"))
+            chkNoAtender.Checked = IIf(IsDBNull(RC.Item("NoAtender")), False, RC.Item("NoAtender"))
+            chkVip.Checked = IIf(IsDBNull(RC.Item("Vips")), False, RC.Item("Vips"))
             ' A NULL discount shows "0", which never passes the greater-than-30 check below.
             txtDescuento.Text = IIf(IsDBNull(RC.Item("Descuento")), "0", RC.Item("Descuento"))
 
@@ -147,7 +147,7 @@ Partial Public Class frmClientesTalleres
             Else
                 If IsDBNull(RC.Item("recargo")) OrElse RC.Item("recargo") = 0 Then
                     optIRPF.Checked = True
-                    txtRecargo.Text = RC.Item("IRPF")
+                    txtRecargo.Text = IIf(IsDBNull(RC.Item("IRPF")), "", RC.Item("IRPF"))
                     lblRecargo.Tag = "IRPF"
                     txtRecargo.Tag = RC.Item("IRPF")
                 Else
