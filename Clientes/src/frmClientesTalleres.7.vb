@@ -67,7 +67,7 @@ Partial Public Class frmClientesTalleres
         Dim dt As DataTableReader = conTalleres.ConsultaBD_DataTableReader(SQL)
 
         If dt.Read Then
-            If IsDBNull(dt("MAX")) = False Then respuesta = dt("MAX")
+            If IsDBNull(dt(0)) = False Then respuesta = dt(0)
         End If
         dt.Close()
 
@@ -227,6 +227,7 @@ Partial Public Class frmClientesTalleres
         Dim tab As String = ""
         If p_id_Cliente = "CB_IdProveedor" Then tab = ""
         If p_id_Cliente = "" Then tab = "Clientes_OTPresupuesto"
+        If p_id_Cliente = "CB_Cliente" Then tab = "Clientes_OTPresupuesto"
 
         Dim fechasql As DateTime = DateTime.Now
         Dim SQL As String = "Select CB_FechaFinalizar as fecha from " & tab & " where CB_Numero=" & numpresu
