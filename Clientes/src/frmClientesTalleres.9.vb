@@ -18,7 +18,7 @@ Partial Public Class frmClientesTalleres
             sumImporteP = "isnull(sum(precio_linea_Factura), '') "
         End If
         Dim consultaSQL As String = ""
-        consultaSQL = "select max(fechaHora) 'fechaHora', isnull(sum(cantidad), '') 'Cantidad', " & sumImporteP & "'Importe' From CuadranteVentas where ref_cliente=" & CStr(ref_Objeto)
+        consultaSQL = "select max(fechaHora) 'fechaHora', isnull(sum(cantidad), '') 'Cantidad', " & sumImporteP & "'Importe' From " & tablaBaseDatos & " where ref_cliente=" & CStr(ref_Objeto)
         Dim tabla As New DataTable
         Dim fecha As DataColumn = tabla.Columns.Add("Fecha")
         Dim conceptotabla As DataColumn = tabla.Columns.Add("Concepto")
@@ -88,7 +88,7 @@ Partial Public Class frmClientesTalleres
             filD("Precio Efectivo") = Datos("Precio Efectivo")
             filD("Concepto") = Datos("Concepto")
             filD("Textos Cajas") = Datos("Textos Cajas")
-            filD("Venc") = Datos("Cuenta Cliente")
+            filD("Cuenta Cliente") = Datos("Cuenta Cliente")
             filD("vencimiento") = Datos("vencimiento")
             filD("Estados") = Datos("Estados")
             tabla.Rows.Add(filD)
