@@ -231,12 +231,13 @@ Public Class frmComprobarDatosCliente
         If dni.Length = 0 Then
             Return False
         End If
-        ' Contains is case-sensitive, so any text holding an uppercase B, C or H is accepted here
-        ' without the CIF, NIF or NIE checks.
+        ' Text holding an uppercase B, C or H is first checked as a CIF here; if that fails, the
+        ' NIF and NIE checks below still run.
         If dni.Contains("B") Or dni.Contains("C") Or dni.Contains("H") Then
 
-            valido = True
-            Return valido
+            If ComprobacionQR.CalculosCIFDNI.ValidarCIF(dni) Then
+                Return valido
+            End If
         Else
             'CHECK DE ESPAÑA
             Dim BOK As Boolean = ComprobacionQR.CalculosCIFDNI.ValidarCIF(dni)
