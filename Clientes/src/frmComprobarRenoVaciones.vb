@@ -115,11 +115,13 @@ Public Class frmComprobarRenoVaciones
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim frm As New VisorRegistros.frmFacturasXPaisesXMeses(BD, True)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim frm As New VisorRegistros.frmFacturasProgramasXPaises(BD, True)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Public Class programa
