@@ -158,7 +158,7 @@ Public Class frmConfiguracionEmail
             Case Keys.Up
                 txtCredencialPassw.Focus()
             Case Keys.Down
-                txtPuerto.Focus()
+                txtCC.Focus()
         End Select
     End Sub
 
