@@ -176,7 +176,7 @@ Public Class frmHistoricoConsumo
         Dim consultaEmailCliente As String = "select ClientesTarifa.email1 from ClientesTarifa " &
                 "where ClientesTarifa.IDCliente=" & codCli
         If bd.idCliente > 0 Then
-            consultaEmailCliente = consultaEmailCliente & " and ClientesTarifa.ID=" & bd.idCliente
+            consultaEmailCliente = consultaEmailCliente & " and ClientesTarifa.IDCliente=" & bd.idCliente
             If bd.tienda > 0 Then
                 consultaEmailCliente = consultaEmailCliente & " and ClientesTarifa.tienda=" & bd.tienda
             End If
