@@ -308,6 +308,9 @@ Partial Class frmProcesarFacturasVencidas
         If dtDeuda.Rows.Count > 0 Then
             txtSaldoFacturas.TextoSQL(dtDeuda.Compute("sum(IMPORTE_GUARANIES)", ""))
             txtCantidadFacturas.TextoSQL(dtDeuda.Rows.Count)
+        Else
+            txtSaldoFacturas.TextoSQL(0)
+            txtCantidadFacturas.TextoSQL(0)
         End If
 
     End Sub
@@ -317,6 +320,7 @@ Partial Class frmProcesarFacturasVencidas
         If dtFact Is Nothing Then
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Close()
+            Exit Sub
         End If
         dtDeuda = dtFact
         dgComprasOrdenPago.DataSource = dtFact
@@ -358,7 +362,7 @@ Partial Class frmProcesarFacturasVencidas
                                                                                    "NUMCOMISIONADMINISTRATIVA", EmpCodigo))
     End Sub
     Private Sub txtDesdeVendedor_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDesdeVendedor.Validated
-        Mensaje(funcion.crear_validated_codigo(Me.cmdGrabar, txtAdministrativa, txtAno, "codvendedor", "VENDEDOR", "NUMVENDEDOR", EmpCodigo))
+        Mensaje(funcion.crear_validated_codigo(Me.cmdGrabar, txtDesdeVendedor, txtHastaVendedor, "codvendedor", "VENDEDOR", "NUMVENDEDOR", EmpCodigo))
     End Sub
 
 End Class
