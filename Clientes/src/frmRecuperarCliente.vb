@@ -89,7 +89,7 @@ Public Class frmRecuperarCliente
         grid_resultado.DataSource = dt
 
         For i = 0 To grid_resultado.Columns.Count - 1
-            grid_resultado.Columns(i).Visible = True
+            grid_resultado.Columns(i).Visible = False
             If LCase(grid_resultado.Columns(i).Name) = "codigo" = False Then
                 grid_resultado.Columns(i).Visible = True
             End If
