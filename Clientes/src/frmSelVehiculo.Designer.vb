@@ -36,7 +36,7 @@ Partial Class frmSelVehiculo
         Me.Panel1.Controls.Add(Me.Label1)
         Me.Panel1.Controls.Add(Me.Label12)
         Me.Panel1.Controls.Add(Me.btnImprimirOrdenTrabajo)
-        Me.Panel1.Controls.Add(Me.frVehiculo)
+        Me.Controls.Add(Me.frVehiculo)
         Me.Panel1.Controls.Add(Me.lblTitulo)
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
