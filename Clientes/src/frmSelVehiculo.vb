@@ -82,7 +82,7 @@ Public Class frmSelVehiculo
                 End If
                 ' Quotes are doubled for the filter expression, so ab'c becomes matricula like
                 ' '%ab''c%'.
-                filtro = campo & " like '%" & texto.Replace("'", "''") & "%'"
+                filtro = campo & " like '%" & EscaparLike(texto) & "%'"
             End If
             dvVehiculos.Filter = filtro
             ' The grid is bound to the same table as dvVehiculos, so the filter set through
@@ -93,6 +93,20 @@ Public Class frmSelVehiculo
             Return 0
         End Try
 
+    End Function
+    Private Function EscaparLike(ByVal valor As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In valor
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
     End Function
     Private Sub gridVehiculos_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridVehiculos.CellClick
         If e.RowIndex > Sin_datos Then
