@@ -83,13 +83,13 @@ Public Class frmVerEstadisticas
         chartComparativa.Series.Add("Ventas_Unidades")
         chartComparativa.Series.Add("Ventas_Facturacion")
 
-        ' var runs from 4 to 0, so the month offset 11 - var grows and the five points are added
+        ' var runs from 4 to 0, so the month offset -var grows and the five points are added
         ' in date order.
         For var As Integer = 4 To 0 Step -1
             Dim comp As Double
             comp = 0
             Dim fechaAux As DateTime
-            fechaAux = DateAdd(DateInterval.Month, (11 - var), Date.Now)
+            fechaAux = DateAdd(DateInterval.Month, (-var), Date.Now)
             Dim cadenaMes As String
 
             cadenaMes = MonthName(Month(fechaAux), True)

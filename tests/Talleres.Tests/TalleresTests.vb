@@ -492,11 +492,11 @@ Public Class TalleresTests
     End Sub
 
     ' frmVerEstadisticas as the example opens it (its sale number is then 0) charts the five months it
-    ' names (seven to eleven months ahead): each month's sales of the sale's product (summed; none is
+    ' names (the last five, this one included): each month's sales of the sale's product (summed; none is
     ' 0), not those of another product.
     <Fact>
     Public Sub VerEstadisticas_ChartsTheSalesOfTheProductMonthByMonth()
-        Dim meses As Date() = Enumerable.Range(7, 5).Select(Function(n) Date.Now.AddMonths(n)).ToArray()
+        Dim meses As Date() = Enumerable.Range(-4, 5).Select(Function(n) Date.Now.AddMonths(n)).ToArray()
         Ejecutar({"INSERT INTO v_ventas_lineas (numventa, codproducto, concepto) VALUES (0, 'T9181', 'PRODUCTO 9181')",
                  "INSERT INTO v_ventas_tipo_mensual (idproducto, ano, mes, unidades_totales, ventas_totales) VALUES " &
                  "('T9181', @p0, @p1, 2, 1234.5), ('T9181', @p2, @p3, 1, 80), " &
