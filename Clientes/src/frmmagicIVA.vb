@@ -446,6 +446,7 @@ Public Class frmmagicIVA
         TxtMoneda5.Text = 0
         TxtMoneda6.Text = 0
         TextBox1.Tag = 0
+        Estado = 1
         Me.TextBox1.Text = ""
         Me.TextBox2.Text = ""
         Me.TxtMoneda1.Text = ""
@@ -611,7 +612,7 @@ Public Class frmmagicIVA
             If KeyAscii = 13 Then
                 ' All of the data is required. The tax must also be non-zero, because
                 ' Convert.ToDecimal of the box's text is checked before committing.
-                If TextBox1.Tag = 0 Or TextBox1.Text.Trim = "" Or TextBox2.Text.Trim = "" Or TxtMoneda1.TxtMonedaBase = 0 Or Convert.ToDecimal(TxtMoneda3.Text) = 0 Then
+                If TextBox1.Tag = 0 OrElse TextBox1.Text.Trim = "" OrElse TextBox2.Text.Trim = "" OrElse TxtMoneda1.TxtMonedaBase = 0 OrElse TxtMoneda3.Text.Trim = "" OrElse Convert.ToDecimal(TxtMoneda3.Text) = 0 Then
                     Mensaje("Debe completar todos los datos")
                     TextBox1.Focus()
                     Exit Sub
@@ -685,10 +686,6 @@ Public Class frmmagicIVA
             ' The new row is added before its cells are set. Its index is the old row count, for
             ' example 3 for a table that had 3 rows.
             If Linea2 = -1 Then
-                Linea2 = mIva.Rows.Count
-                Renglon = mIva.NewRow
-                mIva.Rows.Add(Renglon)
-                mIva.Rows(Linea2).Item("Importe") = TxtMoneda1.Text
                 TotalIva = 0
                 ' The stored tax is taken back out of a gross amount: Importe / COHEFICIENTE *
                 ' PORCENTAJEIVA / 100. For example, 1210 / 1.21 * 21 / 100 = 210. The rounding
@@ -696,28 +693,33 @@ Public Class frmmagicIVA
                 ' typed into TxtMoneda3 is ignored, because the tax is always recomputed from the
                 ' rate.
                 TotalIva = (((Convert.ToDecimal(TxtMoneda1.Text) / (Convert.ToDecimal(TxtMoneda6.Text))) * (Convert.ToDecimal(TxtMoneda5.Text))) / 100)
+                Linea2 = mIva.Rows.Count
+                Renglon = mIva.NewRow
+                mIva.Rows.Add(Renglon)
+                mIva.Rows(Linea2).Item("Importe") = TxtMoneda1.Text
                 mIva.Rows(Linea2).Item("Impuesto") = Math.Round(TotalIva, CInt(Val(Me.Tag)))
             Else
                 ' Estado = 2 means the line was loaded from the grid by CargarLinea, so the
                 ' amounts replace the row instead of being added to it. This branch also resets
                 ' Estado and the selection, so the next entry accumulates again.
                 If Estado = 2 Then
-                    Estado = 1
-                    ' Linea is one-based, so Linea - 1 is the grid row that was highlighted.
-                    Me.DataGrid1.UnSelect(Me.Linea - 1)
-                    Linea = 0
-                    mIva.Rows(Linea2).Item("Importe") = TxtMoneda1.Text
                     TotalIva = 0
                     TotalIva = (((Convert.ToDecimal(TxtMoneda1.Text) / (Convert.ToDecimal(TxtMoneda6.Text))) * (Convert.ToDecimal(TxtMoneda5.Text))) / 100)
+                    Estado = 1
+                    ' Linea is one-based, so Linea - 1 is the row picked (the grid row highlighted
+                    ' unless the grid is sorted); it is 0 once a delete of that row was refused.
+                    If Linea > 0 Then Me.DataGrid1.UnSelect(Me.Linea - 1)
+                    Linea = 0
+                    mIva.Rows(Linea2).Item("Importe") = TxtMoneda1.Text
                     mIva.Rows(Linea2).Item("Impuesto") = Math.Round(TotalIva, CInt(Val(Me.Tag)))
                 Else
-                    mIva.Rows(Linea2).Item("Importe") = mIva.Rows(Linea2).Item("Importe") + TxtMoneda1.Text
                     TotalIva = 0
                     ' This adds to an existing row for the same code. The row's rounded tax is
                     ' added to the unrounded new tax, and the sum is rounded once. For example,
                     ' with a 21% rate and 1.21 coefficient, a row holding 1210/210 plus a new 121
                     ' becomes 1331/231.
                     TotalIva = (mIva.Rows(Linea2).Item("Impuesto")) + (((Convert.ToDecimal(TxtMoneda1.Text) / (Convert.ToDecimal(TxtMoneda6.Text))) * (Convert.ToDecimal(TxtMoneda5.Text))) / 100)
+                    mIva.Rows(Linea2).Item("Importe") = mIva.Rows(Linea2).Item("Importe") + TxtMoneda1.Text
                     mIva.Rows(Linea2).Item("Impuesto") = Math.Round(TotalIva, CInt(Val(Me.Tag)))
                 End If
             End If
@@ -803,6 +805,7 @@ Public Class frmmagicIVA
             ' Linea is one-based, and 0 means no row is selected. A click outside the rows gives
             ' hti.Row = -1, and any exception raised from here on is swallowed.
             Linea = hti.Row + 1
+            If Linea > 0 Then Linea = mIva.Rows.IndexOf(mIva.DefaultView(hti.Row).Row) + 1
             Me.DataGrid1.Select(hti.Row)
             CargarLinea()
         Catch
@@ -883,6 +886,7 @@ Public Class frmmagicIVA
                 Formulario.ShowDialog()
                 If Formulario.DialogResult = Windows.Forms.DialogResult.Yes Then
                     mIva.Rows(Linea - 1).Delete()
+                    Estado = 1
                 End If
                 Formulario.Dispose()
                 Linea = 0
