@@ -45,8 +45,11 @@ Public Class CambioEstadoChequeRecibido
         sql = "SELECT NUMCHEQUE, CODBANCO FROM CHEQUERECIBIDO WHERE CODEMPRESA = " & codempresa & ""
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
     '-------------------------------------------------------------------------
@@ -62,8 +65,11 @@ Public Class CambioEstadoChequeRecibido
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@NUMCHEQUE", If(numcheque, ""))
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
