@@ -183,7 +183,7 @@ Public Class SentTintometrico
                               observacion As String, monto As Integer, numcliente As String, numpreparador As String,
                               base As String, marca As String, medida As String) As Long
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
@@ -200,7 +200,7 @@ Public Class SentTintometrico
         marcaTint = ObtenerCodigoMarca(CInt(marca))
         medidaTint = ObtenerCodigoMedida(CInt(medida))
         Sucursal = 17
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         ser.Abrir(sqlc)
@@ -249,6 +249,7 @@ Public Class SentTintometrico
             Return 0
         Finally
             ser.Cerrar(cnn)
+            ser.Cerrar(sqlc)
         End Try
     End Function
 
@@ -258,7 +259,7 @@ Public Class SentTintometrico
                              numcliente As String, numpreparador As String, base As String,
                              marca As String, medida As String) As Long
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
@@ -284,7 +285,7 @@ Public Class SentTintometrico
         marcaTint = ObtenerCodigoMarca(CInt(marca))
         medidaTint = ObtenerCodigoMedida(CInt(medida))
         Sucursal = 17
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         ser.Abrir(sqlc)
@@ -298,9 +299,12 @@ Public Class SentTintometrico
             ' The insert works out its own key inside the batch as MAX+1. For example, a highest
             ' code of 41 gives 42, and an empty table gives 1 through ISNULL.
             sql = "DECLARE @CODIGO AS NUMERIC(18) " &
-                "SET @CODIGO = (SELECT ISNULL(MAX(CODTINTOMETRICO), 0) + 1 FROM TINTOMETRICO)" &
+                "SET @CODIGO = (SELECT ISNULL(MAX(CODTINTOMETRICO), 0) + 1 FROM TINTOMETRICO WITH (UPDLOCK, HOLDLOCK))" &
+                " DECLARE @NROPRESUPUESTO AS NUMERIC(18) " &
+                "SET @NROPRESUPUESTO = (SELECT ISNULL(MAX(NROPRESUPUESTO), 0) + 1 FROM TINTOMETRICO WITH (UPDLOCK, HOLDLOCK))" &
                 " INSERT INTO TINTOMETRICO (CODTINTOMETRICO, CODSUCURSAL, CODCLIENTE, CODBASE,CODUNIDADMEDIDA, CODLINEA, CODIGOCOLOR, OBSERVACION, MONTO, FECHATINTOMETRICO, NROPRESUPUESTO, FECGRA,HORAGRA, USAGRA, CODEMPRESA, CODPREPARADOR) " &
-                  " VALUES ( @CODIGO, '" & Sucursal & "', @NUMCLIENTE, '" & baseTint & "', " & medidaTint & ", " & marcaTint & ", @CODIGOCOLOR, @OBSERVACION, " & monto & ",GETDATE(), '" & nroPresupuesto & "', '" & strFecha & "' ,NULL, " & codUsuario & ", " & EmpCodigo & ", @NUMPREPARADOR )"
+                  " VALUES ( @CODIGO, '" & Sucursal & "', @NUMCLIENTE, '" & baseTint & "', " & medidaTint & ", " & marcaTint & ", @CODIGOCOLOR, @OBSERVACION, " & monto & ",GETDATE(), @NROPRESUPUESTO, @FECGRA ,NULL, " & codUsuario & ", " & EmpCodigo & ", @NUMPREPARADOR )" &
+                " SELECT @CODIGO"
 
 
             cmdTintometrico.CommandText = sql
@@ -308,11 +312,11 @@ Public Class SentTintometrico
             cmdTintometrico.Parameters.AddWithValue("@CODIGOCOLOR", If(codigocolor, ""))
             cmdTintometrico.Parameters.AddWithValue("@OBSERVACION", If(observacion, ""))
             cmdTintometrico.Parameters.AddWithValue("@NUMPREPARADOR", If(numpreparador, ""))
-            cmdTintometrico.ExecuteNonQuery() ' Ejecutar 
+            cmdTintometrico.Parameters.AddWithValue("@FECGRA", b)
+            codigo = CLng(cmdTintometrico.ExecuteScalar()) ' Ejecutar 
 
             myTrans.Commit() 'Commit
-            ' Returns the code taken from MaximoMas1 before the transaction, not the @CODIGO used
-            ' by the insert. Zero means the insert failed.
+            ' Returns the @CODIGO used by the insert. Zero means the insert failed.
             Return codigo
 
         Catch ex As Exception
@@ -328,6 +332,7 @@ Public Class SentTintometrico
             Return 0
         Finally
             ser.Cerrar(cnn)
+            ser.Cerrar(sqlc)
         End Try
     End Function
 End Class
