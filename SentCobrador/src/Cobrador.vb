@@ -25,6 +25,7 @@ Public Class Cobrador
     Public Function Insertar(ByVal codCobrador As Integer, ByVal codUsuario As Integer, ByVal codEmpresa As String, ByVal numCobrador As String, ByVal desCobrador As String, ByVal Usuario As Long) As Integer
         cnn = New SqlConnection
         cnn = ser.Abrir()
+        Try
         ' The code from MaximoMas1 replaces the codCobrador argument, so the passed value is
         ' ignored; a result of 0 becomes 1.
         codCobrador = CInt(max.MaximoMas1("CODCOBRADOR", "COBRADOR", cnn))
@@ -39,9 +40,8 @@ Public Class Cobrador
         End If
         ' FECGRA is sent as text, so the database must accept the date string this conversion
         ' produces.
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
-        Try
             sql = ""
             sql = "INSERT INTO COBRADOR(CODCOBRADOR, CODUSUARIO, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR, FECGRA, USUARIO) VALUES( '" & codCobrador & "', '" & codUsuario & "', @CODEMPRESA, @NUMCOBRADOR, @DESCOBRADOR,'" & strFecha & "', " & cod_user & ")"
             cmd = New SqlCommand(sql, cnn)
@@ -79,7 +79,7 @@ Public Class Cobrador
     Public Function Modificar(ByVal codCobrador As Integer, ByVal codUsuario As Integer, ByVal numCobrador As String, ByVal desCobrador As String, ByVal Usuario As Long) As Boolean
         cnn = New SqlConnection
         cnn = ser.Abrir()
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
         Dim cod_user As String
         If Usuario = 0 Then
@@ -107,8 +107,11 @@ Public Class Cobrador
         da = New SqlDataAdapter
         da = New SqlDataAdapter("SELECT CODCOBRADOR FROM COBRADOR WHERE CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
@@ -122,8 +125,11 @@ Public Class Cobrador
         da = New SqlDataAdapter
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
