@@ -47,6 +47,7 @@ Partial Public Class Clientes
 
         Dim Codigo As Long
 
+        Try
         ' The new code is read before the transaction begins, so that read is not part of the
         ' transaction.
         Codigo = sentFuncion.MaximoMas1("codcliente", "Clientes", cnn)
@@ -59,9 +60,8 @@ Partial Public Class Clientes
 
         End If
 
-        ' The current time is turned into text and parsed back with the es-PY culture. The
-        ' result is then stored as text, and that text is sent as FECGRA.
-        b = DateTime.Parse(Now, formato)
+        ' The current time is sent as FECGRA as a date value. A text copy is kept in strFecha.
+        b = Now
         strFecha = b
 
         ' BeginTransaction needs an open connection, so Abrir must hand back one that is
@@ -76,7 +76,6 @@ Partial Public Class Clientes
             porcentaje = 0
         End If
 
-        Try
             sql = ""
             sql = "INSERT INTO clientes" & _
            "(CODCLIENTE, NUMCLIENTE, NOMBRE, APELLIDO, CODUSUARIO, CODEMPRESA, " & _
@@ -113,7 +112,7 @@ Partial Public Class Clientes
             cmd.Parameters.AddWithValue("@web", web)
             cmd.Parameters.AddWithValue("@limcredito", limcredito)
             cmd.Parameters.AddWithValue("@fechaingreso", fechaingreso)
-            cmd.Parameters.AddWithValue("@fecgra", strFecha)
+            cmd.Parameters.AddWithValue("@fecgra", b)
             cmd.Parameters.AddWithValue("@porcentaje", porcentaje)
             cmd.Parameters.AddWithValue("@observacion", observacion)
             cmd.Parameters.AddWithValue("@diasvencimiento", diasVencimiento)
@@ -342,11 +341,13 @@ Partial Public Class Clientes
 
         ds = New DataSet
 
-        da.Fill(ds)
-
-        ' The adapter does not close a connection that was already open when Fill started, so
-        ' it is closed here.
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            ' The adapter does not close a connection that was already open when Fill started, so
+            ' it is closed here.
+            cnn.Close()
+        End Try
 
         Return ds
 
@@ -408,10 +409,13 @@ Partial Public Class Clientes
               "from clientes c " & _
               "where c.codempresa = @empre " & _
               "and c.codcliente = " & codigo_de_busqueda & ""
-        da = New SqlClient.SqlDataAdapter(sql, cnn)
-        ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da = New SqlClient.SqlDataAdapter(sql, cnn)
+            ds = New DataSet
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
 
     End Function
