@@ -208,6 +208,7 @@ Public Class frmPrincipal
             cont = IIf(IsDBNull(sqlReader("contador")), 0, sqlReader("contador"))
             cont += 1
         End If
+        sqlReader.Close()
         Return cont
     End Function
     Private Sub cmdGuardar_Click(sender As System.Object, e As System.EventArgs) Handles cmdGuardar.Click
