@@ -41,7 +41,7 @@ Public Class TipoCliente
             ' per company, so an empty table gets 1 and a maximum of 7 gives 8. It is worked out
             ' in the same batch and transaction as the INSERT.
             sql = "DECLARE @CODIGO AS NUMERIC(18) " & _
-                  "SET @CODIGO = (SELECT ISNULL(MAX(CODTIPOCLIENTE), 0) + 1 FROM TIPOCLIENTE) " & _
+                  "SET @CODIGO = (SELECT ISNULL(MAX(CODTIPOCLIENTE), 0) + 1 FROM TIPOCLIENTE WITH (UPDLOCK, HOLDLOCK)) " & _
                   "INSERT INTO TIPOCLIENTE" & _
                   "(CODTIPOCLIENTE, NUMTIPOCLIENTE, DESTIPOCLIENTE, CODUSUARIO, CODEMPRESA, " & _
                   "FECGRA, RUC, DIRECCION, TELEFONO) " & _
@@ -207,6 +207,7 @@ Public Class TipoCliente
             da.Fill(dtDescripcion)
 
         Catch ex As Exception
+            Throw
 
         Finally
             ser.Cerrar(sqlc)
