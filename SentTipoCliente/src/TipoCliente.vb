@@ -31,9 +31,9 @@ Public Class TipoCliente
         ' as failure.
         If codTipoCliente = 0 Then codTipoCliente = 1
 
-        ' Now is turned into text and parsed back with es-PY. FECGRA then receives the value as a
+        ' Now is taken as it is, without a text round trip. FECGRA then receives the value as a
         ' string.
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         Try
@@ -83,7 +83,7 @@ Public Class TipoCliente
         cnn = New SqlConnection
         cnn = ser.Abrir
 
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         Try
@@ -114,8 +114,11 @@ Public Class TipoCliente
         ' errors here are not caught and reach the caller.
         da = New SqlDataAdapter("SELECT CODTIPOCLIENTE FROM TIPOCLIENTE WHERE CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerDescripcion(ByVal codigo_de_busqueda As Long, ByVal cod_empresa As Long) As DataSet
@@ -126,8 +129,11 @@ Public Class TipoCliente
         da = New SqlDataAdapter("SELECT CODUSUARIO, RTRIM(DESTIPOCLIENTE) AS DESTIPOCLIENTE, RTRIM(NUMTIPOCLIENTE) AS NUMTIPOCLIENTE, " & _
             "FECGRA FROM TIPOCLIENTE WHERE CODTIPOCLIENTE = " & codigo_de_busqueda & " AND CODEMPRESA = " & cod_empresa & " ", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 End Class
