@@ -51,7 +51,7 @@ Public Class SentComisiAdminis
 			Return True
 		Catch ex As Exception
 			Try
-				myTrans.Rollback("InsertarCOMISIONADMINISTRATIVA")
+				myTrans.Rollback("InsertarCONTROLADOR")
 			Catch exe As Exception
 				If Not myTrans.Connection Is Nothing Then
 
@@ -95,7 +95,7 @@ Public Class SentComisiAdminis
 			Return True
 		Catch ex As Exception
 			Try
-				myTrans.Rollback("ModificarCOMISIONADMINISTRATIVA")
+				myTrans.Rollback("ModificarCONTROLADOR")
 			Catch exe As Exception
 				If Not myTrans.Connection Is Nothing Then
 
@@ -237,7 +237,7 @@ Public Class SentComisiAdminis
 
 				sql = sql & "INSERT INTO VENTASENTREGA (CODENTREGA, CODVENTA, CODPRODUCTO,CANTIDAD, CODSUCURSAL, FECHAENTREGA, CODUSUARIO, CODEMPRESA, " & vbNewLine & _
 				"FECGRA,OBSERVACION) VALUES(" & vbNewLine & _
-				" ISNULL((SELECT MAX(CODENTREGA)+1 FROM VENTASENTREGA WITH(NOLOCK)),1), " & codVenta & ", " & p_codproducto & " ,@CANTENTREGA" & i & "," & vbNewLine & _
+				" ISNULL((SELECT MAX(CODENTREGA)+1 FROM VENTASENTREGA WITH(UPDLOCK, HOLDLOCK)),1), " & codVenta & ", " & p_codproducto & " ,@CANTENTREGA" & i & "," & vbNewLine & _
 				" " & codSucursal & ", CONVERT(VARCHAR(10), GETDATE(),103) , " & codUsuario & ", " & vbNewLine & _
 				" " & codEmpresa & ", GETDATE(),'') " & vbNewLine
 				cmd.Parameters.AddWithValue("@CANTENTREGA" & i, p_cantidad)
@@ -636,7 +636,7 @@ Public Class SentComisiAdminis
 			Return True
 		Catch ex As Exception
 			Try
-				myTrans.Rollback("EliminarCOMISIONADMINISTRATIVA")
+				myTrans.Rollback("EliminarCONTROLADOR")
 			Catch exe As Exception
 				If Not myTrans.Connection Is Nothing Then
 
@@ -661,6 +661,7 @@ Public Class SentComisiAdminis
 			da = New SqlClient.SqlDataAdapter(cmd)
 			da.Fill(dtCodigo)
 		Catch ex As Exception
+			Throw
 		Finally
 			ser.Cerrar(sqlc)
 		End Try
@@ -688,6 +689,7 @@ Public Class SentComisiAdminis
 			da = New SqlClient.SqlDataAdapter(cmd)
 			da.Fill(dtDescripcion)
 		Catch ex As Exception
+			Throw
 		Finally
 			ser.Cerrar(sqlc)
 		End Try
