@@ -20,19 +20,21 @@ Public Class Iva
         cnn = New System.Data.SqlClient.SqlConnection
 
         cnn = ser.Abrir()
+        Dim siguiente As Long
+        Try
         ' A result of 0 is replaced by 1, so the first rate gets code 1 and every stored code is
         ' at least 1.
-        Dim siguiente As Long = sentFuncion.MaximoMas1("CODIVA", "IVA", cnn)
+        siguiente = sentFuncion.MaximoMas1("CODIVA", "IVA", cnn)
         If siguiente = 0 Then
             siguiente = 1
         End If
 
         ' FECGRA receives the current date and time as text.
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CStr(b)
 
 
-        ' Prioridad must convert to a number, and this runs before the Try. When it is 1, the
+        ' Prioridad must convert to a number, and this runs before the INSERT's Try. When it is 1, the
         ' company's current preferred rate is set back to 0 first, so only the new row stays
         ' marked.
         If CDbl(Prioridad) = 1 Then
@@ -41,6 +43,10 @@ Public Class Iva
             End If
         End If
 
+        Catch
+            cnn.Close()
+            Throw
+        End Try
         Try
             sql = ""
 
@@ -91,8 +97,9 @@ Public Class Iva
     Public Function Modificar(ByVal codIva As Integer, ByVal codUsuario As Integer, ByVal EmpCodigo As Long, ByVal numIva As String, ByVal desIva As String, ByVal PorcentajeIva As String, ByVal Coeficiente As String, ByVal Prioridad As String) As Boolean
         cnn = New System.Data.SqlClient.SqlConnection
         cnn = ser.Abrir()
+        Try
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CStr(b)
 
         ' The reset runs before the UPDATE, so this row ends with priority 1 even if it was the
@@ -102,6 +109,10 @@ Public Class Iva
                 sentFuncion.EstablerPrioridad("IVA", CStr(codUsuario), CStr(EmpCodigo), "CODUSUARIO", "FECGRA", "codempresa", "prioridad", 0)
             End If
         End If
+        Catch
+            cnn.Close()
+            Throw
+        End Try
         Try
             sql = ""
             ' NUMIVA and CODEMPRESA are never changed here. EmpCodigo only limits the priority
@@ -139,9 +150,12 @@ Public Class Iva
         ds = New DataSet
 
 
-        da.Fill(ds)
-        ' The filled DataSet stays readable after the connection is closed.
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            ' The filled DataSet stays readable after the connection is closed.
+            cnn.Close()
+        End Try
         Return ds
     End Function
     'BUSCA SEGUN EL CODIGO E IVA Y EMPRESA LA DESCRIPCION 
