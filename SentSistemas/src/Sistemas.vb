@@ -128,8 +128,11 @@ Public Class Sistemas
         sql = "SELECT codsistemas FROM Sistemas WHERE CodEmpresa = " & Codigo_De_Empresa & " ORDER BY NumSistemas"
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerDescripcion(ByVal Codigo_De_Sistemas As Long, ByVal CODEMPRESA As Long) As DataSet
@@ -142,8 +145,11 @@ Public Class Sistemas
         sql = "SELECT RTRIM(S.NUMSISTEMAS) AS NUMSISTEMAS, RTRIM(S.DESSISTEMAS) AS DESSISTEMAS  FROM SISTEMAS S WHERE  S.CODSISTEMAS = " & Codigo_De_Sistemas & " "
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 #End Region
