@@ -111,7 +111,7 @@ Public Class IngresoCheque
 
     ''' <summary>
     ''' Edits the collection and cheque rows in one transaction. Amounts and quotes arrive as
-    ''' Decimal and go into the SQL text, while dates, drawer, number and company go as parameters.
+    ''' Decimal and, like dates, drawer, number and company, go as parameters.
     ''' </summary>
     Public Function Modificar(ByVal codCobranza As Long, ByVal codBanco As Long, ByVal numCheque As String, _
                      ByVal codSucursal As Long, ByVal codCliente As Long, _
@@ -136,16 +136,19 @@ Public Class IngresoCheque
             cmd.Parameters.AddWithValue("@librador", If(librador, ""))
             cmd.Parameters.AddWithValue("@numCheque", If(numCheque, ""))
             cmd.Parameters.AddWithValue("@codEmpresa", codEmpresa)
+            cmd.Parameters.AddWithValue("@importe", importe)
+            cmd.Parameters.AddWithValue("@cotizacion1", cotizacion1)
+            cmd.Parameters.AddWithValue("@cotizacion2", cotizacion2)
 
             sql = ""
             ' The collection is matched by code, currency and payment form, the same key Eliminar
             ' uses, so currency and payment form cannot be changed here.
             Sql = "UPDATE COBRANZAS SET CODSUCURSAL = " & codSucursal & _
                   ", CODCOBRADOR = " & codCobrador & ",  CODCLIENTE = " & codCliente & _
-                  ", IMPORTECOBRO = " & importe & ", FECHACOBRO = @fechaIngreso" & _
-                  ", FECHAPROCESO = @fechaProceso, COTIZACION1 = " & cotizacion1 & _
-                  ", COTIZACION2 = " & cotizacion2 & ", COTIZACION1MR = " & cotizacion1 & _
-                  ", COTIZACION2MR = " & cotizacion2 & ", FECGRA = GETDATE(), CODUSUARIO = " & _
+                  ", IMPORTECOBRO = @importe, FECHACOBRO = @fechaIngreso" & _
+                  ", FECHAPROCESO = @fechaProceso, COTIZACION1 = @cotizacion1" & _
+                  ", COTIZACION2 = @cotizacion2, COTIZACION1MR = @cotizacion1" & _
+                  ", COTIZACION2MR = @cotizacion2, FECGRA = GETDATE(), CODUSUARIO = " & _
                   codUsuario & " WHERE CODCOBRANZA = " & codCobranza & " AND MON_CODMONEDA = " & _
                   codMoneda & " AND CODFORCOBRO = " & codForCobro & ""
 
@@ -155,8 +158,8 @@ Public Class IngresoCheque
             ' The cheque is matched by number, bank and company, not by collection. Client,
             ' collector and entry date live only on COBRANZAS.
             sql = "UPDATE CHEQUERECIBIDO SET CODSUCURSAL = " & codSucursal & ", CODESTADO = " & _
-                codEstado & " , FECHAVCTO = @fechaVencimiento, IMPORTE = " & importe & ", " & _
-                "COTIZACION1 = " & cotizacion1 & ", COTIZACION2 = " & cotizacion2 & ", FECGRA = GETDATE(), LIBRADOR = @librador" & _
+                codEstado & " , FECHAVCTO = @fechaVencimiento, IMPORTE = @importe, " & _
+                "COTIZACION1 = @cotizacion1, COTIZACION2 = @cotizacion2, FECGRA = GETDATE(), LIBRADOR = @librador" & _
                 ", CODUSUARIO = " & codUsuario & " WHERE NUMCHEQUE = @numCheque" & _
                 " AND CODBANCO = " & codBanco & " AND CODEMPRESA = @codEmpresa "
 
@@ -224,6 +227,8 @@ Public Class IngresoCheque
         codcomprobante = sentFuncion.Descripcion_Tabla("CODCOMPROBANTE", "TIPOCOMPROBANTE", "NUMTIPOCOMPRO", "CHDEV", codEmpresa)
         If codcomprobante = 0 Then
             MsgBox("El tipo de comprobante CHDEV no existe verifique")
+            myTrans.Rollback()
+            cnn.Close()
             Exit Function
         End If
         cmd.Parameters.AddWithValue("@codcomprobante", codcomprobante)
@@ -234,6 +239,8 @@ Public Class IngresoCheque
         Dim numventa As Long = CLng(cmd.ExecuteScalar())
         If numventa = 0 Then
             MsgBox("El tipo de comprobante CHDEV nmo tiene un Nro de rango asignado ... Verifique!!")
+            myTrans.Rollback()
+            cnn.Close()
             Exit Function
         End If
         numventa = numventa + 1
@@ -286,7 +293,7 @@ Public Class IngresoCheque
                 " fecha, importe, numcedula, nombre, apellido, autorizado, ciautorizado, " & _
                 " nombrebene, cotizacion1, cotizacion2, CODUSUARIO, codempresa, FECGRA, codtipocheque, " & _
                 " fechavencimiento, debitado) " & _
-                " VALUES ( " & codDebito & " , @necuenta, " & banco & " , " & tipotarjeta & " , " & numventa & ",  @fechadevolucion, " & importe & ", '', '', '', '', '', '',  " & cotizacion1 & ", " & cotizacion2 & ", " & codUsuario & ", @codEmpresa,  GETDATE (), " & tipocheque & " , @fechadevolucion, 0)"
+                " VALUES ( " & codDebito & " , @necuenta, " & banco & " , " & tipotarjeta & " , " & numventa & ",  @fechadevolucion, @importe, '', '', '', '', '', '',  @cotizacion1, @cotizacion2, " & codUsuario & ", @codEmpresa,  GETDATE (), " & tipocheque & " , @fechadevolucion, 0)"
             End If
             If generactacte = 1 Then
                 sql = sql & "INSERT INTO VENTAS(CODVENTA, CODMONEDA, CODUSUARIO, CODEMPRESA, CODSUCURSAL, CODCLIENTE, CODCOMPROBANTE, " & _
@@ -294,14 +301,14 @@ Public Class IngresoCheque
                 "TOTALDESCUENTO, ESTADO, FECGRA, " & _
                 "MODALIDADPAGO) " & _
                 " VALUES (" & codventa & ", " & codMoneda & ", " & codUsuario & ", @codEmpresa, " & codSucursal & ", " & _
-                codCliente & ", " & codcomprobante & ", '" & numventa & "' , @fechadevolucion, " & codvendedor & ", " & cotizacion1 & ", " & _
-                cotizacion2 & ", " & totalexenta & ", " & totalgravada & ", " & totaliva & ", " & totalgeneral & ", " & _
+                codCliente & ", " & codcomprobante & ", '" & numventa & "' , @fechadevolucion, " & codvendedor & ", @cotizacion1, " & _
+                "@cotizacion2, " & totalexenta & ", " & totalgravada & ", " & totaliva & ", " & totalgeneral & ", " & _
                 condicionventa & ", GETDATE() , 1)" & vbCrLf
                 ' One installment, number 1, is opened for the full amount, with its balance equal
                 ' to that amount.
                 sql = sql & "INSERT INTO FACTURACOBRAR(CODVENTA, CODNUMEROCUOTA, CODUSUARIO, CODEMPRESA, FECHAVCTO, IMPORTECUOTA, SALDOCUOTA, FECGRA)" & _
-                    " VALUES (" & codventa & ", 1, " & codUsuario & ", @codEmpresa, '" & fechacuota & "', " & _
-                    importe & ", " & importe & ",  GETDATE())" & vbCrLf
+                    " VALUES (" & codventa & ", 1, " & codUsuario & ", @codEmpresa, @fechacuota, " & _
+                    "@importe, @importe,  GETDATE())" & vbCrLf
             End If
 
             ' The status is set in both cheque tables because a returned cheque may be listed in
@@ -318,6 +325,10 @@ Public Class IngresoCheque
             ' ExecuteNonQuery. When no statement in the batch uses them they are ignored.
             cmd.Parameters.AddWithValue("@fechadevolucion", If(fechadevolucion, ""))
             cmd.Parameters.AddWithValue("@necuenta", If(necuenta, ""))
+            cmd.Parameters.AddWithValue("@importe", importe)
+            cmd.Parameters.AddWithValue("@cotizacion1", cotizacion1)
+            cmd.Parameters.AddWithValue("@cotizacion2", cotizacion2)
+            cmd.Parameters.AddWithValue("@fechacuota", Fecha)
             cmd.CommandText = sql
             cmd.ExecuteNonQuery()
 
