@@ -221,7 +221,7 @@ Public Class Ventas
                 sql = "UPDATE PRODUCTOSUCURSAL SET CANTIDAD = CANTIDAD + @cantidad WHERE CODSUCURSAL = " & codigo_sucursal & " AND CODPRODUCTO = @codproducto"
                 cmd.CommandText = sql
                 cmd.Parameters.Clear()
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@cantidad", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("Cantidad"), ",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@cantidad", CStr(detalles.Rows(i).Item("Cantidad")).Replace(".", "").Replace(",", ".")))
                 cmd.Parameters.Add(New SqlClient.SqlParameter("@codproducto", detalles.Rows(i).Item("Codproducto")))
                 cmd.ExecuteNonQuery()
             Next
@@ -362,13 +362,17 @@ Public Class Ventas
             End While
             ' Closed before the stock updates, since the connection can hold only one open reader.
             dr.Close()
-            ' Old quantities go back to the branch passed in this call, the same one written to
-            ' the header below.
+            ' Old quantities go back to the branch stored on the sale before this edit.
+            cmd.CommandText = "select codsucursal from ventas where codventa = @codventa"
+            cmd.Parameters.Clear()
+            cmd.Parameters.Add(New SqlClient.SqlParameter("@codventa", cod_venta))
+            Dim sucursalAnterior As Object = cmd.ExecuteScalar
             For i = 0 To detanterior.Rows.Count - 1
                 sql = ""
-                sql = "UPDATE PRODUCTOSUCURSAL SET CANTIDAD = CANTIDAD + @cantidad WHERE CODSUCURSAL = " & codigo_sucursal & " AND CODPRODUCTO = @codproducto"
+                sql = "UPDATE PRODUCTOSUCURSAL SET CANTIDAD = CANTIDAD + @cantidad WHERE CODSUCURSAL = @sucursal AND CODPRODUCTO = @codproducto"
                 cmd.CommandText = sql
                 cmd.Parameters.Clear()
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@sucursal", sucursalAnterior))
                 cmd.Parameters.Add(New SqlClient.SqlParameter("@cantidad", Funcion.Cadenas.Reemplazar(detanterior.Rows(i).Item("Cantidad"), ",", ".")))
                 cmd.Parameters.Add(New SqlClient.SqlParameter("@codproducto", detanterior.Rows(i).Item("Codproducto")))
                 cmd.ExecuteNonQuery()
@@ -401,17 +405,16 @@ Public Class Ventas
                 cmd.Parameters.Clear()
                 cmd.Parameters.Add(New SqlClient.SqlParameter("@codproducto", detalles.Rows(i).Item("Codproducto")))
                 cmd.Parameters.Add(New SqlClient.SqlParameter("@codmoneda", detalles.Rows(i).Item("codmoneda")))
-                ' These values pass through Funcion.Cadenas.Reemplazar with ',' and '.', not the
-                ' strip-then-swap used in insertar and anular.
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@cantidad", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("Cantidad"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@preciobruto", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("Precioventabruto"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@precioneto", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("Precioventaneto"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@preciolista", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("Precioventalista"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@costopromedio", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("costopromedio"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@ultimocosto", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("ultimocosto"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@iva", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("poriva"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@desc", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("pordesc"), ",", ".")))
-                cmd.Parameters.Add(New SqlClient.SqlParameter("@porcencomi", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("porcencomi"), ",", ".")))
+                ' These values use the same strip-then-swap as insertar and anular.
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@cantidad", CStr(detalles.Rows(i).Item("Cantidad")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@preciobruto", CStr(detalles.Rows(i).Item("Precioventabruto")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@precioneto", CStr(detalles.Rows(i).Item("Precioventaneto")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@preciolista", CStr(detalles.Rows(i).Item("Precioventalista")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@costopromedio", CStr(detalles.Rows(i).Item("costopromedio")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@ultimocosto", CStr(detalles.Rows(i).Item("ultimocosto")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@iva", CStr(detalles.Rows(i).Item("poriva")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@desc", CStr(detalles.Rows(i).Item("pordesc")).Replace(".", "").Replace(",", ".")))
+                cmd.Parameters.Add(New SqlClient.SqlParameter("@porcencomi", CStr(detalles.Rows(i).Item("porcencomi")).Replace(".", "").Replace(",", ".")))
                 cmd.ExecuteNonQuery()
             Next
             ' For any other estado the old stock stays returned and the new lines do not move
@@ -448,7 +451,7 @@ Public Class Ventas
                     cmd.CommandText = sql
                     cmd.Parameters.Clear()
                     cmd.Parameters.Add(New SqlClient.SqlParameter("@codproducto", detalles.Rows(i).Item("Codproducto")))
-                    cmd.Parameters.Add(New SqlClient.SqlParameter("@cantidad", Funcion.Cadenas.Reemplazar(detalles.Rows(i).Item("Cantidad"), ",", ".")))
+                    cmd.Parameters.Add(New SqlClient.SqlParameter("@cantidad", CStr(detalles.Rows(i).Item("Cantidad")).Replace(".", "").Replace(",", ".")))
                     cmd.ExecuteNonQuery()
                 Next
             End If
@@ -526,11 +529,11 @@ Public Class Ventas
         cnn = ser.Abrir()
         sql = ""
         ' Lines whose product is missing from PRODUCTOS are left out by the join. The reader is
-        ' opened without CommandBehavior.CloseConnection, so closing it leaves cnn open.
+        ' opened with CommandBehavior.CloseConnection, so closing it also closes cnn.
         sql = "select v.codventa, v.codproducto, v.cantidadventa, isnull(v.costopromedio,0) as costopromedio, v.precioventabruto, v.precioventaneto, v.precioventalista, v.costoultimo, v.iva, v.[desc], v.porcencomi, rtrim(p.codigobarra) as codigobarra, isnull(rtrim(p.desproducto),'') as desproducto, p.codmoneda, p.codiva from ventasdetalle v, productos p where v.codventa = " & codigo_venta & " and v.codproducto = p.codproducto"
         Try
             cmd = New SqlClient.SqlCommand(sql, cnn)
-            dr = cmd.ExecuteReader
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
         Finally
         End Try
@@ -568,7 +571,7 @@ Public Class Ventas
         " FROM VENTASCONFIG V WHERE V.CODEMPRESA = " & Codigo_Empresa & ""
         Try
             cmd = New SqlClient.SqlCommand(sql, cnn)
-            dr = cmd.ExecuteReader
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
         Catch
         Finally
@@ -585,7 +588,7 @@ Public Class Ventas
         sql = "select f.codventa, f.codnumerocuota as cuota, f.importecuota as importe, f.fechavcto as vencimiento from facturacobrar f where f.codventa = " & codigo_venta & " "
         Try
             cmd = New SqlClient.SqlCommand(sql, cnn)
-            dr = cmd.ExecuteReader
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
         Finally
         End Try
@@ -600,7 +603,7 @@ Public Class Ventas
         sql = "SELECT PS.CANTIDAD FROM PRODUCTOSUCURSAL PS WHERE PS.CODPRODUCTO = " & codigo_de_producto & " AND PS.CODSUCURSAL = " & codigo_sucursal & " "
         Try
             cmd = New SqlClient.SqlCommand(sql, cnn)
-            dr = cmd.ExecuteReader
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
         Catch
         Finally
@@ -622,6 +625,7 @@ Public Class Ventas
             Return ds
         Catch
         Finally
+            cnn.Close()
         End Try
     End Function
     Public Function OrdenPrioridad(ByVal campo_Cod As String, ByVal campo_Num As String, _
