@@ -42,6 +42,7 @@ Public Class Departamento
 
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
+        Try
 
         '*******************************************
         'Almacena el codigo Maximo +1 de la tabla
@@ -58,16 +59,15 @@ Public Class Departamento
         'Obtenemos la fecha en el formato local
         '*************************************
 
-        b = Date.Parse(Now, formato)
-        ' Assigning the date to a String uses the thread's current culture, not the es-PY culture,
-        ' and SQL Server then converts that text for FECGRA.
+        b = Now
+        ' Assigning the date to a String uses the thread's current culture, not the es-PY culture;
+        ' FECGRA is sent as the date itself.
         strFecha = b
 
         '*************************************
         'Sentencia que inserta los datos objetenidos
         '*************************************
 
-        Try
             sql = ""
             sql = "INSERT INTO DEPARTAMENTO(CODDEPARTAMENTO, CODUSUARIO, CODEMPRESA, NUMDEPARTAMENTO, DESDEPARTAMENTO, FECGRA, CODPAIS) VALUES(@CODDEPARTAMENTO, @CODUSUARIO, @CODEMPRESA, @NUMDEPARTAMENTO, @DESDEPARTAMENTO, @FECGRA, @CODPAIS)"
             cmd = New SqlClient.SqlCommand(sql, cnn)
@@ -76,7 +76,7 @@ Public Class Departamento
             cmd.Parameters.Add(Parametro("@CODEMPRESA", codEmpresa))
             cmd.Parameters.Add(Parametro("@NUMDEPARTAMENTO", numDepartamento))
             cmd.Parameters.Add(Parametro("@DESDEPARTAMENTO", desDepartamento))
-            cmd.Parameters.Add(Parametro("@FECGRA", strFecha))
+            cmd.Parameters.Add(Parametro("@FECGRA", b))
             cmd.Parameters.Add(Parametro("@CODPAIS", codPais))
             cmd.ExecuteNonQuery()
 
@@ -124,7 +124,7 @@ Public Class Departamento
         'Obtenemos la fecha en el formato local
         '*************************************
 
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         '**********************************
@@ -139,7 +139,7 @@ Public Class Departamento
             cmd = New SqlClient.SqlCommand(sql, cnn)
             cmd.Parameters.Add(Parametro("@CODUSUARIO", codUsuario))
             cmd.Parameters.Add(Parametro("@DESDEPARTAMENTO", desDepartamento))
-            cmd.Parameters.Add(Parametro("@FECGRA", strFecha))
+            cmd.Parameters.Add(Parametro("@FECGRA", b))
             cmd.Parameters.Add(Parametro("@CODPAIS", codPais))
             cmd.Parameters.Add(Parametro("@CODDEPARTAMENTO", codDepartamento))
             cmd.ExecuteNonQuery()
@@ -160,12 +160,15 @@ Public Class Departamento
     Public Function DsRecorrerCodigo(ByVal cod_empresa As Long) As DataSet
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
+        Try
         da = New SqlClient.SqlDataAdapter
         ' cod_empresa is a Long, so only a number is joined into the text.
         da = New SqlClient.SqlDataAdapter("SELECT CODDEPARTAMENTO FROM DEPARTAMENTO WHERE CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
         da.Fill(ds)
-        ser.Cerrar(cnn)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
 
@@ -177,6 +180,7 @@ Public Class Departamento
 
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
+        Try
         da = New SqlClient.SqlDataAdapter
 
         sql = ""
@@ -187,7 +191,9 @@ Public Class Departamento
 
         ds = New DataSet
         da.Fill(ds)
-        ser.Cerrar(cnn)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
 
@@ -199,6 +205,7 @@ Public Class Departamento
 
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
+        Try
 
         sql = ""
         ' Rows must match both the company and the country; an argument of Nothing matches an
@@ -210,7 +217,9 @@ Public Class Departamento
 
         ds = New DataSet
         da.Fill(ds)
-        ser.Cerrar(cnn)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
 
     End Function
