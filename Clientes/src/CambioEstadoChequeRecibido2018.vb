@@ -517,8 +517,8 @@ Public Class CambioEstadoChequeRecibido2018
             TextBox12.Focus()
             Exit Sub
         End If
-        ' TextBox2.Tag is the cheque number captured by BuscarCheque. TextBox12.Tag is the drawer
-        ' code, not its number.
+        ' TextBox2.Tag is the cheque number captured by BuscarCheque or AsignarDataBinds.
+        ' TextBox12.Tag is the drawer code, not its number.
         If sentCambioEstado.Modificar2018(Me.TextBox2.Tag, Val(TextBox1.Tag), Val(TextBox8.Tag), Principal.UsuCodigo, estadoconf,
                                                 Principal.EmpCodigo, opcion, Fecha1.FechaCadena, _
                                                 Me.TextBox2.Text, TextBox7.Text, TextBox9.Text, Val(TextBox12.Tag), comisionable) Then
@@ -573,6 +573,7 @@ Public Class CambioEstadoChequeRecibido2018
         DsMover.Dispose()
         DsMover.Clear()
         DsMover = sentCambioEstado.DsRecorrerDescripcion(Me.TextBox2.Text.Trim, Val(Me.TextBox1.Tag), Principal.EmpCodigo, opcion)
+        Me.TextBox2.Tag = Me.TextBox2.Text.Trim
         ' The bank number shown comes from DsMover, while the bank code in Tag stays bound to ds.
         Me.TextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", DsMover, "Table.NUMBANCO"))
         Me.TextBox3.DataBindings.Add(New System.Windows.Forms.Binding("Text", DsMover, "Table.NUMCLIENTE"))
