@@ -51,7 +51,7 @@ Public Class CambioEstadoChequeRecibido2018
         Me.Refresh()
 
         ' Colour names are kept so the Closing handler can write them back, and Configuraciones
-        ' reads them with Color.FromName.
+        ' reads them back by name or, for a custom colour, by its hexadecimal ARGB value.
         color1 = TopLeftColor.Color.Name.ToString
         color2 = BottomRightColor.Color.Name.ToString
 
@@ -98,14 +98,23 @@ Public Class CambioEstadoChequeRecibido2018
                     End If
                 End If
                 If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor1" Then
-                    Me.TopLeftColor.Color = System.Drawing.Color.FromName(nodo.Attributes.GetNamedItem("value").Value.ToString)
+                    Me.TopLeftColor.Color = ColorDesdeNombre(nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
                 If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor2" Then
-                    Me.BottomRightColor.Color = System.Drawing.Color.FromName(nodo.Attributes.GetNamedItem("value").Value.ToString)
+                    Me.BottomRightColor.Color = ColorDesdeNombre(nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         Next
     End Sub
+
+    Private Function ColorDesdeNombre(ByVal nombre As String) As System.Drawing.Color
+        Dim argb As Integer
+        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(nombre)
+        If Not c.IsKnownColor AndAlso Integer.TryParse(nombre, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, argb) Then
+            c = System.Drawing.Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
 
     Private Sub CambioEstadoChequeRecibido_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim ensamblado As [Assembly] = [Assembly].GetExecutingAssembly()
