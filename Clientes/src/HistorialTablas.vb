@@ -82,6 +82,8 @@ Public Class HistorialTablas
                 End If
             End If
         Next
+        Me.Color1 = TopLeftColor.Color.Name.ToString
+        Me.Color2 = BottomRightColor.Color.Name.ToString
     End Sub
 
     Private Function ColorDesdeTexto(ByVal texto As String) As System.Drawing.Color
