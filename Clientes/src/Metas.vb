@@ -1916,7 +1916,7 @@ Public Class Metas
 
 
         If Me.cmdGrabar.Text = "&Grabar" Then
-            If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODANHO", Me.TextBox2.Text, EmpCodigo) > 0 Then
+            If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODANHO", Me.TextBox2.Text, EmpCodigo & " and CODCOMISIONADMINISTRATIVA = " & Val(codigo_cod) & " and DESMES = '" & Label9.Text.Replace("'", "''") & "'") > 0 Then
                 If sentFuncion.Validar_Tabla("CODANHO", "METAS", "CODCOMISIONADMINISTRATIVA", codigo_cod, EmpCodigo) > 0 Then
                     If sentFuncion.Validar_Tabla("CODANHO", "METAS", "DESMES", Label9.Text, EmpCodigo) > 0 Then
                         Mensaje("La meta ya fue definida en este mes. Verificar!!!")
