@@ -259,16 +259,18 @@ Partial Public Class ImprimirChequesCambiados
     ''' SelectedIndex 0 throws when the list is empty.
     ''' </summary>
     Private Sub cargarcombobox5()
+        Dim indice As Integer = 0
         dr = sentFuncion.lista_moneda(EmpCodigo)
         ComboBox5.Tag = "0"
         Do While dr.Read
             ComboBox5.Items.Add(dr.Item("DESMONEDA"))
             If dr.Item("PRIORIDAD") = 1 Then
                 ComboBox5.Tag = dr.Item("CODMONEDA")
+                indice = ComboBox5.Items.Count - 1
             End If
         Loop
         dr.Close()
-        ComboBox5.SelectedIndex = 0
+        ComboBox5.SelectedIndex = indice
     End Sub
     Sub texto()
         Me.Label1.Text = "Cambio N°:"
