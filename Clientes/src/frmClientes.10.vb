@@ -225,8 +225,6 @@ Partial Public Class frmClientes
                 .Cells(colObservacionesObservaciones.Index).Value = txtObs.Replace(vbCrLf, " ")
             End With
         End If
-        ' The offline grid always ends with one blank row.
-        gridObservaciones.Rows.Add()
     End Sub
 
     ''' <summary>
