@@ -214,6 +214,7 @@ Partial Public Class MDIClientes2
         End If
 
         VarMantenimiento.ShowDialog()
+        VarMantenimiento.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem34_Click(ByVal sender As Object, _
@@ -239,6 +240,7 @@ Partial Public Class MDIClientes2
         End If
 
         varAplicarRecibo.ShowDialog()
+        varAplicarRecibo.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem35_Click(ByVal sender As Object, _
@@ -262,6 +264,7 @@ Partial Public Class MDIClientes2
         End If
 
         varCreditoAutomatico.ShowDialog()
+        varCreditoAutomatico.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem36_Click(ByVal sender As Object, _
@@ -285,6 +288,7 @@ Partial Public Class MDIClientes2
         End If
 
         varCobroCliente.ShowDialog()
+        varCobroCliente.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem38_Click(ByVal sender As Object, _

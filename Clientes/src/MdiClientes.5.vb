@@ -90,6 +90,7 @@ Partial Public Class MdiClientes
         ' Shown modally rather than through AbreForm, so the user must close it before returning
         ' to the main window.
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub MenuItem48_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem48.Click
@@ -433,6 +434,7 @@ Partial Public Class MdiClientes
         ' Modal, so the receipt application must be finished or cancelled before the user can use
         ' the main window again.
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub MenuItem69_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem69.Click

@@ -108,6 +108,7 @@ Partial Public Class MdiClientes
         Dim Form As New AcercaDe
         ' The About dialog opens modally with no access check.
         Form.ShowDialog()
+        Form.Dispose()
     End Sub
 
     Private Sub MenuItem79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem79.Click
@@ -301,6 +302,7 @@ Partial Public Class MdiClientes
             End If
 
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
@@ -317,6 +319,7 @@ Partial Public Class MdiClientes
             End If
 
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
