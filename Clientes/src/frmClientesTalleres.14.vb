@@ -87,6 +87,7 @@ Partial Public Class frmClientesTalleres
                 Dim resultado As Integer = conexion.Delete_BD_Local(Idioma.getstring(57504), Idioma.getstring(21729) & gridLlamadas.Rows(e.RowIndex).Cells(Idioma.getstring(37782)).Value)
                 RellenarLlamadas()
             End If
+            frm.Dispose()
         End If
     End Sub
 
