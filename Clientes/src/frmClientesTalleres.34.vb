@@ -151,7 +151,8 @@ Partial Public Class frmClientesTalleres
 
                     texto = ""
                 End If
-                selectFilter = campo & " LIKE '%" & texto & "%'"
+                ' Brackets, * and % match themselves and quotes are doubled, as in frmSelVehiculo.
+                selectFilter = campo & " LIKE '%" & System.Text.RegularExpressions.Regex.Replace(texto, "[\[\]*%]", "[$0]").Replace("'", "''") & "%'"
 
             End If
             bsVehiculos.Filter = selectFilter
