@@ -23,11 +23,6 @@ Partial Public Class Clientes
     Private max As New Funcion.Funcion
     Private myTrans As SqlTransaction
     Private strFecha As String
-    ''' <summary>
-    ''' The culture is used only to parse the current time into the recording timestamp. Passing
-    ''' True lets the user's regional overrides apply.
-    ''' </summary>
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Private fecha As DateTime
     Private b As DateTime
 
@@ -168,7 +163,7 @@ Partial Public Class Clientes
 
         cmd = cnn.CreateCommand()
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "ClientesEliminar")
@@ -226,7 +221,7 @@ Partial Public Class Clientes
         Dim cmd As SqlCommand
         cmd = cnn.CreateCommand()
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         ' Its own transaction name, which must match the name given to Rollback below.
@@ -289,7 +284,7 @@ Partial Public Class Clientes
             cmd.Parameters.AddWithValue("@web", web)
             cmd.Parameters.AddWithValue("@limcredito", limcredito)
             cmd.Parameters.AddWithValue("@fechaingreso", fechaingreso)
-            cmd.Parameters.AddWithValue("@fecgra", strFecha)
+            cmd.Parameters.AddWithValue("@fecgra", b)
             cmd.Parameters.AddWithValue("@porcentaje", porcentaje)
             cmd.Parameters.AddWithValue("@observacion", observacion)
             cmd.Parameters.AddWithValue("@diasvencimiento", diasVencimiento)
