@@ -29,7 +29,7 @@ Public Class CargoContacto
         End If
 
         ' FECGRA receives the current date and time as text, both on insert and on every update.
-        b = DateTime.Parse(Now(), formato)
+        b = Now
         strFecha = b
 
         Try
@@ -81,7 +81,7 @@ Public Class CargoContacto
     Public Function Modificar(ByVal codCargo As Integer, ByVal codUsuario As Integer, ByVal codEmpresa As String, ByVal numCargo As String, ByVal desCargo As String) As Boolean
         cnn = New SqlConnection
         cnn = ser.Abrir()
-        b = DateTime.Parse(Now(), formato)
+        b = Now
         strFecha = b
 
         Try

@@ -35,7 +35,7 @@ Public Class Ciudad
         If codCiudad = 0 Then
             codCiudad = 1
         End If
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
         Try
             sql = ""
@@ -83,7 +83,7 @@ Public Class Ciudad
         cnn = New SqlConnection
         cnn = ser.Abrir
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
         Try
             sql = ""

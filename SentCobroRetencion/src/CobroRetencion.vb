@@ -27,7 +27,7 @@ Partial Public Class CobroRetencion
         cmd = cnn.CreateCommand
         ' The timestamp is taken once per call, so the header and all its detail rows share the
         ' same FECGRA.
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CType(b, String)
         ' The transaction name must match the one passed to Rollback below.
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "CobranzasInsertar")
@@ -120,7 +120,7 @@ Partial Public Class CobroRetencion
         '' A MI VARIABLE cnn
         Dim cmd As SqlClient.SqlCommand
         cmd = cnn.CreateCommand
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CType(b, String)
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "CobranzasEliminar")
         cmd.Connection = cnn
@@ -162,7 +162,7 @@ Partial Public Class CobroRetencion
         '' A MI VARIABLE cnn
         Dim cmd As SqlClient.SqlCommand
         cmd = cnn.CreateCommand
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CType(b, String)
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "CobranzasModificar")
         cmd.Connection = cnn

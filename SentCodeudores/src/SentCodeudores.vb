@@ -34,7 +34,7 @@ Public Class SentCodeudores
         Dim oconec As New BD.ABD
         cnn = oconec.Abrir()
         cmd = cnn.CreateCommand
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresInsertar")
         cmd.Connection = cnn
@@ -81,7 +81,7 @@ Public Class SentCodeudores
         Dim oconec As New BD.ABD
         cnn = oconec.Abrir()
         cmd = cnn.CreateCommand
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresEliminar")
         cmd.Connection = cnn
@@ -127,7 +127,7 @@ Public Class SentCodeudores
         Dim oconec As New BD.ABD
         cnn = oconec.Abrir()
         cmd = cnn.CreateCommand
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresModificar")
         cmd.Connection = cnn

@@ -26,7 +26,7 @@ Public Class ContactoC
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
         ' FECHA ************
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
         ' PRIMARY KEY *************
         Dim max1 As Long
@@ -83,7 +83,7 @@ Public Class ContactoC
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
         ' FECHA ************
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         Try

@@ -58,7 +58,7 @@ Public Class SentDebitos
         Dim CodigoDeDebito As Long
         CodigoDeDebito = sentfuncion.Maximo("codDebito", "Debitos") + 1
 
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "DebitosInsertar")
         cmd.Connection = cnn
@@ -251,7 +251,7 @@ Public Class SentDebitos
         Dim objec As New BD.ABD
         cnn = objec.Abrir
         Dim cmd As SqlCommand = cnn.CreateCommand
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "DebitosEliminar")
         cmd.Connection = cnn
@@ -345,7 +345,7 @@ Public Class SentDebitos
         End If
         Dim CodIngreso As String = "NULL"
 
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "DebitosModificar")
         cmd.Connection = cnn

@@ -55,7 +55,7 @@ Partial Public Class DebitosCliente
         End If
         ' One timestamp is taken per call and written as FECGRA on the sale and on every
         ' instalment, so all rows from one save share it.
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
         Dim myTrans As SqlTransaction
         ' The transaction is named so that Rollback can refer to the same name. Every insert below
@@ -217,7 +217,7 @@ Partial Public Class DebitosCliente
         Dim i As Integer
         Dim imp As String
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = b
 
         sql = ""

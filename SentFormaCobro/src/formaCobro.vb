@@ -34,7 +34,7 @@ Public Class formaCobro
         If codplancuenta = "" OrElse codplancuenta = 0 Then
             codplancuenta = "NULL"
         End If
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CStr(b)
         ''Creamos la transaccion
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "TipoFormaCobroInsertar")
@@ -93,7 +93,7 @@ Public Class formaCobro
         Dim abd As New BD.ABD()
         cnn = abd.Abrir()
         Dim cmd As SqlCommand = cnn.CreateCommand
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CStr(b)
         ''Creamos la transaccion
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "FormaCobroEliminar")
@@ -133,7 +133,7 @@ Public Class formaCobro
         cnn = abd.Abrir()
         Dim cmd As SqlCommand = cnn.CreateCommand
 
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CStr(b)
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "FormaCobroModificar")
 
@@ -246,7 +246,7 @@ Public Class formaCobro
         ' CStr formats with the thread's current culture, not es-PY. SQL Server must parse
         ' that text under its own date settings, unlike the getdate() used by the other
         ' writes.
-        b = DateTime.Parse(Now, formato)
+        b = Now
         strFecha = CStr(b)
         Dim priori0, priori1 As String
         priori0 = "0"

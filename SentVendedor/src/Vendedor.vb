@@ -27,9 +27,9 @@ Public Class Vendedor
         Else
             usu = Usuario
         End If
-        ' Now is turned to text and parsed with the es-PY culture; strFecha holds it as text
-        ' again and is embedded quoted as FECGRA.
-        b = Date.Parse(Now, formato)
+        ' Now is taken as it is; strFecha holds it as text and is embedded quoted as
+        ' FECGRA.
+        b = Now
         strFecha = b
         Try
             sql = ""
@@ -72,7 +72,7 @@ Public Class Vendedor
     Public Function Modificar(ByVal codVendedor As Integer, ByVal codUsuario As Integer, ByVal numVendedor As String, ByVal desVendedor As String, ByVal Usuario As Long) As Boolean
         cnn = New SqlConnection
         cnn = ser.Abrir()
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         Dim usu As String
         If Usuario = 0 Then
