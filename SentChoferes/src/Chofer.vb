@@ -109,7 +109,7 @@ Public Class Chofer
 
             Try
 
-                myTrans.Rollback("EliminarcodChofer")
+                myTrans.Rollback("EliminarChofer")
             Catch exr As SqlClient.SqlException
                 If myTrans.Connection IsNot Nothing Then
 
@@ -156,7 +156,7 @@ Public Class Chofer
 
             Try
 
-                myTrans.Rollback("ModificarDESChofer")
+                myTrans.Rollback("ModificarChofer")
             Catch exr As SqlClient.SqlException
                 If myTrans.Connection IsNot Nothing Then
 

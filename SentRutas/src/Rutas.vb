@@ -108,7 +108,7 @@ Public Class Rutas
         Catch ex As Exception
 
             Try
-                myTrans.Rollback("EliminarcodRuta")
+                myTrans.Rollback("EliminarRuta")
             Catch es As SqlException
                 If (myTrans.Connection IsNot Nothing) Then
                     Return False
@@ -163,7 +163,7 @@ Public Class Rutas
         Catch ex As Exception
 
             Try
-                myTrans.Rollback("ModificarDESRuta")
+                myTrans.Rollback("ModificarRuta")
             Catch es As SqlException
                 If (myTrans.Connection IsNot Nothing) Then
                     Return False

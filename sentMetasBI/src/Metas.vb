@@ -82,7 +82,7 @@ Public Class Metas
             Insertar = maximoMeta
         Catch ex As Exception
             Try
-                myTrans.Rollback("METASINSERTAR")
+                myTrans.Rollback("METAS")
             Catch ex1 As SqlException
                 If myTrans.Connection IsNot Nothing Then
                     Insertar = 0
@@ -222,7 +222,7 @@ Public Class Metas
         Catch ex As Exception
             MsgBox(ex.ToString)
             Try
-                myTrans.Rollback("METASMODIFICAR")
+                myTrans.Rollback("METAS")
             Catch ex1 As SqlException
                 If myTrans.Connection IsNot Nothing Then
                     Modificar = 0
@@ -266,7 +266,7 @@ Public Class Metas
             Return True
         Catch ex As Exception
             Try
-                myTrans.Rollback("MetasEliminar")
+                myTrans.Rollback("METASELIMINAR")
             Catch ex1 As SqlException
                 If myTrans.Connection IsNot Nothing Then
                     Return False
