@@ -324,7 +324,7 @@ Public Class SentComisiAdminis
 
 				sql = sql & "INSERT INTO TRANSFERENCIAENTREGA (CODENTREGA, CODTRANSFERENCIA, CODPRODUCTO,CANTIDAD, CODSUCURSAL, FECHAENTREGA, CODUSUARIO, CODEMPRESA, " & vbNewLine & _
 				"FECGRA,OBSERVACION) VALUES(" & vbNewLine & _
-				" ISNULL((SELECT MAX(CODENTREGA)+1 FROM TRANSFERENCIAENTREGA WITH(NOLOCK)),1), " & codTransferencia & ", " & p_codproducto & " ,@CANTENTREGA" & i & "," & vbNewLine & _
+				" ISNULL((SELECT MAX(CODENTREGA)+1 FROM TRANSFERENCIAENTREGA WITH(UPDLOCK, HOLDLOCK)),1), " & codTransferencia & ", " & p_codproducto & " ,@CANTENTREGA" & i & "," & vbNewLine & _
 				" " & codSucursal & ", CONVERT(VARCHAR(10), GETDATE(),103) , " & codUsuario & ", " & vbNewLine & _
 				" " & codEmpresa & ", GETDATE(),'') " & vbNewLine
 				cmd.Parameters.AddWithValue("@CANTENTREGA" & i, p_cantidad)
