@@ -197,8 +197,11 @@ Partial Public Class CambioEstadoChequeRecibido2018
         sql = "SELECT NUMCHEQUE, CODBANCO FROM CHEQUERECIBIDO WHERE CODEMPRESA = " & codempresa & ""
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
@@ -297,8 +300,11 @@ Partial Public Class CambioEstadoChequeRecibido2018
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@NUMCHEQUE", If(numcheque, ""))
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
