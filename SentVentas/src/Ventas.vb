@@ -37,10 +37,9 @@ Public Class Ventas
         ' the transaction starts. A result of 0 becomes 1, so a successful call never returns 0.
         codventas = max.MaximoMas1("CODventa", "ventaS", cnn)
         If codventas = 0 Then codventas = 1
-        ' Now is turned into text with the current culture and parsed with es-PY. strFecha then
-        ' holds the time as text in the current culture and goes into FECGRA as a quoted literal,
-        ' as fecha_venta does, so the server must accept that date format.
-        b = Date.Parse(Now, formato)
+        ' strFecha holds the time as text in the current culture and goes into FECGRA as a quoted
+        ' literal, as fecha_venta does, so the server must accept that date format.
+        b = Now
         strFecha = b
 
         ' This name is the one passed to Rollback below, which rolls back the whole transaction.
@@ -329,7 +328,7 @@ Public Class Ventas
         Dim myTrans As SqlClient.SqlTransaction = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "Comprobanteventas")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
-        b = Date.Parse(Now, formato)
+        b = Now
         strFecha = b
         Dim codventa As Long
         Dim existe As Integer
