@@ -169,8 +169,11 @@ Public Class Iva
         da = New System.Data.SqlClient.SqlDataAdapter("SELECT CODUSUARIO, RTRIM(DESIVA) AS DESIVA, RTRIM(NUMIVA) AS NUMIVA, FECGRA, PORCENTAJEIVA, COHEFICIENTE, PRIORIDAD FROM IVA WHERE CODIVA = " & codigo_de_busqueda & " AND CODEMPRESA = " & cod_empresa & "", cnn)
 
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
 
         Return ds
     End Function
