@@ -58,6 +58,38 @@ Public Class ChequesTests
         End Try
     End Sub
 
+    'Closes the message box a failed save opens, so the test sees its result instead of waiting on it.
+    Private Shared Function CerrarMensajes() As System.Windows.Forms.Timer
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim abiertas As System.Windows.Forms.FormCollection = System.Windows.Forms.Application.OpenForms
+                               For n As Integer = abiertas.Count - 1 To 0 Step -1
+                                   If abiertas(n).GetType().Name.Contains("MessageBox") Then abiertas(n).Close()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    'Under es-PY an amount and a rate with a fraction are saved as they are (the decimal comma must not reach the SQL text).
+    <Fact>
+    Public Sub IngresoCheque_ModificarKeepsFractionalAmountAndRate()
+        Dim i As New sentIngresoCheques.IngresoCheque
+        Dim mensajes As System.Windows.Forms.Timer = CerrarMensajes()
+        Try
+            IngresarCheque()
+            Dim cobranza As Long = CLng(i.DsRecorrerDescripcion("0012345", 98151, Emp).Tables(0).Rows(0)("CODCOBRANZA"))
+            Assert.True(i.Modificar(cobranza, 98151, "0012345", 98151, 98151, 98151, "15/03/2024", "16/03/2024", "31/05/2024",
+                                    98151, 98151, "Ana Vera", 1750000.5D, 98151, 7350.25D, 7350.25D, 1, CStr(Emp)))
+            Assert.Equal(1750000.5D, CDec(Valor("SELECT IMPORTE FROM CHEQUERECIBIDO WHERE CODEMPRESA = @p0", Emp)))
+            Assert.Equal(7350.25D, CDec(Valor("SELECT COTIZACION1 FROM CHEQUERECIBIDO WHERE CODEMPRESA = @p0", Emp)))
+            Assert.Equal(1750000.5D, CDec(Valor("SELECT IMPORTECOBRO FROM COBRANZAS WHERE CODEMPRESA = @p0", Emp)))
+        Finally
+            mensajes.Dispose()
+            Terminar()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CambioEstadoChequeRecibido_ChangesStateAndDueDate()
         Dim c As New SentCambioEstadoChequeRecibido.CambioEstadoChequeRecibido
