@@ -84,6 +84,24 @@ Public Class VentasTests
         End Try
     End Sub
 
+    'A change to 1.500 units (thousands dot, as the screen shows it) stores 1500 on the line and deducts 1500 from stock.
+    <Fact>
+    Public Sub Ventas_ModificarReadsThousandsDotInQuantities()
+        Dim v As New SentVentas.Ventas
+        Try
+            Dim cod As Long = v.insertar(0, 98171, 1, Emp, 98171, 98171, 98171, "", New Date(2024, 3, 15), "1", "1", "0", "100000000", "10000000", "0", "0",
+                                         98171, 0, "2", Lineas("1.000"), Cuotas("110.000.000"), "2", "127.0.0.1")
+            Assert.Equal(-1000D, Stock())
+            Assert.True(v.Modificar(cod, 98171, 1, Emp, 98171, 98171, 98171, "42", New Date(2024, 3, 15), "1", "1", "0", "150000000", "15000000", "0", "0",
+                                    98171, "0", 2, Lineas("1.500"), Cuotas("165.000.000"), "2"))
+            Assert.Equal(1500D, CDec(Valor("SELECT CANTIDADVENTA FROM VENTASDETALLE WHERE CODVENTA = @p0", cod)))
+            Assert.Equal(100000D, CDec(Valor("SELECT PRECIOVENTANETO FROM VENTASDETALLE WHERE CODVENTA = @p0", cod)))
+            Assert.Equal(-1500D, Stock())
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Tintometrico_InsertReadChangeDelete()
         Dim t As New SentTintometrico.SentTintometrico
