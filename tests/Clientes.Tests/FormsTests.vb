@@ -259,6 +259,38 @@ Public Class FormsTests
     End Sub
 
     <Fact>
+    Public Sub CambioEstadoChequeRecibido2018_AfterCancelarSavesTheChequeOnShow()
+        Ejecutar({"INSERT INTO CHEQUERECIBIDO (NUMCHEQUE, CODBANCO, CODCOBRANZA, CODEMPRESA, CODESTADO, CODMONEDA, FECHAVCTO, FECHA_INGRESO, IMPORTE, LIBRADOR, CODLIBRADOR) VALUES ('CH94', 9201, 9201, 920, 9201, 9201, '2026-06-15', '2026-03-05', 80000, 'LIBRADOR UNO', 9201)"})
+        Dim f As New CambioEstadoChequeRecibido2018
+        Dim t As System.Windows.Forms.Timer = Elegir("CH94")
+        Try
+            f.Show()
+            CType(f.Controls.Find("cmdBuscarCodigo", True)(0), Button).PerformClick()
+            Assert.Equal("CH94", f.Controls.Find("TextBox2", True)(0).Text.Trim)
+            ' Cancelar shows the list's first cheque instead of the one picked.
+            CType(f.Controls.Find("cmdModificar", True)(0), Button).PerformClick()
+            CType(f.Controls.Find("cmdCancelar", True)(0), Button).PerformClick()
+            Assert.Equal("CH92", f.Controls.Find("TextBox2", True)(0).Text.Trim)
+            CType(f.Controls.Find("cmdModificar", True)(0), Button).PerformClick()
+            Dim estado As Control = f.Controls.Find("TextBox8", True)(0)
+            estado.Text = "E93"
+            estado.Tag = 9202
+            f.Controls.Find("TextBox7", True)(0).Text = "01/07/2026"
+            Dim librador As Control = f.Controls.Find("TextBox12", True)(0)
+            librador.Text = "L91"
+            librador.Tag = 9201
+            CType(f.Controls.Find("cmdGrabar", True)(0), Button).PerformClick()
+            Assert.Equal("9202", Principal.funcion.Descripcion_Tabla("CODESTADO", "CHEQUERECIBIDO", "IMPORTE", 70000, 920))
+            Assert.Equal("CH92", Principal.funcion.Descripcion_Tabla("NUMCHEQUE", "CHEQUERECIBIDO", "IMPORTE", 70000, 920))
+            Assert.Equal("9201", Principal.funcion.Descripcion_Tabla("CODESTADO", "CHEQUERECIBIDO", "IMPORTE", 80000, 920))
+            Assert.Equal("CH94", Principal.funcion.Descripcion_Tabla("NUMCHEQUE", "CHEQUERECIBIDO", "IMPORTE", 80000, 920))
+        Finally
+            t.Dispose()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CircuitoVisitas_AddsTheDayToTheCircuitAndHistorialTablasShowsItsAudit()
         Dim t As System.Windows.Forms.Timer = CerrarMensajes()
         Dim f As New CircuitoVisitas
