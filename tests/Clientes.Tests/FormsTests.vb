@@ -221,6 +221,31 @@ Public Class FormsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CambioPoseedorCheque_TotalsTheMarkedChequesOfTheGridRowsClicked()
+        Ejecutar({"INSERT INTO CHEQUERECIBIDO (NUMCHEQUE, CODBANCO, CODCOBRANZA, CODEMPRESA, CODESTADO, CODMONEDA, FECHAVCTO, FECHA_INGRESO, IMPORTE, LIBRADOR, CODLIBRADOR) VALUES ('CH95', 9201, 9201, 920, 9201, 9201, '2026-07-01', '2026-03-05', 1500000000, 'LIBRADOR UNO', 9201)",
+                  "INSERT INTO CHEQUERECIBIDO (NUMCHEQUE, CODBANCO, CODCOBRANZA, CODEMPRESA, CODESTADO, CODMONEDA, FECHAVCTO, FECHA_INGRESO, IMPORTE, LIBRADOR, CODLIBRADOR) VALUES ('CH96', 9201, 9201, 920, 9201, 9201, '2026-08-01', '2026-03-05', 1000000000, 'LIBRADOR UNO', 9201)"})
+        Dim f As New CambioPoseedorCheque
+        Try
+            f.Show()
+            Dim grilla As DataGridView = CType(f.Controls.Find("dgCheques", True)(0), DataGridView)
+            Dim total As Control = f.Controls.Find("TxtMoneda4", True)(0)
+            ' A click on a row's Convertir cell marks or unmarks it, as the user's click does.
+            Dim clic As Action(Of Integer) = Sub(fila) GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grilla, New Object() {New DataGridViewCellEventArgs(grilla.Columns("Convertir").Index, fila)})
+            Assert.Equal(New String() {"CH92", "CH95", "CH96"}, grilla.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("NroCheque").Value.ToString()).ToArray())
+            clic(1)
+            clic(2)
+            Assert.Equal("2.500.000.000", total.Text)
+            ' Sorted by amount, the first grid row is CH95: unmarking it leaves CH96 alone.
+            grilla.Sort(grilla.Columns("Monto"), System.ComponentModel.ListSortDirection.Descending)
+            Assert.Equal("CH95", grilla.Rows(0).Cells("NroCheque").Value.ToString())
+            clic(0)
+            Assert.Equal("1.000.000.000", total.Text)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Picks, in the search dialog the screen opens, the row that texto filters to.
     ''' </summary>
