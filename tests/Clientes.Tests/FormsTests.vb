@@ -67,7 +67,7 @@ Public Class FormsTests
                 "DELETE FROM FACTURAAFECTADA WHERE CODEMPRESA = 920", "DELETE FROM CHEQUERECIBIDO WHERE CODEMPRESA = 920", "DELETE FROM CAMBIOCHEQUEDET WHERE CODCAMBIO = 9201",
                 "DELETE FROM CAMBIOCHEQUE WHERE CODEMPRESA = 920", "DELETE FROM PAGARECUOTAS WHERE CODPAGARE = 9201", "DELETE FROM PAGARE WHERE CODEMPRESA = 920",
                 "DELETE FROM TINTOMETRICO WHERE CODEMPRESA = 920", "DELETE FROM LIBRADOR WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITOVISITAS WHERE CODEMPRESA = 920",
-                "DELETE FROM AUDITORIATABLAS WHERE EMPRESA = 920", "DELETE FROM DEVOLUCION WHERE CODEMPRESA = 920", "DELETE FROM POSEEDORCHEQUES WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITO WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITODIAS WHERE CODEMPRESA = 920", "DELETE FROM CIUDAD WHERE CODEMPRESA = 920", "DELETE FROM DEPARTAMENTO WHERE CODEMPRESA = 920", "DELETE FROM PAIS WHERE CODEMPRESA = 920"}
+                "DELETE FROM AUDITORIATABLAS WHERE EMPRESA = 920", "DELETE FROM DEVOLUCION WHERE CODEMPRESA = 920", "DELETE FROM POSEEDORCHEQUES WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITO WHERE CODEMPRESA = 920", "DELETE FROM CIRCUITODIAS WHERE CODEMPRESA = 920", "DELETE FROM CIUDAD WHERE CODEMPRESA = 920", "DELETE FROM DEPARTAMENTO WHERE CODEMPRESA = 920", "DELETE FROM PAIS WHERE CODEMPRESA = 920", "DELETE FROM IVA WHERE CODEMPRESA = 920"}
         End Get
     End Property
 
@@ -311,6 +311,30 @@ Public Class FormsTests
             Assert.Equal("CH94", Principal.funcion.Descripcion_Tabla("NUMCHEQUE", "CHEQUERECIBIDO", "IMPORTE", 80000, 920))
         Finally
             t.Dispose()
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MagicIVA_EnterWithTheTaxBoxEmptyAddsNoLine()
+        Ejecutar({"INSERT INTO IVA (CODIVA, CODEMPRESA, NUMIVA, DESIVA, PORCENTAJEIVA, COHEFICIENTE) VALUES (9201, 920, 'I10', 'IVA 10', 10, 1.1)"})
+        Dim f As New frmmagicIVA
+        Try
+            f.Show()
+            Dim codigo As Control = f.Controls.Find("TextBox1", True)(0)
+            codigo.Text = "I10"
+            GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(codigo, New Object() {EventArgs.Empty})
+            Assert.Equal("IVA 10", f.Controls.Find("TextBox2", True)(0).Text)
+            f.Controls.Find("TxtMoneda1", True)(0).Text = "1100"
+            ' Enter in the amount box, then in the tax box left empty.
+            Dim enter As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            enter.Invoke(f.Controls.Find("TxtMoneda1", True)(0), New Object() {New KeyPressEventArgs(ChrW(13))})
+            Dim impuesto As Control = f.Controls.Find("TxtMoneda3", True)(0)
+            Assert.Equal("", impuesto.Text)
+            enter.Invoke(impuesto, New Object() {New KeyPressEventArgs(ChrW(13))})
+            Assert.Equal(0, f.mIva.Rows.Count)
+            Assert.Equal("I10", codigo.Text)
+        Finally
             f.Close()
         End Try
     End Sub
