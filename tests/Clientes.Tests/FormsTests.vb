@@ -178,6 +178,8 @@ Public Class FormsTests
     Public Sub SaldoClientesCtaContable_AddsTheBalancesOfEachAccount()
         Dim t As System.Windows.Forms.Timer = CerrarMensajes()
         Try
+            ' With the account boxes left empty every account is listed.
+            Assert.Equal(New String() {"1.1.01"}, Columna(Mostrar(New SaldoClientesCtaContable, "cmdMostrar", "TextBox7=G92", "TxtMoneda1=1"), "Campo1"))
             Dim pantalla As New SaldoClientesCtaContable
             pantalla.Show()
             Dim cuentaDigitada As String = Cuenta(pantalla)
