@@ -165,6 +165,8 @@ Public Class FormsTests
         Dim pendientes As DataTable = Mostrar(New RangoCobroAplicacion, "cmdMostrar")
         Assert.Equal(New String() {"REC-92"}, Columna(pendientes, "Campo3"))
         Assert.Equal(40000D, CDec(pendientes.Rows(0)("Campo7")))
+        ' With the account boxes left empty every account is listed.
+        Assert.Equal(New String() {"1.1.01"}, Columna(Mostrar(New RangoCobroAplicacionCtaContable, "cmdMostrar"), "Campo1"))
         Dim pantalla As New RangoCobroAplicacionCtaContable
         pantalla.Show()
         Dim cuentaDigitada As String = Cuenta(pantalla)
