@@ -274,9 +274,10 @@ Partial Public Class frmClientesTalleres
         If visualizarTickets Then
             frRegistros.Visible = True
             gridVentas.Height = frRegistros.Top - gridVentas.Top - 3
+        Else
+            gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 3
         End If
 
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 3
         CambiarTamañoBoton(sender)
 
     End Sub
@@ -314,9 +315,10 @@ Partial Public Class frmClientesTalleres
         If visualizarTickets Then
             frRegistros.Visible = True
             gridVentas.Height = frRegistros.Top - gridVentas.Top - 3
+        Else
+            gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 3
         End If
 
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - 3
         CambiarTamañoBoton(sender)
 
     End Sub

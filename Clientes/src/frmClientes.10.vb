@@ -263,8 +263,9 @@ Partial Public Class frmClientes
         If mostrarRegistros Then
             frRegistros.Visible = True
             gridVentas.Height = frRegistros.Top - gridVentas.Top - MARGEN_GRID_VENTAS
+        Else
+            gridVentas.Height = lblLeyenda.Top - gridVentas.Top - MARGEN_GRID_VENTAS
         End If
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - MARGEN_GRID_VENTAS
 
         CambiarTamañoBoton(sender)
 
@@ -298,8 +299,9 @@ Partial Public Class frmClientes
         If mostrarRegistros Then
             frRegistros.Visible = True
             gridVentas.Height = frRegistros.Top - gridVentas.Top - MARGEN_GRID_VENTAS
+        Else
+            gridVentas.Height = lblLeyenda.Top - gridVentas.Top - MARGEN_GRID_VENTAS
         End If
-        gridVentas.Height = lblLeyenda.Top - gridVentas.Top - MARGEN_GRID_VENTAS
 
         CambiarTamañoBoton(sender)
 
