@@ -77,6 +77,7 @@ Partial Public Class frmClientes
         If frmE.ShowDialog = DialogResult.OK Then
             eliminado = True
         End If
+        frmE.Dispose()
 
         Return eliminado
     End Function

@@ -114,6 +114,7 @@ Partial Public Class frmClientes
                 MyCliente.Delete_BD_Local("ObservacionesLlamadas", "id=" & gridLlamadas.Rows(e.RowIndex).Cells("Diferencia").Value)
                 MontarGridLlamadas()
             End If
+            frm_Eliminar.Dispose()
 
         End If
 
