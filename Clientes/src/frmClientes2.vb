@@ -76,7 +76,7 @@ Partial Public Class frmClientes
                 End If
 
             ElseIf e.ColumnIndex = gridPagos.Columns("Eliminar").Index Then
-                If e.RowIndex > 0 Then
+                If e.RowIndex >= 0 Then
                     Dim resp As MsgBoxResult = MsgBox("¿ Estás seguro de eliminar el PAGO en la LINEA SELECCIONADA?", MsgBoxStyle.YesNo, "Eliminar Linea")
                     If resp = MsgBoxResult.Yes Then
 
