@@ -71,14 +71,6 @@ Public Class CambioEstadoComisionChequeRecibido
     Private Sub CambioEstadoChequeRecibido_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Me.Refresh()
     End Sub
-    Private Function ColorDesdeNombre(ByVal nombre As String) As System.Drawing.Color
-        Dim argb As Integer
-        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(nombre)
-        If Not c.IsKnownColor AndAlso Integer.TryParse(nombre, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, argb) Then
-            c = System.Drawing.Color.FromArgb(argb)
-        End If
-        Return c
-    End Function
     ''' <summary>
     ''' Reads the add entries under configuration/Usuario in ElriVo.xml, next to the assembly.
     ''' CambioEstadoChequera "1" maximises the window, and the two Color keys set the gradient ends.

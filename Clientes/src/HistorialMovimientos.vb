@@ -78,25 +78,16 @@ Public Class HistorialMovimientos
         For Each myNode In MiXmlDocument("configuration")("Usuario")
             If myNode.Name = "add" Then
                 If myNode.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color1" Then
-                    TopLeftColor.Color = ColorDesdeTexto(myNode.Attributes.GetNamedItem("value").Value.ToString)
+                    TopLeftColor.Color = ColorDesdeNombre(myNode.Attributes.GetNamedItem("value").Value.ToString)
                 End If
                 If myNode.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color2" Then
-                    BottomRightColor.Color = ColorDesdeTexto(myNode.Attributes.GetNamedItem("value").Value.ToString)
+                    BottomRightColor.Color = ColorDesdeNombre(myNode.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         Next
         Color1 = TopLeftColor.Color.Name.ToString
         Color2 = BottomRightColor.Color.Name.ToString
     End Sub
-
-    Private Function ColorDesdeTexto(ByVal texto As String) As System.Drawing.Color
-        Dim color As System.Drawing.Color = System.Drawing.Color.FromName(texto)
-        Dim argb As Integer
-        If Not color.IsKnownColor AndAlso Integer.TryParse(texto, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, argb) Then
-            Return System.Drawing.Color.FromArgb(argb)
-        End If
-        Return color
-    End Function
 
     ''' <summary>
     ''' Only existing keys are updated; no node is added when a key is absent. The whole file is

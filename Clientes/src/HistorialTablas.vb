@@ -75,25 +75,16 @@ Public Class HistorialTablas
         For Each cr In xd("configuration")("Usuario")
             If cr.Name = "add" Then
                 If cr.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color1" Then
-                    TopLeftColor.Color = ColorDesdeTexto(cr.Attributes.GetNamedItem("value").Value.ToString)
+                    TopLeftColor.Color = ColorDesdeNombre(cr.Attributes.GetNamedItem("value").Value.ToString)
                 End If
                 If cr.Attributes.GetNamedItem("key").Value = Me.Name.ToString & "Color2" Then
-                    BottomRightColor.Color = ColorDesdeTexto(cr.Attributes.GetNamedItem("value").Value.ToString)
+                    BottomRightColor.Color = ColorDesdeNombre(cr.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         Next
         Me.Color1 = TopLeftColor.Color.Name.ToString
         Me.Color2 = BottomRightColor.Color.Name.ToString
     End Sub
-
-    Private Function ColorDesdeTexto(ByVal texto As String) As System.Drawing.Color
-        Dim color As System.Drawing.Color = System.Drawing.Color.FromName(texto)
-        Dim argb As Integer
-        If Not color.IsKnownColor AndAlso Integer.TryParse(texto, Globalization.NumberStyles.HexNumber, Globalization.CultureInfo.InvariantCulture, argb) Then
-            Return System.Drawing.Color.FromArgb(argb)
-        End If
-        Return color
-    End Function
 
     Private Sub _Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim assembly1 As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly

@@ -175,4 +175,16 @@ Public Module Principal
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Turns a colour name a screen saved (Color.Name) back into the colour: a known colour by its
+    ''' name, a custom one by the hexadecimal ARGB value its name holds.
+    ''' </summary>
+    Public Function ColorDesdeNombre(ByVal nombre As String) As System.Drawing.Color
+        Dim argb As Integer
+        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(nombre)
+        If Not c.IsKnownColor AndAlso Integer.TryParse(nombre, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, argb) Then
+            c = System.Drawing.Color.FromArgb(argb)
+        End If
+        Return c
+    End Function
 End Module

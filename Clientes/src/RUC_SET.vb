@@ -94,15 +94,6 @@ Partial Public Class RUC_SET
 
     End Sub
 
-    Private Function ColorDesdeNombre(ByVal nombre As String) As System.Drawing.Color
-        Dim c As System.Drawing.Color = System.Drawing.Color.FromName(nombre)
-        If Not c.IsKnownColor Then
-            Dim argb As Integer
-            If Integer.TryParse(nombre, System.Globalization.NumberStyles.HexNumber, Nothing, argb) Then c = System.Drawing.Color.FromArgb(argb)
-        End If
-        Return c
-    End Function
-
     Private Sub _Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim assembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
         Dim fiConfig As IO.FileInfo = New IO.FileInfo(IO.Path.GetDirectoryName(assembly.Location) & "\ElriVo.xml")

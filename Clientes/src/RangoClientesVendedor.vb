@@ -95,21 +95,6 @@ Public Class RangoClientesVendedor
     End Sub
 
     ''' <summary>
-    ''' Turns a saved colour name back into a colour. Custom colours are saved as their ARGB hex
-    ''' name, which FromName does not recognise.
-    ''' </summary>
-    Private Function ColorDesdeNombre(ByVal nombre As String) As Color
-        Dim c As Color = Color.FromName(nombre)
-        If Not c.IsKnownColor Then
-            Try
-                Return Color.FromArgb(Convert.ToInt32(nombre, 16))
-            Catch
-            End Try
-        End If
-        Return c
-    End Function
-
-    ''' <summary>
     ''' Writes the window state and colour names back to the same "add" entries and saves the file.
     ''' Keys not already in the file are never created.
     ''' </summary>
