@@ -96,11 +96,11 @@ Partial Public Class Tintometrico
                     End If
 
                     If nodo.Attributes.GetNamedItem("key").Value = Me.Name.ToString + "Color1" Then
-                        ' Colours are stored as Color.Name text and read back with LeerColor.
-                        TopLeftColor.Color = LeerColor(nodo.Attributes.GetNamedItem("value").Value.ToString)
+                        ' Colours are stored as Color.Name text and read back with ColorDesdeNombre.
+                        TopLeftColor.Color = ColorDesdeNombre(nodo.Attributes.GetNamedItem("value").Value.ToString)
                     End If
                     If nodo.Attributes.GetNamedItem("key").Value = Me.Name.ToString + "Color2" Then
-                        BottomRightColor.Color = LeerColor(nodo.Attributes.GetNamedItem("value").Value.ToString)
+                        BottomRightColor.Color = ColorDesdeNombre(nodo.Attributes.GetNamedItem("value").Value.ToString)
                     End If
                 End If
             End While
@@ -109,20 +109,6 @@ Partial Public Class Tintometrico
                 TryCast(enum1, IDisposable).Dispose()
         End Try
     End Sub
-
-    ''' <summary>
-    ''' Turns Color.Name text back into a colour: known names directly, otherwise as hex ARGB.
-    ''' </summary>
-    Private Function LeerColor(ByVal valor As String) As Color
-        Dim c As Color = Color.FromName(valor)
-        If Not c.IsKnownColor Then
-            Dim argb As Integer
-            If Integer.TryParse(valor, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, argb) Then
-                c = Color.FromArgb(argb)
-            End If
-        End If
-        Return c
-    End Function
 
     ''' <summary>
     ''' Rewrites only add entries already in the file; a key that is absent is not created. The file
