@@ -149,10 +149,4 @@ Partial Public Class frmClientes
             End If
         End If
     End Sub
-
-    Private Sub frVisor_SeleccionaCliente()
-        ' The code is read from the viewer currently held in frVisor.
-        codigo = frVisor.codCliente
-        ConsultaClientes()
-    End Sub
 End Class
