@@ -152,7 +152,7 @@ Partial Public Class frmClientesTalleres
                     texto = ""
                 End If
                 ' Brackets, * and % match themselves and quotes are doubled, as in frmSelVehiculo.
-                selectFilter = campo & " LIKE '%" & System.Text.RegularExpressions.Regex.Replace(texto, "[\[\]*%]", "[$0]").Replace("'", "''") & "%'"
+                selectFilter = campo & " LIKE '%" & frmSelVehiculo.EscaparLike(texto) & "%'"
 
             End If
             bsVehiculos.Filter = selectFilter

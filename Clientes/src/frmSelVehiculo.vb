@@ -94,7 +94,7 @@ Public Class frmSelVehiculo
         End Try
 
     End Function
-    Private Function EscaparLike(ByVal valor As String) As String
+    Public Shared Function EscaparLike(ByVal valor As String) As String
         Dim sb As New System.Text.StringBuilder()
         For Each c As Char In valor
             Select Case c
