@@ -13,7 +13,6 @@ Public Class CargoContacto
     Dim cnn As SqlClient.SqlConnection
     Dim codCargo As Long
     Dim strFecha As String
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Dim fecha As DateTime
     Dim b As DateTime
     Public Function Insertar(ByVal codUsuario As Integer, ByVal codEmpresa As String, ByVal numCargo As String, ByVal desCargo As String) As Integer

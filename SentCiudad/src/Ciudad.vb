@@ -12,7 +12,6 @@ Public Class Ciudad
     Dim da As SqlDataAdapter
     Dim cnn As SqlConnection
     Dim strFecha As String
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Dim fecha As DateTime
     Dim b As DateTime
 

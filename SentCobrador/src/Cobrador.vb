@@ -18,7 +18,6 @@ Public Class Cobrador
     Private da As SqlDataAdapter
     Private cnn As SqlConnection
     Private strFecha As String
-    Private formato As New CultureInfo("es-PY", True)
     Private fecha As Date
     Private b As Date
 

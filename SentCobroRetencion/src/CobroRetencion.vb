@@ -9,7 +9,6 @@ Partial Public Class CobroRetencion
     Dim cnn As SqlClient.SqlConnection
     Dim myTrans As SqlClient.SqlTransaction
     Dim strFecha As String
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Dim fecha As DateTime
     Dim b As DateTime
 

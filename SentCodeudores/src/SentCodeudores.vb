@@ -13,7 +13,6 @@ Public Class SentCodeudores
     Private cnn As SqlClient.SqlConnection
     Private myTrans As SqlClient.SqlTransaction
     Private strFecha As String
-    Private formato As New System.Globalization.CultureInfo("es-PY", True)
     Private fecha As Date
     Private b As Date
 #End Region

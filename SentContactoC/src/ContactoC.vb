@@ -16,7 +16,6 @@ Public Class ContactoC
     Dim da As SqlClient.SqlDataAdapter
     Dim cnn As SqlClient.SqlConnection
     Dim strFecha As String
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Dim fecha As DateTime
     Dim b As DateTime
 

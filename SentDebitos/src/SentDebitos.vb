@@ -18,7 +18,6 @@ Public Class SentDebitos
     Dim dtCodigo As DataTable
     Dim i As Integer
     Private strFecha As String
-    Private formato As New CultureInfo("es-PY", True)
     Dim fecha As Date
     Dim b As Date
     Dim detordenpago As New DataTable("DETALLE")

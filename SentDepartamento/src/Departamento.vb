@@ -17,7 +17,6 @@ Public Class Departamento
     Private da As SqlClient.SqlDataAdapter
     Private cnn As SqlClient.SqlConnection
     Private strFecha As String
-    Private formato As New Globalization.CultureInfo("es-PY", True)
     Private fecha As Date
     Private b As Date
 

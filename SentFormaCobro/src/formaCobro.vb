@@ -14,7 +14,6 @@ Public Class formaCobro
     Private myTrans As SqlTransaction
     Dim sentfuncion As New Funcion.Funcion
     Dim strFecha As String
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Dim fecha, b As DateTime
 
     '// insertar con autonumerico

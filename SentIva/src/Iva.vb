@@ -12,7 +12,6 @@ Public Class Iva
     Private cnn As System.Data.SqlClient.SqlConnection
     Private strFecha As String
 
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Private fecha As DateTime
     Private b As DateTime
     'INSERTAR A SENTENCIA A LA TABLA DE IVA

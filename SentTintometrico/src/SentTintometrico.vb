@@ -25,7 +25,6 @@ Public Class SentTintometrico
     Private cnn As System.Data.SqlClient.SqlConnection
     Private max As New Funcion.Funcion
     Private strFecha As String
-    Private formato As New System.Globalization.CultureInfo("es-PY", True)
     Private fecha As Date
     Private b As DateTime
 

@@ -16,7 +16,6 @@ Public Class TipoCliente
 
     Dim codTipoCliente As Integer
     Dim strFecha As String
-    Private formato As New CultureInfo("es-PY", True)
     Dim fecha As DateTime
     Dim b As DateTime
 

@@ -9,7 +9,6 @@ Public Class Vendedor
     Dim da As SqlDataAdapter
     Dim cnn As SqlConnection
     Dim strFecha As String
-    Dim formato As New System.Globalization.CultureInfo("es-PY", True)
     Dim fecha As Date
     Dim b As Date
 

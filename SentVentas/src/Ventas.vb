@@ -19,7 +19,6 @@ Public Class Ventas
     Dim ds As DataSet
     Dim myTrans As SqlClient.SqlTransaction
     Dim strFecha As String
-    Dim formato As New Globalization.CultureInfo("es-PY", True)
     Dim fecha, b As Date
 
     ''' <summary>
