@@ -19,7 +19,6 @@ Public Class Metas
 
     'Manejo de fechas 
     Private strFecha As String
-    Private formato As New CultureInfo("es-PY", True)
     Private fecha As Date
     Private b As Date
 
@@ -102,7 +101,7 @@ Public Class Metas
         cnn = ser.Abrir()
         Dim xcmd As SqlCommand = cnn.CreateCommand
 
-        b = Date.Parse([Now], formato)
+        b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "METAS")
         xcmd.Connection = cnn
