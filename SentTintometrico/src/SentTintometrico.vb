@@ -268,10 +268,6 @@ Public Class SentTintometrico
 
 
         Dim codigo As Long
-        codigo = sentFuncion.MaximoMas1("codtintometrico", "Tintometrico", cnn)
-
-        Dim nroPresupuesto As Long
-        nroPresupuesto = sentFuncion.MaximoMas1("nropresupuesto", "Tintometrico", cnn)
 
         '-Para Tintometrico maximo codigo + 1 ...fin
 
