@@ -75,9 +75,9 @@ Public Class SentDebitos
                       "  AND D.NUMCUENTA = @NUMCUENTA  AND D.CODTIPOCHEQUE = " & tipocheque & " AND D.CODBANCO = " & Codbanco & ")  " & _
                       "INSERT INTO DEBITOS (CODDEBITO, NUMCUENTA, CODBANCO, CODTIPODEBITO, NUMBOLETA, FECHA, IMPORTE, NUMCEDULA, NOMBRE, APELLIDO, AUTORIZADO, CIAUTORIZADO, " & _
                       " NOMBREBENE, COTIZACION1, COTIZACION2, CODUSUARIO, CODEMPRESA, FECGRA, CODTIPOCHEQUE, FECHAVENCIMIENTO, DEBITADO, ANULADO, NROORDEN, CODEMPRESAORDEN) " & _
-                      " VALUES ( @CODDEBITO, @NUMCUENTA, " & Codbanco & " , " & CodtipoDebito & " , " & numboleta & ", @FECHA, " & Importe & ", @NUMCEDULA, " & _
+                      " VALUES ( @CODDEBITO, @NUMCUENTA, " & Codbanco & " , " & CodtipoDebito & " , " & numboleta & ", @FECHA, @IMPORTE, @NUMCEDULA, " & _
                       " @NOMBRE, @APELLIDO, @AUTORIZADO, @CIAUTORIZADO, @NOMBREBENE, " & _
-                      " " & cotizacion1 & ", " & cotizacion2 & ", " & codusuario & ", " & codempresa & ", GETDATE (), " & tipocheque & ", " & _
+                      " @COTIZACION1, @COTIZACION2, " & codusuario & ", " & codempresa & ", GETDATE (), " & tipocheque & ", " & _
                       "  @FECHAVENCIMIENTO, " & debitado & ", 0, " & NroOrdenPago & ", " & empOrden & ") " & _
                       "UPDATE CHEQUERA SET ULTIMONUMERO = " & _
                       " " & numboleta & "  WHERE CODTIPOCHEQUE = " & tipocheque & " AND CODEMPRESA = " & codempresa & _
@@ -91,9 +91,9 @@ Public Class SentDebitos
                         "  AND D.NUMCUENTA = @NUMCUENTA  AND D.CODTIPOCHEQUE = " & tipocheque & " AND D.CODBANCO = " & Codbanco & ")  " & _
                         "INSERT INTO DEBITOS (CODDEBITO, NUMCUENTA, CODBANCO, CODTIPODEBITO, NUMBOLETA, FECHA, IMPORTE, NUMCEDULA, NOMBRE, APELLIDO, AUTORIZADO, CIAUTORIZADO, " & _
                         " NOMBREBENE, COTIZACION1, COTIZACION2, CODUSUARIO, CODEMPRESA, FECGRA, CODTIPOCHEQUE, FECHAVENCIMIENTO, DEBITADO, ANULADO, NROORDEN, CODEMPRESAORDEN) " & _
-                        " VALUES (@CODDEBITO, @NUMCUENTA, " & Codbanco & " , " & CodtipoDebito & " , " & numboleta & ", @FECHA, " & Importe & ", @NUMCEDULA, " & _
+                        " VALUES (@CODDEBITO, @NUMCUENTA, " & Codbanco & " , " & CodtipoDebito & " , " & numboleta & ", @FECHA, @IMPORTE, @NUMCEDULA, " & _
                         " @NOMBRE, @APELLIDO, @AUTORIZADO, @CIAUTORIZADO, @NOMBREBENE, " & _
-                        " " & cotizacion1 & ", " & cotizacion2 & ", " & codusuario & ", " & codempresa & ", GETDATE (), " & tipocheque & ", " & _
+                        " @COTIZACION1, @COTIZACION2, " & codusuario & ", " & codempresa & ", GETDATE (), " & tipocheque & ", " & _
                         " @FECHAVENCIMIENTO, " & debitado & ", 0, " & NroOrdenPago & ", " & empOrden & ") " & _
                         " SELECT @CODDEBITO AS CODIGO "
             End If
@@ -109,6 +109,9 @@ Public Class SentDebitos
             cmd.Parameters.AddWithValue("@NUMCUENTA", If(numcuenta, ""))
             cmd.Parameters.AddWithValue("@FECHA", If(FECHA, ""))
             cmd.Parameters.AddWithValue("@FECHAVENCIMIENTO", If(fechavencimiento, ""))
+            cmd.Parameters.AddWithValue("@IMPORTE", If(Importe, ""))
+            cmd.Parameters.AddWithValue("@COTIZACION1", If(cotizacion1, ""))
+            cmd.Parameters.AddWithValue("@COTIZACION2", If(cotizacion2, ""))
             drORD = cmd.ExecuteReader
             Try
                 drORD.Read()
@@ -202,6 +205,23 @@ Public Class SentDebitos
                           " SELECT @CODIGO AS CODIGO "
                     cmd.Parameters.AddWithValue("@OBSERVACION", observacion)
                     cmd.Parameters.AddWithValue("@FECHACAJA", If(FECHACAJA, ""))
+                    cmd.Parameters.AddWithValue("@FECHACAJA2", If(FECHACAJA2, ""))
+                ElseIf Val(codCaja) = 0 And Val(codCaja2) <> 0 Then
+                    Dim observacion As String = "GENERADO POR REPOSICIÓN DE CAJA CHICA, CHEQUE Nº:" & numboleta & " CTA:" & numcuenta
+                    sql = "DECLARE @CODIGO NUMERIC(18), @CODTIPOEGRESO NUMERIC(9), @CODFORCOBRO NUMERIC(9)  " & _
+                          " SET @CODFORCOBRO = (SELECT MAX(CODFORCOBRO) FROM TIPOFORMACOBRO WHERE NUMFORCOBRO = 'EFE' AND CODEMPRESA = " & codempresa & " ) " & _
+                          " SET @CODTIPOEGRESO = (SELECT MAX(CODTIPOEGRESO) FROM TIPOEGRESO WHERE PRIORIDAD = 1 AND CODEMPRESA = " & codempresa & " ) " & _
+                          " SET @CODIGO = (SELECT ISNULL(MAX(CODINGRESO), 0) + 1 FROM CAJAINGRESOS ) " & _
+                          " INSERT INTO CAJAINGRESOS(CODINGRESO, TIPOINGRESO, CODTIPOEGRESO, CODUSUARIO, " & _
+                          " CODEMPRESA, NUMCAJA, CODMONEDA, COTIZACION1, COTIZACION2, IMPORTE, VUELTO, " & _
+                          " FECINGRESO, FECGRA, OBSERVACION, CODFORCOBRO, FECHAPROCESO) " & _
+                          " VALUES(@CODIGO, 1, @CODTIPOEGRESO,  " & _
+                          " " & codusuario & ", " & codempresa & ", " & codCaja2 & ", " & _
+                          " " & codmoneda & ", " & cotizacion1 & ", " & cotizacion2 & ", " & importe2 & ", 0, @FECHACAJA2, GETDATE(), " & _
+                          " @OBSERVACION, @CODFORCOBRO, @FECHACAJA2) " & _
+                          "  UPDATE DEBITOS SET CODCAJA2 = " & codCaja2 & ", CODINGRESO2 = @CODIGO WHERE CODDEBITO = " & CodigoDeDebito & " " & _
+                          " SELECT @CODIGO AS CODIGO "
+                    cmd.Parameters.AddWithValue("@OBSERVACION", observacion)
                     cmd.Parameters.AddWithValue("@FECHACAJA2", If(FECHACAJA2, ""))
                 End If
                 cmd.CommandText = sql
@@ -456,7 +476,7 @@ Public Class SentDebitos
                           " FECINGRESO, FECGRA, OBSERVACION, CODFORCOBRO, FECHAPROCESO) " & _
                           " VALUES(@CODIGO, 1, @CODTIPOEGRESO,  " & _
                           " " & codusuario & ", " & codempresa & ", " & codCaja & ", " & _
-                          " " & codmoneda & ", " & cotizacion1 & ", " & cotizacion2 & ", " & importe & ", 0, @FECHACAJA, GETDATE(), " & _
+                          " " & codmoneda & ", " & cotizacion1 & ", " & cotizacion2 & ", " & importe1 & ", 0, @FECHACAJA, GETDATE(), " & _
                           " @OBSERVACION, @CODFORCOBRO, @FECHACAJA) " & _
                           "  UPDATE DEBITOS SET CODCAJA = " & codCaja & ", CODINGRESO = @CODIGO WHERE CODDEBITO = " & Coddebito & " " & _
                           " SELECT @CODIGO AS CODIGO "
@@ -648,7 +668,12 @@ Public Class SentDebitos
 
 
         cmd = New SqlClient.SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        Try
+            dr = cmd.ExecuteReader
+        Catch
+            objec.Cerrar(cnn)
+            Throw
+        End Try
         Try
             If dr.HasRows Then
                 While dr.Read
@@ -683,7 +708,12 @@ Public Class SentDebitos
 
 
         cmd = New SqlClient.SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        Try
+            dr = cmd.ExecuteReader
+        Catch
+            objec.Cerrar(cnn)
+            Throw
+        End Try
         Try
             If dr.HasRows Then
                 While dr.Read
@@ -718,7 +748,12 @@ Public Class SentDebitos
 
 
         cmd = New SqlClient.SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        Try
+            dr = cmd.ExecuteReader
+        Catch
+            objec.Cerrar(cnn)
+            Throw
+        End Try
         Try
             If dr.HasRows Then
                 While dr.Read
@@ -751,7 +786,7 @@ Public Class SentDebitos
                 "AND OP.CODDEBITO = " & Codigo_Busqueda & " "
         Try
             cmd = New SqlClient.SqlCommand(sql, cnn)
-            dr = cmd.ExecuteReader
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
         Finally
 
@@ -1257,7 +1292,7 @@ Public Class SentDebitos
 
                 Next
             Catch ex As Exception
-                MsgBox(ex.ToString)
+                Throw
             End Try
 
             auditoria.InsertarMovimiento("Conciliación de Creditos", "", "Banco = " & banco & " Cuenta = " & cuenta, " Nro Planilla = " & Nro_Planilla & "", "", "", "", "Hasta Fecha = " & hastafecha, "Fecha Conciliación = " & fecha, "", "", cantidad, 1, 0, 0, codUsuario, codEmpresa, cmd)
@@ -1557,10 +1592,10 @@ Public Class SentDebitos
             Next
 
             If cantcreditos > 0 Then
-                auditoria.InsertarMovimiento("Conciliación de Creditos", "", "Banco = " & banco & " Cuenta = " & cuenta, " Nro Planilla = " & Nro_Planilla & " ", "", "", "", "Hasta Fecha = " & hastafecha, "Fecha Conciliación = " & fecha, "", "", cantidad, 1, 0, 0, codUsuario, codEmpresa, cmd)
+                auditoria.InsertarMovimiento("Conciliación de Creditos", "", "Banco = " & banco & " Cuenta = " & cuenta, " Nro Planilla = " & Nro_Planilla & " ", "", "", "", "Hasta Fecha = " & hastafecha, "Fecha Conciliación = " & fecha, "", "", cantcreditos, 1, 0, 0, codUsuario, codEmpresa, cmd)
             End If
             If cantdebitos > 0 Then
-                auditoria.InsertarMovimiento("Conciliación de Débitos", "", "Banco = " & banco & " Cuenta = " & cuenta, " Nro Planilla = " & Nro_Planilla & " ", "", "", "", "Hasta Fecha = " & hastafecha, "Fecha Conciliación = " & fecha, "", "", cantidad, 1, 0, 0, codUsuario, codEmpresa, cmd)
+                auditoria.InsertarMovimiento("Conciliación de Débitos", "", "Banco = " & banco & " Cuenta = " & cuenta, " Nro Planilla = " & Nro_Planilla & " ", "", "", "", "Hasta Fecha = " & hastafecha, "Fecha Conciliación = " & fecha, "", "", cantdebitos, 1, 0, 0, codUsuario, codEmpresa, cmd)
             End If
 
             myTrans.Commit()
