@@ -1,6 +1,5 @@
 #Region "Importar"
 Imports System.Data.SqlClient
-Imports System.Globalization
 #End Region
 Public Class Pais
 
@@ -13,9 +12,6 @@ Public Class Pais
     Private dr As SqlDataReader
     Private da As SqlDataAdapter
     Private cnn As SqlConnection
-    Private strFecha As String
-
-    Private formato As New CultureInfo("es-PY", True)
 
 
     Private fecha As DateTime
@@ -34,8 +30,7 @@ Public Class Pais
         If codPais = 0 Then
             codPais = 1
         End If
-        b = DateTime.Parse(CStr(Now), formato)
-        strFecha = CType(b, String)
+        b = Now
         ' There is no Catch here, so a failed insert raises to the caller, but Finally still
         ' closes the connection.
         Try
@@ -53,13 +48,14 @@ Public Class Pais
             & "'" + CType(codUsuario, String) + "', " _
             & "@CODEMPRESA, " _
             & "@NUMPAIS," _
-            & "@DESPAIS,'" _
-            & strFecha + "'," _
+            & "@DESPAIS," _
+            & "@FECGRA," _
             & "@PRIORIDAD)"
 
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@CODEMPRESA", codEmpresa)
             cmd.Parameters.AddWithValue("@NUMPAIS", numPais)
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.Parameters.AddWithValue("@DESPAIS", desPais)
             cmd.Parameters.AddWithValue("@PRIORIDAD", prioRidad)
             cmd.ExecuteNonQuery()
@@ -98,8 +94,7 @@ Public Class Pais
     Public Function Modificar(ByVal codPais As Integer, ByVal codUsuario As Integer, ByVal numPais As String, ByVal desPais As String, ByVal Prioridad As String) As Boolean
         cnn = New SqlConnection
         cnn = ser.Abrir
-        b = DateTime.Parse(CStr(Now), formato)
-        strFecha = CType(b, String)
+        b = Now
         Try
             sql = ""
             ' Only CODUSUARIO, DESPAIS, FECGRA and PRIORIDAD change, and the row is chosen by
@@ -107,7 +102,7 @@ Public Class Pais
             sql = "UPDATE PAIS SET " _
             & "CODUSUARIO = '" + CType(codUsuario, String) + "', " _
             & "DESPAIS = @DESPAIS, " _
-            & "FECGRA = '" + strFecha + "', " _
+            & "FECGRA = @FECGRA, " _
             & "PRIORIDAD = @PRIORIDAD " _
             & "WHERE CODPAIS = '" + CType(codPais, String) + "'"
 
@@ -115,6 +110,7 @@ Public Class Pais
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@DESPAIS", desPais)
             cmd.Parameters.AddWithValue("@PRIORIDAD", Prioridad)
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.ExecuteNonQuery()
             Return True
         Catch
@@ -134,9 +130,12 @@ Public Class Pais
         da = New SqlDataAdapter
         da = New SqlDataAdapter("SELECT CODPAIS FROM PAIS WHERE CODEMPRESA = " + CType(cod_empresa, String) + "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        ' The filled DataSet stays usable after the connection closes.
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            ' The filled DataSet stays usable after the connection closes.
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
@@ -173,8 +172,11 @@ Public Class Pais
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", codigo_empresa)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
