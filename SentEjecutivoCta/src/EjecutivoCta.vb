@@ -32,7 +32,7 @@ Public Class EjecutivoCta
             ' The new key is MAX+1 over the whole table, computed in the same batch as the insert.
             ' An empty table gives 1, and a highest key of 7 gives 8.
             sql = "DECLARE @CODIGO AS NUMERIC(18) " & _
-                "SET @CODIGO = (SELECT ISNULL(MAX(CODEJECUTIVOCTA), 0) + 1 FROM EJECUTIVOCTA) " & _
+                "SET @CODIGO = (SELECT ISNULL(MAX(CODEJECUTIVOCTA), 0) + 1 FROM EJECUTIVOCTA WITH (UPDLOCK, HOLDLOCK)) " & _
                 "INSERT INTO EJECUTIVOCTA(CODEJECUTIVOCTA, NUMEJECUTIVO, DESEJECUTIVO, CODUSUARIO, CODEMPRESA, FECGRA) " & _
                 "VALUES(@CODIGO, @NUMEJECUTIVO, @DESEJECUTIVO, " & codUsuario & _
                 ", " & codEmpresa & ", GETDATE())"
