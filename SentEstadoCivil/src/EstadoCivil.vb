@@ -150,8 +150,11 @@ Public Class EstadoCivil
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@CodEmpresa", Codigo_De_Empresa)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerDescripcion(ByVal Codigo_De_EstadoCivil As Long, ByVal CODEMPRESA As Long) As DataSet
@@ -165,8 +168,11 @@ Public Class EstadoCivil
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@CodCivil", Codigo_De_EstadoCivil)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 End Class
