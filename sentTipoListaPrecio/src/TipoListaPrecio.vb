@@ -154,7 +154,7 @@ Public Class TipoListaPrecio
     Public Function DsRecorrerCodigo(ByVal codigo As Long) As DataTable
 
         ' The same DataTable instance is cleared and refilled on each call, so a table returned
-        ' earlier changes too. On error it comes back empty.
+        ' earlier changes too. On error the exception reaches the caller.
         dtCodigo.Rows.Clear()
 
         ser.Abrir(sqlc)
@@ -167,6 +167,7 @@ Public Class TipoListaPrecio
             da = New SqlDataAdapter(cmd)
             da.Fill(dtCodigo)
         Catch ex As Exception
+            Throw
         Finally
             ser.Cerrar(sqlc)
         End Try
@@ -196,6 +197,7 @@ Public Class TipoListaPrecio
             da = New SqlDataAdapter(cmd)
             da.Fill(dtDescripcion)
         Catch ex As Exception
+            Throw
         Finally
             ser.Cerrar(sqlc)
         End Try
