@@ -57,7 +57,7 @@ Public Class SentVendedor
             ' The new CODVENDEDOR is the current maximum plus one, or 1 when VENDEDOR is empty. It
             ' is computed in the same statement and transaction as the INSERT.
             sql = "DECLARE @CODIGO AS NUMERIC(18) " & _
-                              "SET @CODIGO = (SELECT ISNULL(MAX(CODVENDEDOR), 0) + 1 FROM VENDEDOR) " & _
+                              "SET @CODIGO = (SELECT ISNULL(MAX(CODVENDEDOR), 0) + 1 FROM VENDEDOR WITH (UPDLOCK, HOLDLOCK)) " & _
                               "INSERT INTO VENDEDOR(CODVENDEDOR, NUMVENDEDOR, DESVENDEDOR, DIRECCION, TELEFONO, " & _
                               "CELULAR, CODTIPOVENDEDOR, CODSUCURSALPERTENECE, CODSUCURSALPRODUCTO, USUARIO, CODSUPERVISOR, CODUSUARIO, CODEMPRESA, FECGRA) " & _
                               "VALUES(@CODIGO, @NUMVENDEDOR, @DESVENDEDOR, @DIRECCION, @TELEFONO, " & _
