@@ -155,10 +155,11 @@ Public Class SentTipoVendedor
             Me.cmd.CommandText = Me.sql
             da = New SqlDataAdapter(Me.cmd)
             ' The same DataTable instance is cleared and returned on every call, so a result held
-            ' from an earlier call is overwritten. If the query fails, the table comes back with
-            ' whatever rows were filled.
+            ' from an earlier call is overwritten. If the query fails, the error is passed on to
+            ' the caller.
             da.Fill(Me.dtCodigo)
         Catch ex As Exception
+            Throw
         Finally
             Me.ser.Cerrar(Me.sqlc)
         End Try
@@ -179,6 +180,7 @@ Public Class SentTipoVendedor
             da = New SqlDataAdapter(Me.cmd)
             da.Fill(Me.dtDescripcion)
         Catch ex As Exception
+            Throw
         Finally
             Me.ser.Cerrar(Me.sqlc)
         End Try
