@@ -13,15 +13,15 @@ Public Class Zona
     Function Insertar(ByVal codZona As Integer, ByVal codUsuario As Integer, ByVal codEmpresa As String, ByVal numZona As String, ByVal desZona As String, ByVal codCiudad As String) As Long
         cnn = New SqlConnection
         cnn = ser.Abrir()
-        ' The incoming codZona is ignored and replaced here, so the return value is the only way
-        ' to learn which code was stored.
-        codZona = max.MaximoMas1("CODZONA", "ZONA", cnn)
-
-        ' A result of 0 becomes 1, so stored codes never start at 0.
-        If codZona = 0 Then
-            codZona = 1
-        End If
         Try
+            ' The incoming codZona is ignored and replaced here, so the return value is the only way
+            ' to learn which code was stored.
+            codZona = max.MaximoMas1("CODZONA", "ZONA", cnn)
+
+            ' A result of 0 becomes 1, so stored codes never start at 0.
+            If codZona = 0 Then
+                codZona = 1
+            End If
 
             sql = ""
             sql = "INSERT INTO ZONA(CODZONA, CODUSUARIO, CODEMPRESA, NUMZONA, DESZONA, FECGRA, CODCIUDAD) VALUES( @CODZONA, @CODUSUARIO, @CODEMPRESA, @NUMZONA, @DESZONA, GETDATE(), @CODCIUDAD)"
@@ -91,8 +91,11 @@ Public Class Zona
         da = New SqlDataAdapter
         da = New SqlDataAdapter("SELECT CODZONA FROM ZONA WHERE CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
     Function DsRecorrerDescripcion(ByVal codigo_de_busqueda As Long, ByVal codigo_empresa As Long) As DataSet
@@ -106,8 +109,11 @@ Public Class Zona
             "RTRIM(D.NUMDEPARTAMENTO) AS NUMDEPARTAMENTO, RTRIM(D.DESDEPARTAMENTO) AS DESDEPARTAMENTO, D.CODDEPARTAMENTO AS CODDEPARTAMENTO FROM ZONA Z, CIUDAD C, DEPARTAMENTO D WHERE Z.CODCIUDAD = C.CODCIUDAD AND C.CODDEPARTAMENTO = D.CODDEPARTAMENTO AND Z.CODZONA = " & codigo_de_busqueda & " AND Z.CODEMPRESA = " & codigo_empresa & " "
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
     ''' <summary>
@@ -119,8 +125,11 @@ Public Class Zona
         da = New SqlDataAdapter
         da = New SqlDataAdapter("SELECT CODZONA FROM ZONA", cnn)
         Dim datase As New DataSet
-        da.Fill(datase)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(datase)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return datase
     End Function
 End Class
