@@ -42,9 +42,9 @@ Public Class SaldoCliente
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo)
             cmd.Parameters.AddWithValue("@codcliente", codcliente)
-            ' The reader is returned open and nothing here closes it or cnn, so the caller must
-            ' close both.
-            dr = cmd.ExecuteReader
+            ' The reader is returned open; closing it also closes cnn, so the caller must
+            ' close the reader.
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
         Finally
         End Try
@@ -66,8 +66,11 @@ Public Class SaldoCliente
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@EmpCodigo", EmpCodigo)
             cmd.Parameters.AddWithValue("@codcliente", codcliente)
-            dr = cmd.ExecuteReader
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
+        Catch
+            cnn.Close()
+            Throw
         Finally
         End Try
     End Function
