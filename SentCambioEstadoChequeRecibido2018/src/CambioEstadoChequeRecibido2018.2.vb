@@ -234,10 +234,13 @@ Partial Public Class CambioEstadoChequeRecibido2018
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@numCheque", If(numCheque, String.Empty))
         ds = New DataSet
-        da.Fill(ds)
-        ' Fill has already copied every row into the DataSet, so the connection is no longer
-        ' needed once it returns.
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            ' Fill has already copied every row into the DataSet, so the connection is no longer
+            ' needed once it returns or fails.
+            cnn.Close()
+        End Try
 
         Return ds
     End Function
@@ -318,7 +321,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
  '' AS NUMLIBRADOR, '' AS DESLIBRADOR, 
  0 AS CODESTADO, '' AS NUMESTADO, '' AS ESTADO 
  FROM CAMBIOCHEQUE CC 
- LEFT OUTER JOIN CAJACHEQUESRECIBIDOS CR ON CC.NUMCHEQUE = CR.NUMCHEQUE 
+ LEFT OUTER JOIN (SELECT DISTINCT NUMCHEQUE, CODEMPRESA FROM CAJACHEQUESRECIBIDOS) CR ON CC.NUMCHEQUE = CR.NUMCHEQUE 
  LEFT OUTER JOIN CAMBIOCHEQUEDET CCD ON CCD.CODCAMBIO = CC.CODCAMBIO 
  INNER JOIN TIPOFORMACOBRO FC ON CCD.CODFORCOBRO = FC.CODFORCOBRO 
  WHERE CR.CODEMPRESA = " & codEmpresa & " 
