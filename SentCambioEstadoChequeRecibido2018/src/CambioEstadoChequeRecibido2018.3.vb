@@ -72,7 +72,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
         " CASE WHEN ISNULL(CCD.INTERES,0)=0 THEN 'NO' ELSE 'SI' END AS INTERES," & vbCrLf & _
         " CC.MODALIDAD AS MODALIDAD " & vbCrLf & _
         " FROM CAMBIOCHEQUE CC " & vbCrLf & _
-        " LEFT OUTER JOIN CHEQUERECIBIDO CR ON CC.NUMCHEQUE = CR.NUMCHEQUE " & vbCrLf & _
+        " LEFT OUTER JOIN (SELECT DISTINCT NUMCHEQUE, CODEMPRESA FROM CHEQUERECIBIDO) CR ON CC.NUMCHEQUE = CR.NUMCHEQUE " & vbCrLf & _
         " LEFT OUTER JOIN CAMBIOCHEQUEDET CCD ON CCD.CODCAMBIO = CC.CODCAMBIO " & vbCrLf & _
         " INNER JOIN TIPOFORMACOBRO TF ON CCD.CODFORCOBRO = TF.CODFORCOBRO " & vbCrLf & _
         " WHERE CR.CODEMPRESA = " & codEmpresa & " " & vbCrLf & _
@@ -92,13 +92,14 @@ Partial Public Class CambioEstadoChequeRecibido2018
             Return dr
         Catch ex As Exception
             MsgBox(ex.ToString)
+            cnn.Close()
         Finally
         End Try
     End Function
 
     ''' <summary>
     ''' Depends on ser having been assigned by drDetalleChequeRecibido on this instance, because it
-    ''' is not created here. There is no Try, so if Fill throws the connection is not closed.
+    ''' is not created here. The connection is closed even if Fill throws.
     ''' </summary>
     Public Function DsRecorrerDescripcionCheques(ByVal numcheque As String, ByVal codbanco As Long, ByVal codempresa As Long) As DataSet
         cnn = New SqlConnection
@@ -175,8 +176,11 @@ Partial Public Class CambioEstadoChequeRecibido2018
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@numcheque", If(numcheque, ""))
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
@@ -196,8 +200,10 @@ Partial Public Class CambioEstadoChequeRecibido2018
         If Val(codLibrador) = 0 Then
             codLibrador = "NULL"
         End If
+        Dim tran As SqlTransaction = Nothing
 
         Try
+            tran = cnn.BeginTransaction()
             sql = ""
             If sistema = 1 Then
                 ' Only states 2 and 3 also write the confirmation flag. For other states
@@ -244,7 +250,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
             End If
             ' @confestado is always added, even when the chosen statement does not use it. An
             ' unused parameter is accepted by the server.
-            cmd = New SqlCommand(sql, cnn)
+            cmd = New SqlCommand(sql, cnn, tran)
             cmd.Parameters.AddWithValue("@fechavcto", If(fechavcto, ""))
             cmd.Parameters.AddWithValue("@librador", If(librador, ""))
             ' The "NULL" marker set above is turned into DBNull here. It must not be concatenated
@@ -269,17 +275,24 @@ Partial Public Class CambioEstadoChequeRecibido2018
             " SET FECHAVCTO = @fechavcto, " & vbCrLf & _
             " LIBRADOR = @librador " & vbCrLf & _
             " WHERE NUMCHEQUE = @numcheque AND CODBANCO = " & codbanco & " "
-            ' This runs after the first update without a transaction. If this batch fails, the
-            ' cheque row keeps its new values, yet the method returns False.
-            cmd = New SqlCommand(sql, cnn)
+            ' This runs after the first update in the same transaction. If this batch fails, both
+            ' updates are rolled back and the method returns False.
+            cmd = New SqlCommand(sql, cnn, tran)
             cmd.Parameters.AddWithValue("@fechavcto", If(fechavcto, ""))
             cmd.Parameters.AddWithValue("@librador", If(librador, ""))
             cmd.Parameters.AddWithValue("@numcheque", If(numcheque, ""))
             cmd.ExecuteNonQuery()
+            tran.Commit()
 
         Catch ex As Exception
             ' The exception is discarded, so the caller only learns that something failed. Finally
             ' still closes the connection.
+            If tran IsNot Nothing Then
+                Try
+                    tran.Rollback()
+                Catch
+                End Try
+            End If
             Return False
         Finally
             cnn.Close()
