@@ -44,7 +44,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                        " FROM CAJACHEQUESRECIBIDOS CR" & vbCrLf & _
                        " WHERE CR.NUMCHEQUE = @NUMCHEQUE  AND CR.CODEMPRESA = @CODEMPRESA AND CR.CODBANCO = @CODBANCO "
 
-                cmd = New SqlClient.SqlCommand(sql2, cnn)
+                cmd = New SqlClient.SqlCommand(sql2, cnn, trans)
                 cmd.Parameters.AddWithValue("@NUMCHEQUE", numChequeRef)
                 cmd.Parameters.AddWithValue("@CODEMPRESA", codempresa)
                 cmd.Parameters.AddWithValue("@CODBANCO", codBancoRef)
@@ -61,7 +61,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                        " FROM CHEQUERECIBIDO CR" & vbCrLf & _
                        " WHERE CR.NUMCHEQUE = @NUMCHEQUE  AND CR.CODEMPRESA = @CODEMPRESA AND CR.CODBANCO = @CODBANCO "
 
-                cmd = New SqlClient.SqlCommand(sql2, cnn)
+                cmd = New SqlClient.SqlCommand(sql2, cnn, trans)
                 cmd.Parameters.AddWithValue("@NUMCHEQUE", numChequeRef)
                 cmd.Parameters.AddWithValue("@CODEMPRESA", codempresa)
                 cmd.Parameters.AddWithValue("@CODBANCO", codBancoRef)
@@ -71,11 +71,13 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 End While
 
             End If
-        Catch
-
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            cnn.Close()
+            Return False
         Finally
             ' Closes the lookup reader so the connection is free for the inserts that follow.
-            dar.Close()
+            If dar IsNot Nothing Then dar.Close()
         End Try
 
         Dim codbanco, numlibrador, deslibrador, cot1, cot2 As String
@@ -100,6 +102,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 codestado = dtcambiocheque.Rows(I)("CodEstado")
                 numestado = dtcambiocheque.Rows(I)("NumEstado")
                 codLibrador = dtcambiocheque.Rows(I)("CodLibrador")
+                If Val(codLibrador) = 0 Then codLibrador = "NULL"
                 numlibrador = dtcambiocheque.Rows(I)("NumLibrador")
                 deslibrador = dtcambiocheque.Rows(I)("DesLibrador")
                 ' The exchange rates use the same thousands and decimal conversion as the amount.
@@ -132,7 +135,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                           " @FECHAVCTO, @IMPORTE, @COTIZACION1, @COTIZACION2, @FECGRA, " & vbCrLf & _
                           " @LIBRADOR, 4, @CONFIRMADO, @CODLIBRADOR, @NUMCHEQUE_REF, @CODBANCO_REF, GETDATE(), @COMISIONABLE )"
                 End If
-                cmd = New SqlClient.SqlCommand(sql, cnn)
+                cmd = New SqlClient.SqlCommand(sql, cnn, trans)
                 ' Only the CAJACHEQUESRECIBIDOS insert references @CODFORMACOBRO.
                 If sistema = 1 Then
                     cmd.Parameters.AddWithValue("@CODFORMACOBRO", ValorParametro(codformacobro))
@@ -175,7 +178,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     ' CAMBIOCHEQUE is empty. The final SELECT returns it so the detail lines and
                     ' the update can use it.
                     sql = " DECLARE @CODCAMBIO NUMERIC(9) " & vbCrLf & _
-                " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE) " & vbCrLf & _
+                " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE WITH (UPDLOCK, HOLDLOCK)) " & vbCrLf & _
                 " INSERT INTO CAMBIOCHEQUE(CODCAMBIO, CODMEPRESA, NUMCHEQUE, CODBANCO, FECHACAMBIO, " & vbCrLf & _
                 " TOTAL, MODALIDAD, CODCOBRANZA, CODINGRESO, CODUSUARIO, FECGRA) " & vbCrLf & _
                 " VALUES (@CODCAMBIO, @CODEMPRESA, @NUMCHEQUE, @CODBANCO, @FECHACAMBIO, " & vbCrLf & _
@@ -184,7 +187,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 Else
                     sql = ""
                     sql = " DECLARE @CODCAMBIO NUMERIC(9) " & vbCrLf & _
-                " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE) " & vbCrLf & _
+                " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE WITH (UPDLOCK, HOLDLOCK)) " & vbCrLf & _
                 sql & _
                 " INSERT INTO CAMBIOCHEQUE(CODCAMBIO, CODMEPRESA, NUMCHEQUE, CODBANCO, FECHACAMBIO, " & vbCrLf & _
                 " TOTAL, MODALIDAD, CODCOBRANZA, CODINGRESO, CODUSUARIO, FECGRA) " & vbCrLf & _
@@ -233,9 +236,9 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     sql = ""
                     sql = " INSERT INTO CAMBIOCHEQUEDET (CODCAMBIO, NUMCHEQUE, CODBANCO, CODFORCOBRO, IMPORTE) " & vbCrLf & _
                     " VALUES (@CODCAMBIO,  @NUMCHEQUE, @CODBANCO, @CODFORCOBRO, @IMPORTE) "
-                    cmd = New SqlClient.SqlCommand(sql, cnn)
+                    cmd = New SqlClient.SqlCommand(sql, cnn, trans)
                     cmd.Parameters.AddWithValue("@CODCAMBIO", codigo)
-                    cmd.Parameters.AddWithValue("@NUMCHEQUE", numcheque)
+                    cmd.Parameters.AddWithValue("@NUMCHEQUE", ValorParametro(numcheque))
                     cmd.Parameters.AddWithValue("@CODBANCO", ValorParametro(codbanco))
                     cmd.Parameters.AddWithValue("@CODFORCOBRO", ValorParametro(codformacobro))
                     cmd.Parameters.AddWithValue("@IMPORTE", importe)
@@ -244,7 +247,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 Next
 
             Catch ex As Exception
-
+                Throw
             End Try
 
             'ACTUALIZA EL REGISTRO AFECTADO, EN CHEQUERECIBIDO o CAJACHEQUESRECIBIDOS
@@ -265,25 +268,28 @@ Partial Public Class CambioEstadoChequeRecibido2018
                           " AND CODEMPRESA = @CODEMPRESA "
                 End If
 
-                cmd = New SqlClient.SqlCommand(sql, cnn)
+                cmd = New SqlClient.SqlCommand(sql, cnn, trans)
                 cmd.Parameters.AddWithValue("@CODCAMBIO", codigo)
                 cmd.Parameters.AddWithValue("@NUMCHEQUE", numChequeRef)
                 cmd.Parameters.AddWithValue("@CODBANCO", codBancoRef)
                 cmd.Parameters.AddWithValue("@CODEMPRESA", codempresa)
                 cmd.ExecuteNonQuery()
+                trans.Commit()
 
             Catch ex As Exception
+                Throw
             End Try
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return False
         Finally
             cnn.Close()
         End Try
 
 
-        ' Returns True on every path. Errors are reported only through the message box or ignored
-        ' by the inner handlers.
+        ' Returns True once the exchange is committed. Errors are reported through the message box
+        ' and return False.
         Return True
     End Function
 
