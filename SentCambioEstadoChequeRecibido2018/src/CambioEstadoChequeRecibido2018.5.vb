@@ -303,7 +303,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 ' Payment form 20 is stored as a negative amount. For example "1.500,00" is stored
                 ' as -1500.
                 If CDbl(codForCobro) = 20 Then
-                    importe = CDbl(importe) * -1
+                    importe = (Double.Parse(importe, System.Globalization.CultureInfo.InvariantCulture) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
 
                 ' Forms 20 and 21 are always flagged as interest, whatever the Interes column
@@ -325,7 +325,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 " VALUES (" & codCambio & ",  @NUMCHEQUE, @CODBANCO, @CODFORCOBRO, @IMPORTE, @FECHAVCTO, " & num & " ) "
                 cmd.CommandText = sql
                 cmd.Parameters.Clear()
-                cmd.Parameters.AddWithValue("@NUMCHEQUE", numCheque)
+                cmd.Parameters.AddWithValue("@NUMCHEQUE", ValorParametro(numCheque))
                 cmd.Parameters.AddWithValue("@CODBANCO", ValorParametro(codBanco))
                 cmd.Parameters.AddWithValue("@CODFORCOBRO", ValorParametro(codForCobro))
                 cmd.Parameters.AddWithValue("@IMPORTE", importe)
