@@ -27,6 +27,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Dim InteresCobro_ref As String
 
         Dim CodForCobro_ref_nocomisionable As Integer
+        Dim comisionableBase As Integer = comisionable
 
         Dim codventa As String
 
@@ -65,7 +66,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     'GENERANDO UN INGRESO EN EL MODULO DE CAJA
                     sql = ""
                     sql = "DECLARE @CODIGO AS NUMERIC(18) " & vbCrLf &
-                    "SET @CODIGO = (SELECT ISNULL(MAX(CODINGRESO), 0) + 1 FROM CAJAINGRESOS) " & vbCrLf &
+                    "SET @CODIGO = (SELECT ISNULL(MAX(CODINGRESO), 0) + 1 FROM CAJAINGRESOS WITH (UPDLOCK, HOLDLOCK)) " & vbCrLf &
                     "INSERT INTO CAJAINGRESOS(CODINGRESO, TIPOINGRESO, CODUSUARIO, CODEMPRESA, NUMCAJA, CODMONEDA, COTIZACION1, COTIZACION2,IMPORTE, VUELTO, FECINGRESO, FECGRA, OBSERVACION) " & vbCrLf &
                     "VALUES(@CODIGO," & _tipoingreso & ", " & codusuario & ", " & codempresa & ", " & vbCrLf &
                     "@NUMCAJA, " & codMoneda & ", @COTIZACION1, @COTIZACION2, @TOTALCHEQUE, 0, " & vbCrLf &
@@ -178,6 +179,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         InteresCobro_ref = .Rows(Index)("Interes")
                         If InteresCobro_ref = "SI" Then
                             comisionable = 1
+                        Else
+                            comisionable = comisionableBase
                         End If
                     End With
                     If CDbl(kodForCobro) = 2 Then
@@ -272,6 +275,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         InteresCobro_ref = .Rows(Index)("Interes")
                         If InteresCobro_ref = "SI" Then
                             comisionable = 1
+                        Else
+                            comisionable = comisionableBase
                         End If
                     End With
                     If CDbl(kodForCobro) = 2 Then
@@ -388,12 +393,16 @@ Partial Public Class CambioEstadoChequeRecibido2018
             'Inserta Los de Cambio de Cheque   Multirecibo
             For Index = 0 To dtCambioChequesCA.Rows.Count - 1
                 'COLOCO PARA QUE SE INGRESE SIN PUNTOS DEJO LA ORIGINAL DADO EN EL MANTIS 754 ME AGRADECERAN
-                totalCheque = totalCheque
-                totalCheque = totalCheque.Replace(".", "")
-                totalCheque = totalCheque.Replace(",", ".")
-                totalInteres = totalInteres
-                totalInteres = totalInteres.Replace(".", "")
-                totalInteres = totalInteres.Replace(",", ".")
+                If Index = 0 Then
+                    If bancodCobranzaX <> 1 Then
+                        totalCheque = totalCheque
+                        totalCheque = totalCheque.Replace(".", "")
+                        totalCheque = totalCheque.Replace(",", ".")
+                    End If
+                    totalInteres = totalInteres
+                    totalInteres = totalInteres.Replace(".", "")
+                    totalInteres = totalInteres.Replace(",", ".")
+                End If
                 kodBanco = dtCambioChequesCA.Rows(Index)("CodBanco")
                 numCheque = dtCambioChequesCA.Rows(Index)("NumCheque")
                 AgregarTexto("@NUMCHEQUE" & Index, numCheque)
@@ -472,7 +481,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 'Interes
                 InteresCobro_ref = dtCambioCheque.Rows(Index)("Interes")
                 If CDbl(kodForCobro) = 20 Then 'Vuelto
-                    importeCheque = CDbl(importeCheque) * -1
+                    importeCheque = (Double.Parse(importeCheque, System.Globalization.CultureInfo.InvariantCulture) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
 
                 If InteresCobro_ref = "SI" Then
@@ -493,7 +502,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 sql = " INSERT INTO CAMBIOCHEQUEDET (CODCAMBIO, NUMCHEQUE, CODBANCO, CODFORCOBRO, IMPORTE, FECHAVCTO,INTERES) " & vbCrLf &
                     " VALUES (" & codCambio & ",  @NUMCHEQUE, @CODBANCO, @CODFORCOBRO, @IMPORTE, @FECHAVCTO, " & CodForCobro_ref_nocomisionable & " ) "
                 cmd.Parameters.Clear()
-                AgregarTexto("@NUMCHEQUE", numCheque)
+                AgregarValor("@NUMCHEQUE", numCheque)
                 AgregarValor("@CODBANCO", kodBanco)
                 AgregarValor("@CODFORCOBRO", kodForCobro)
                 AgregarTexto("@IMPORTE", importeCheque)
