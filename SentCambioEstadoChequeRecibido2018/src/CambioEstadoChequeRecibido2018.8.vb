@@ -118,9 +118,10 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@numcheque", numcheque)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
                 dar = cmd.ExecuteReader()
+                codcobranza = "NULL"
+                codFormaCobro = "NULL"
                 ' Each row read overwrites the previous values, so if the cheque appears in both
-                ' tables the last row read wins. If no row matches, the values held before this
-                ' pass are used.
+                ' tables the last row read wins. If no row matches, both values stay NULL.
                 Do While dar.Read()
 
                     ' Assigning Item to a String throws InvalidCastException when the column is
@@ -289,6 +290,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Return False
 
         Finally
 
@@ -401,6 +403,9 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@numcheque", numcheque)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
                 dar = cmd.ExecuteReader()
+                codingreso = "NULL"
+                codcobranza = "NULL"
+                codFormaCobro = "NULL"
                 Do While dar.Read()
 
                     ' Exactly one of codingreso and codcobranza carries a code after each row
