@@ -22,11 +22,11 @@ Partial Public Class CambioEstadoChequeRecibido2018
  CR.CODFORMACOBRO AS CODFORMACOBRO, CR.CODINGRESO AS CODINGRESO 
  FROM CAJACHEQUESRECIBIDOS CR
  WHERE CR.NUMCHEQUE = @NUMCHEQUEREF " &
-" AND CR.CODEMPRESA = '" & codempresa & "' "
+" AND CR.CODBANCO = " & codBancoRef & " AND CR.CODEMPRESA = '" & codempresa & "' "
                 cmd = New SqlCommand(sql2, cnn)
                 cmd.Parameters.AddWithValue("@NUMCHEQUEREF", If(numChequeRef, ""))
                 dar = cmd.ExecuteReader
-                ' When several cheques share this number within the company, the last row read
+                ' When several cheques share this number and bank within the company, the last row read
                 ' wins. When none match, the reference codes stay Nothing and are later inserted
                 ' as NULL.
                 While dar.Read
@@ -38,7 +38,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
  CR.CODCOBRANZA AS CODCOBRANZA 
  FROM CHEQUERECIBIDO CR
  WHERE CR.NUMCHEQUE = @NUMCHEQUEREF " &
-" AND CR.CODEMPRESA = '" & codempresa & "' "
+" AND CR.CODBANCO = " & codBancoRef & " AND CR.CODEMPRESA = '" & codempresa & "' "
                 cmd = New SqlCommand(sql2, cnn)
                 cmd.Parameters.AddWithValue("@NUMCHEQUEREF", If(numChequeRef, ""))
                 dar = cmd.ExecuteReader
@@ -47,7 +47,9 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 End While
             End If
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+            cnn.Close()
+            Return False
         Finally
             ' A SqlConnection allows one open reader at a time by default, so the reader must be
             ' closed here before the same connection runs the update below.
@@ -56,11 +58,12 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
         Dim numEstado, numLibrador As String
         Dim codMoneda, numMoneda, codBanco, numBanco, numCheque, desBanco, desLibrador, importe, cotizacion1, cotizacion2 As String
+        Dim tran As SqlTransaction = Nothing
         Try
             sql = ""
             If sistema = 1 Then
                 ' The original cheque is detached from its entry or receipt and set to state 2.
-                ' Unlike the lookup above, this match also requires the bank.
+                ' As in the lookup above, this match also requires the bank.
                 sql = " UPDATE CAJACHEQUESRECIBIDOS 
  SET CODINGRESO = NULL, CODESTADO = 2 
  WHERE NUMCHEQUE = @NUMCHEQUEREF AND CODBANCO = " & codBancoRef & " 
@@ -71,7 +74,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
  WHERE NUMCHEQUE = @NUMCHEQUEREF AND CODBANCO = " & codBancoRef & " 
  AND CODEMPRESA = " & codempresa & " "
             End If
-            cmd = New SqlCommand(sql, cnn)
+            tran = cnn.BeginTransaction()
+            cmd = New SqlCommand(sql, cnn, tran)
             cmd.Parameters.AddWithValue("@NUMCHEQUEREF", If(numChequeRef, ""))
             cmd.ExecuteNonQuery()
             For i = 0 To dtcambiocheque.Rows.Count - 1
@@ -124,7 +128,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
  @LIBRADOR, 4, '" & codestado & "', @CODLIBRADOR, @NUMCHEQUEREF, " & codBancoRef & ", GETDATE())"
                 End If
 
-                cmd = New SqlCommand(sql, cnn)
+                cmd = New SqlCommand(sql, cnn, tran)
                 cmd.Parameters.AddWithValue("@NUMCHEQUE", numCheque)
                 cmd.Parameters.AddWithValue("@FECHAVCTO", fechavcto)
                 cmd.Parameters.AddWithValue("@IMPORTE", importe)
@@ -143,10 +147,13 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@CODLIBRADOR", ValorCodigo(codLibrador))
                 cmd.ExecuteNonQuery()
             Next
+            tran.Commit()
         Catch ex As Exception
-            ' Errors are only shown in a message box. The function returns True on every path, so
-            ' the result does not tell callers whether it succeeded.
+            ' Errors are shown in a message box, the changes are rolled back and the function
+            ' returns False.
+            If tran IsNot Nothing AndAlso tran.Connection IsNot Nothing Then tran.Rollback()
             MsgBox(ex.ToString)
+            Return False
         Finally
             cnn.Close()
         End Try
