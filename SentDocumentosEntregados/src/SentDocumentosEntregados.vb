@@ -170,6 +170,8 @@ Public Class SentDocumentosEntregados
             sql = ""
             Parametro(cmd2, "@CODCOMPROBANTE", codcomprobante)
             Parametro(cmd2, "@CODEMPRESA", codEmpresa)
+            NumeroPlanilla = NumeroPlanilla.Replace(".", "")
+            NumeroPlanilla = NumeroPlanilla.Replace(",", ".")
             Parametro(cmd2, "@NUMEROPLANILLA", NumeroPlanilla)
             Parametro(cmd2, "@FECHAPLANILLAINS", If(fechaplanilla, "").Trim)
             Parametro(cmd2, "@FECHAPLANILLA", fechaplanilla)
@@ -204,8 +206,10 @@ Public Class SentDocumentosEntregados
                     sql = sql & "INSERT INTO DOCUMENTOSENTREGADOS(CODCOMPROBANTE, NUMEROPLANILLA, FECHAPLANILLA, CODCOBRADOR,CODVENTA, IMPORTE, RENDIDO, CODUSUARIO, CODEMPRESA, OBSERVACION,FECGRA, COTIZACION, CODNUMEROCUOTA) VALUES(@CODCOMPROBANTE, @NUMEROPLANILLAINS, @FECHAPLANILLAINS, @CODCOBRADOR, @CODVENTA" & i & ", @IMPORTE" & i & ", '" & estado & "', @CODUSUARIO, @CODEMPRESA, @OBSERVACION" & i & ",  GETDATE(), @COTIZACION, @NUMEROCUOTA" & i & ")" & vbCrLf
                 End If
             Next
-            cmd2.CommandText = sql
-            cmd2.ExecuteNonQuery()
+            If sql <> "" Then
+                cmd2.CommandText = sql
+                cmd2.ExecuteNonQuery()
+            End If
 
             'PAGARE
             importepagare = importepagare.Replace(".", "")
@@ -546,7 +550,7 @@ Public Class SentDocumentosEntregados
             & "V.CODVENTA=FC.CODVENTA AND V.CODVENTA =" & codventa & " "
 
         cmd = New SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Return dr
     End Function
 
@@ -578,7 +582,7 @@ Public Class SentDocumentosEntregados
             & "DD.CODCOMPROBANTE=TC.CODCOMPROBANTE AND DD.CODVENTA =" & codventa & " AND DD.CODEMPRESA =" & empcodigo & " ORDER BY FECHAORDEN "
 
         cmd = New SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Return dr
     End Function
 
@@ -658,7 +662,7 @@ Public Class SentDocumentosEntregados
 
         cmd = New SqlCommand(sql, cnn)
         cmd.Parameters.AddWithValue("@NUMEROPLANILLA", If(numeroplanilla, ""))
-        dr = cmd.ExecuteReader
+        dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Return dr
     End Function
 
@@ -712,10 +716,11 @@ Public Class SentDocumentosEntregados
         sql = ""
         sql = "SELECT rtrim(" & nombre_campo & ") AS rango2 " _
         & "FROM " & nombre_tabla & " " _
-        & "where " & campo_buscado & " = " & variable_ingresada & " and codempresa = " & codigo_empresa & " "
+        & "where " & campo_buscado & " = @VALOR and codempresa = " & codigo_empresa & " "
 
         Try
             cmd = New SqlCommand(sql, cnn)
+            Parametro(cmd, "@VALOR", variable_ingresada)
             dr = cmd.ExecuteReader()
             Try
                 dr.Read()
