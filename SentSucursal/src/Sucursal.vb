@@ -172,8 +172,11 @@ Partial Public Class Sucursal
         ' company has none.
         da = New SqlClient.SqlDataAdapter("SELECT CODSUCURSAL FROM SUCURSAL WHERE CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
@@ -194,8 +197,11 @@ Partial Public Class Sucursal
 
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
