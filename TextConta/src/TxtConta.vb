@@ -56,7 +56,8 @@ Public Class TxtConta
         End Set
     End Property
     ''' <summary>
-    ''' Rebuilds both arrays from tmpMask. Only '#' and '&amp;' slots are written into aMask here.
+    ''' Rebuilds both arrays from tmpMask. '#' and '&amp;' slots are written into aMask as 'x' and '.',
+    ''' and any other character is copied as it is.
     ''' </summary>
     Private Sub SetMask()
         On Error Resume Next
@@ -73,6 +74,7 @@ Public Class TxtConta
             For .a = 0 To tmpMask.Length - 1
                 If tmpMask.Substring(.a, 1) = "#" Then aMask.SetValue("x"c, .a)
                 If tmpMask.Substring(.a, 1) = "&" Then aMask.SetValue("."c, .a)
+                If tmpMask.Substring(.a, 1) <> "#" And tmpMask.Substring(.a, 1) <> "&" Then aMask.SetValue(CChar(tmpMask.Substring(.a, 1)), .a)
             Next .a
         End With
 
@@ -126,6 +128,7 @@ Public Class TxtConta
 
                                     End Select
                                 Next c
+                                If tmpAvanzar Then Exit For
                         End Select
                     Next
 
@@ -155,12 +158,13 @@ Public Class TxtConta
 
                     Next .a
                     .SelectionStart = tmpPos + 1
+                    TxtConta1_KeyPress(Me, New KeyPressEventArgs(ChrW(0)))
 
             End Select
         End With
     End Sub
     Protected Overrides Sub OnKeyUp(ByVal e As System.Windows.Forms.KeyEventArgs)
-
+        MyBase.OnKeyUp(e)
 
     End Sub
     Private Sub TxtConta1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
@@ -484,9 +488,9 @@ Public Class TxtConta
                     tmpCont = tmpCont + 1
                 Loop
             End If
-            ' This sets the return value as a number converted to a string, so leading zeros are
-            ' lost: "0102" comes back as "102".
-            Cuenta = Val(Cta)
+            ' This sets the return value to the zero-padded account, so "0102" comes back as
+            ' "0102". An account with no digits gives "0", which the screens read as empty.
+            Cuenta = If(Cta = "", "0", Cta)
         End Get
 
         Set(ByVal Valor As String)

@@ -68,4 +68,12 @@ Public Class ControlesTests
         Assert.NotEqual("0", f.Mensaje)
     End Sub
 
+    <Fact>
+    Public Sub TxtConta_Cuenta_RellenaCadaNivelConCeros_YSinDigitosEsCero()
+        Dim c As New TextConta.TxtConta()
+        Assert.Equal("0", c.Cuenta)
+        c.SetText("01")
+        Assert.Equal("001", c.Cuenta)
+    End Sub
+
 End Class
