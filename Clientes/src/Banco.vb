@@ -494,8 +494,11 @@ Partial Public Class Banco
         Dim da As New SqlClient.SqlDataAdapter("SELECT CODBANCO FROM BANCO WHERE CODEMPRESA = @CODEMPRESA ORDER BY CODBANCO", cnn)
         da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", cod_empresa)
         Dim dsCodigo As New DataSet
-        da.Fill(dsCodigo)
-        cnn.Close()
+        Try
+            da.Fill(dsCodigo)
+        Finally
+            cnn.Close()
+        End Try
         Return dsCodigo
     End Function
 
@@ -506,8 +509,11 @@ Partial Public Class Banco
         da.SelectCommand.Parameters.AddWithValue("@CODBANCO", codigo_de_busqueda)
         da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", cod_empresa)
         Dim dsDescripcion As New DataSet
-        da.Fill(dsDescripcion)
-        cnn.Close()
+        Try
+            da.Fill(dsDescripcion)
+        Finally
+            cnn.Close()
+        End Try
         Return dsDescripcion
     End Function
 

@@ -606,8 +606,11 @@ Partial Public Class ClientesCtaBancaria
         Dim da As New SqlClient.SqlDataAdapter("SELECT CODCTABANCARIA FROM CLIENTESCTABANCARIA WHERE CODEMPRESA = @CODEMPRESA ORDER BY CODCTABANCARIA", cnn)
         da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", cod_empresa)
         Dim dsCodigo As New DataSet
-        da.Fill(dsCodigo)
-        cnn.Close()
+        Try
+            da.Fill(dsCodigo)
+        Finally
+            cnn.Close()
+        End Try
         Return dsCodigo
     End Function
 
@@ -622,8 +625,11 @@ Partial Public Class ClientesCtaBancaria
         da.SelectCommand.Parameters.AddWithValue("@CODCTABANCARIA", codigo_de_busqueda)
         da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", cod_empresa)
         Dim dsDescripcion As New DataSet
-        da.Fill(dsDescripcion)
-        cnn.Close()
+        Try
+            da.Fill(dsDescripcion)
+        Finally
+            cnn.Close()
+        End Try
         Return dsDescripcion
     End Function
 

@@ -494,8 +494,11 @@ Partial Public Class TipoComprobante
         Dim da As New SqlClient.SqlDataAdapter("SELECT CODCOMPROBANTE FROM TIPOCOMPROBANTE WHERE CODEMPRESA = @CODEMPRESA ORDER BY CODCOMPROBANTE", cnn)
         da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", cod_empresa)
         Dim dsCodigo As New DataSet
-        da.Fill(dsCodigo)
-        cnn.Close()
+        Try
+            da.Fill(dsCodigo)
+        Finally
+            cnn.Close()
+        End Try
         Return dsCodigo
     End Function
 
@@ -506,8 +509,11 @@ Partial Public Class TipoComprobante
         da.SelectCommand.Parameters.AddWithValue("@CODCOMPROBANTE", codigo_de_busqueda)
         da.SelectCommand.Parameters.AddWithValue("@CODEMPRESA", cod_empresa)
         Dim dsDescripcion As New DataSet
-        da.Fill(dsDescripcion)
-        cnn.Close()
+        Try
+            da.Fill(dsDescripcion)
+        Finally
+            cnn.Close()
+        End Try
         Return dsDescripcion
     End Function
 

@@ -130,8 +130,11 @@ Partial Public Class EstadoCheque
         da = New SqlDataAdapter
         da = New SqlDataAdapter("SELECT CODESTADO FROM ESTADOCHEQUE WHERE CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
@@ -159,8 +162,11 @@ Partial Public Class EstadoCheque
                 " AND E.CODESTADO = " & codigo_de_busqueda & ""
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 

@@ -448,8 +448,11 @@ Public Class FacturaAPagar
         sql = "select codcompra from compras where codempresa = " & codigo_empresa & " and estado = 5"
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
 
     End Function
@@ -518,8 +521,11 @@ Public Class FacturaAPagar
 
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
 
 
@@ -758,8 +764,11 @@ Public Class FacturaAPagar
         da.SelectCommand.Parameters.AddWithValue("@CODCONVENTAS", Codigo_ConVentas)
         da.SelectCommand.Parameters.AddWithValue("@CODCOMPRA", Codigo_Compras)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
 
     End Function

@@ -403,9 +403,12 @@ Public Class Pagare
               "WHERE V.CODVENTA = @CODVENTA AND V.CODEMPRESA = @EMPRE"
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New System.Data.DataSet
-        da.Fill(ds)
-        cnn.Close()
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
     Public Function Ventas_Debitos_Cuotas(ByVal CodVenta As String, ByVal CodigoEmpresa As Integer) As DataSet
@@ -426,9 +429,12 @@ Public Class Pagare
               "ORDER BY FC.CODVENTA"
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New System.Data.DataSet
-        da.Fill(ds)
-        cnn.Close()
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerCodigo(ByVal codigo_empresa As Integer) As DataSet
@@ -438,9 +444,12 @@ Public Class Pagare
         sql = "SELECT MAX(CODOPERACION) AS CODOPERACION, MAX(CODCLIENTE) AS CODCLIENTE FROM PAGARE WHERE(CODEMPRESA = " & codigo_empresa & ") GROUP BY CODOPERACION ORDER BY CODCLIENTE"
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerDescripcion(ByVal codigo_de_busqueda As Long, ByVal codigo_empresa As Integer) As DataSet

@@ -156,8 +156,11 @@ Public Class Pais
         & "WHERE CODPAIS = " + CType(codigo_de_busqueda, String) + " AND CODEMPRESA = " + CType(cod_empresa, String) + " ", cnn)
 
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 

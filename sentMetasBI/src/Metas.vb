@@ -290,8 +290,11 @@ Public Class Metas
                                 " WHERE CODEMPRESA = " & CodEmpresa & " " & vbCrLf &
                                 " GROUP BY CODANHO, CODCOMISIONADMINISTRATIVA", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerDescripcion(ByVal codigo_de_busqueda As Long, ByVal codcentro As Long, ByVal mes As String) As DataSet
@@ -312,8 +315,11 @@ Public Class Metas
                 " WHERE MBI.CODANHO = " & codigo_de_busqueda & " AND MBI.CODCOMISIONADMINISTRATIVA = " & codcentro & "   "
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
 
@@ -536,8 +542,11 @@ Public Class Metas
 
         da = New SqlDataAdapter("SELECT CODTIPOGASTODET FROM TIPOGASTODET WHERE CODEMPRESA = " & CodEmpresa & " AND CODTIPOGASTO = " & CodTipoGasto & " ", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
 
@@ -555,8 +564,11 @@ Public Class Metas
                 "WHERE CODTIPOGASTODET = " & codigo_de_busqueda & " AND CODEMPRESA = " & codigo_empresa & " "
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
     Public Function DescripcionDet(ByVal Codigo_Anho As Integer, ByVal codcentro As Integer) As SqlDataReader
