@@ -31,7 +31,7 @@ Public Class sentSupervisor
             ' same batch and transaction as the insert. An empty table gives ISNULL(0) + 1 =
             ' 1, and a maximum of 41 gives 42.
             sql = "DECLARE @CODIGO AS NUMERIC(18) " _
-            & "SET @CODIGO = (SELECT ISNULL(MAX(CODSUPERVISOR), 0) + 1 FROM SUPERVISORVENTA) " _
+            & "SET @CODIGO = (SELECT ISNULL(MAX(CODSUPERVISOR), 0) + 1 FROM SUPERVISORVENTA WITH (UPDLOCK, HOLDLOCK)) " _
             & "INSERT INTO SUPERVISORVENTA(CODSUPERVISOR, NUMSUPERVISOR, DESCRIPCION, " _
             & " TELEFONO, CELULAR, CODSUCURSAL, CODZONA, CODUSUARIO, CODEMPRESA, FECGRA) " _
             & "VALUES(@CODIGO, @NUMSUPERVISOR, @DESCRIPCION, @TELEFONO, " _
