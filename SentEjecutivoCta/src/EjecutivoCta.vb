@@ -140,7 +140,7 @@ Public Class EjecutivoCta
 
     ''' <summary>
     ''' The same DataTable instance is cleared and refilled on every call, so a table returned
-    ''' earlier changes too. If the query fails, it comes back empty.
+    ''' earlier changes too. If the query fails, the error reaches the caller.
     ''' </summary>
     Public Function DsRecorrerCodigo(ByVal codigo As Long) As DataTable
         dtCodigo.Rows.Clear()
@@ -155,6 +155,7 @@ Public Class EjecutivoCta
             da = New SqlDataAdapter(cmd)
             da.Fill(dtCodigo)
         Catch ex As Exception
+            Throw
         Finally
             ser.Cerrar(sqlc)
         End Try
@@ -175,6 +176,7 @@ Public Class EjecutivoCta
             da = New SqlDataAdapter(cmd)
             da.Fill(dtDescripcion)
         Catch ex As Exception
+            Throw
         Finally
             ser.Cerrar(sqlc)
         End Try
