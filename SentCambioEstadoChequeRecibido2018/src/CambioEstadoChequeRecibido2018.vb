@@ -43,6 +43,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
         ' is set.
         If Val(codLibrador) = 0 Then codLibrador = "NULL"
 
+        Dim tran As SqlTransaction = Nothing
         Try
             sql = ""
             ' Sistema 1 works on the cash-desk table CAJACHEQUESRECIBIDOS. Any other value works
@@ -109,7 +110,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
  AND CODEMPRESA = " & codempresa
                 End If
             End If
-            cmd = New SqlCommand(sql, cnn)
+            tran = cnn.BeginTransaction()
+            cmd = New SqlCommand(sql, cnn, tran)
             ' A Nothing argument is sent as an empty string, so every parameter has a value.
             cmd.Parameters.AddWithValue("@FECHAVCTO", If(fechavcto, ""))
             cmd.Parameters.AddWithValue("@NUMCHEQUEMOD", If(numchequemod, ""))
@@ -119,8 +121,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
             cmd.ExecuteNonQuery()
 
             sql = ""
-            ' This runs as a second command with no shared transaction. If it fails, the cheque
-            ' row updated above keeps its changes and the function still returns False.
+            ' This runs as a second command in the same transaction. If it fails, the cheque
+            ' row update above is rolled back and the function returns False.
             sql = " UPDATE TRANSFERENCIACHEQUEDETALLE 
  SET FECHAVCTO = @FECHAVCTO,NUMCHEQUE = @NUMCHEQUEMOD , 
  LIBRADOR = @LIBRADOR 
@@ -132,16 +134,23 @@ Partial Public Class CambioEstadoChequeRecibido2018
  LIBRADOR = @LIBRADOR 
  WHERE NUMCHEQUE = @NUMCHEQUE AND CODBANCO = " & codbanco & " "
 
-            cmd = New SqlCommand(sql, cnn)
+            cmd = New SqlCommand(sql, cnn, tran)
             cmd.Parameters.AddWithValue("@FECHAVCTO", If(fechavcto, ""))
             cmd.Parameters.AddWithValue("@NUMCHEQUEMOD", If(numchequemod, ""))
             cmd.Parameters.AddWithValue("@LIBRADOR", If(librador, ""))
             cmd.Parameters.AddWithValue("@NUMCHEQUE", If(numcheque, ""))
             cmd.ExecuteNonQuery()
+            tran.Commit()
 
         Catch
             ' Every exception is swallowed, so callers only see False. The Finally block still
             ' closes the connection.
+            If tran IsNot Nothing Then
+                Try
+                    tran.Rollback()
+                Catch
+                End Try
+            End If
             Return False
         Finally
             cnn.Close()
@@ -251,7 +260,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
  LEFT OUTER JOIN CAJAINGRESOS C ON CR.CODINGRESO = C.CODINGRESO 
  LEFT OUTER JOIN CAJAFACTURASCOBRADAS CF ON CR.CODINGRESO = CF.CODINGRESO 
  LEFT OUTER JOIN VENTAS V ON CF.CODVENTA = V.CODVENTA 
- INNER JOIN TIPOCOMPROBANTE TC ON  TC.CODCOMPROBANTE = V.CODCOMPROBANTE 
+ LEFT OUTER JOIN TIPOCOMPROBANTE TC ON  TC.CODCOMPROBANTE = V.CODCOMPROBANTE 
  LEFT OUTER JOIN CLIENTES CL ON V.CODCLIENTE = CL.CODCLIENTE 
  WHERE CR.CODEMPRESA = " & codempresa & " 
  AND CR.CODBANCO = " & codbanco & " 
@@ -398,8 +407,11 @@ Partial Public Class CambioEstadoChequeRecibido2018
         da = New SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@NUMCHEQUE", If(numcheque, ""))
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
