@@ -112,7 +112,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     'GENERANDO UNA COBRANZA CON TIPO DE COBRO 5 CAMBIO DE CHEQUE
                     sql = ""
                     sql = "DECLARE @CODIGO AS NUMERIC(18) " & vbCrLf &
-                    "SET @CODIGO = (SELECT ISNULL(MAX(CODCOBRANZA), 0) + 1 FROM COBRANZAS) " & vbCrLf &
+                    "SET @CODIGO = (SELECT ISNULL(MAX(CODCOBRANZA), 0) + 1 FROM COBRANZAS WITH (UPDLOCK, HOLDLOCK)) " & vbCrLf &
                     "INSERT INTO COBRANZAS(CODCOBRANZA, MON_CODMONEDA, CODFORCOBRO, CODCOMPROBANTE, NUMCOMPROBANTE, TIPCOBRO, " & vbCrLf &
                     "IMPORTECOBRO, SALDOCOBRO,FECHACOBRO, TOTALDESCUENTO, COTIZACION1, COTIZACION2, COTIZACION1MR, COTIZACION2MR, " & vbCrLf &
                     "CODCLIENTE, CODCOBRADOR, MONEDARECIBO, CODUSUARIO, CODEMPRESA, CODSUCURSAL, CODMONEDA, FECGRA, VUELTOMR, FECHAPROCESO, IMPORTERECIBO, SALDORECIBO)" & vbCrLf &
@@ -416,7 +416,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 If Index = 0 Then
                     If sistema = 1 Then
                         sql = " DECLARE @CODCAMBIO NUMERIC(9) " & vbCrLf &
-                        " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE) "
+                        " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE WITH (UPDLOCK, HOLDLOCK)) "
                         sql2 = sql & " INSERT INTO CAMBIOCHEQUE (CODCAMBIO, CODEMPRESA, NUMCHEQUE, CODBANCO, FECHACAMBIO, " & vbCrLf &
                         " TOTAL, MODALIDAD, CODCOBRANZA, CODINGRESO, CODUSUARIO, FECGRA, INTERES, NUMCAMBIO,TIPOCAMBIO) " & vbCrLf &
                         " VALUES (@CODCAMBIO, " & codempresa & ", @NUMCHEQUE" & Index & ", @CODBANCO" & Index & ", @FECHACAMBIO, " & vbCrLf &
@@ -429,7 +429,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         " AND CODSUCURSAL = " & codSucursal & " AND CODCOMPROBANTE = @CODCOMPROBANTE "
                     Else
                         sql = " DECLARE @CODCAMBIO NUMERIC(9) " & vbCrLf &
-                        " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE) "
+                        " SET @CODCAMBIO = (SELECT ISNULL(MAX(CODCAMBIO),0) + 1 FROM CAMBIOCHEQUE WITH (UPDLOCK, HOLDLOCK)) "
                         sql2 = sql & " INSERT INTO CAMBIOCHEQUE (CODCAMBIO, CODEMPRESA, NUMCHEQUE, CODBANCO, FECHACAMBIO, " & vbCrLf &
                         " TOTAL, MODALIDAD, CODCOBRANZA, CODINGRESO, CODUSUARIO, FECGRA, INTERES, NUMCAMBIO,TIPOCAMBIO) " & vbCrLf &
                         " VALUES (@CODCAMBIO, " & codempresa & ", @NUMCHEQUE" & Index & ", @CODBANCO" & Index & ", @FECHACAMBIO, " & vbCrLf &
