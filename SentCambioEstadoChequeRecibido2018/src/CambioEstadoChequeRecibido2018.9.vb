@@ -53,7 +53,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Finally
             ' A SqlConnection allows one open reader at a time by default, so the reader must be
             ' closed here before the same connection runs the update below.
-            dar.Close()
+            If dar IsNot Nothing Then dar.Close()
         End Try
 
         Dim numEstado, numLibrador As String
