@@ -222,6 +222,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@numcheque", numcheque)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
                 dar = cmd.ExecuteReader()
+                codigo = "NULL"
+                codFormaCobro = "NULL"
                 Do While dar.Read()
 
                     ' CODIGO from either branch, whether an income code or a collection code, ends
@@ -511,6 +513,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@numcheque", numcheque)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
                 dar = cmd.ExecuteReader()
+                codigo = "NULL"
+                codFormaCobro = "NULL"
                 Do While dar.Read()
 
                     codigo = dar.Item("CODIGO")
