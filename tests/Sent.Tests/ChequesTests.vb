@@ -123,4 +123,16 @@ Public Class ChequesTests
         End Try
     End Sub
 
+    'A cash-desk cheque whose income has no invoice is still described.
+    <Fact>
+    Public Sub CambioEstadoChequeRecibido2018_DescribesACashChequeWithoutInvoice()
+        Try
+            Ejecutar({"INSERT INTO CAJACHEQUESRECIBIDOS(CODBANCO, NUMCHEQUE, CODMONEDA, CODESTADO, CODEMPRESA, IMPORTE, LIBRADOR) VALUES(98151, '0012347', 98151, 98151, @p0, 1000, 'Ana Vera')"}, Emp)
+            Dim ds As DataSet = New SentCambioEstadoChequeRecibido2018.CambioEstadoChequeRecibido2018().DsRecorrerDescripcion("0012347", 98151, Emp, 1)
+            Assert.Equal("En cartera", ds.Tables(0).Rows(0)("DESESTADO"))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
 End Class
