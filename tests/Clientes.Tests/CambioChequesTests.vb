@@ -116,6 +116,7 @@ Public Class CambioChequesTests
             Pulsar(f.Controls.Find("Volcar3", True)(0))
             For Each numero As String In New String() {"N981", "N982"}
                 Escribir(f, "TextBox35=CH8", "TxtMoneda6=50.000", "TextBox9=B98", "TextBox19=" & numero, "TextBox15=G98", "Fecha1=05/07/2026", "Fecha2=10/07/2026", "TextBox21=L98")
+                CType(f.Controls.Find("CheckBox2", True)(0), CheckBox).Checked = (numero = "N981")
                 Pulsar(f.Controls.Find("Volcar4", True)(0))
             Next
             CType(f.Controls.Find("cmdGrabar", True)(0), Button).PerformClick()
@@ -124,6 +125,9 @@ Public Class CambioChequesTests
             Assert.Equal("9812", Estado("N981"))
             Assert.Equal("9812", Estado("N982"))
             Assert.Equal("9811", Principal.funcion.Descripcion_Tabla("CODCOBRANZA", "CHEQUERECIBIDO", "NUMCHEQUE", "N982", 981))
+            ' Only the new cheque with interest is commissionable.
+            Assert.Equal("1", Principal.funcion.Descripcion_Tabla("COMISIONABLE", "CHEQUERECIBIDO", "NUMCHEQUE", "N981", 981))
+            Assert.Equal("0", Principal.funcion.Descripcion_Tabla("COMISIONABLE", "CHEQUERECIBIDO", "NUMCHEQUE", "N982", 981))
             Dim cambio As String = Principal.funcion.Descripcion_Tabla("CODCAMBIO", "CAMBIOCHEQUE", "NUMCHEQUE", "CH981", 981)
             Assert.Equal(cambio, Principal.funcion.Descripcion_Tabla("CODCAMBIO", "CAMBIOCHEQUE", "NUMCHEQUE", "CH982", 981))
             Assert.Equal(100000D, CDec(Principal.funcion.Descripcion_Tabla("TOTAL", "CAMBIOCHEQUE", "NUMCHEQUE", "CH982", 981).Replace(".", ",")))
