@@ -118,8 +118,11 @@ Public Class CargoContacto
         da = New SqlDataAdapter("SELECT CODCARGO FROM CARGOCONTACTO WHERE CODEMPRESA = " & cod_empresa & "", cnn)
 
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerDescripcion(ByVal codigo_de_busqueda As Long, ByVal cod_empresa As Long) As DataSet
@@ -129,8 +132,11 @@ Public Class CargoContacto
         ' RTRIM strips trailing padding. A code that belongs to another company returns no rows.
         da = New SqlDataAdapter("SELECT CODUSUARIO, RTRIM(DESCARGO) AS DESCARGO, RTRIM(NUMCARGO) AS NUMCARGO, FECGRA FROM CARGOCONTACTO " & "WHERE CODCARGO = " & codigo_de_busqueda & " AND CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 End Class
