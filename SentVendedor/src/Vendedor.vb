@@ -26,18 +26,19 @@ Public Class Vendedor
         Else
             usu = Usuario
         End If
-        ' Now is taken as it is; strFecha holds it as text and is embedded quoted as
-        ' FECGRA.
+        ' Now is taken as the save date; strFecha holds it as text and FECGRA is sent as a
+        ' date parameter.
         b = Now
         strFecha = b
         Try
             sql = ""
-            sql = "INSERT INTO VENDEDOR(CODVENDEDOR, CODUSUARIO, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR, FECGRA, USUARIO) VALUES( '" & codVendedor & "', '" & codUsuario & "', @CODEMPRESA, @NUMVENDEDOR, @DESVENDEDOR,'" & strFecha & "', " & usu & ")"
+            sql = "INSERT INTO VENDEDOR(CODVENDEDOR, CODUSUARIO, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR, FECGRA, USUARIO) VALUES( '" & codVendedor & "', '" & codUsuario & "', @CODEMPRESA, @NUMVENDEDOR, @DESVENDEDOR, @FECGRA, " & usu & ")"
             cmd = New SqlCommand(sql, cnn)
             ' Nothing is sent as an empty string, so the parameter always carries a value.
             cmd.Parameters.AddWithValue("@CODEMPRESA", If(codEmpresa, ""))
             cmd.Parameters.AddWithValue("@NUMVENDEDOR", If(numVendedor, ""))
             cmd.Parameters.AddWithValue("@DESVENDEDOR", If(desVendedor, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.ExecuteNonQuery()
             Return codVendedor
         Catch
@@ -81,10 +82,11 @@ Public Class Vendedor
         End If
         Try
             sql = ""
-            sql = "UPDATE VENDEDOR SET CODUSUARIO = '" & codUsuario & "', DESVENDEDOR = @DESVENDEDOR, FECGRA = '" & strFecha & "', USUARIO = " & usu & "  " & _
+            sql = "UPDATE VENDEDOR SET CODUSUARIO = '" & codUsuario & "', DESVENDEDOR = @DESVENDEDOR, FECGRA = @FECGRA, USUARIO = " & usu & "  " & _
                   "WHERE CODVENDEDOR = '" & codVendedor & "'"
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@DESVENDEDOR", If(desVendedor, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.ExecuteNonQuery()
 
         Catch
