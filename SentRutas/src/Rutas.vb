@@ -36,8 +36,8 @@ Public Class Rutas
 
         ' The new key is one above what Maximo returns for codRuta in Rutas, so a result of 41
         ' stores route 42.
-        CodRuta = sentFuncion.Maximo("codRuta", "Rutas") + 1
         Try
+            CodRuta = sentFuncion.Maximo("codRuta", "Rutas") + 1
 
             sql = ""
             ' FecGra takes the database server's clock, not the client's.
@@ -196,7 +196,6 @@ Public Class Rutas
         Try
 
             da.Fill(ds)
-            ser.Cerrar(cnn)
 
         Catch ex As Exception
 
@@ -204,6 +203,8 @@ Public Class Rutas
             ' left it.
             MsgBox(ex.ToString)
 
+        Finally
+            ser.Cerrar(cnn)
         End Try
         Return ds
 
@@ -224,8 +225,11 @@ Public Class Rutas
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
         ' Unlike DsRecorrerCodigo, a failure here reaches the caller.
-        da.Fill(ds)
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
 
     End Function
