@@ -38,11 +38,12 @@ Public Class ContactoC
         Try
             sql = ""
             sql = "INSERT INTO NOMBRECONTACTO2(CODNOMBRECONTACTO2, NUMCONTACTO, DESNOMBRECONTACTO2, CODUSUARIO, CODEMPRESA, CODCARGO, CODCLIENTE, FECGRA) " & _
-            " VALUES (" & max1 & ", @numcontacto, @desnombrecontacto2, " & usugra & "," & codempresa & "," & codcargo & "," & codcliente & ",'" & strFecha & "')"
+            " VALUES (" & max1 & ", @numcontacto, @desnombrecontacto2, " & usugra & "," & codempresa & "," & codcargo & "," & codcliente & ", @fecgra)"
             cmd = New SqlClient.SqlCommand(sql, cnn)
             ' Nothing is stored as an empty string, so these columns never receive NULL from here.
             cmd.Parameters.AddWithValue("@numcontacto", If(numcontacto, ""))
             cmd.Parameters.AddWithValue("@desnombrecontacto2", If(desnombrecontacto2, ""))
+            cmd.Parameters.AddWithValue("@fecgra", b)
             cmd.ExecuteNonQuery()
 
             ' Returns the client code rather than the new key; 0 means the insert failed, so a
@@ -93,9 +94,10 @@ Public Class ContactoC
             "CODUSUARIO=" & usugra & ", CODEMPRESA=" & codempresa & ", " & _
             "CODCARGO = " & codcargo & ", " & _
             "CODCLIENTE = " & codcliente & _
-            ", FECGRA = '" & strFecha & "' WHERE CODNOMBRECONTACTO2=" & codnombrecontacto2 & ""
+            ", FECGRA = @fecgra WHERE CODNOMBRECONTACTO2=" & codnombrecontacto2 & ""
             cmd = New SqlClient.SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@desnombrecontacto2", If(desnombrecontacto2, ""))
+            cmd.Parameters.AddWithValue("@fecgra", b)
             cmd.ExecuteNonQuery()
 
             ' Returns True even when no row has that key, because the affected-row count is not
@@ -117,8 +119,11 @@ Public Class ContactoC
         sql = "SELECT CODNOMBRECONTACTO2 FROM NOMBRECONTACTO2 WHERE CODEMPRESA = " & codigo_empresa & ""
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
@@ -139,8 +144,11 @@ Public Class ContactoC
         " AND N.CODNOMBRECONTACTO2 = " & codigo_de_busqueda & ""
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
