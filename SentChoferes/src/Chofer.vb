@@ -40,9 +40,9 @@ Public Class Chofer
 
         ' The new code is one more than what Maximo returns for codChofer in Choferes. For
         ' example, 57 gives 58.
-        CodChofer = sentFuncion.Maximo("codChofer", "Choferes") + 1
-
         Try
+            CodChofer = sentFuncion.Maximo("codChofer", "Choferes") + 1
+
             sql = ""
 
             sql = "INSERT INTO Choferes (CODChofer, CodUsuario, CodEmpresa, NumChofer, DesChofer, CEDULA, DIRECCION, FecGra) VALUES ( " & CodChofer & ",  " & CodUSU &
@@ -184,10 +184,11 @@ Public Class Chofer
 
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-
-
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
 
@@ -201,9 +202,11 @@ Public Class Chofer
         sql = "SELECT RTRIM(C.NUMCHOFER) AS NUMCHOFER, RTRIM(C.DESCHOFER) AS DESCHOFER,  ISNULL(RTRIM(CEDULA),'') AS CEDULA, ISNULL(RTRIM(DIRECCION),'') AS DIRECCION  FROM CHOFERES C WHERE  C.CODCHOFER = " & Codigo_De_Chofer & " "
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-
-        ser.Cerrar(cnn)
+        Try
+            da.Fill(ds)
+        Finally
+            ser.Cerrar(cnn)
+        End Try
         Return ds
     End Function
 
