@@ -27,7 +27,7 @@ Public Class CargoContacto
             codCargo = 1
         End If
 
-        ' FECGRA receives the current date and time as text, both on insert and on every update.
+        ' FECGRA receives the current date and time as a date value, both on insert and on every update.
         b = Now
         strFecha = b
 
@@ -44,7 +44,7 @@ Public Class CargoContacto
             cmd.Parameters.AddWithValue("@CODEMPRESA", If(codEmpresa, ""))
             cmd.Parameters.AddWithValue("@NUMCARGO", If(numCargo, ""))
             cmd.Parameters.AddWithValue("@DESCARGO", If(desCargo, ""))
-            cmd.Parameters.AddWithValue("@FECGRA", If(strFecha, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.ExecuteNonQuery()
 
         Catch
@@ -96,7 +96,7 @@ Public Class CargoContacto
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@CODUSUARIO", codUsuario)
             cmd.Parameters.AddWithValue("@DESCARGO", If(desCargo, ""))
-            cmd.Parameters.AddWithValue("@FECGRA", If(strFecha, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.Parameters.AddWithValue("@CODCARGO", codCargo)
             cmd.ExecuteNonQuery()
         Catch
