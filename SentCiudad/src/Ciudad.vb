@@ -45,7 +45,7 @@ Public Class Ciudad
             cmd.Parameters.AddWithValue("@CODEMPRESA", Texto(codEmpresa))
             cmd.Parameters.AddWithValue("@NUMCIUDAD", Texto(numCiudad))
             cmd.Parameters.AddWithValue("@DESCIUDAD", Texto(desCiudad))
-            cmd.Parameters.AddWithValue("@FECGRA", Texto(strFecha))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.Parameters.AddWithValue("@CODDEPARTAMENTO", Texto(codDepartamento))
             cmd.ExecuteNonQuery()
         Finally
@@ -91,7 +91,7 @@ Public Class Ciudad
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@CODUSUARIO", CStr(codUsuario))
             cmd.Parameters.AddWithValue("@DESCIUDAD", Texto(desCiudad))
-            cmd.Parameters.AddWithValue("@FECGRA", Texto(strFecha))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.Parameters.AddWithValue("@CODDEPARTAMENTO", Texto(codDepartamento))
             cmd.Parameters.AddWithValue("@CODCIUDAD", CStr(codCiudad))
             cmd.ExecuteNonQuery()
