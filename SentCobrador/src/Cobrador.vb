@@ -37,17 +37,17 @@ Public Class Cobrador
         Else
             cod_user = Usuario
         End If
-        ' FECGRA is sent as text, so the database must accept the date string this conversion
-        ' produces.
+        ' FECGRA is sent as a date value, so the server reads it the same under any date settings.
         b = Now
         strFecha = b
             sql = ""
-            sql = "INSERT INTO COBRADOR(CODCOBRADOR, CODUSUARIO, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR, FECGRA, USUARIO) VALUES( '" & codCobrador & "', '" & codUsuario & "', @CODEMPRESA, @NUMCOBRADOR, @DESCOBRADOR,'" & strFecha & "', " & cod_user & ")"
+            sql = "INSERT INTO COBRADOR(CODCOBRADOR, CODUSUARIO, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR, FECGRA, USUARIO) VALUES( '" & codCobrador & "', '" & codUsuario & "', @CODEMPRESA, @NUMCOBRADOR, @DESCOBRADOR, @FECGRA, " & cod_user & ")"
             cmd = New SqlCommand(sql, cnn)
             ' Nothing is stored as an empty string, not NULL.
             cmd.Parameters.AddWithValue("@CODEMPRESA", If(codEmpresa, ""))
             cmd.Parameters.AddWithValue("@NUMCOBRADOR", If(numCobrador, ""))
             cmd.Parameters.AddWithValue("@DESCOBRADOR", If(desCobrador, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.ExecuteNonQuery()
         Finally
             cnn.Close()
@@ -88,9 +88,10 @@ Public Class Cobrador
         End If
         Try
             sql = ""
-            sql = "UPDATE COBRADOR SET CODUSUARIO = '" & codUsuario & "', DESCOBRADOR = @DESCOBRADOR, FECGRA = '" & strFecha & "', USUARIO = " & cod_user & "  WHERE CODCOBRADOR = '" & codCobrador & "'"
+            sql = "UPDATE COBRADOR SET CODUSUARIO = '" & codUsuario & "', DESCOBRADOR = @DESCOBRADOR, FECGRA = @FECGRA, USUARIO = " & cod_user & "  WHERE CODCOBRADOR = '" & codCobrador & "'"
             cmd = New SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@DESCOBRADOR", If(desCobrador, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.ExecuteNonQuery()
         Catch
             Return False
