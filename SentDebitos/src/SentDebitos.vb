@@ -512,6 +512,23 @@ Public Class SentDebitos
                     cmd.Parameters.AddWithValue("@OBSERVACION", observacion)
                     cmd.Parameters.AddWithValue("@FECHACAJA", If(FECHACAJA, ""))
                     cmd.Parameters.AddWithValue("@FECHACAJA2", If(FECHACAJA2, ""))
+                ElseIf Val(codCaja) = 0 And Val(codCaja2) <> 0 Then
+                    Dim observacion As String = "GENERADO POR REPOSICIÓN DE CAJA CHICA, CHEQUE Nº:" & numBoleta & " CTA:" & numcuenta
+                    sql = "DECLARE @CODIGO NUMERIC(18), @CODTIPOEGRESO NUMERIC(9), @CODFORCOBRO NUMERIC(9)  " & _
+                          " SET @CODFORCOBRO = (SELECT MAX(CODFORCOBRO) FROM TIPOFORMACOBRO WHERE NUMFORCOBRO = 'EFE' AND CODEMPRESA = " & codempresa & " ) " & _
+                          " SET @CODTIPOEGRESO = (SELECT MAX(CODTIPOEGRESO) FROM TIPOEGRESO WHERE PRIORIDAD = 1 AND CODEMPRESA = " & codempresa & " ) " & _
+                          " SET @CODIGO = (SELECT ISNULL(MAX(CODINGRESO), 0) + 1 FROM CAJAINGRESOS ) " & _
+                          " INSERT INTO CAJAINGRESOS(CODINGRESO, TIPOINGRESO, CODTIPOEGRESO, CODUSUARIO, " & _
+                          " CODEMPRESA, NUMCAJA, CODMONEDA, COTIZACION1, COTIZACION2, IMPORTE, VUELTO, " & _
+                          " FECINGRESO, FECGRA, OBSERVACION, CODFORCOBRO, FECHAPROCESO) " & _
+                          " VALUES(@CODIGO, 1, @CODTIPOEGRESO,  " & _
+                          " " & codusuario & ", " & codempresa & ", " & codCaja2 & ", " & _
+                          " " & codmoneda & ", " & cotizacion1 & ", " & cotizacion2 & ", " & importe2 & ", 0, @FECHACAJA2, GETDATE(), " & _
+                          " @OBSERVACION, @CODFORCOBRO, @FECHACAJA2) " & _
+                          "  UPDATE DEBITOS SET CODCAJA2 = " & codCaja2 & ", CODINGRESO2 = @CODIGO WHERE CODDEBITO = " & Coddebito & " " & _
+                          " SELECT @CODIGO AS CODIGO "
+                    cmd.Parameters.AddWithValue("@OBSERVACION", observacion)
+                    cmd.Parameters.AddWithValue("@FECHACAJA2", If(FECHACAJA2, ""))
                 End If
                 cmd.CommandText = sql
                 dr = cmd.ExecuteReader
