@@ -315,6 +315,8 @@ Public Class SentDocumentosEntregados
             sql = ""
             sql = "DELETE FROM DOCUMENTOSENTREGADOS WHERE CODCOMPROBANTE = @CODCOMPROBANTE AND NUMEROPLANILLA = @NUMEROPLANILLA "
             Parametro(cmd2, "@CODCOMPROBANTE", CodComprobante)
+            NumeroPlanilla = NumeroPlanilla.Replace(".", "")
+            NumeroPlanilla = NumeroPlanilla.Replace(",", ".")
             Parametro(cmd2, "@NUMEROPLANILLA", NumeroPlanilla)
 
             cmd2.CommandText = sql
