@@ -3,7 +3,7 @@
 Public Class BancosTests
 
     Private Const Emp As Integer = 9819
-    Private Shared ReadOnly Tablas() As String = {"DEBITOS", "CUENTABANCARIA", "MONEDA", "SUCURSAL"}
+    Private Shared ReadOnly Tablas() As String = {"DEBITOS", "CUENTABANCARIA", "MONEDA", "SUCURSAL", "CAJAINGRESOS"}
 
     Public Sub New()
         Terminar()
@@ -50,6 +50,30 @@ Public Class BancosTests
             'The audit rows name the branch, debit type, cheque type and bank of the company.
             Assert.Equal(3, CInt(Valor("SELECT COUNT(*) FROM AUDITORIAMOVIMIENTOS WHERE EMPRESA = @p0 AND SUCURSAL = 'Casa central' " &
                                        "AND COMPROBANTE LIKE 'Tipo Débito = Cheque %Tipo de Cheque = Diferido' AND NUMERO LIKE '%Banco = Banco Uno%'", Emp)))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Debitos_Modificar_EachCashBoxEntryTakesItsOwnAmount()
+        Dim d As New SentDebitos.SentDebitos
+        Dim ordenes As New DataTable
+        For Each c As String In {"IMPORTE", "IMPORTEPAGO", "nrorden"}
+            ordenes.Columns.Add(c)
+        Next
+        Try
+            Assert.True(d.Insertar(98191, "9819-01", 1001, 98191, "15/03/2024", "500000", "1234567", "Luis", "Ortiz", "", "", "Pinturas SA",
+                                   "1", "1", 1, Emp, 98191, "30/03/2024", 0, ordenes, "98191", 98191, 0, "0", "0", "", "", "0", 0D, 0D))
+            Dim cod As Long = CLng(d.DsRecorrerCodigo(Emp).Tables(0).Rows(0)("CODDEBITO"))
+            'Only the first cash box: its entry takes importe1, not the whole cheque.
+            Assert.True(d.Modificar("", 98191, cod, "9819-01", "1001", 98191, "15/03/2024", "500000", "1234567", "Luis", "Ortiz", "", "", "Pinturas SA",
+                                    "1", "1", 1, Emp, "98191", "30/03/2024", 0, 98191, 98191, ordenes, "0", "1", "15/03/2024", "", "0", "0", "200000"))
+            Assert.Equal(200000D, CDec(Valor("SELECT IMPORTE FROM CAJAINGRESOS WHERE CODEMPRESA = @p0 AND NUMCAJA = '1'", Emp)))
+            'Only the second cash box: its entry is made with importe2.
+            Assert.True(d.Modificar("", 98191, cod, "9819-01", "1001", 98191, "15/03/2024", "500000", "1234567", "Luis", "Ortiz", "", "", "Pinturas SA",
+                                    "1", "1", 1, Emp, "98191", "30/03/2024", 0, 98191, 98191, ordenes, "0", "0", "", "15/03/2024", "2", "300000", "0"))
+            Assert.Equal(300000D, CDec(Valor("SELECT IMPORTE FROM CAJAINGRESOS WHERE CODEMPRESA = @p0 AND NUMCAJA = '2'", Emp)))
         Finally
             Terminar()
         End Try
