@@ -381,6 +381,7 @@ Public Class SentDocumentosEntregados
             da = New SqlDataAdapter(cmd)
             da.Fill(dtcodigo)
         Catch ex As Exception
+            Throw
         Finally
             ser.Cerrar(sqlc)
         End Try
