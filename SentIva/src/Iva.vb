@@ -10,7 +10,6 @@ Public Class Iva
     Private dr As System.Data.SqlClient.SqlDataReader
     Private da As System.Data.SqlClient.SqlDataAdapter
     Private cnn As System.Data.SqlClient.SqlConnection
-    Private strFecha As String
 
     Private fecha As DateTime
     Private b As DateTime
@@ -28,9 +27,8 @@ Public Class Iva
             siguiente = 1
         End If
 
-        ' FECGRA receives the current date and time as text.
+        ' FECGRA receives the current date and time.
         b = Now
-        strFecha = CStr(b)
 
 
         ' Prioridad must convert to a number, and this runs before the INSERT's Try. When it is 1, the
@@ -60,7 +58,7 @@ Public Class Iva
             cmd.Parameters.AddWithValue("@CODEMPRESA", If(EmpCodigo, ""))
             cmd.Parameters.AddWithValue("@NUMIVA", If(numIva, ""))
             cmd.Parameters.AddWithValue("@DESIVA", If(desIva, ""))
-            cmd.Parameters.AddWithValue("@FECGRA", If(strFecha, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             ' Decimal commas become dots, so "10,5" is sent as "10.5".
             cmd.Parameters.AddWithValue("@PORCENTAJEIVA", If(Funcion.Cadenas.Reemplazar(PorcentajeIVa, ",", "."), ""))
             cmd.Parameters.AddWithValue("@COHEFICIENTE", If(Funcion.Cadenas.Reemplazar(Coeficiente, ",", "."), ""))
@@ -99,7 +97,6 @@ Public Class Iva
         Try
 
         b = Now
-        strFecha = CStr(b)
 
         ' The reset runs before the UPDATE, so this row ends with priority 1 even if it was the
         ' one just reset to 0.
@@ -123,7 +120,7 @@ Public Class Iva
             cmd = New System.Data.SqlClient.SqlCommand(sql, cnn)
             cmd.Parameters.AddWithValue("@CODUSUARIO", CStr(codUsuario))
             cmd.Parameters.AddWithValue("@DESIVA", If(desIva, ""))
-            cmd.Parameters.AddWithValue("@FECGRA", If(strFecha, ""))
+            cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.Parameters.AddWithValue("@PORCENTAJEIVA", If(Funcion.Cadenas.Reemplazar(PorcentajeIva, ",", "."), ""))
             cmd.Parameters.AddWithValue("@COHEFICIENTE", If(Funcion.Cadenas.Reemplazar(Coeficiente, ",", "."), ""))
             cmd.Parameters.AddWithValue("@PRIORIDAD", If(Prioridad, ""))
