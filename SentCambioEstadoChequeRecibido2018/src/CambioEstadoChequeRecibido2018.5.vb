@@ -66,6 +66,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Try
             Dim num As Integer = 0
             Dim tipoCambio As String = ""
+            Dim comisionableBase As Integer = comisionable
 
             ' The codEstado argument is ignored. Each cheque row below replaces this value with
             ' its own CodEstado.
@@ -127,10 +128,12 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
                 codForCobro = dtCambioCheque.Rows(fila).Item("CodForCobro")
                 tipoCambio = dtCambioCheque.Rows(fila).Item("Interes")
-                ' Once a row has Interes "SI", comisionable stays 1 for that row and every later
-                ' one. Rows already inserted keep the value passed in.
+                ' A row with Interes "SI" is stored as commissionable; any other row keeps the
+                ' value passed in.
                 If tipoCambio = "SI" Then
                     comisionable = 1
+                Else
+                    comisionable = comisionableBase
                 End If
                 If CDbl(codForCobro) = 2 Then
                     codBanco = dtCambioCheque.Rows(fila).Item("CodBanco")
