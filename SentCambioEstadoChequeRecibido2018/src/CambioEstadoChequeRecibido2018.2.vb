@@ -121,6 +121,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
             ' On an error the exception text is shown in a message box and no value is returned,
             ' so the caller receives Nothing.
             MsgBox(ex.ToString)
+            cnn.Close()
         Finally
 
         End Try
@@ -341,6 +342,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            cnn.Close()
         Finally
 
         End Try
