@@ -159,6 +159,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     codEstado = dtCambioCheque.Rows(fila).Item("CodEstado")
                     numEstado = dtCambioCheque.Rows(fila).Item("NumEstado")
                     codLibrador = dtCambioCheque.Rows(fila).Item("CodLibrador")
+                    If Val(codLibrador) = 0 Then codLibrador = "NULL"
                     numLibrador = dtCambioCheque.Rows(fila).Item("NumLibrador")
                     desLibrador = dtCambioCheque.Rows(fila).Item("DesLibrador")
                     cotizacion1 = dtCambioCheque.Rows(fila).Item("Cotizacion1")
