@@ -5,7 +5,7 @@ Public Class ChequesTests
 
     Private Const Emp As Integer = 9815
     Private Shared ReadOnly Tablas() As String = {"CHEQUERECIBIDO", "COBRANZAS", "CLIENTES", "MONEDA", "ESTADOCHEQUE", "TIPOFORMACOBRO",
-                                                  "COBRADOR", "SUCURSAL", "CAJACHEQUESRECIBIDOS"}
+                                                  "COBRADOR", "SUCURSAL", "CAJACHEQUESRECIBIDOS", "CAMBIOCHEQUE"}
 
     Public Sub New()
         Terminar()
@@ -20,6 +20,7 @@ Public Class ChequesTests
     End Sub
 
     Private Shared Sub Terminar()
+        Ejecutar({"DELETE FROM CAMBIOCHEQUEDET WHERE CODCAMBIO IN (SELECT CODCAMBIO FROM CAMBIOCHEQUE WHERE CODEMPRESA = @p0)"}, Emp)
         Limpiar(Emp, Tablas)
         Ejecutar({"DELETE FROM BANCO WHERE CODBANCO = 98151"})
     End Sub
@@ -130,6 +131,29 @@ Public Class ChequesTests
             Ejecutar({"INSERT INTO CAJACHEQUESRECIBIDOS(CODBANCO, NUMCHEQUE, CODMONEDA, CODESTADO, CODEMPRESA, IMPORTE, LIBRADOR) VALUES(98151, '0012347', 98151, 98151, @p0, 1000, 'Ana Vera')"}, Emp)
             Dim ds As DataSet = New SentCambioEstadoChequeRecibido2018.CambioEstadoChequeRecibido2018().DsRecorrerDescripcion("0012347", 98151, Emp, 1)
             Assert.Equal("En cartera", ds.Tables(0).Rows(0)("DESESTADO"))
+        Finally
+            Terminar()
+        End Try
+    End Sub
+
+    'The cheque is exchanged for an interest line (form 20, "1.500,00") and a new cheque without interest: under es-PY the
+    'line is stored as -1500, and the new cheque keeps the commission flag passed in.
+    <Fact>
+    Public Sub CambioEstadoChequeRecibido2018_InsertarCambioChequeStoresInterestLineAndCommission()
+        Dim c As New SentCambioEstadoChequeRecibido2018.CambioEstadoChequeRecibido2018
+        Dim dt As New DataTable
+        For Each columna As String In {"CodForCobro", "CodBanco", "NumBanco", "DesBanco", "NumCheque", "CodMoneda", "NumMoneda", "FechaIngreso",
+                                      "FechaVcto", "CodEstado", "NumEstado", "Importe", "CodLibrador", "NumLibrador", "DesLibrador", "Cotizacion1", "Cotizacion2", "Interes"}
+            dt.Columns.Add(columna)
+        Next
+        dt.Rows.Add("20", "", "", "", "", "", "", "", "30/04/2024", "", "", "1.500,00", "", "", "", "0", "0", "SI")
+        dt.Rows.Add("2", "98151", "B1", "Banco Uno", "0012399", "98151", "GS", "15/03/2024", "30/05/2024", "98151", "CAR", "1.501.500", "0", "", "Ana Vera", "1", "1", "NO")
+        Try
+            IngresarCheque()
+            Assert.True(c.InsertarCambioCheque("0012345", 98151, 98151, 1, "CAR", 98151, Emp, 0, "15/03/2024", "30/04/2024", "Ana Vera", "0", dt,
+                                               "20/03/2024", "1.501.500", "1.500", 0, "0", "1", "", "0", New DataTable))
+            Assert.Equal(-1500D, CDec(Valor("SELECT D.IMPORTE FROM CAMBIOCHEQUEDET D, CAMBIOCHEQUE C WHERE D.CODCAMBIO = C.CODCAMBIO AND C.CODEMPRESA = @p0 AND D.CODFORCOBRO = 20", Emp)))
+            Assert.Equal(0D, CDec(Valor("SELECT COMISIONABLE FROM CHEQUERECIBIDO WHERE NUMCHEQUE = '0012399' AND CODEMPRESA = @p0", Emp)))
         Finally
             Terminar()
         End Try
