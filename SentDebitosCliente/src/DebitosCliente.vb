@@ -2,7 +2,8 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Data access for sales and their instalments receivable. Every method opens its own connection
-''' through ser and closes it before returning.
+''' through ser and closes it before returning, except BuscarConfiguracion, whose reader closes the
+''' connection when the caller closes it.
 ''' </summary>
 Partial Public Class DebitosCliente
 
@@ -217,6 +218,7 @@ Partial Public Class DebitosCliente
         Dim i As Integer
         Dim imp As String
 
+        Try
         b = Now
         strFecha = b
 
@@ -280,6 +282,21 @@ Partial Public Class DebitosCliente
         myTrans.Commit()
 
         Return True
+
+        Catch ex As Exception
+            Try
+                myTrans.Rollback("Comprobanteventas")
+            Catch ex1 As SqlException
+                If Not myTrans.Connection Is Nothing Then
+                    MsgBox("Error" & vbCrLf & ex1.Message)
+                    Return False
+                End If
+            End Try
+            MsgBox("Error" & vbCrLf & ex.Message)
+            Return False
+        Finally
+            cnn.Close()
+        End Try
 
     End Function
 
@@ -351,13 +368,13 @@ Partial Public Class DebitosCliente
 
         Try
             cmd = New SqlCommand(sql, cnn)
-            dr = cmd.ExecuteReader
+            dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
 
-        Catch
-        Finally
-            dr.Close()
+        Catch ex As Exception
+            MsgBox(ex.ToString)
             cnn.Close()
+            Return Nothing
         End Try
 
     End Function
@@ -398,6 +415,7 @@ Partial Public Class DebitosCliente
             "AND CODVENTA = " & codventa & ""
 
 
+        dr = Nothing
         Try
             cmd = New SqlCommand(sql, cnn)
             dr = cmd.ExecuteReader
@@ -421,7 +439,7 @@ Partial Public Class DebitosCliente
             Return False
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             cnn.Close()
         End Try
     End Function
