@@ -42,13 +42,14 @@ Public Class SentCodeudores
             sql = ""
             ' FECGRA takes the database server's clock through GETDATE(), not the client's.
             sql = "INSERT INTO CODEUDORES (cedula, nombre, apellido, direccion, fechanacimiento, codcivil, CODUSUARIO, codempresa, FECGRA) " & _
-            " VALUES (@cedula, @nombre, @apellido, @direccion, '" & FECHANACIMIENTO & "', " & CODCIVIL & ", " & usugra & ", " & codempresa & ", GETDATE ())"
+            " VALUES (@cedula, @nombre, @apellido, @direccion, @fechanacimiento, " & CODCIVIL & ", " & usugra & ", " & codempresa & ", GETDATE ())"
 
             cmd.CommandText = sql
             cmd.Parameters.AddWithValue("@cedula", If(CEDULA, ""))
             cmd.Parameters.AddWithValue("@nombre", If(NOMBRE, ""))
             cmd.Parameters.AddWithValue("@apellido", If(APELLIDO, ""))
             cmd.Parameters.AddWithValue("@direccion", If(DIRECCION, ""))
+            cmd.Parameters.AddWithValue("@fechanacimiento", FECHANACIMIENTO)
             cmd.ExecuteNonQuery()
             myTrans.Commit()
             Return True
@@ -79,6 +80,7 @@ Public Class SentCodeudores
         Dim cmd As SqlClient.SqlCommand
         Dim oconec As New BD.ABD
         cnn = oconec.Abrir()
+        Try
         cmd = cnn.CreateCommand
         b = Now
         strFecha = b
@@ -86,7 +88,6 @@ Public Class SentCodeudores
         cmd.Connection = cnn
         cmd.Transaction = myTrans
 
-        Try
             sql = ""
             sql = "DELETE FROM CODEUDORES WHERE CEDULA = @cedula AND CODEMPRESA = " & CODEMPRESA & ""
             cmd.CommandText = sql
@@ -137,14 +138,15 @@ Public Class SentCodeudores
             ' CODEMPRESA is written with the same value used in the WHERE clause, so an update
             ' never moves a row to another company.
             sql = "UPDATE CODEUDORES SET NOMBRE = @nombre, CODUSUARIO='" & usugra & "', CODEMPRESA='" & codempresa & _
-            "', APELLIDO = @apellido, DIRECCION = @direccion, CODCIVIL = " & CODCIVIL & ", FECHANACIMIENTO = '" & FECHANACIMIENTO & _
-            "', FECGRA = GETDATE ()WHERE CEDULA = @cedula AND CODEMPRESA = " & codempresa & ""
+            "', APELLIDO = @apellido, DIRECCION = @direccion, CODCIVIL = " & CODCIVIL & ", FECHANACIMIENTO = @fechanacimiento" & _
+            ", FECGRA = GETDATE ()WHERE CEDULA = @cedula AND CODEMPRESA = " & codempresa & ""
 
             cmd.CommandText = sql
             cmd.Parameters.AddWithValue("@nombre", If(NOMBRE, ""))
             cmd.Parameters.AddWithValue("@apellido", If(APELLIDO, ""))
             cmd.Parameters.AddWithValue("@direccion", If(DIRECCION, ""))
             cmd.Parameters.AddWithValue("@cedula", If(CEDULA, ""))
+            cmd.Parameters.AddWithValue("@fechanacimiento", FECHANACIMIENTO)
             cmd.ExecuteNonQuery()
             myTrans.Commit()
             Return True
@@ -173,8 +175,11 @@ Public Class SentCodeudores
         ' co-signers.
         da = New SqlClient.SqlDataAdapter("SELECT RTRIM(CEDULA) AS CEDULA FROM CODEUDORES WHERE CODEMPRESA = " & cod_empresa & "", cnn)
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
     Public Function DsRecorrerDescripcion(ByVal codigo_de_busqueda As String, ByVal codigo_empresa As Long) As DataSet
@@ -192,8 +197,11 @@ Public Class SentCodeudores
         da = New SqlClient.SqlDataAdapter(sql, cnn)
         da.SelectCommand.Parameters.AddWithValue("@cedula", If(codigo_de_busqueda, ""))
         ds = New DataSet
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
