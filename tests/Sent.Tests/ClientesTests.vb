@@ -76,6 +76,15 @@ Public Class ClientesTests
             Assert.Equal("Soltero", fila("DESCIVIL"))
             Assert.True(c.Modificar("3456789", "Luis", "Ortiz", "Brasil 300", New Date(1980, 3, 25), 98142, 1, Emp))
             Assert.Equal("Casado", c.DsRecorrerDescripcion("3456789", Emp).Tables(0).Rows(0)("DESCIVIL"))
+            'A month-first client culture still stores the birth date given.
+            Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            Try
+                Assert.True(c.Modificar("3456789", "Luis", "Ortiz", "Brasil 300", New Date(1980, 3, 26), 98142, 1, Emp))
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = cultura
+            End Try
+            Assert.Equal(New Date(1980, 3, 26), CDate(c.DsRecorrerDescripcion("3456789", Emp).Tables(0).Rows(0)("FECHANACIMIENTO")))
             Assert.True(c.Eliminar("3456789", Emp))
             Assert.Equal(0, c.DsRecorrerDescripcion("3456789", Emp).Tables(0).Rows.Count)
         Finally
