@@ -30,9 +30,6 @@ Public Class formaCobro
         ' This result, read on the open connection, is the codForCobro the INSERT uses,
         ' replacing the value computed above.
         maximoCliente = max.MaximoMas1("codForCobro", "TipoFormaCobro", cnn)
-        If codplancuenta = "" OrElse codplancuenta = 0 Then
-            codplancuenta = "NULL"
-        End If
         b = Now
         strFecha = CStr(b)
         ''Creamos la transaccion
@@ -41,6 +38,10 @@ Public Class formaCobro
         cmd.Connection = cnn
         cmd.Transaction = myTrans
 
+        Try
+        If codplancuenta = "" OrElse codplancuenta = 0 Then
+            codplancuenta = "NULL"
+        End If
         ' The string is compared numerically, so "1" and " 1" both count as priority. Any
         ' current priority method of the company is cleared first, keeping one per company.
         ' EstablerPrioridad is not handed cnn or myTrans.
@@ -50,7 +51,6 @@ Public Class formaCobro
                           "CODUSUARIO", "FECGRA", "codempresa", "prioridad", 0)
             End If
         End If
-        Try
             sql = ""
             ' Only the Integer arguments and the generated key are put into the text directly.
             ' Free text goes through parameters.
@@ -138,6 +138,7 @@ Public Class formaCobro
 
         cmd.Connection = cnn
         cmd.Transaction = myTrans
+        Try
         If prioridad = 1 Then
             If sentfuncion.ExistePrioridad("TipoFormaCobro", "CODFORCOBRO", codempresa, "codempresa", "prioridad") Then
                 sentfuncion.EstablerPrioridad("TipoFormaCobro", usugra, codempresa, _
@@ -149,7 +150,6 @@ Public Class formaCobro
         If codplancuenta = "" OrElse codplancuenta = 0 Then
             codplancuenta = "NULL"
         End If
-        Try
 
             sql = ""
             sql = "UPDATE TIPOFORMACOBRO SET " _
@@ -242,9 +242,6 @@ Public Class formaCobro
         cnn = New SqlConnection
         Dim abd As New BD.ABD()
         cnn = abd.Abrir()
-        ' CStr formats with the thread's current culture, not es-PY. SQL Server must parse
-        ' that text under its own date settings, unlike the getdate() used by the other
-        ' writes.
         b = Now
         strFecha = CStr(b)
         Dim priori0, priori1 As String
@@ -252,8 +249,9 @@ Public Class formaCobro
         priori1 = "1"
         Try
             sql = ""
-            sql = "UPDATE TIPOFORMACOBRO SET CODUSUARIO = '" & cod_Usuario & "', FECGRA = '" & strFecha & "', PRIORIDAD = '" & priori0 & "' WHERE PRIORIDAD = '" & priori1 & "'" & " AND CODEMPRESA = " & cod_empresa & " "
+            sql = "UPDATE TIPOFORMACOBRO SET CODUSUARIO = '" & cod_Usuario & "', FECGRA = @fecgra, PRIORIDAD = '" & priori0 & "' WHERE PRIORIDAD = '" & priori1 & "'" & " AND CODEMPRESA = " & cod_empresa & " "
             cmd = New SqlCommand(sql, cnn)
+            cmd.Parameters.AddWithValue("@fecgra", b)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             Return False
