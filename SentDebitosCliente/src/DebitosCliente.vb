@@ -453,6 +453,7 @@ Partial Public Class DebitosCliente
         ' PRIORIDAD = 1 selects the company's default currency.
         sql = "SELECT DECIMALES AS DECIMALES FROM MONEDA WHERE PRIORIDAD = 1 AND CODEMPRESA = " & Codigo_Empresa & ""
 
+        dr = Nothing
         Try
             cmd = New SqlCommand(sql, cnn)
             dr = cmd.ExecuteReader
@@ -470,7 +471,7 @@ Partial Public Class DebitosCliente
             MsgBox(ex.ToString)
 
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
             cnn.Close()
         End Try
     End Function
