@@ -32,13 +32,13 @@ Public Class SentCodeudores
         Dim cmd As SqlClient.SqlCommand
         Dim oconec As New BD.ABD
         cnn = oconec.Abrir()
+        Try
         cmd = cnn.CreateCommand
         b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresInsertar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
-        Try
             sql = ""
             ' FECGRA takes the database server's clock through GETDATE(), not the client's.
             sql = "INSERT INTO CODEUDORES (cedula, nombre, apellido, direccion, fechanacimiento, codcivil, CODUSUARIO, codempresa, FECGRA) " & _
@@ -126,13 +126,13 @@ Public Class SentCodeudores
         Dim cmd As SqlClient.SqlCommand
         Dim oconec As New BD.ABD
         cnn = oconec.Abrir()
+        Try
         cmd = cnn.CreateCommand
         b = Now
         strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresModificar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
-        Try
             sql = ""
 
             ' CODEMPRESA is written with the same value used in the WHERE clause, so an update
