@@ -316,9 +316,11 @@ Partial Public Class DebitosCliente
 
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
 
     End Function
@@ -346,8 +348,11 @@ Partial Public Class DebitosCliente
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
 
-        da.Fill(ds)
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
 
     End Function
@@ -396,9 +401,11 @@ Partial Public Class DebitosCliente
 
         da = New SqlDataAdapter(sql, cnn)
         ds = New DataSet
-        da.Fill(ds)
-
-        cnn.Close()
+        Try
+            da.Fill(ds)
+        Finally
+            cnn.Close()
+        End Try
         Return ds
     End Function
 
