@@ -580,8 +580,10 @@ Public Class Ventas
             cmd = New SqlClient.SqlCommand(sql, cnn)
             dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
-        Catch
-        Finally
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            cnn.Close()
+            Return Nothing
         End Try
     End Function
     ''' <summary>
@@ -612,8 +614,10 @@ Public Class Ventas
             cmd = New SqlClient.SqlCommand(sql, cnn)
             dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
             Return dr
-        Catch
-        Finally
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+            cnn.Close()
+            Return Nothing
         End Try
     End Function
 
