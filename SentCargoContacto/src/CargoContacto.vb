@@ -12,7 +12,6 @@ Public Class CargoContacto
     Dim da As SqlClient.SqlDataAdapter
     Dim cnn As SqlClient.SqlConnection
     Dim codCargo As Long
-    Dim strFecha As String
     Dim fecha As DateTime
     Dim b As DateTime
     Public Function Insertar(ByVal codUsuario As Integer, ByVal codEmpresa As String, ByVal numCargo As String, ByVal desCargo As String) As Integer
@@ -29,7 +28,6 @@ Public Class CargoContacto
 
         ' FECGRA receives the current date and time as a date value, both on insert and on every update.
         b = Now
-        strFecha = b
 
         Try
             sql = ""
@@ -81,7 +79,6 @@ Public Class CargoContacto
         cnn = New SqlConnection
         cnn = ser.Abrir()
         b = Now
-        strFecha = b
 
         Try
             sql = ""

@@ -11,7 +11,6 @@ Public Class Ciudad
     Dim dr As SqlDataReader
     Dim da As SqlDataAdapter
     Dim cnn As SqlConnection
-    Dim strFecha As String
     Dim fecha As DateTime
     Dim b As DateTime
 
@@ -35,7 +34,6 @@ Public Class Ciudad
             codCiudad = 1
         End If
         b = Now
-        strFecha = b
         Try
             sql = ""
             sql = "INSERT INTO CIUDAD(CODCIUDAD, CODUSUARIO, CODEMPRESA, NUMCIUDAD, DESCIUDAD, FECGRA, CODDEPARTAMENTO) VALUES( @CODCIUDAD, @CODUSUARIO, @CODEMPRESA, @NUMCIUDAD, @DESCIUDAD, @FECGRA, @CODDEPARTAMENTO)"
@@ -83,7 +81,6 @@ Public Class Ciudad
         cnn = ser.Abrir
 
         b = Now
-        strFecha = b
         Try
             sql = ""
             ' NUMCIUDAD and CODEMPRESA are left unchanged.

@@ -17,7 +17,6 @@ Public Class Cobrador
     Private dr As SqlDataReader
     Private da As SqlDataAdapter
     Private cnn As SqlConnection
-    Private strFecha As String
     Private fecha As Date
     Private b As Date
 
@@ -39,7 +38,6 @@ Public Class Cobrador
         End If
         ' FECGRA is sent as a date value, so the server reads it the same under any date settings.
         b = Now
-        strFecha = b
             sql = ""
             sql = "INSERT INTO COBRADOR(CODCOBRADOR, CODUSUARIO, CODEMPRESA, NUMCOBRADOR, DESCOBRADOR, FECGRA, USUARIO) VALUES( '" & codCobrador & "', '" & codUsuario & "', @CODEMPRESA, @NUMCOBRADOR, @DESCOBRADOR, @FECGRA, " & cod_user & ")"
             cmd = New SqlCommand(sql, cnn)
@@ -79,7 +77,6 @@ Public Class Cobrador
         cnn = New SqlConnection
         cnn = ser.Abrir()
         b = Now
-        strFecha = b
         Dim cod_user As String
         If Usuario = 0 Then
             cod_user = "NULL"

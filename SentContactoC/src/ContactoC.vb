@@ -15,7 +15,6 @@ Public Class ContactoC
     Dim dr As SqlClient.SqlDataReader
     Dim da As SqlClient.SqlDataAdapter
     Dim cnn As SqlClient.SqlConnection
-    Dim strFecha As String
     Dim fecha As DateTime
     Dim b As DateTime
 
@@ -26,7 +25,6 @@ Public Class ContactoC
         cnn = ser.Abrir()
         ' FECHA ************
         b = Now
-        strFecha = b
         ' PRIMARY KEY *************
         Dim max1 As Long
         max1 = max.MaximoMas1("CODNOMBRECONTACTO2", "NOMBRECONTACTO2", cnn)
@@ -84,7 +82,6 @@ Public Class ContactoC
         cnn = ser.Abrir()
         ' FECHA ************
         b = Now
-        strFecha = b
 
         Try
             sql = ""

@@ -13,7 +13,6 @@ Public Class formaCobro
     Dim cnn As SqlConnection
     Private myTrans As SqlTransaction
     Dim sentfuncion As New Funcion.Funcion
-    Dim strFecha As String
     Dim fecha, b As DateTime
 
     '// insertar con autonumerico
@@ -31,7 +30,6 @@ Public Class formaCobro
         ' replacing the value computed above.
         maximoCliente = max.MaximoMas1("codForCobro", "TipoFormaCobro", cnn)
         b = Now
-        strFecha = CStr(b)
         ''Creamos la transaccion
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "TipoFormaCobroInsertar")
 
@@ -93,7 +91,6 @@ Public Class formaCobro
         cnn = abd.Abrir()
         Dim cmd As SqlCommand = cnn.CreateCommand
         b = Now
-        strFecha = CStr(b)
         ''Creamos la transaccion
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "FormaCobroEliminar")
 
@@ -133,7 +130,6 @@ Public Class formaCobro
         Dim cmd As SqlCommand = cnn.CreateCommand
 
         b = Now
-        strFecha = CStr(b)
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "FormaCobroModificar")
 
         cmd.Connection = cnn
@@ -243,7 +239,6 @@ Public Class formaCobro
         Dim abd As New BD.ABD()
         cnn = abd.Abrir()
         b = Now
-        strFecha = CStr(b)
         Dim priori0, priori1 As String
         priori0 = "0"
         priori1 = "1"

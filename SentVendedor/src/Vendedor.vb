@@ -8,7 +8,6 @@ Public Class Vendedor
     Dim dr As SqlDataReader
     Dim da As SqlDataAdapter
     Dim cnn As SqlConnection
-    Dim strFecha As String
     Dim fecha As Date
     Dim b As Date
 
@@ -26,10 +25,8 @@ Public Class Vendedor
         Else
             usu = Usuario
         End If
-        ' Now is taken as the save date; strFecha holds it as text and FECGRA is sent as a
-        ' date parameter.
+        ' Now is taken as the save date, and FECGRA is sent as a date parameter.
         b = Now
-        strFecha = b
         Try
             sql = ""
             sql = "INSERT INTO VENDEDOR(CODVENDEDOR, CODUSUARIO, CODEMPRESA, NUMVENDEDOR, DESVENDEDOR, FECGRA, USUARIO) VALUES( '" & codVendedor & "', '" & codUsuario & "', @CODEMPRESA, @NUMVENDEDOR, @DESVENDEDOR, @FECGRA, " & usu & ")"
@@ -73,7 +70,6 @@ Public Class Vendedor
         cnn = New SqlConnection
         cnn = ser.Abrir()
         b = Now
-        strFecha = b
         Dim usu As String
         If Usuario = 0 Then
             usu = "NULL"
