@@ -14,13 +14,13 @@ Partial Public Class ConexionBD
         Return Ejecutar(New SqlCommand(sql))
     End Function
 
-    ' The marks of a sale copied to Vellerel (frmClientes.42.vb): the quote it comes from (none here,
+    ' The marks of a sale copied to Vellerel (frmClientes.VentaVellerel.vb): the quote it comes from (none here,
     ' so a new sale number is taken), the installation whose dates are written day first (none), and
     ' the "no" of its Premidia and workshop-insurance flags.
     Public Const MAT_PRESUUESTO_NULO As Long = 0, MAT_RF_PR As Long = MAT_PRESUUESTO_NULO, MAT_CLIENTE_GARMEVEX As Long = -1
     Public Const MAT_CLIENTE_PREMIDIA_FALSE As Integer = 0, MAT_CLIENTE_SEGUROS_TALLER_FALSE As Integer = 0
 
-    ' True when the connection opens (frmClientes.37.vb checks its vehicles' database so).
+    ' True when the connection opens (frmClientes.HistoricoVehiculos.vb checks its vehicles' database so).
     Public Function ComprobarConexion(ByVal cn As System.Data.Common.DbConnection) As Boolean
         Try
             If cn.State <> ConnectionState.Open Then cn.Open()
@@ -32,7 +32,7 @@ Partial Public Class ConexionBD
         End Try
     End Function
 
-    ' The first state of an invoice that the listings count (frmClientes.15.vb): every state.
+    ' The first state of an invoice that the listings count (frmClientes.FacturasCliente.vb): every state.
     Public IDEstadoFacturacionInicial As Long = 0
 
 End Class

@@ -121,7 +121,7 @@ CREATE TABLE IF NOT EXISTS datoshw (idcliente numeric, "Tipo Disco Duro" citext,
 -- frmClientes
 -- The customer screen of the other program (Clientes/src/frmClientes*.vb), only what its SQL
 -- names. Its pieces read the customer under other column names than the ones its save writes
--- (frmClientes.9.vb reads nombreCliente, nif ...; frmClientes.21.vb writes nombre, cif ...): the
+-- (frmClientes.ClienteSeleccionado.vb reads nombreCliente, nif ...; frmClientes.GrabarCliente.vb writes nombre, cif ...): the
 -- names it reads are the written columns, as generated columns. The values it writes come quoted,
 -- so they are text.
 ALTER TABLE clientes ADD COLUMN IF NOT EXISTS codigo numeric(18);
@@ -242,7 +242,7 @@ CREATE TABLE IF NOT EXISTS restricciones_empleado (codigo_empleado citext, siste
 -- ClienteSeleccionado reads these without a null check: a customer always has them.
 ALTER TABLE clientes ALTER COLUMN pago_credito SET DEFAULT 'False', ALTER COLUMN r_equiv SET DEFAULT 'False',
   ALTER COLUMN recargo SET DEFAULT '0';
--- SMS promotions (frmClientes.36.vb, PromocionSMS) and the registration each is tied to.
+-- SMS promotions (frmClientes.RegistrosPromociones.vb, PromocionSMS) and the registration each is tied to.
 CREATE TABLE IF NOT EXISTS promocionessms (codigo serial, desde timestamp(3), hasta timestamp(3), tipo numeric(2),
   descuento citext, horas citext, observaciones citext, empleado citext, codigoregistro numeric(18));
 -- frmClientesTalleres: the attention flags of a customer (guardarAtencion writes them as they change).

@@ -225,7 +225,7 @@ Partial Public Class frmClientes
     Friend WithEvents VerEstadistica As DataGridViewImageColumn
     Friend WithEvents Conceptos As DataGridViewTextBoxColumn
     Friend WithEvents MostrarFormaPago As DataGridViewImageColumn
-    Friend WithEvents colCliente As DataGridViewTextBoxColumn ' the grid column "cliente"; the name cliente is the flag frmClientes.24.vb reads
+    Friend WithEvents colCliente As DataGridViewTextBoxColumn ' the grid column "cliente"; the name cliente is the flag frmClientes.FiltroVentas.vb reads
     Friend WithEvents estado As DataGridViewTextBoxColumn
     Friend WithEvents totalPresupuesto As DataGridViewTextBoxColumn
     Friend WithEvents valirpf As DataGridViewTextBoxColumn

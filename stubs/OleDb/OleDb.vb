@@ -71,7 +71,7 @@ Namespace Global.System.Data.OleDb
             Throw New NotSupportedException()
         End Function
 
-        ' frmClientes.37.vb takes its vehicles' database from a ConexionBD (AbrirConexion): the same
+        ' frmClientes.HistoricoVehiculos.vb takes its vehicles' database from a ConexionBD (AbrirConexion): the same
         ' server's connection string, under OLE DB.
         Public Shared Narrowing Operator CType(ByVal bd As Global.ConexionBD.ConexionBD) As OleDbConnection
             Return New OleDbConnection(bd.conexion.ConnectionString)

@@ -77,7 +77,7 @@ Public NotInheritable Class Principal
     Public Shared webTwitter As String = "https://twitter.com/"
     Public Shared WebYoutube As String = "https://www.youtube.com/"
 
-    ' frmClientes searches the demos and licences through the session (frmClientes.34.vb): the search
+    ' frmClientes searches the demos and licences through the session (frmClientes.DemosLicencias.vb): the search
     ' of licence registrations is VisorRegistros.Principal's.
     Public Function BuscarXCriterio(ByVal tipo As Object, ByVal nombre As String, ByVal email As String, ByVal telefono As String, ByVal licencia As String) As DataTable
         Return New VisorRegistros.Principal().BuscarXCriterio(tipo, nombre, email, telefono, licencia)
@@ -330,7 +330,7 @@ Public NotInheritable Class Tipos
     Public Const Numero_Cero As Integer = 0
 
     ' The vehicle types: a public-service vehicle is "checked", a private one "revised"
-    ' (frmClientes.37.vb).
+    ' (frmClientes.HistoricoVehiculos.vb).
     Public Const VehiculoPrivado As Integer = 1, VehiculoPublico As Integer = 2
     Public Shared Function TipoPulicoPrivado(ByVal tipoVehiculo As Integer) As Boolean
         Return tipoVehiculo = VehiculoPublico
@@ -370,7 +370,7 @@ End Namespace
 
 Namespace Incidencias
     ' frmClientes opens the incidents of a customer without saying whether a new one is started
-    ' (frmClientes.30.vb): it opens them as they are.
+    ' (frmClientes.CaducidadLicencias.vb): it opens them as they are.
     Partial Public Class frmPrincipal
         Public Shared Function Instance(ByVal bd As ConexionBD.ConexionBD, ByVal ut As Utilidades.Utilidades1, ByVal permisos As PermisosEmpleado.PermisosEmpleado, ByVal codigo As Long) As frmPrincipal
             Return Instance(bd, ut, permisos, codigo, False)
@@ -379,7 +379,7 @@ Namespace Incidencias
 End Namespace
 
 Namespace GestionConocimiento
-    ' The host's help window (frmClientes.30.vb, Label75).
+    ' The host's help window (frmClientes.CaducidadLicencias.vb, Label75).
     Public Class frmAyuda
         Inherits VentanaAnfitrionTalleres
         Public Sub New()
@@ -408,7 +408,7 @@ Namespace SMS
         Escalonado = 1
     End Enum
 
-    ' The host's choice of an SMS promotion (frmClientes.36.vb): dates, discount, hours, notes.
+    ' The host's choice of an SMS promotion (frmClientes.RegistrosPromociones.vb): dates, discount, hours, notes.
     Public Class frmSelPromocion
         Inherits VentanaAnfitrionTalleres
         Public optEscalonado As New RadioButton, dtpDesde As New DateTimePicker, dtpHasta As New DateTimePicker
@@ -427,7 +427,7 @@ Public Enum resultadoAbrirFormularioAgenda
 End Enum
 
 Namespace VariablesGlobales
-    ' The host's globals: the name of its company-data screen, which opens no sale (frmClientes.23.vb).
+    ' The host's globals: the name of its company-data screen, which opens no sale (frmClientes.TicketbaiVerifactu.vb).
     Public NotInheritable Class Variables_globales
         Public Const DatosEmpresa As String = "DatosEmpresa"
     End Class

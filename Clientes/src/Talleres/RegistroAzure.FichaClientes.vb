@@ -1,4 +1,4 @@
-' What frmClientes (frmClientes.32.vb, Button12) hands the licence registration panel and the panel
+' What frmClientes (frmClientes.BoteVisores.vb, Button12) hands the licence registration panel and the panel
 ' had no place for: the customer's country and telephone.
 Partial Public Class RegistroAzure
 

@@ -1,4 +1,4 @@
-' What frmClientes (frmClientes.30.vb, Button9) hands the licence registration panel and the panel
+' What frmClientes (frmClientes.CaducidadLicencias.vb, Button9) hands the licence registration panel and the panel
 ' had no place for: the customer's town and country.
 Partial Public Class RegistroGarraVio
 

@@ -5,9 +5,9 @@
 Namespace My
 
     Friend NotInheritable Class AjustesFichaClientes
-        ' frmClientes.12.vb: 0 leaves the article's stock as it is when a customer's lines are booked.
+        ' frmClientes.MovimientoStockCliente.vb: 0 leaves the article's stock as it is when a customer's lines are booked.
         Public actstockcli As Integer = 0
-        ' frmClientes.41.vb: the sales database the delivery notes' customers are copied from.
+        ' frmClientes.AlbaranesVellerel.vb: the sales database the delivery notes' customers are copied from.
         Public VentasConnectionString As String = "Provider=SQLOLEDB;Data Source=127.0.0.1;Initial Catalog=elrivo;Integrated Security=SSPI"
     End Class
 

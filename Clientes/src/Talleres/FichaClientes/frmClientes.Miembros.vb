@@ -44,7 +44,7 @@ Partial Public Class frmClientes
     Private Const tablaMaestra As String = "clientes", textoEnvio As String = "", firmaEnvio As String = ""
     Private Const cadenaImprimirNuevoCliente As String = "¿Imprimir el contrato del nuevo cliente?", tituloPreguntas As String = "Clientes"
 
-    ' The customer's note (frmClientes.18.vb) is a column of its row; messages, pending calls, notices
+    ' The customer's note (frmClientes.NotaCliente.vb) is a column of its row; messages, pending calls, notices
     ' and tasks are rows of their own tables, keyed by codigo.
     Private Const NOMBRE_TABLA_CLIENTES As String = "clientes", PARAMS_CODIGO As String = "codigo", PARAMS_MENSAJE As String = "notaCliente"
     Private Const TIPO_MENSAJE As String = "MENSAJE", TIPO_LLAMADA_PENDIENTE As String = "LLAMADA", TIPO_AVISO As String = "AVISO", TIPO_TAREA As String = "TAREA"
@@ -115,7 +115,7 @@ Partial Public Class frmClientes
         End Get
     End Property
 
-    ' The agenda is a module of the licence (frmClientes.19.vb, btnAgenda): without one it is the
+    ' The agenda is a module of the licence (frmClientes.LlamadasObservaciones.vb, btnAgenda): without one it is the
     ' expired module's.
     Private Const tipocontrol As String = "Articulo", RED_MODULO_AGENDA As String = Global.Utilidades.Utilidades1.LicenciaCaducada
     Private Const FormatoFecha As String = "yyyy-MM-dd"

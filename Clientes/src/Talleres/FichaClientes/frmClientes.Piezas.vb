@@ -1,8 +1,8 @@
-' frmClientes: members that the pieces brought in last (.32 and the rest of frmClientes.*.vb) call and
+' frmClientes: members that the pieces (frmClientes.BoteVisores.vb and the rest of frmClientes.*.vb) call and
 ' that stood in pieces not in the repository, written from their callers.
 Partial Public Class frmClientes
 
-    ' Loads the customer in codigo (frmClientes.32.vb: the pool, the viewer, the distribution label).
+    ' Loads the customer in codigo (frmClientes.BoteVisores.vb: the pool, the viewer, the distribution label).
     Private Sub ConsultaClientes()
         CargarCliente()
     End Sub
@@ -16,7 +16,7 @@ Partial Public Class frmClientes
     ' The open quotes of a customer (buscaDatosPresupuestoActivamente): the family's table.
     Private Const ACTION_ADVANCED_CUSTOMER As String = "advanced_customer", TB_Presupuesto As String = "presupuesto"
 
-    ' The demo or licence found (frmClientes.34.vb): its promotion, kind and number, for the new
+    ' The demo or licence found (frmClientes.DemosLicencias.vb): its promotion, kind and number, for the new
     ' customer; the search is by this employee and this company.
     Private TipoPromocion, TipoDemo, PromocionActiva As String, pestaniaDatosPrincipal As Boolean
 
@@ -38,7 +38,7 @@ Partial Public Class frmClientes
         Return CStr(idLicencia)
     End Function
 
-    ' The copy of the delivery notes' customers to Vellerel (frmClientes.41.vb).
+    ' The copy of the delivery notes' customers to Vellerel (frmClientes.AlbaranesVellerel.vb).
     Private Const telefonimagil As String = "Copiar Datos de Albaranes AVellerel"
 
     ' The customer's code in this company's database is the one the copy was made under
@@ -66,7 +66,7 @@ Partial Public Class frmClientes
         dr.Close()
     End Sub
 
-    ' A sale copied to Vellerel (frmClientes.42.vb): its warranty and the licence it sells last the
+    ' A sale copied to Vellerel (frmClientes.VentaVellerel.vb): its warranty and the licence it sells last the
     ' months this installation's settings give (none without them).
     Private Function ObtenerMesesGarantia() As Integer
         Return MiConfiguracion.Numero("MesesGarantia")
@@ -76,7 +76,7 @@ Partial Public Class frmClientes
         Return Date.Today.AddMonths(MiConfiguracion.Numero("MesesLicencia"))
     End Function
 
-    ' The charts of a customer's sales (frmClientes.47.vb): a customer with a credit limit is
+    ' The charts of a customer's sales (frmClientes.GraficaVentas.vb): a customer with a credit limit is
     ' charted at its limited prices.
     Private Function clienteLimitado() As Boolean
         Dim cmd As New SqlClient.SqlCommand("SELECT limite FROM clientes WHERE codigo = @codigo")
@@ -91,7 +91,7 @@ Partial Public Class frmClientes
         Public ReadOnly dtUltimosPedidos As New DataTable
     End Class
 
-    ' An SMS promotion (frmClientes.36.vb, gridAzureNuevo's EnviarEmail): it is recorded, and the
+    ' An SMS promotion (frmClientes.RegistrosPromociones.vb, gridAzureNuevo's EnviarEmail): it is recorded, and the
     ' registration of the row is tied to it and shown with the promotion's licence.
     Private Function PromocionSMS(desde As Date, hasta As Date, tipo As Integer, descuento As String, horas As String, observaciones As String, empleado As String) As Long
         Dim cmd As New SqlClient.SqlCommand("INSERT INTO PromocionesSMS (desde, hasta, tipo, descuento, horas, observaciones, empleado) " &
@@ -116,7 +116,7 @@ Partial Public Class frmClientes
         fila.Cells("TipoLicencia").Value = SMS.TiposLicencia.PromocionSMS_DESC
     End Sub
 
-    ' Electronic invoicing of this session (frmClientes.23.vb): TicketBAI and VeriFactu as the host has them.
+    ' Electronic invoicing of this session (frmClientes.TicketbaiVerifactu.vb): TicketBAI and VeriFactu as the host has them.
     Private ReadOnly Property conTicketbai As Boolean
         Get
             Return FacturacionElectronicaEnProduccion.TieneActivadoTicketBai
@@ -135,7 +135,7 @@ Partial Public Class frmClientes
         Close()
     End Sub
 
-    ' frmClientes.31.vb: the CRM screen's number among the host's permissions, the empty foreign key,
+    ' frmClientes.BotoneraModulos.vb: the CRM screen's number among the host's permissions, the empty foreign key,
     ' where a till sale is opened from; the screen runs on a desktop, not on the host's PDA.
     Private Const ID_PermPantalla_PantallaCRM As Integer = 1, ValorNuloClaveAjena As Long = 0, Agnc_Rec_Str As String = "frmClientes"
     Private Const EsPDA As Boolean = False
@@ -165,7 +165,7 @@ Partial Public Class frmClientes
         MostrarDatosRegistros()
     End Sub
 
-    ' The vehicles' history (frmClientes.37.vb) calls its insert in two other forms than the one
+    ' The vehicles' history (frmClientes.HistoricoVehiculos.vb) calls its insert in two other forms than the one
     ' written: a check (vehicle, text, vehicle type, dates, kilometres, customer, kind of check) and
     ' its Comprobado/Revisado line (that word, plate, vehicle type, vehicle, dates, kind, kilometres,
     ' customer).
@@ -193,7 +193,7 @@ Partial Public Class frmClientes
         cn.Close()
     End Sub
 
-    ' frmClientes.15.vb lists a customer's invoices through the host's grid helper, which it names
+    ' frmClientes.FacturasCliente.vb lists a customer's invoices through the host's grid helper, which it names
     ' DataGridView (the name stands for that helper in expressions; as a type it is still the grid).
     Private ReadOnly Property DataGridView As New RellenoGrid
     Private NotInheritable Class RellenoGrid

@@ -1,6 +1,6 @@
 ' frmClientes's readers of the texts its pieces hide from a reader: the names of the synchronisation
-' tables and fields by number (frmClientes.17.vb, config.descTabla(n) ...) and the translations of its
-' messages (frmClientes.48.vb, TraduccionFramework). Those texts are not in the repository and are
+' tables and fields by number (frmClientes.BorradoSincronizado.vb, config.descTabla(n) ...) and the translations of its
+' messages (frmClientes.TotalesMensuales.vb, TraduccionFramework). Those texts are not in the repository and are
 ' neither rebuilt nor decoded here: every read fails and says so.
 Imports System.Resources
 
@@ -12,7 +12,7 @@ Partial Public Class frmClientes
         Throw New MissingManifestResourceException("frmClientes: la traducción de """ & texto & """ no está disponible.")
     End Function
 
-    ' The CRM's texts by number (frmClientes.31.vb: SQL pieces, column names, titles).
+    ' The CRM's texts by number (frmClientes.BotoneraModulos.vb: SQL pieces, column names, titles).
     Private Function FormIdiomaCRM(ByVal numero As Integer) As String
         Throw New MissingManifestResourceException("frmClientes: el texto " & numero & " está oculto y no está disponible.")
     End Function

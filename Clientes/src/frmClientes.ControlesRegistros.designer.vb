@@ -24,7 +24,7 @@ Partial Class frmClientes
     Friend WithEvents NroLicencia As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Disco As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Procesador As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents colLicencia As System.Windows.Forms.DataGridViewTextBoxColumn ' the grid column "Licencia"; the name licencia is the licence frmClientes.19.vb reads
+    Friend WithEvents colLicencia As System.Windows.Forms.DataGridViewTextBoxColumn ' the grid column "Licencia"; the name licencia is the licence frmClientes.LlamadasObservaciones.vb reads
     Friend WithEvents caducidad_Anual As DataGridViewTextBoxColumn
     Friend WithEvents caducidad_Mantenimiento As DataGridViewTextBoxColumn
     Friend WithEvents ID As DataGridViewTextBoxColumn

@@ -86,7 +86,7 @@ Partial Public Class frmClientes
     ''' Doubles single quotes so the value fits inside a quoted SQL literal, for example O'Neil
     ''' becomes O''Neil. Nothing and DBNull both become "".
     ''' </summary>
-#If False Then ' a second copy of LiteralSQL (frmClientes.18.vb), which is the one built
+#If False Then ' a second copy of LiteralSQL (frmClientes.NotaCliente.vb), which is the one built
     Private Shared Function LiteralSql(ByVal valor As Object) As String
         If valor Is Nothing OrElse IsDBNull(valor) Then Return ""
         Return CStr(valor).Replace("'", "''")
