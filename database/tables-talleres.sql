@@ -1,6 +1,6 @@
 -- frmClientesTalleres (frmMenuTalleres, frmBuscarClientesTalleres): the tables and columns their SQL names,
--- plainest form. The customer table is the one the other screens use. guardar_datos (frmClientesTalleres.16.vb)
--- writes nombre, cif, direccion_fact ...; MostrarCliente (.5.vb) reads Nombre, Nif, DomicilioFiscal ...: the names it
+-- plainest form. The customer table is the one the other screens use. guardar_datos (frmClientesTalleres.GrabarCliente.vb)
+-- writes nombre, cif, direccion_fact ...; MostrarCliente (.MostrarCliente.vb) reads Nombre, Nif, DomicilioFiscal ...: the names it
 -- reads are the written columns, as generated columns (as frmClientes' below). The values come quoted: text.
 ALTER TABLE clientes ADD COLUMN IF NOT EXISTS activo citext,
   ADD COLUMN IF NOT EXISTS avisar_financiera citext,

@@ -1,4 +1,4 @@
-' The name under which frmClientesTalleres (frmClientesTalleres.27.vb) hands the licence pool its
+' The name under which frmClientesTalleres (frmClientesTalleres.BotoneraModulos.vb) hands the licence pool its
 ' connection: the pool reads it as conLocal.
 Partial Public Class BoteLicencias
 

@@ -101,7 +101,7 @@ Partial Public Class frmClientesTalleres
     End Sub
 
     ' Another version of cmdVisor_Click (it opens the customer's local .rvt file); the one that handles
-    ' cmdVisor, in .28.vb, opens the registrations viewer: this one stays out of the build.
+    ' cmdVisor, in frmClientesTalleres.VisorRegistros.vb, opens the registrations viewer: this one stays out of the build.
 #If False Then
     Private Sub cmdVisor_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs)
         ' The file name is the title with ConstantesCS.cliente removed, lowercased, with ".rvt"
