@@ -1,4 +1,4 @@
--- Archivos > Tablas (MDIClientes2.2.vb): what its screens keep that the data libraries do not.
+-- Archivos > Tablas (MDIClientes2.ArchivosTablas.vb): what its screens keep that the data libraries do not.
 -- Bancos and Tipos de Comprobantes write their own rows (the libraries only read BANCO and
 -- TIPOCOMPROBANTE), Datos Cta Bancaria - Clientes keeps a customer's bank accounts, and the
 -- ledger-account search of Estado de Cheques lists only the accounts that take entries.

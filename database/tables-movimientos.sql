@@ -1,4 +1,4 @@
--- Tables and columns the screens of MDIClientes2.3.vb (Archivos > Tablas, Movimientos) need and
+-- Tables and columns the screens of MDIClientes2.TablasMovimientos.vb (Archivos > Tablas, Movimientos) need and
 -- schema.sql lacks. Same conventions as schema.sql; loaded after it.
 
 -- Tipos de Tarjeta de Crédito (screen tipotarjeta).

@@ -1,4 +1,4 @@
--- Tables of the main window's own screens (MDIClientes2.vb, .6.vb) that schema.sql lacks, in its style (codes numeric(18), amounts
+-- Tables of the main window's own screens (MDIClientes2.vb, MDIClientes2.MenuClientesExtracto.vb) that schema.sql lacks, in its style (codes numeric(18), amounts
 -- numeric(18,2), dates timestamp(3), text citext).
 -- DEVOLUCION: the customers' credit notes (sales returns) that "Uso de Notas de Créditos"
 -- (RangoUsoNCE) lists; SALDO is the part of IMPORTE not yet applied to an invoice.

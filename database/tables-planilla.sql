@@ -1,4 +1,4 @@
--- Tables and columns the screens of MDIClientes2.4.vb (Movimientos, Planilla, Procesos and
+-- Tables and columns the screens of MDIClientes2.MovimientosPlanillaFacturas.vb (Movimientos, Planilla, Procesos and
 -- Informes > Facturas) need and schema.sql lacks. Same conventions as schema.sql; loaded after it.
 
 -- Funcion.Validar_Tabla and Descripcion_Tabla filter every table by company, also the voucher

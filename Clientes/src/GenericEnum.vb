@@ -1,5 +1,5 @@
 ' GenericEnum: stand-in for the reader through which the typed data set InformesDataSet
-' (InformesDataSet.2.Designer.vb) takes the sizes of its Informes columns from hidden resources.
+' (InformesDataSet.ColumnasInformes.Designer.vb) takes the sizes of its Informes columns from hidden resources.
 ' Those resources are not in the repository and are neither rebuilt nor decoded here: every read
 ' fails and says so, as Empleados/src/EmbeddedResources.vb does.
 Imports System.Resources

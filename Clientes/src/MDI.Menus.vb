@@ -5,7 +5,7 @@ Imports Clientes.Tablas
 ''' The leaves of MDI's menu that had no handler: each does what the same item of MDIClientes2 (the
 ''' window with MDI's menu layout) does, so both windows open the same screen with the same module
 ''' key and permission call. MenuItem52_Click and MenuItem60_Click are taken by handlers of other
-''' items (see MDI.5.vb), hence the _1 names.
+''' items (see MDI.InformesPagares.vb), hence the _1 names.
 ''' </summary>
 Partial Public Class MDI
     Inherits System.Windows.Forms.Form

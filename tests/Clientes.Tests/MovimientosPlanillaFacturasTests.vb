@@ -534,7 +534,7 @@ Public Class MovimientosPlanillaFacturasTests
 
     ''' <summary>
     ''' From the program's start (the company, user and system of OndaNet.xml), each entry of
-    ''' MDIClientes2.4.vb opens its screen: inside the main window, or as a dialog for the two sheets.
+    ''' MDIClientes2.MovimientosPlanillaFacturas.vb opens its screen: inside the main window, or as a dialog for the two sheets.
     ''' </summary>
     <Fact>
     Public Sub Menu_MovimientosPlanillaInformesFacturas_OpensEachScreen()

@@ -3,7 +3,7 @@ Imports System.Globalization
 Imports System.Threading
 Imports System.Windows.Forms
 
-' Archivos > Tablas (cont.) and Movimientos: each screen of MDIClientes2.3.vb does its job on the
+' Archivos > Tablas (cont.) and Movimientos: each screen of MDIClientes2.TablasMovimientos.vb does its job on the
 ' database, driven through its own buttons and fields. The rows a job needs (customer, seller,
 ' voucher type ...) are written first with SQL under codes of their own ("T8...").
 Public Class TablasMovimientosTests

@@ -1,5 +1,5 @@
 ' My.Resources.Resource: stand-in for the reader through which the typed data set InformesDataSet
-' (InformesDataSet.4.Designer.vb) takes the names and sizes of its SubInformes columns from hidden
+' (InformesDataSet.ColumnasSubInformes.Designer.vb) takes the names and sizes of its SubInformes columns from hidden
 ' resources. Those resources are not in the repository and are neither rebuilt nor decoded here:
 ' every read fails and says so, as Empleados/src/EmbeddedResources.vb does.
 Imports System.Resources

@@ -347,7 +347,7 @@ Partial Public Class CambioCheque
         Return CLng(Val(CStr(valor)))
     End Function
 
-    ' The look-ups .4 calls unqualified, as the program's Funcion gives them.
+    ' The look-ups CambioCheque.CamposDetalle.vb calls unqualified, as the program's Funcion gives them.
     Private Function Descripcion_Tabla(ByVal campo As String, ByVal tabla As String, ByVal campoClave As String, ByVal valor As Object, ByVal emp As Object) As String
         Return sentFuncion.Descripcion_Tabla(campo, tabla, campoClave, valor, emp)
     End Function

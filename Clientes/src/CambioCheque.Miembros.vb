@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The pieces of CambioCheque the other files use and none declares: the controls that
-''' InitializeComponent (CambioCheque.2.Designer.vb) creates beyond those of CambioCheque.Designer.vb,
+''' InitializeComponent (CambioCheque.Mantenimiento.Designer.vb) creates beyond those of CambioCheque.Designer.vb,
 ''' the constructor, and the screen's working fields.
 ''' </summary>
 Partial Public Class CambioCheque
