@@ -1,4 +1,4 @@
-' EmbeddedResources: stand-in for the readers through which frmPrincipal.2.vb takes its texts, SQL
+' EmbeddedResources: stand-in for the readers through which frmPrincipal.InicioAltaBaja.vb takes its texts, SQL
 ' and numbers from the form's hidden resources. Those resources are not in the repository and are
 ' neither rebuilt nor decoded here: every read fails and says so.
 Imports System.Resources

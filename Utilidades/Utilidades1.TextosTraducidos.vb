@@ -1,5 +1,5 @@
 ' Members of Utilidades1 that the "Talleres" family's licence controls call (Clientes/src:
-' RegistroGarraVio.4.vb), written from their callers.
+' RegistroGarraVio.EnvioLicencia.vb), written from their callers.
 Partial Public Class Utilidades1
 
     ' The maker's translated texts, looked up by number. They are hidden from a reader and nobody
