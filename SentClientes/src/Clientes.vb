@@ -22,7 +22,6 @@ Partial Public Class Clientes
     Private cnn As SqlConnection
     Private max As New Funcion.Funcion
     Private myTrans As SqlTransaction
-    Private strFecha As String
     Private fecha As DateTime
     Private b As DateTime
 
@@ -55,9 +54,8 @@ Partial Public Class Clientes
 
         End If
 
-        ' The current time is sent as FECGRA as a date value. A text copy is kept in strFecha.
+        ' The current time is sent as FECGRA as a date value.
         b = Now
-        strFecha = b
 
         ' BeginTransaction needs an open connection, so Abrir must hand back one that is
         ' already open. The transaction name must match the one given to Rollback below.
@@ -164,7 +162,6 @@ Partial Public Class Clientes
         cmd = cnn.CreateCommand()
 
         b = Now
-        strFecha = b
 
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "ClientesEliminar")
 
@@ -222,7 +219,6 @@ Partial Public Class Clientes
         cmd = cnn.CreateCommand()
 
         b = Now
-        strFecha = b
 
         ' Its own transaction name, which must match the name given to Rollback below.
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "ClientesModificar")

@@ -16,7 +16,6 @@ Public Class Departamento
     Private dr As SqlClient.SqlDataReader
     Private da As SqlClient.SqlDataAdapter
     Private cnn As SqlClient.SqlConnection
-    Private strFecha As String
     Private fecha As Date
     Private b As Date
 
@@ -59,9 +58,6 @@ Public Class Departamento
         '*************************************
 
         b = Now
-        ' Assigning the date to a String uses the thread's current culture, not the es-PY culture;
-        ' FECGRA is sent as the date itself.
-        strFecha = b
 
         '*************************************
         'Sentencia que inserta los datos objetenidos
@@ -124,7 +120,6 @@ Public Class Departamento
         '*************************************
 
         b = Now
-        strFecha = b
 
         '**********************************
         'Modificacion de la tabla

@@ -24,7 +24,6 @@ Public Class SentTintometrico
     Private dtPrecio As New DataTable("PRECIO")
     Private cnn As System.Data.SqlClient.SqlConnection
     Private max As New Funcion.Funcion
-    Private strFecha As String
     Private fecha As Date
     Private b As DateTime
 
@@ -183,7 +182,6 @@ Public Class SentTintometrico
                               base As String, marca As String, medida As String) As Long
 
         b = Now
-        strFecha = b
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
 
@@ -200,7 +198,6 @@ Public Class SentTintometrico
         medidaTint = ObtenerCodigoMedida(CInt(medida))
         Sucursal = 17
         b = Now
-        strFecha = b
 
         ser.Abrir(sqlc)
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "TintometricoModificar")
@@ -259,7 +256,6 @@ Public Class SentTintometrico
                              marca As String, medida As String) As Long
 
         b = Now
-        strFecha = b
         cnn = New SqlClient.SqlConnection
         cnn = ser.Abrir()
 
@@ -281,7 +277,6 @@ Public Class SentTintometrico
         medidaTint = ObtenerCodigoMedida(CInt(medida))
         Sucursal = 17
         b = Now
-        strFecha = b
 
         ser.Abrir(sqlc)
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "TintometricoInsertar")
