@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports BD
 Imports Funcion
-Imports System.Globalization
 Public Class CargoContacto
     Dim sql As String
     Dim ser As New ABD

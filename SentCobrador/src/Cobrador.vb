@@ -1,6 +1,5 @@
 Imports System.Data
 Imports System.Data.SqlClient
-Imports System.Globalization
 
 ''' <summary>
 ''' Connection, command and adapter are fields replaced on every call, so one instance should not

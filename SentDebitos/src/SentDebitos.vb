@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports BD.ABD
 Imports Funcion.Funcion
-Imports System.Globalization
 
 Public Class SentDebitos
 

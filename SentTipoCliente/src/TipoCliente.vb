@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Globalization
 ''' <summary>
 ''' Data access for TIPOCLIENTE rows. Each method opens its own connection through ser.Abrir and
 ''' closes it before it returns.

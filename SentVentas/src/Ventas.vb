@@ -1,4 +1,3 @@
-Imports System.Globalization
 ''' <summary>
 ''' Each public method opens its own connection through ser.Abrir. The fields below are shared by
 ''' all calls on one instance, and the reader methods leave cnn and dr pointing to the last open

@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Globalization
 
 Public Class Metas
     Private sql, sql2, sql3 As String
