@@ -29,8 +29,7 @@ Public Class TipoCliente
         ' as failure.
         If codTipoCliente = 0 Then codTipoCliente = 1
 
-        ' Now is taken as it is, without a text round trip. FECGRA then receives the value as a
-        ' string.
+        ' FECGRA receives the current time as a string, written in the current culture.
         b = Now
         strFecha = b
 
