@@ -976,14 +976,14 @@ Public Class Metas
         Style.GridColumnStyles.Add(AnhoLin)
 
 
-        Dim DesMoneda As New DataGridTextBoxColumn
-        DesMoneda.MappingName = "CodCentro"
-        DesMoneda.HeaderText = "Centro de Costo"
+        Dim CentroCosto As New DataGridTextBoxColumn
+        CentroCosto.MappingName = "CodCentro"
+        CentroCosto.HeaderText = "Centro de Costo"
         ' This column takes the width the fixed columns leave. A form 760 pixels wide gives it 430
         ' pixels.
-        DesMoneda.Width = Me.Width - 330
-        DesMoneda.ReadOnly = True
-        Style.GridColumnStyles.Add(DesMoneda)
+        CentroCosto.Width = Me.Width - 330
+        CentroCosto.ReadOnly = True
+        Style.GridColumnStyles.Add(CentroCosto)
 
         Dim Centro As New DataGridTextBoxColumn
         Centro.MappingName = "Mes"
