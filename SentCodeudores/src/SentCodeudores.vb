@@ -12,7 +12,6 @@ Public Class SentCodeudores
     Private da As SqlClient.SqlDataAdapter
     Private cnn As SqlClient.SqlConnection
     Private myTrans As SqlClient.SqlTransaction
-    Private strFecha As String
     Private fecha As Date
     Private b As Date
 #End Region
@@ -35,7 +34,6 @@ Public Class SentCodeudores
         Try
         cmd = cnn.CreateCommand
         b = Now
-        strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresInsertar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
@@ -83,7 +81,6 @@ Public Class SentCodeudores
         Try
         cmd = cnn.CreateCommand
         b = Now
-        strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresEliminar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
@@ -129,7 +126,6 @@ Public Class SentCodeudores
         Try
         cmd = cnn.CreateCommand
         b = Now
-        strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadUncommitted, "CodeudoresModificar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans

@@ -16,7 +16,6 @@ Public Class SentDebitos
     Dim myTrans As SqlTransaction
     Dim dtCodigo As DataTable
     Dim i As Integer
-    Private strFecha As String
     Dim fecha As Date
     Dim b As Date
     Dim detordenpago As New DataTable("DETALLE")
@@ -57,7 +56,6 @@ Public Class SentDebitos
         CodigoDeDebito = sentfuncion.Maximo("codDebito", "Debitos") + 1
 
         b = Now
-        strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "DebitosInsertar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
@@ -270,7 +268,6 @@ Public Class SentDebitos
         cnn = objec.Abrir
         Dim cmd As SqlCommand = cnn.CreateCommand
         b = Now
-        strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "DebitosEliminar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
@@ -364,7 +361,6 @@ Public Class SentDebitos
         Dim CodIngreso As String = "NULL"
 
         b = Now
-        strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "DebitosModificar")
         cmd.Connection = cnn
         cmd.Transaction = myTrans

@@ -18,7 +18,6 @@ Public Class SaldoCliente
     Dim costo_promedio As Decimal
     Dim ds As DataSet
     Dim myTrans As SqlTransaction
-    Dim strFecha As String
     Dim formato As New Globalization.CultureInfo("es-PY", True)
     Private fecha As DateTime
     Private b As DateTime

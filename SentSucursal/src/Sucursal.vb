@@ -13,7 +13,6 @@ Partial Public Class Sucursal
     Private dr As SqlDataReader 'Lectura Hacia Adelante
     Private da As SqlDataAdapter 'Adaptador para el DataSet
     Private cnn As SqlConnection 'Conexion Sql
-    Private strFecha As String
     Private formato As New System.Globalization.CultureInfo("es-PY", True)
     Private myTrans As SqlTransaction
     Dim codSucursalNuevo As Long

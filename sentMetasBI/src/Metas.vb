@@ -17,7 +17,6 @@ Public Class Metas
 
 
     'Manejo de fechas 
-    Private strFecha As String
     Private fecha As Date
     Private b As Date
 
@@ -101,7 +100,6 @@ Public Class Metas
         Dim xcmd As SqlCommand = cnn.CreateCommand
 
         b = Now
-        strFecha = b
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "METAS")
         xcmd.Connection = cnn
         xcmd.Transaction = myTrans
