@@ -139,16 +139,12 @@ Public Class AccesoCajero
         FlatComboBox1.DisplayMember = "TURNO"
         FlatComboBox1.ValueMember = "CODTURNO"
 
-        Dim FechaSiguiente As Date = CDate(Now.ToShortDateString)
         Fecha1.Text = Now.ToShortDateString
-        Dim Hora As String = Now.ToLongTimeString
         If (CDate(Now.ToLongTimeString)) > CDate("18:00:00") Or CDate(Now.ToLongTimeString) < CDate("06:00:00") Then
             FlatComboBox1.SelectedValue = 2
             CodTurno = FlatComboBox1.SelectedValue
             NumTurno = funcion.Descripcion_Tabla("NUMTURNO", "TURNO", "CODTURNO", CStr(CodTurno), EmpCodigo)
             DesTurno = FlatComboBox1.Text
-            Dim HoraActual As String = CDate(Now.ToLongTimeString)
-            Dim HoraLimite As String = CDate("06:00:00")
             If CDate(CDate(Now.ToLongTimeString)) < CDate(CDate("06:00:00")) Then
                 Fecha1.Text = Fecha1.FechaDate.AddDays(-1)
             End If

@@ -385,14 +385,12 @@ Partial Public Class CambioCheque
 
     Private Sub TextBox21_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox21.KeyPress
         Dim KeyAscii As Short = CShort(Asc(e.KeyChar))
-        Dim dtlibrador As DataSet
         If KeyAscii = 13 Then
             TextBox20.Focus()
         End If
 
         ' The '*' lookup fills the drawer's key, number and name in one step.
         If KeyAscii = 42 Then
-            dtlibrador = New DataSet
             MdBuscador.Buscar_Tabla_Ultimo("LIBRADOR", "DESLIBRADOR", "CODLIBRADOR", "NUMLIBRADOR", "Libradores", "", "", "", "", "", "", "", "", "", "", "")
             TextBox21.Tag = MdBuscador.Campo_clave_tablas
             TextBox21.Text = Descripcion_Tabla("NUMLIBRADOR", "LIBRADOR", "CODLIBRADOR", MdBuscador.Campo_clave_tablas, Principal.EmpCodigo)

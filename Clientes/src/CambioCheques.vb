@@ -11,7 +11,6 @@ Partial Public Class CambioCheque
         Dim i, cantidad As Integer
         Dim digito As String = "-"
         Dim NoDocumento As String
-        Dim n As String
         Dim Texto As String
 
         Dim TextoCI, CodigoCI, im As String
@@ -77,7 +76,6 @@ Partial Public Class CambioCheque
                                 cantidad = cedula.Trim.Length
                                 For i = 0 To cantidad - 1
                                     NoDocumento = cedula.Substring(i, 1)
-                                    n = cedula.Substring(i, 1) 'para validar que no tenga guión
                                     If InStr(digito, NoDocumento) Then
                                         MsgBox("No debe ingresar guión(-)")
                                         TextBox2.Focus()

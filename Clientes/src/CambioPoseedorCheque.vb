@@ -92,22 +92,6 @@ Public Class CambioPoseedorCheque
         dtCheques = New DataTable("detChequeCargados")
         dtCheques.Clear()
 
-        Dim columna1 As DataColumn
-        columna1 = New DataColumn("NroCheque", GetType(System.String))
-        Dim columna2 As DataColumn
-        columna2 = New DataColumn("Librador", GetType(System.String))
-
-        Dim columna3 As DataColumn
-        columna3 = New DataColumn("Monto", GetType(System.String))
-        Dim columna4 As DataColumn
-        columna4 = New DataColumn("CodBanco", GetType(System.String))
-        Dim columna5 As DataColumn
-        columna5 = New DataColumn("Banco", GetType(System.String))
-        Dim columna6 As DataColumn
-        columna6 = New DataColumn("FechaVen", GetType(System.String))
-        Dim columna7 As DataColumn
-        columna7 = New DataColumn("Marca", GetType(System.String))
-
     End Sub
 
     Private Sub txtNombrePoseedor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtNombrePoseedor.KeyPress
@@ -176,8 +160,6 @@ Public Class CambioPoseedorCheque
     Dim dtchequesfiltrados As DataTable
     Private Sub dgCheques_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgCheques.CellContentClick
 
-        Dim ContadorChequesMarcados As Int16 = 0
-
         If e.ColumnIndex = dgCheques.Columns("Convertir").Index Then
             ' A click on the header gives row -1.
             If Not e.RowIndex < 0 Then
@@ -198,7 +180,6 @@ Public Class CambioPoseedorCheque
                 For Each rw As DataRow In dtCheques.Rows
                     If rw("Convertir") = 1 Then
                         tot += Convert.ToDecimal(rw("Monto"))
-                        ContadorChequesMarcados += 1
                     End If
                 Next
                 TxtMoneda4.Text = String.Format("{0:N0}", tot)

@@ -401,9 +401,6 @@ Partial Public Class DocumentosEntregados
             TextBox4.Focus()
         End If
         If KeyAscii = 42 Then
-            Dim ds As New DataSet
-            ds.Clear()
-            ds.Dispose()
             MdBuscador.Buscar_Tabla("TIPOCOMPROBANTE", "DESCOMPROBANTE", "CODCOMPROBANTE", "NUMTIPOCOMPRO", "Buscar TipoComprobante", "", "", "", "", "", "", "", "", "", "", "", "")
             If CDbl(MdBuscador.Campo_clave_tablas) <> 0 Then
                 TextBox3.Tag = MdBuscador.Campo_clave_tablas

@@ -308,10 +308,8 @@ Partial Public Class ImprimirChequesCambiados
             Dim dr As SqlClient.SqlDataReader
             dr = cms.ExecuteReader
             Try
-                Dim c As Long = 0
                 While dr.Read
                     ComboBox3.Items.Add(dr.Item("ESTADO"))
-                    c += 1
                 End While
             Catch
             Finally

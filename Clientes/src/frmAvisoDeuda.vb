@@ -44,7 +44,6 @@ Public Class frmAvisoDeuda
         Dim myLinearGradientBrush As New Drawing2D.LinearGradientBrush(New Point(posicionX, posicionY), New Point(posicionX, posicionY + altoPanel), primercolor, segundoColor)
         e.Graphics.FillRectangle(myLinearGradientBrush, posicionX, posicionY, anchoPanel, altoPanel) ' este es el rectangulo degradado.
         myLinearGradientBrush.Dispose()
-        posicionY += (altoPanel + 10)
     End Sub
 
     Private Sub Label66_Paint(sender As Object, e As PaintEventArgs) Handles Label66.Paint, lblImporte.Paint

@@ -645,7 +645,6 @@ Public Class frmmagicIVA
             ' The name "IVA" must match the MappingName in MakeDataStyle, or the column styles are
             ' not applied.
             mIva = New DataTable("IVA")
-            mIva = New DataTable("IVA")
             'Colección de Datos
             Dim Codigo As New DataColumn("Codigo", GetType(Integer))
             mIva.Columns.Add(Codigo)
@@ -770,7 +769,6 @@ Public Class frmmagicIVA
         DataGridStyle.MappingName = "IVA"
         DataGridStyle.AlternatingBackColor = Color.LightGray
         ' Crear Estilo para las columnas del DataGrid
-        columnTB = New DataGridTextBoxColumn
         columnTB = New DataGridTextBoxColumn
         columnTB.MappingName = "NumIVA"
         columnTB.HeaderText = "NumIVA"
