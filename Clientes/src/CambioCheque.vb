@@ -350,9 +350,7 @@ Partial Public Class CambioCheque
             End If
             limpiarDetalle()
             ' Selects the last row. With three rows that is index 2.
-            Dim LineBelow As Integer = detCambioCheques.Rows.Count - 1
-            Dim cord As Windows.Forms.DataGridCell = New DataGridCell(LineBelow, 0)
-            dgDetalle.CurrentCell = cord
+            dgDetalle.CurrentCell = New DataGridCell(detCambioCheques.Rows.Count - 1, 0)
         End If
 
     End Sub
@@ -401,9 +399,7 @@ Partial Public Class CambioCheque
             End If
             limpiarDetalle()
             ' Selects the last row. With three rows that is index 2.
-            Dim LineBelow As Integer = detCambioCheques.Rows.Count - 1
-            Dim cord As Windows.Forms.DataGridCell = New DataGridCell(LineBelow, 0)
-            dgDetalle.CurrentCell = cord
+            dgDetalle.CurrentCell = New DataGridCell(detCambioCheques.Rows.Count - 1, 0)
 
         End If
     End Sub

@@ -179,8 +179,7 @@ Partial Public Class CambioCheque
                 TxtMoneda1.Text = ""
                 TxtMoneda2.Text = ""
             Else
-                Dim Desc As String = sentFuncion.Descripcion_Tabla("DESMONEDA", "MONEDA", "NUMMONEDA", TextBox6.Text, Principal.EmpCodigo)
-                Label21.Text = Desc
+                Label21.Text = sentFuncion.Descripcion_Tabla("DESMONEDA", "MONEDA", "NUMMONEDA", TextBox6.Text, Principal.EmpCodigo)
                 ' Decimal counts are set before MonedaCotizacion writes the rate values.
                 Call DecimalMoneda()
                 Call DecimalCotizacion()
@@ -422,10 +421,9 @@ Partial Public Class CambioCheque
                 Linea = dgDetalle.Item(myHitTest.Row, 0)
                 dgDetalle.Select(myHitTest.Row)
                 CargarLinea()
-                Dim vv As EventArgs
 
-                ' Re-runs the bank check for the loaded line with empty event arguments.
-                TextBox9_Validated(Me, vv)
+                ' Re-runs the bank check for the loaded line, with no event arguments.
+                TextBox9_Validated(Me, Nothing)
             Catch
             End Try
         End If
