@@ -145,7 +145,7 @@ Public Class AccesoCajero
             CodTurno = FlatComboBox1.SelectedValue
             NumTurno = funcion.Descripcion_Tabla("NUMTURNO", "TURNO", "CODTURNO", CStr(CodTurno), EmpCodigo)
             DesTurno = FlatComboBox1.Text
-            If CDate(CDate(Now.ToLongTimeString)) < CDate(CDate("06:00:00")) Then
+            If CDate(Now.ToLongTimeString) < CDate("06:00:00") Then
                 Fecha1.Text = Fecha1.FechaDate.AddDays(-1)
             End If
         Else
