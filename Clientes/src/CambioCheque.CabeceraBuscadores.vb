@@ -546,8 +546,8 @@ Partial Public Class CambioCheque
     ''' maximized, and the two colour keys set the gradient pickers.
     ''' </summary>
     Public Sub Configuraciones()
-        Dim Doc As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
-        Dim Ruta As String = Doc.Location
+        Dim ensamblado As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
+        Dim Ruta As String = ensamblado.Location
         Dim DirectoryName As String = Ruta
         DirectoryName = IO.Path.GetDirectoryName(Ruta)
         Dim file As New IO.FileInfo(DirectoryName & "\ElriVo.xml")
@@ -586,8 +586,8 @@ Partial Public Class CambioCheque
     ''' </summary>
     Private Sub CambioCheque_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
-        Dim Doc As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
-        Dim Ruta As String = Doc.Location
+        Dim ensamblado As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
+        Dim Ruta As String = ensamblado.Location
         Dim DirectoryName As String = Ruta
         DirectoryName = IO.Path.GetDirectoryName(Ruta)
         Dim file As New IO.FileInfo(DirectoryName & "\ElriVo.xml")

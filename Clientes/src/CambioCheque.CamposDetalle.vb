@@ -17,7 +17,7 @@ Partial Public Class CambioCheque
 
     Private Sub TxtMoneda17_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Filas As Integer
-        Dim costo, descuento, ivaunit, precioventa, precionetoventa, PorIva, CantProd As Decimal
+        Dim descuentoLinea, descuento, ivaunit, precioventa, precionetoventa, PorIva, CantProd As Decimal
         Dim codproducto, TipoEstadoProducto As Int64
         If cmdGrabar.Enabled Then
 
@@ -55,10 +55,10 @@ Partial Public Class CambioCheque
                         descuento = Math.Round(descuento, canDecimales)
                         ' This is the line discount stored in "Descuento". For 3 units at 1000 and
                         ' 10 percent, it is 300.
-                        costo = (CantProd * precioventa * porcen) / 100
-                        costo = Math.Round(costo, canDecimales)
+                        descuentoLinea = (CantProd * precioventa * porcen) / 100
+                        descuentoLinea = Math.Round(descuentoLinea, canDecimales)
                         DetCambioCheques.Rows(Filas)("PorDesc") = porcen
-                        DetCambioCheques.Rows(Filas)("Descuento") = costo
+                        DetCambioCheques.Rows(Filas)("Descuento") = descuentoLinea
                         ' The net unit price subtracts the unit discount, not the line discount.
                         ' The example above gives 900.
                         DetCambioCheques.Rows(Filas)("precioventaneto") = DetCambioCheques.Rows(Filas)("precioventabruto") - descuento

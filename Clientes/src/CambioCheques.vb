@@ -13,7 +13,7 @@ Partial Public Class CambioCheque
         Dim NoDocumento As String
         Dim Texto As String
 
-        Dim TextoCI, CodigoCI, im As String
+        Dim TextoCI, CodigoCI, digitoVerificador As String
 
         If Me.cmdGrabar.Enabled = True Then
             ' Runs only while saving a new record, or while saving a change with the client field
@@ -99,8 +99,8 @@ Partial Public Class CambioCheque
                                     TextoCI = ruc.Substring(0, ruc.LastIndexOf("-"))
                                     If ruc.LastIndexOf("-") + 1 < Len(ruc.Trim) Then
                                         CodigoCI = ruc.Substring(ruc.LastIndexOf("-") + 1, 1)
-                                        im = sentFuncion.getDV(TextoCI)
-                                        If im <> CodigoCI Then
+                                        digitoVerificador = sentFuncion.getDV(TextoCI)
+                                        If digitoVerificador <> CodigoCI Then
                                             MsgBox("El digito verificador ingresado en el Ruc es incorrecto No se puede facturar")
                                             TextBox2.Focus()
                                             Exit Sub
@@ -412,10 +412,10 @@ Partial Public Class CambioCheque
     Private Sub dgDetalle_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If Me.cmdGrabar.Enabled = True Then
             Try
-                Dim nombheader As DataGrid = CType(sender, DataGrid)
+                Dim grilla As DataGrid = CType(sender, DataGrid)
                 'We need to discover what cell we clicked in.  
                 'This is easy to do with the nifty HitTest method.  
-                Dim myHitTest As DataGrid.HitTestInfo = nombheader.HitTest(e.X, e.Y)
+                Dim myHitTest As DataGrid.HitTestInfo = grilla.HitTest(e.X, e.Y)
                 ' Clicking outside a row makes HitTest return row -1, the indexer then throws and
                 ' the empty Catch ignores the click.
                 Linea = dgDetalle.Item(myHitTest.Row, 0)

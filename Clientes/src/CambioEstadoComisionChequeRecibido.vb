@@ -77,37 +77,37 @@ Public Class CambioEstadoComisionChequeRecibido
     ''' A missing file, section or key attribute throws here.
     ''' </summary>
     Public Sub Configuraciones()
-        Dim ruta_foxFileInfo As FileInfo
-        Dim ruta_foxXmlDocument As XmlDocument
-        Dim ruta_foxXmlNode As XmlNode
-        Dim ruta_foxEnumerator As System.Collections.IEnumerator
-        Dim ruta_foxAssembly As [Assembly] = [Assembly].GetExecutingAssembly()
-        Dim ruta_foxAssemblyName As String = ruta_foxAssembly.Location
-        Dim ruta_foxPath As String
-        ruta_foxPath = ruta_foxAssemblyName
-        ruta_foxPath = Path.GetDirectoryName(ruta_foxAssemblyName)
-        ruta_foxFileInfo = New FileInfo(ruta_foxPath + "\ElriVo.xml")
-        ruta_foxXmlDocument = New XmlDocument()
+        Dim archivo As FileInfo
+        Dim documento As XmlDocument
+        Dim nodo As XmlNode
+        Dim nodos As System.Collections.IEnumerator
+        Dim ensamblado As [Assembly] = [Assembly].GetExecutingAssembly()
+        Dim ubicacion As String = ensamblado.Location
+        Dim carpeta As String
+        carpeta = ubicacion
+        carpeta = Path.GetDirectoryName(ubicacion)
+        archivo = New FileInfo(carpeta + "\ElriVo.xml")
+        documento = New XmlDocument()
         ' With no resolver, DTDs and external entities named in the file are not fetched.
-        ruta_foxXmlDocument.XmlResolver = Nothing
-        ruta_foxXmlDocument.Load(ruta_foxFileInfo.FullName)
-        ruta_foxEnumerator = ruta_foxXmlDocument.Item("configuration").Item("Usuario").GetEnumerator()
+        documento.XmlResolver = Nothing
+        documento.Load(archivo.FullName)
+        nodos = documento.Item("configuration").Item("Usuario").GetEnumerator()
 
-        While ruta_foxEnumerator.MoveNext
-            ruta_foxXmlNode = ruta_foxEnumerator.Current
-            If ruta_foxXmlNode.Name = "add" Then
-                If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequera" Then
-                    If ruta_foxXmlNode.Attributes.GetNamedItem("value").Value = "1" Then
+        While nodos.MoveNext
+            nodo = nodos.Current
+            If nodo.Name = "add" Then
+                If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequera" Then
+                    If nodo.Attributes.GetNamedItem("value").Value = "1" Then
                         Me.WindowState = FormWindowState.Maximized
                     Else
                         Me.WindowState = FormWindowState.Normal
                     End If
                 End If
-                If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor1" Then
-                    TopLeftColor.Color = ColorDesdeNombre(ruta_foxXmlNode.Attributes.GetNamedItem("value").Value.ToString)
+                If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor1" Then
+                    TopLeftColor.Color = ColorDesdeNombre(nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
-                If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor2" Then
-                    BottomRightColor.Color = ColorDesdeNombre(ruta_foxXmlNode.Attributes.GetNamedItem("value").Value.ToString)
+                If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor2" Then
+                    BottomRightColor.Color = ColorDesdeNombre(nodo.Attributes.GetNamedItem("value").Value.ToString)
                 End If
             End If
         End While
@@ -117,42 +117,42 @@ Public Class CambioEstadoComisionChequeRecibido
     ''' ColorChanged last stored.
     ''' </summary>
     Private Sub CambioEstadoChequeRecibido_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim ruta_foxFileInfo As FileInfo
-        Dim ruta_foxXmlDocument As XmlDocument
-        Dim ruta_foxXmlNode As XmlNode
-        Dim ruta_foxEnumerator As System.Collections.IEnumerator
-        Dim ruta_foxAssembly As [Assembly] = [Assembly].GetExecutingAssembly()
-        Dim ruta_foxAssemblyName As String = ruta_foxAssembly.Location
-        Dim ruta_foxPath As String
-        ruta_foxPath = ruta_foxAssemblyName
-        ruta_foxPath = Path.GetDirectoryName(ruta_foxAssemblyName)
-        ruta_foxFileInfo = New FileInfo(ruta_foxPath + "\ElriVo.xml")
-        ruta_foxXmlDocument = New XmlDocument()
-        ruta_foxXmlDocument.XmlResolver = Nothing
-        ruta_foxXmlDocument.Load(ruta_foxFileInfo.FullName)
-        ruta_foxEnumerator = ruta_foxXmlDocument.Item("configuration").Item("Usuario").GetEnumerator()
+        Dim archivo As FileInfo
+        Dim documento As XmlDocument
+        Dim nodo As XmlNode
+        Dim nodos As System.Collections.IEnumerator
+        Dim ensamblado As [Assembly] = [Assembly].GetExecutingAssembly()
+        Dim ubicacion As String = ensamblado.Location
+        Dim carpeta As String
+        carpeta = ubicacion
+        carpeta = Path.GetDirectoryName(ubicacion)
+        archivo = New FileInfo(carpeta + "\ElriVo.xml")
+        documento = New XmlDocument()
+        documento.XmlResolver = Nothing
+        documento.Load(archivo.FullName)
+        nodos = documento.Item("configuration").Item("Usuario").GetEnumerator()
 
-        While ruta_foxEnumerator.MoveNext
-            ruta_foxXmlNode = ruta_foxEnumerator.Current
-            If ruta_foxXmlNode.Name = "add" Then
-                If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequera" Then
+        While nodos.MoveNext
+            nodo = nodos.Current
+            If nodo.Name = "add" Then
+                If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequera" Then
                     ' Only maximised is stored as 1. A minimised window is saved as 0 and reopens
                     ' Normal.
                     If Me.WindowState = FormWindowState.Maximized Then
-                        ruta_foxXmlNode.Attributes.GetNamedItem("value").Value = "1"
+                        nodo.Attributes.GetNamedItem("value").Value = "1"
                     Else
-                        ruta_foxXmlNode.Attributes.GetNamedItem("value").Value = "0"
+                        nodo.Attributes.GetNamedItem("value").Value = "0"
                     End If
                 End If
-                If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor1" Then
-                    ruta_foxXmlNode.Attributes.GetNamedItem("value").Value = color1
+                If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor1" Then
+                    nodo.Attributes.GetNamedItem("value").Value = color1
                 End If
-                If ruta_foxXmlNode.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor2" Then
-                    ruta_foxXmlNode.Attributes.GetNamedItem("value").Value = color2
+                If nodo.Attributes.GetNamedItem("key").Value = "CambioEstadoChequeraColor2" Then
+                    nodo.Attributes.GetNamedItem("value").Value = color2
                 End If
             End If
         End While
-        ruta_foxXmlDocument.Save(ruta_foxFileInfo.FullName)
+        documento.Save(archivo.FullName)
     End Sub
     ''' <summary>
     ''' Walks only the direct children of the control given, so controls inside GroupBox1 and

@@ -141,10 +141,10 @@ Partial Public Class DocumentosEntregados
     Private Sub AsignarEventos(ByVal elControl As Control)
         Dim Funciones As New Funcion.Funcion
         ' Each size is the configured base plus 0.25 points, e.g. TAMANO1 = 8 gives 8.25.
-        Dim mReduccion1 As Single = Principal.TAMANO1 + 0.25
-        Dim mReduccion2 As Single = Principal.TAMANO2 + 0.25
-        Dim mReduccion3 As Single = Principal.TAMANO3 + 0.25
-        Dim mReduccion4 As Single = Principal.TAMANO4 + 0.25
+        Dim tam1 As Single = Principal.TAMANO1 + 0.25
+        Dim tam2 As Single = Principal.TAMANO2 + 0.25
+        Dim tam3 As Single = Principal.TAMANO3 + 0.25
+        Dim tam4 As Single = Principal.TAMANO4 + 0.25
         Dim otroControl As Control
         For Each otroControl In elControl.Controls
 
@@ -159,7 +159,7 @@ Partial Public Class DocumentosEntregados
             otroControl.GetType.Name = "TxtDate" Or _
             otroControl.GetType.Name = "DataGrid" Then
 
-                otroControl.Font = New Font("Microsoft Sans Serif", mReduccion1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                otroControl.Font = New Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 ' Each channel goes through CType(..., Byte), which throws OverflowException when
                 ' ColorRed/Green/Blue returns a value outside 0–255.
                 otroControl.ForeColor = System.Drawing.Color.FromArgb(CType(CType(Funciones.ColorRed(Principal.CONCOLOR1), Byte), Integer), CType(CType(Funciones.ColorGreen(Principal.CONCOLOR1), Byte), Integer), CType(CType(Funciones.ColorBlue(Principal.CONCOLOR1), Byte), Integer))
@@ -168,24 +168,24 @@ Partial Public Class DocumentosEntregados
             If otroControl.GetType.Name = "Label" Or _
              otroControl.GetType.Name = "GroupBox" Then
 
-                otroControl.Font = New Font("Microsoft Sans Serif", mReduccion2, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                otroControl.Font = New Font("Microsoft Sans Serif", tam2, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 otroControl.ForeColor = System.Drawing.Color.FromArgb(CType(CType(Funciones.ColorRed(Principal.CONCOLOR2), Byte), Integer), CType(CType(Funciones.ColorGreen(Principal.CONCOLOR2), Byte), Integer), CType(CType(Funciones.ColorBlue(Principal.CONCOLOR2), Byte), Integer))
             End If
             If otroControl.GetType.Name = "CheckBox" Then
-                otroControl.Font = New Font("Microsoft Sans Serif", mReduccion1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                otroControl.Font = New Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 otroControl.ForeColor = System.Drawing.Color.FromArgb(CType(CType(Funciones.ColorRed(Principal.CONCOLOR4), Byte), Integer), CType(CType(Funciones.ColorGreen(Principal.CONCOLOR4), Byte), Integer), CType(CType(Funciones.ColorBlue(Principal.CONCOLOR4), Byte), Integer))
             End If
 
             If otroControl.GetType.Name = "Button" Then
-                otroControl.Font = New Font("Microsoft Sans Serif", mReduccion3, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                otroControl.Font = New Font("Microsoft Sans Serif", tam3, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 otroControl.ForeColor = System.Drawing.Color.FromArgb(CType(CType(Funciones.ColorRed(Principal.CONCOLOR3), Byte), Integer), CType(CType(Funciones.ColorGreen(Principal.CONCOLOR3), Byte), Integer), CType(CType(Funciones.ColorBlue(Principal.CONCOLOR3), Byte), Integer))
             End If
 
             ' TxtMoneda also matched the first block. This later block overwrites that font and
-            ' colour with size mReduccion3 and CONCOLOR3, so the order of these blocks decides the
+            ' colour with size tam3 and CONCOLOR3, so the order of these blocks decides the
             ' final look.
             If otroControl.GetType.Name = "TxtMoneda" Then
-                otroControl.Font = New Font("Microsoft Sans Serif", mReduccion3, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                otroControl.Font = New Font("Microsoft Sans Serif", tam3, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 otroControl.ForeColor = System.Drawing.Color.FromArgb(CType(CType(Funciones.ColorRed(Principal.CONCOLOR3), Byte), Integer), CType(CType(Funciones.ColorGreen(Principal.CONCOLOR3), Byte), Integer), CType(CType(Funciones.ColorBlue(Principal.CONCOLOR3), Byte), Integer))
             End If
 

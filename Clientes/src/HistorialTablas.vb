@@ -282,14 +282,14 @@ Public Class HistorialTablas
         Dim coCodigo As New DataColumn("CODIGO", GetType(System.String))
         Dim coDescripcion As New DataColumn("DESCRIPCION", GetType(System.String))
         Dim coUsuario As New DataColumn("USUARIO", GetType(System.String))
-        Dim coaABM As New DataColumn("ABM", GetType(System.String))
+        Dim coABM As New DataColumn("ABM", GetType(System.String))
 
         dtDetalle.Columns.Add(coHora)
         dtDetalle.Columns.Add(coArchivo)
         dtDetalle.Columns.Add(coCodigo)
         dtDetalle.Columns.Add(coDescripcion)
         dtDetalle.Columns.Add(coUsuario)
-        dtDetalle.Columns.Add(coaABM)
+        dtDetalle.Columns.Add(coABM)
 
     End Sub
     Private Sub MakeStyleDetalle()

@@ -287,26 +287,26 @@ Public Class frmmagicIVA
     Private Sub AsignarEventos(ByVal elControl As Control)
         Dim Funcion As New Funcion.Funcion
         ' Each font size is the global size plus 0.25 points.
-        Dim TAMANO4 As Single = (TAMANO1 + 0.25)
-        Dim TAMANO5 As Single = (TAMANO2 + 0.25)
-        Dim TAMANO6 As Single = (TAMANO3 + 0.25)
-        Dim TAMANO7 As Single = (Principal.TAMANO4 + 0.25)
+        Dim tam1 As Single = (TAMANO1 + 0.25)
+        Dim tam2 As Single = (TAMANO2 + 0.25)
+        Dim tam3 As Single = (TAMANO3 + 0.25)
+        Dim tam4 As Single = (Principal.TAMANO4 + 0.25)
         For Each ctr As Control In elControl.Controls
             AddHandler ctr.KeyPress, AddressOf Salir
             If ctr.GetType.Name = "TextBox" Or ctr.GetType.Name = "RadioButton" Or ctr.GetType.Name = "TxtConta" Or ctr.GetType.Name = "ComboBox" Or ctr.GetType.Name = "TxtMoneda" Then
-                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", TAMANO4, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 ctr.ForeColor = Color.FromArgb((Funcion.ColorRed(CONCOLOR1)), (Funcion.ColorGreen(CONCOLOR1)), (Funcion.ColorBlue(CONCOLOR1)))
             End If
             If ctr.GetType.Name = "Label" Or ctr.GetType.Name = "GroupBox" Then
-                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", TAMANO5, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", tam2, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 ctr.ForeColor = Color.FromArgb((Funcion.ColorRed(CONCOLOR2)), (Funcion.ColorGreen(CONCOLOR2)), (Funcion.ColorBlue(CONCOLOR2)))
             End If
             If ctr.GetType.Name = "CheckBox" Then
-                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", TAMANO4, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 ctr.ForeColor = Color.FromArgb((Funcion.ColorRed(CONCOLOR4)), (Funcion.ColorGreen(CONCOLOR4)), (Funcion.ColorBlue(CONCOLOR4)))
             End If
             If ctr.GetType.Name = "Button" Then
-                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", TAMANO6, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+                ctr.Font = New System.Drawing.Font("Microsoft Sans Serif", tam3, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 ctr.ForeColor = Color.FromArgb((Funcion.ColorRed(CONCOLOR3)), (Funcion.ColorGreen(CONCOLOR3)), (Funcion.ColorBlue(CONCOLOR3)))
             End If
         Next
