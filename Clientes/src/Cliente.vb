@@ -271,7 +271,7 @@ Partial Public Class Cliente
     End Sub
 
     ''' <summary>
-    ''' Shows one country by its internal code and keeps the list position on it.
+    ''' Shows one customer by its internal code and keeps the list position on it.
     ''' </summary>
     Public Sub Mostrar(ByVal codigo As Long)
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1

@@ -260,7 +260,7 @@ Partial Public Class Codeudores
     End Sub
 
     ''' <summary>
-    ''' Shows one country by its internal code and keeps the list position on it.
+    ''' Shows one co-signer by its Cédula and keeps the list position on it.
     ''' </summary>
     Public Sub Mostrar(ByVal codigo As String)
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1

@@ -248,7 +248,7 @@ Partial Public Class Departamento
     End Sub
 
     ''' <summary>
-    ''' Shows one country by its internal code and keeps the list position on it.
+    ''' Shows one department by its internal code and keeps the list position on it.
     ''' </summary>
     Public Sub Mostrar(ByVal codigo As Long)
         For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
