@@ -1,7 +1,7 @@
 ' Anfitrion: an example that does the host program's part, and no more, for the parts that are
 ' libraries of another program. It builds the objects their callers hand them (ConexionBD on the
 ' stand-in database, Utilidades1, PermisosEmpleado) and opens the form its argument names; with
-' "Emailer" it sends one mail through 002's Correo.Enviar to an SMTP server on this machine
+' "Emailer" it sends one mail through Emailer's Correo.Enviar to an SMTP server on this machine
 ' (ServidorCorreo) and prints what the server received.
 '   Anfitrion.exe ProductosRecargoEquiv | Empleados | Emailer | a form's or user control's class name [NAME=value ...]
 Imports System.ComponentModel

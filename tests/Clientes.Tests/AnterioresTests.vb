@@ -379,7 +379,7 @@ Public Class AnterioresTests
         End Using
     End Sub
 
-    ' The older main window MDI: a menu leaf that had no handler opens its screen once.
+    ' The older main window MDI: a menu leaf whose handler is in MDI.Menus.vb opens its screen once.
     <Fact>
     Public Sub MDI_CargoDelContacto_AbreLaPantallaUnaVez()
         Using m As New Clientes.MDI
