@@ -3,8 +3,8 @@
 ' REGISTROAZURE, RegistroGarraVio, frmAvisosTalleres, frmHistoricoConsumo, frmSelVehiculo ...).
 ' Called members only. The host's own windows are not rebuilt: each is a plain window with its title.
 
-' Names of the host's databases that the private-message screen puts before its tables; empty:
-' the connection's own database.
+' Names of the host's databases that the private-message screen puts before its tables; dbo, the
+' default schema: the connection's own database.
 Public Module General
     Public Const BASE_DATOS As String = "dbo"
     Public Const BASE_DATOS_LOCAL As String = "dbo"

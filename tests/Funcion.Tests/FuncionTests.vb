@@ -1,5 +1,5 @@
 'Funcion's helpers, SentAuditoria and a data library on the database stand-in (scripts/db.sh start).
-'Each test works in a company code of its own (9901..9905) and removes its rows before and after.
+'Each test works in a company code of its own (9901..9906) and removes its rows before and after.
 Public Class FuncionTests
 
     Private Shared Sub Ejecutar(ByVal ParamArray sentencias() As String)
