@@ -45,9 +45,9 @@ Public Class BoteLicencias
 
     Private Sub BoteLicencias_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim hoy As Date = Date.Now
-        ' DayOfWeek 5 is Friday. On Fridays the window skips the weekend and runs Monday to
-        ' Wednesday (today +3 to +5); on other days it runs from tomorrow to three days ahead.
-        If hoy.DayOfWeek = 5 Then
+        ' On Fridays the window skips the weekend and runs Monday to Wednesday (today +3 to +5);
+        ' on other days it runs from tomorrow to three days ahead.
+        If hoy.DayOfWeek = DayOfWeek.Friday Then
             dtpDesde.Value = DateTime.Now.AddDays(3)
             dtpHasta.Value = DateTime.Now.AddDays(5)
         Else

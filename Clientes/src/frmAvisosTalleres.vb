@@ -339,8 +339,7 @@ Public Class frmAvisosTalleres
                 enviado = 1
             End If
         Else
-            ' 16 + 0 is MsgBoxStyle.Critical with the OK button only.
-            MsgBox(My.Resources.errorEmail, 16 + 0, My.Resources.tituloAdvertencia)
+            MsgBox(My.Resources.errorEmail, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Resources.tituloAdvertencia)
         End If
         Return enviado
     End Function
@@ -361,7 +360,7 @@ Public Class frmAvisosTalleres
             End If
 
         Else
-            MsgBox(My.Resources.errorEmail, 16 + 0, My.Resources.tituloAdvertencia)
+            MsgBox(My.Resources.errorEmail, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Resources.tituloAdvertencia)
         End If
         Return enviado
     End Function
@@ -383,7 +382,7 @@ Public Class frmAvisosTalleres
 
         Else
             ' An empty number shows the mobile-number warning instead of the email one.
-            MsgBox(My.Resources.errorMovil, 16 + 0, My.Resources.tituloAdvertencia)
+            MsgBox(My.Resources.errorMovil, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, My.Resources.tituloAdvertencia)
         End If
         Return enviado
     End Function

@@ -90,9 +90,8 @@ Partial Public Class frmClientesTalleres
         Dim txtBusqueda As String = valueTitulo & ": " & ROW.Cells("Nombre").Value & " " & ROW.Cells("Apellidos").Value & " " & ROW.Cells("DNI").Value
 
         Using FormEliminar As New frmEliminar(Point, SizeBusqueda, "Baja " & valueTitulo, My.Resources.delete_icon, txtBusqueda)
-            ' A result of 1 is DialogResult.OK, so only a confirmed dialog lets the row be
-            ' removed.
-            If FormEliminar.ShowDialog() = 1 Then
+            ' Only a confirmed dialog lets the row be removed.
+            If FormEliminar.ShowDialog() = DialogResult.OK Then
                 mResult = True
             End If
         End Using

@@ -29,8 +29,8 @@ Partial Public Class frmClientesTalleres
             Dim frm As New VisorRegistros.frmModificarRegistro(bd, btnAbrir, CLng(link), CType(row.Cells("Seccion").Value, String), CType(row.Cells("Registro").Value, String), CType(row.Cells("NombreCli").Value, String), CType(row.Cells("Centro").Value, Integer), CType(row.Cells("segmentacion").Value, String), CType(row.Cells("Fecha").Value, Date), CType(row.Cells("BaseDatos").Value, String), CType(row.Cells("codCliente").Value, Integer), CType(row.Cells("tipoOportunidad").Value, String), CType(row.Cells("ID").Value, Integer), False)
 
 
-            ' A result of 1 is DialogResult.OK. A cancelled edit leaves the row untouched.
-            If (frm.ShowDialog() = 1) Then
+            ' A cancelled edit leaves the row untouched.
+            If (frm.ShowDialog() = DialogResult.OK) Then
                 sender.Rows(e.RowIndex).Cells("Estado").Tag = frm.txtEstado.Tag
                 sender.Rows(e.RowIndex).Cells("importe").Tag = frm.txtTipoLicencia.Tag
 

@@ -365,12 +365,12 @@ Partial Public Class frmMenuTalleres
         hitorico.Show()
     End Sub
     Private Sub cmdAbonos_Click(sender As Object, e As EventArgs) Handles cmdAbonos.Click
-        ' DialogResult 1 is OK. The credit-note screen only opens after a sale has been chosen,
-        ' using its number and customer.
+        ' The credit-note screen only opens after a sale has been chosen, using its number and
+        ' customer.
         Dim pedirWebService As New Ventas.frmBuscarVentas("Abono", bd, ut, ProcedimientosAlmacenados.Proc_abono, True)
 
 
-        If pedirWebService.ShowDialog() = 1 Then
+        If pedirWebService.ShowDialog() = DialogResult.OK Then
             Dim numFactura As Long = pedirWebService.numSeleccionado
             Dim codCliente As Long = pedirWebService.codCliente
             Dim cliTal As New Ventas.frmAbono(bd, ut, numFactura, codCliente, NombresSistemas.SyvavanWin, miPermisoEmpleado)

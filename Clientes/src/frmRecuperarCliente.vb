@@ -112,7 +112,7 @@ Public Class frmRecuperarCliente
             Dim codigoFichaABorrar As String = grid_resultado.Rows(row).Cells("Codigo").Value.ToString
             '1º-Insertamos en la BBDD
             If bd.Update_BD_Local("clientes_baja", "codigo = " & codigoFichaABorrar, "codigo = " & codigoFichaABorrar) > 0 Then
-                MsgBox("Cliente Recuperado Correctamente.", 0, "Aviso")
+                MsgBox("Cliente Recuperado Correctamente.", MsgBoxStyle.OkOnly, "Aviso")
                 ' The code string is converted to Long here, so callers read it as a number.
                 codigoRecuperado = codigoFichaABorrar
                 Me.DialogResult = DialogResult.OK
@@ -121,7 +121,7 @@ Public Class frmRecuperarCliente
             Else
                 ' No updated row counts as failure; the dialog closes with Cancel and
                 ' codigoRecuperado stays 0.
-                MsgBox("Error al recuperar el cliente seleccionado. No existe en la Base de Datos.", 0, "Aviso")
+                MsgBox("Error al recuperar el cliente seleccionado. No existe en la Base de Datos.", MsgBoxStyle.OkOnly, "Aviso")
                 Me.DialogResult = DialogResult.Cancel
                 Me.Close()
 
