@@ -45,7 +45,7 @@ Partial Public Class frmClientes
 #End Region
 
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
-        frEstadisticaXMeses.Visible = CBool(hbd_IniciarEstudioXMeses)
+        frEstadisticaXMeses.Visible = hbd_IniciarEstudioXMeses()
     End Sub
 
     Private Sub cmdVentasXMeses_Click(sender As Object, e As EventArgs) Handles cmdVentasXMeses.Click
@@ -57,7 +57,7 @@ Partial Public Class frmClientes
         ' of 200, 40 and 25 give 265.
         frEstadisticaXMeses.Height = frDirFact.Height + Panel1.Height + cmdDirFact.Height
         ' Reads the company setting again on each click.
-        frEstadisticaXMeses.Visible = CBool(hbd_IniciarEstudioXMeses)
+        frEstadisticaXMeses.Visible = hbd_IniciarEstudioXMeses()
         frEstadisticaXMeses.BringToFront()
     End Sub
 

@@ -75,7 +75,7 @@ Partial Public Class frmClientes
                     Else
                         strAltaMovimientoStock += ",TipoMov = 4,Origen = " + CStr(GeneraMovimiento.GenMovStockOrigen.MTO_INUTC)
                     End If
-                    strAltaMovimientoStock += ",DocOrigen = '', editable = " + CStr(Me.origen)
+                    strAltaMovimientoStock += ",DocOrigen = '', editable = " + Me.origen
                     Me.conBD.Insert_BD_Local("MovimientosStock", strAltaMovimientoStock, "")
                 End If
             End If

@@ -28,7 +28,7 @@ Partial Public Class frmClientesTalleres
         CheckClose()
         ' Late-bound call, so the sender only needs a BackColor property at run time; the pressed
         ' button takes the panel's colour.
-        CType(sender, Object).backcolor = frPresupuestos.BackColor
+        sender.backcolor = frPresupuestos.BackColor
 
         ' The cast throws InvalidCastException unless the sender is a Button. The button is stored
         ' before the highlight timer is enabled.
@@ -64,7 +64,7 @@ Partial Public Class frmClientesTalleres
     ''' </summary>
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles cmdOrdenesTrabajo.Click, btnOrdenTrabajo.Click
         CheckClose()
-        CType(sender, Object).backcolor = frPresupuestos.BackColor
+        sender.backcolor = frPresupuestos.BackColor
 
         BotonAnterior = CType(sender, Button)
         tmrResaltoBoton.Enabled = True
