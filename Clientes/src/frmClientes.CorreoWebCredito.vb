@@ -38,10 +38,10 @@ Partial Public Class frmClientes
             ElseIf e.ColumnIndex = gridHistEnvios.Columns("colErrorEnvio").Index Then
                 'mostrar mensaje de error en el envio de correo
                 Dim Posicion As New Point(282, 130)
-                Dim alturabarratitulo = Me.Width - ClientSize.Width
-                Dim anchobordes = (Me.Height - ClientSize.Height)
-                Posicion.X = (Me.Left + alturabarratitulo + gridHistEnvios.Left + gridHistEnvios.Columns(0).Width + gridHistEnvios.Columns(1).Width + gridHistEnvios.Columns(2).Width + gridHistEnvios.Columns(3).Width + gridHistEnvios.Columns(4).Width)
-                Posicion.Y = (Me.Top + anchobordes + Panel2.Top + Panel3.Top + frTab.Top + frHistEnvios.Top + gridHistEnvios.Top + ((gridHistEnvios.CurrentCell.RowIndex + 1) * gridHistEnvios.CurrentCell.Size.Height))
+                Dim anchobordes = Me.Width - ClientSize.Width
+                Dim alturabarratitulo = (Me.Height - ClientSize.Height)
+                Posicion.X = (Me.Left + anchobordes + gridHistEnvios.Left + gridHistEnvios.Columns(0).Width + gridHistEnvios.Columns(1).Width + gridHistEnvios.Columns(2).Width + gridHistEnvios.Columns(3).Width + gridHistEnvios.Columns(4).Width)
+                Posicion.Y = (Me.Top + alturabarratitulo + Panel2.Top + Panel3.Top + frTab.Top + frHistEnvios.Top + gridHistEnvios.Top + ((gridHistEnvios.CurrentCell.RowIndex + 1) * gridHistEnvios.CurrentCell.Size.Height))
                 Posicion.Y = Posicion.Y - 5
                 ' Cell 9 holds the stored error code. When it is DBNull no code was recorded, so a
                 ' generic message is shown.

@@ -188,7 +188,7 @@ Partial Public Class frmClientes
         Sql &= ")) ORDER BY fecha DESC"
         Dim idObservacion As Long = 0
         Dim txtObs As String = ""
-        Dim miFecha As Object = ""
+        Dim miEmpleado As Object = ""
         Dim reg As DataTableReader = cnxWeb.ConsultaBD_DataTableReader(Sql)
         ' Offline, rows with the same NUMREG are joined into one note with no separator. A row is
         ' written only when NUMREG changes. For example, 57 "A" and 57 "B" become one row "AB".
@@ -203,12 +203,12 @@ Partial Public Class frmClientes
                     Dim fila As Integer = gridObservaciones.Rows.Add()
                     With gridObservaciones.Rows(gridObservaciones.Rows.GetLastRow(DataGridViewElementStates.None))
                         .Cells(colObservacionesFecha.Index).Value = idObservacion
-                        .Cells(colObservacionesUsuario.Index).Value = miFecha
+                        .Cells(colObservacionesUsuario.Index).Value = miEmpleado
                         .Cells(colObservacionesObservaciones.Index).Value = txtObs.Replace(vbCrLf, " ")
                     End With
                 End If
                 txtObs = reg("observaciones")
-                miFecha = reg("Empleado")
+                miEmpleado = reg("Empleado")
                 idObservacion = reg("fecha")
             End If
         Loop
@@ -221,7 +221,7 @@ Partial Public Class frmClientes
             Dim fila As Integer = gridObservaciones.Rows.Add()
             With gridObservaciones.Rows(gridObservaciones.Rows.GetLastRow(DataGridViewElementStates.None))
                 .Cells(colObservacionesFecha.Index).Value = idObservacion
-                .Cells(colObservacionesUsuario.Index).Value = miFecha
+                .Cells(colObservacionesUsuario.Index).Value = miEmpleado
                 .Cells(colObservacionesObservaciones.Index).Value = txtObs.Replace(vbCrLf, " ")
             End With
         End If

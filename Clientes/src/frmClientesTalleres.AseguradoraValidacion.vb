@@ -54,15 +54,15 @@ Partial Public Class frmClientesTalleres
     'Return true: existe el DNI/NIE
     'Return false: el dni/nie no existe
     Private Function ExisteDNI() As Boolean
-        Dim existepersonalAdmin As Boolean = False
+        Dim existe As Boolean = False
         Dim sql As String
         sql = "SELECT 1 FROM clientes where cif = '" & txtCif.Text.Replace("'", "''") & "'"
         Dim reader = BD.ConsultaBD_DataTableReader(sql)
         If reader.Read Then
-            existepersonalAdmin = True
+            existe = True
         End If
         reader.Close()
-        Return existepersonalAdmin
+        Return existe
     End Function
     Private Sub CambioEstadoCRM()
         BD.Update_BD_Local("clientes", "estado_CRM = 'Sin establecer'", "codigo = " & codigo)

@@ -187,22 +187,22 @@ Partial Public Class frmClientesTalleres
         Dim nombreComercialCliente As String = ""
         Dim direccionCliente As String = ""
         strValoresCliente = ObtenerDatosTicketBaiClienteXCodigo(conn, codigo, cifCliente, razonSocialCliente, nombreComercialCliente, direccionCliente)
-        Dim resultadoVerifactu As Boolean = False
+        Dim resultadoTicketbai As Boolean = False
         ' TicketBAI asks for more than the VeriFactu check above: the trade name and address must
         ' also be non-empty before the notice can be skipped.
         If (strValoresCliente.Length > 0 And razonSocialCliente.Length > 0) And (nombreComercialCliente.Length > 0 And direccionCliente.Length > 0) Then
-            resultadoVerifactu = True
+            resultadoTicketbai = True
         Else
             Dim punto As Drawing.Point = New Drawing.Point((Me.Width / 4), 200)
             Dim tamano As Drawing.Size = New Drawing.Size(Me.Width / 2, Me.Height)
             Dim mAvisoIncompleto As FacturacionElectronicaPV.frmAvisoClienteIncompleto = New FacturacionElectronicaPV.frmAvisoClienteIncompleto(bd.conexion, C_ut.disco_num, C_ut.proc, "", punto, tamano, codigo)
             Dim resp = mAvisoIncompleto.ShowDialog()
             If resp = Windows.Forms.DialogResult.OK Then
-                resultadoVerifactu = True
+                resultadoTicketbai = True
             End If
         End If
 
-        Return resultadoVerifactu
+        Return resultadoTicketbai
     End Function
 #End Region
 End Class

@@ -64,9 +64,9 @@ Partial Public Class frmClientesTalleres
         ' Half the width difference is one side border, e.g. 816 - 800 = 16, so 8.
         Dim line_width_of_form As Single = (Me.Width - ClientSize.Width) / 2
         ' The height difference minus one border is the title bar, e.g. 639 - 600 - 8 = 31.
-        Dim font_of_title_bar_of_form As Single = (Me.Height - ClientSize.Height) - line_width_of_form
+        Dim height_of_title_bar_of_form As Single = (Me.Height - ClientSize.Height) - line_width_of_form
 
-        point_esq_sup_izq_form.Y = font_of_title_bar_of_form + Me.Top + Panel6.Top
+        point_esq_sup_izq_form.Y = height_of_title_bar_of_form + Me.Top + Panel6.Top
         point_esq_sup_izq_form.X = line_width_of_form + Me.Left
 
         Return point_esq_sup_izq_form

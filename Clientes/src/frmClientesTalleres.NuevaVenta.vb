@@ -223,7 +223,7 @@ Partial Public Class frmClientesTalleres
     ''' False.
     ''' </summary>
     Public Function ComprobarDatosEmpresa(ByVal bd As ConexionBD.ConexionBD) As Boolean
-        Dim tlf_cliente As String = ""
+        Dim runEmpresa As String = ""
         Dim datosIncompletos As Boolean = False
         Dim quesql As String = "SELECT Run_up,domicilio,Provincia,Poblacion,codigoPostal,run_name,tlf FROM empresas WHERE cod = 1"
         If bd.idCliente > 0 Then
@@ -242,15 +242,15 @@ Partial Public Class frmClientesTalleres
                     String.IsNullOrEmpty(rdC.Item("codigoPostal")) = True Or
                     String.IsNullOrEmpty(rdC.Item("tlf")) = True Then
                 datosIncompletos = True
-                tlf_cliente = rdC.Item("Run_up")
+                runEmpresa = rdC.Item("Run_up")
             End If
         End If
         rdC.Close()
         If datosIncompletos Then
-            If tlf_cliente.Length = 0 Then
+            If runEmpresa.Length = 0 Then
                 datosIncompletos = True
             Else
-                datosIncompletos = validarDni(tlf_cliente)
+                datosIncompletos = validarDni(runEmpresa)
             End If
         End If
         Return datosIncompletos

@@ -66,7 +66,7 @@ Public Class frmComprobarRenoVaciones
     End Sub
 
     Function ObtenerListaDeProgramas(anyo As Integer) As List(Of programa)
-        Dim sanyo As Integer = -1
+        Dim codigoAnterior As Integer = -1
         Dim programas As New List(Of programa)
         Dim sql As String = CStr("DE_BE02") & anyo
         Dim dr = BD.ConsultaBD_DataTableReader(sql)
@@ -76,14 +76,14 @@ Public Class frmComprobarRenoVaciones
             ' Only consecutive rows with the same code are merged, so the query must return rows
             ' grouped by that column or a program appears twice. Starting at -1 means the first
             ' row is always added.
-            If sanyo <> dr(CStr("DE_BE03")) Then
+            If codigoAnterior <> dr(CStr("DE_BE03")) Then
                 Dim _p As New programa
                 _p.codigo = dr(CStr("DE_BE03"))
                 _p.nombre = ObtenerNombreDeProgramas(_p.codigo)
                 programas.Add(_p)
             End If
 
-            sanyo = dr(CStr("DE_BE03"))
+            codigoAnterior = dr(CStr("DE_BE03"))
 
         End While
         dr.Close()

@@ -367,12 +367,12 @@ Partial Public Class frmMenuTalleres
     Private Sub cmdAbonos_Click(sender As Object, e As EventArgs) Handles cmdAbonos.Click
         ' The credit-note screen only opens after a sale has been chosen, using its number and
         ' customer.
-        Dim pedirWebService As New Ventas.frmBuscarVentas("Abono", bd, ut, ProcedimientosAlmacenados.Proc_abono, True)
+        Dim buscarAbono As New Ventas.frmBuscarVentas("Abono", bd, ut, ProcedimientosAlmacenados.Proc_abono, True)
 
 
-        If pedirWebService.ShowDialog() = DialogResult.OK Then
-            Dim numFactura As Long = pedirWebService.numSeleccionado
-            Dim codCliente As Long = pedirWebService.codCliente
+        If buscarAbono.ShowDialog() = DialogResult.OK Then
+            Dim numFactura As Long = buscarAbono.numSeleccionado
+            Dim codCliente As Long = buscarAbono.codCliente
             Dim cliTal As New Ventas.frmAbono(bd, ut, numFactura, codCliente, NombresSistemas.SyvavanWin, miPermisoEmpleado)
             cliTal.ShowDialog()
         End If
