@@ -16,7 +16,7 @@ Imports PanelTactil
 Partial Public Class frmClientes
     Inherits System.Windows.Forms.Form
 
-    Private Sub warning()
+    Private Sub OcultarPaneles()
 
         tmrResaltoBoton.Enabled = False
 
@@ -45,7 +45,7 @@ Partial Public Class frmClientes
 
     Private Sub cmdComunicacion_Click(sender As Object, e As EventArgs) Handles cmdComunicacion.Click
 
-        warning()
+        OcultarPaneles()
         cmdComunicacion.BackColor = frLlamadas.BackColor
         btn = sender
         tmrResaltoBoton.Enabled = True
@@ -216,7 +216,7 @@ Partial Public Class frmClientes
 
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
 
-        warning()
+        OcultarPaneles()
         Button10.BackColor = frObservaciones.BackColor
         btn = sender
         tmrResaltoBoton.Enabled = True

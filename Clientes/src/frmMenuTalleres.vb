@@ -402,7 +402,7 @@ Partial Public Class frmMenuTalleres
     Private Sub cmdReimpresionPresupuestos_Click(sender As Object, e As EventArgs) Handles cmdReimpresionPresupuestos.Click
         ' The button's Name is the restriction key, so renaming a reprint button changes which
         ' restriction applies to it.
-        If permisoDenegado(sender.Name) = True Then
+        If permisoConcedido(sender.Name) = True Then
             ' Each reprint button passes its own document kind, 1 to 6. Keep them distinct from
             ' one another.
             Dim reimpresion As ImpresionVentas.frmReimpresion = ImpresionVentas.frmReimpresion.Instance(bd, ut, 1, ut.disco_num & ut.proc)
@@ -411,28 +411,28 @@ Partial Public Class frmMenuTalleres
     End Sub
 
     Private Sub cmdReimpresionRecepcion_Click(sender As Object, e As EventArgs) Handles cmdReimpresionRecepcion.Click
-        If permisoDenegado(sender.Name) = True Then
+        If permisoConcedido(sender.Name) = True Then
             Dim reimpresion As ImpresionVentas.frmReimpresion = ImpresionVentas.frmReimpresion.Instance(bd, ut, 2, ut.disco_num & ut.proc)
             reimpresion.Show()
         End If
     End Sub
 
     Private Sub cmdReimpresionOT_Click(sender As Object, e As EventArgs) Handles cmdReimpresionOT.Click
-        If permisoDenegado(sender.Name) = True Then
+        If permisoConcedido(sender.Name) = True Then
             Dim reimpresion As ImpresionVentas.frmReimpresion = ImpresionVentas.frmReimpresion.Instance(bd, ut, 3, ut.disco_num & ut.proc)
             reimpresion.Show()
         End If
     End Sub
 
     Private Sub cmdReimpresionFacturas_Click(sender As Object, e As EventArgs) Handles cmdReimpresionFacturas.Click
-        If permisoDenegado(sender.Name) = True Then
+        If permisoConcedido(sender.Name) = True Then
             Dim reimpresion As ImpresionVentas.frmReimpresion = ImpresionVentas.frmReimpresion.Instance(bd, ut, 4, ut.disco_num & ut.proc)
             reimpresion.Show()
         End If
     End Sub
 
     Private Sub cmdReimpresionAbonos_Click(sender As Object, e As EventArgs) Handles cmdReimpresionAbonos.Click
-        If permisoDenegado(sender.Name) = True Then
+        If permisoConcedido(sender.Name) = True Then
             Dim reimpresion As ImpresionVentas.frmReimpresion = ImpresionVentas.frmReimpresion.Instance(bd, ut, 5, ut.disco_num & ut.proc)
             reimpresion.Show()
         End If
@@ -442,7 +442,7 @@ Partial Public Class frmMenuTalleres
     ''' Returns True when the employee may reprint. It returns False only after showing the denial
     ''' dialog. A missing employee or restriction list means nothing is restricted.
     ''' </summary>
-    Private Function permisoDenegado(ByVal stringFormulario As String) As Boolean
+    Private Function permisoConcedido(ByVal stringFormulario As String) As Boolean
         Dim noEsta_denegado As Boolean = True
 
         If miPermisoEmpleado Is Nothing = False Then
@@ -471,7 +471,7 @@ Partial Public Class frmMenuTalleres
     End Sub
 
     Private Sub cmdReimprimirAlbaranes_Click(sender As Object, e As EventArgs) Handles cmdReimprimirAlbaranes.Click
-        If permisoDenegado(sender.Name) = True Then
+        If permisoConcedido(sender.Name) = True Then
             Dim reimpresion As ImpresionVentas.frmReimpresion = ImpresionVentas.frmReimpresion.Instance(bd, ut, 6, ut.disco_num & ut.proc)
             reimpresion.Show()
         End If

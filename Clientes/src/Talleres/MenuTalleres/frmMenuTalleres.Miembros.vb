@@ -18,7 +18,7 @@ Partial Public Class frmMenuTalleres
 
     ' The pending submissions are shown to an employee who may see the reprints of the workshop.
     Private Function PuedoMostrarEnviadosPendientesTicketBai() As Boolean
-        Return permisoDenegado(cmdReimprimir.Name)
+        Return permisoConcedido(cmdReimprimir.Name)
     End Function
 
 End Class
