@@ -12,18 +12,13 @@ Partial Public Class frmClientesTalleres
         ' each row's yearly kilometres.
         lblFormaPago.Text = ""
 
-        Dim select1 As String = "select top(18) CONCAT(ISNULL(importe,''), '€') as Importe,  "
         Dim orden = ""
         Dim limite = "top(10) "
-        Dim filtro As String = ""
 
         ' With no customer code (zero or less) no query runs and the grid gets the shared empty
         ' source.
         If codigo > 0 Then
 
-
-            filtro = txtNombre.Text
-            filtro = filtro.Replace("'", "''")
 
             Dim consulta As String = "select " & orden _
             & " idCliente as [Id Cliente], orden as ""Orden"",  " & orden _
@@ -135,26 +130,19 @@ Partial Public Class frmClientesTalleres
         ' the company and shop.
         lblFormaPago.Text = ""
 
-        Dim select1 As String = "select top(18) CONCAT(ISNULL(importe,''), '€') as Importe,  "
         Dim orden = ""
         Dim limite = "top(10) "
-        Dim filtro As String = ""
 
         If codigo > 0 Then
             ' For these two logins the prefix becomes a qualified column and the per-year limit is
             ' removed; every other login keeps "orden, " and top(10).
             If login = "mecanico_id" Then
-                select1 = ""
                 orden = "Ordenes_view.tipoVehiculo_mecanico_id, "
                 limite = ""
             ElseIf login = "chapista_id" Then
-                select1 = ""
                 orden = "Ordenes_view.tipoVehiculo_chapista_id, "
                 limite = ""
             End If
-
-            filtro = txtNombre.Text
-            filtro = filtro.Replace("'", "''")
 
             Dim consulta As String = "select " & orden _
             & " idCliente as [Id Cliente], orden as ""Orden"",   vehiculo as Vehiculo,  ISNULL(TipoOrden, '') as [Tipo],  motivoOrden as [Motivo],   convert(varchar(20), (convert(int, anoMatriculacion))) as [Año],   convert(varchar(20), (convert(int, km))) as [Kms],  matricula as [Matricula],  convert(varchar(15), fechaEntrada, 103) as Entrada,  convert(varchar(15), fechaSalida, 103) as Salida,  convert(char(5), horaEntrada, 108) as ""Pactada"", convert(char(5), horaSalida, 108) as ""Final"",  estadoReparacion as [Estado Reparación],  CONCAT(ISNULL(sustituto1,''), ' ', ISNULL(sustituto2,'')) as [Sustituto],   CONCAT(ISNULL(acondicionado,''), '','') as Acondicionado,  tipoVehiculo as Tipo_Vehiculo  from ClientesVehiculos_Historico_view  where " & orden _

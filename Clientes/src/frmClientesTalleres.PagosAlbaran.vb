@@ -21,17 +21,9 @@ Partial Public Class frmClientesTalleres
         End If
         lblNumFacturaCobro.Text = pNumFactura
 
-        Dim vImporte As Double
         Dim vPagado As Double
-        Dim vBase As Double
-        Dim vIVA As Double
-        Dim vRE As Double
 
         vPagado = 0
-        vImporte = 0
-        vBase = 0
-        vIVA = 0
-        vRE = 0
 
         ' Hidden on every call; this method never shows them again.
         lblInfoPendiente.Visible = False

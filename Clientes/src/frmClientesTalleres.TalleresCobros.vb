@@ -30,13 +30,11 @@ Partial Public Class frmClientesTalleres
 
         Dim campo As String = "EsTaller"
         Dim valorTrue As String = "S"
-        Dim where As String = "idprof"
         ' For the Valencia sales user, the join and filter test IDDEPENDEN='1' instead of
         ' EsTaller='S'.
         If (usuario = EmpleadoActual.VENTAS_VALENCIA) Then
             campo = "IDDEPENDEN"
             valorTrue = "1"
-            where = "IDDEPENDEN"
         End If
 
         Dim inicioEstadoConsulta As String = ""
