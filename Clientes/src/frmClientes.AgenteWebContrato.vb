@@ -46,7 +46,6 @@ Partial Public Class frmClientes
         cadenatick = "idtransaccion=" & idtransaccion
         cadenatick = cadenatick & "&idtienda=" & idtienda
         cadenatick = cadenatick & "&idvaloroperacion=" & valoroperacion
-        Dim Parametros As String = cadenatick
         Dim url, response As String
         Dim sTream As Stream
         Dim sReader As StreamReader
@@ -55,7 +54,7 @@ Partial Public Class frmClientes
         Dim fecha As DateTime = DateTime.Now
         ' The descripcion field carries the local send time. The operation's own time goes
         ' separately in fechaoperacion.
-        cadenatick = Parametros & "&descripcion=" & fecha.ToString("yyyy-MM-dd HH:mm:ss")
+        cadenatick = cadenatick & "&descripcion=" & fecha.ToString("yyyy-MM-dd HH:mm:ss")
         Dim fecha1 As DateTime = DateTime.Now
         fecha1 = fecha1.AddDays(365)
         ' All five fechavigencia fields hold the same value, 365 days after the call, at the same
