@@ -137,7 +137,7 @@ Partial Public Class frmClientesTalleres
         sSQL &= " Order By idCliente, idTienda, Orden"
 
         ' -1 makes the first row always start a new note.
-        Dim nCliente As Long = -1
+        Dim codigoNota As Long = -1
 
         Dim dr As DataTableReader = empresaVersion.ConsultaBD_DataTableReader(sSQL)
         If dr.Read Then
@@ -152,11 +152,11 @@ Partial Public Class frmClientesTalleres
             rowFila.Cells("Observaciones").Value = aux
             rowFila = Nothing
 
-            nCliente = dr("codigo")
+            codigoNota = dr("codigo")
         End If
 
         Do While dr.Read
-            If nCliente = dr("codigo") Then
+            If codigoNota = dr("codigo") Then
                 Dim n As Integer = gridObservaciones.Rows.Add
                 Dim rowFila As DataGridViewRow = gridObservaciones.Rows(gridObservaciones.Rows.GetLastRow(DataGridViewElementStates.Visible))
                 rowFila.Cells("Codigo").Value = dr("codigo")
@@ -175,7 +175,7 @@ Partial Public Class frmClientesTalleres
                 rowFila.Cells("Observaciones").Value = aux
                 rowFila = Nothing
 
-                nCliente = dr("codigo")
+                codigoNota = dr("codigo")
             End If
 
         Loop
@@ -196,13 +196,13 @@ Partial Public Class frmClientesTalleres
         End If
         sSQL &= " Order By idCliente, idTienda, Orden"
 
-        Dim nCliente As Long = 0
+        Dim codigoNota As Long = 0
         Dim sObservaciones As String = ""
         Dim dFecha As Date = Date.Now
 
         Dim dr As DataTableReader = empresaVersion.ConsultaBD_DataTableReader(sSQL)
         Do While dr.Read
-            If nCliente = dr("codigo") Then
+            If codigoNota = dr("codigo") Then
                 ' Text is joined with no separator, apart from the "<br />" breaks.
                 sObservaciones &= dr("Observaciones")
             Else
@@ -211,7 +211,7 @@ Partial Public Class frmClientesTalleres
                 If sObservaciones.Length > 0 Then
                     Dim n As Integer = gridObservaciones.Rows.Add
                     Dim rowFila As DataGridViewRow = gridObservaciones.Rows(gridObservaciones.Rows.GetLastRow(DataGridViewElementStates.Visible))
-                    rowFila.Cells("Codigo").Value = nCliente
+                    rowFila.Cells("Codigo").Value = codigoNota
                     rowFila.Cells("Fecha").Value = dFecha
                     rowFila.Cells("Observaciones").Value = sObservaciones.Replace("<br />", vbNewLine)
                     rowFila = Nothing
@@ -219,7 +219,7 @@ Partial Public Class frmClientesTalleres
 
                 sObservaciones = dr("Observaciones")
                 dFecha = dr("Fecha")
-                nCliente = dr("codigo")
+                codigoNota = dr("codigo")
             End If
         Loop
         dr.Close()
@@ -228,7 +228,7 @@ Partial Public Class frmClientesTalleres
         If sObservaciones.Length > 0 Then
             gridObservaciones.Rows.Add()
             Dim rowFila As DataGridViewRow = gridObservaciones.Rows(gridObservaciones.Rows.GetLastRow(DataGridViewElementStates.Visible))
-            rowFila.Cells("Codigo").Value = nCliente
+            rowFila.Cells("Codigo").Value = codigoNota
             rowFila.Cells("Fecha").Value = dFecha
             rowFila.Cells("Observaciones").Value = sObservaciones.Replace("<br />", vbNewLine)
             rowFila = Nothing
