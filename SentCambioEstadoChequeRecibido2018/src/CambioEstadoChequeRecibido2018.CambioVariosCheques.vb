@@ -19,9 +19,9 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Dim codEstado As Long = 1
         Dim codigoFormaCobro As String
         Dim codCambio As Integer
-        Dim kodForCobro, kodBanco, numBanco, desBanco, numCheque, numMoneda, fechaVcto, fechaIngreso As String
+        Dim codForCobro, codBanco, numBanco, desBanco, numCheque, numMoneda, fechaVcto, fechaIngreso As String
 
-        Dim importeCheque, numEstado, kodLibrador, numLibrador, desLibrador, cotizacion1_, cotizacion2_ As String
+        Dim importeCheque, numEstado, codLibrador, numLibrador, desLibrador, cotizacion1_, cotizacion2_ As String
         Dim codigoFormaCobroMR As String
 
         Dim InteresCobro_ref As String
@@ -173,7 +173,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 'AHORA BUSCO LOS RECIBOS ORIGINALES DE LOS CHEQUES PARA GUARDAR SU CODCOBRANZA EN CHEQUERECIBIDO   ********************* bancodCobranzaX = 1
                 For Index = 0 To dtCambioCheque.Rows.Count - 1
                     'INSERTANDO EN TABLA CHEQUERECIBIDO
-                    kodForCobro = dtCambioCheque.Rows(Index)("CodForCobro")
+                    codForCobro = dtCambioCheque.Rows(Index)("CodForCobro")
                     'interes reasignando para que lo tome en cuenta aun en bancos reales
                     With dtCambioCheque
                         InteresCobro_ref = .Rows(Index)("Interes")
@@ -183,8 +183,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                             comisionable = comisionableBase
                         End If
                     End With
-                    If CDbl(kodForCobro) = 2 Then
-                        kodBanco = dtCambioCheque.Rows(Index)("CodBanco")
+                    If CDbl(codForCobro) = 2 Then
+                        codBanco = dtCambioCheque.Rows(Index)("CodBanco")
                         numBanco = dtCambioCheque.Rows(Index)("NumBanco")
                         desBanco = dtCambioCheque.Rows(Index)("DesBanco")
                         numCheque = dtCambioCheque.Rows(Index)("NumCheque")
@@ -197,7 +197,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         importeCheque = importeCheque.Replace(",", ".")
                         codEstado = dtCambioCheque.Rows(Index)("CodEstado")
                         numEstado = dtCambioCheque.Rows(Index)("NumEstado")
-                        kodLibrador = dtCambioCheque.Rows(Index)("CodLibrador")
+                        codLibrador = dtCambioCheque.Rows(Index)("CodLibrador")
                         numLibrador = dtCambioCheque.Rows(Index)("NumLibrador")
                         desLibrador = dtCambioCheque.Rows(Index)("DesLibrador")
                         cotizacion1_ = dtCambioCheque.Rows(Index)("Cotizacion1")
@@ -221,7 +221,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         " @NUMCAJA, '" & codEstado & "', @CODLIBRADOR, " & vbCrLf &
                         " '**', GETDATE(), " & comisionable & ") "
                             cmd.Parameters.Clear()
-                            AgregarValor("@CODBANCO", kodBanco)
+                            AgregarValor("@CODBANCO", codBanco)
                             AgregarTexto("@NUMCHEQUE", numCheque)
                             AgregarTexto("@FECHAVCTO", fechaVcto)
                             AgregarTexto("@IMPORTE", importeCheque)
@@ -230,7 +230,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                             AgregarTexto("@FECHAINGRESO", fechaIngreso)
                             AgregarTexto("@LIBRADOR", desLibrador)
                             AgregarValor("@NUMCAJA", numCaja)
-                            AgregarValor("@CODLIBRADOR", kodLibrador)
+                            AgregarValor("@CODLIBRADOR", codLibrador)
                         Else
                             'Modalidad cobro FLUJO o RECIBO.      Si modalidad DE COBRO 2  sistema 2
                             'MODALIDAD COBRO 2 - Cobranza Original = Recibo
@@ -246,8 +246,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         " '**',  GETDATE(), " & comisionable & ") "
                             cmd.Parameters.Clear()
                             AgregarTexto("@NUMCHEQUE", numCheque)
-                            AgregarValor("@CODBANCO", kodBanco)
-                            AgregarValor("@CODFORCOBRO", kodForCobro)
+                            AgregarValor("@CODBANCO", codBanco)
+                            AgregarValor("@CODFORCOBRO", codForCobro)
                             AgregarTexto("@FECHAVCTO", fechaVcto)
                             AgregarTexto("@IMPORTE", importeCheque)
                             AgregarTexto("@COTIZACION1", cotizacion1_)
@@ -255,7 +255,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                             AgregarTexto("@FECHAINGRESO", fechaIngreso)
                             AgregarTexto("@LIBRADOR", desLibrador)
                             AgregarValor("@NUMCAJA", numCaja)
-                            AgregarValor("@CODLIBRADOR", kodLibrador)
+                            AgregarValor("@CODLIBRADOR", codLibrador)
                         End If
                         cmd.CommandText = sql
                         cmd.ExecuteNonQuery()
@@ -269,7 +269,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 'AHORA BUSCO LOS RECIBOS ORIGINALES DE LOS CHEQUES PARA GUARDAR SU CODCOBRANZA EN CHEQUERECIBIDO               bancodCobranzaX = 0
                 For Index = 0 To dtCambioCheque.Rows.Count - 1
                     'INSERTANDO EN TABLA CHEQUERECIBIDO
-                    kodForCobro = dtCambioCheque.Rows(Index)("CodForCobro")
+                    codForCobro = dtCambioCheque.Rows(Index)("CodForCobro")
                     'interes reasignando para que lo tome en cuenta aun en bancos reales
                     With dtCambioCheque
                         InteresCobro_ref = .Rows(Index)("Interes")
@@ -279,8 +279,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                             comisionable = comisionableBase
                         End If
                     End With
-                    If CDbl(kodForCobro) = 2 Then
-                        kodBanco = dtCambioCheque.Rows(Index)("CodBanco")
+                    If CDbl(codForCobro) = 2 Then
+                        codBanco = dtCambioCheque.Rows(Index)("CodBanco")
                         numBanco = dtCambioCheque.Rows(Index)("NumBanco")
                         desBanco = dtCambioCheque.Rows(Index)("DesBanco")
                         numCheque = dtCambioCheque.Rows(Index)("NumCheque")
@@ -293,7 +293,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         importeCheque = importeCheque.Replace(",", ".")
                         codEstado = dtCambioCheque.Rows(Index)("CodEstado")
                         numEstado = dtCambioCheque.Rows(Index)("NumEstado")
-                        kodLibrador = dtCambioCheque.Rows(Index)("CodLibrador")
+                        codLibrador = dtCambioCheque.Rows(Index)("CodLibrador")
                         numLibrador = dtCambioCheque.Rows(Index)("NumLibrador")
                         desLibrador = dtCambioCheque.Rows(Index)("DesLibrador")
                         cotizacion1_ = dtCambioCheque.Rows(Index)("Cotizacion1")
@@ -319,7 +319,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         " @NUMCHEQUEREF, GETDATE(), " & comisionable & ") "
                             cmd.Parameters.Clear()
                             AgregarValor("@CODINGRESO", codCobranzaOriginal)
-                            AgregarValor("@CODBANCO", kodBanco)
+                            AgregarValor("@CODBANCO", codBanco)
                             AgregarTexto("@NUMCHEQUE", numCheque)
                             AgregarTexto("@FECHAVCTO", fechaVcto)
                             AgregarTexto("@IMPORTE", importeCheque)
@@ -328,7 +328,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                             AgregarTexto("@FECHAINGRESO", fechaIngreso)
                             AgregarTexto("@LIBRADOR", desLibrador)
                             AgregarValor("@NUMCAJA", numCaja)
-                            AgregarValor("@CODLIBRADOR", kodLibrador)
+                            AgregarValor("@CODLIBRADOR", codLibrador)
                             AgregarTexto("@NUMCHEQUEREF", codigoCheque)
                         Else
                             'Modalidad cobro FLUJO o RECIBO.      Si modalidad DE COBRO 2  sistema 2
@@ -345,9 +345,9 @@ Partial Public Class CambioEstadoChequeRecibido2018
                         " '**',  GETDATE(), " & comisionable & ") "
                             cmd.Parameters.Clear()
                             AgregarTexto("@NUMCHEQUE", numCheque)
-                            AgregarValor("@CODBANCO", kodBanco)
+                            AgregarValor("@CODBANCO", codBanco)
                             AgregarValor("@CODCOBRANZA", codCobranzaOriginal)
-                            AgregarValor("@CODFORCOBRO", kodForCobro)
+                            AgregarValor("@CODFORCOBRO", codForCobro)
                             AgregarTexto("@FECHAVCTO", fechaVcto)
                             AgregarTexto("@IMPORTE", importeCheque)
                             AgregarTexto("@COTIZACION1", cotizacion1_)
@@ -355,7 +355,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                             AgregarTexto("@FECHAINGRESO", fechaIngreso)
                             AgregarTexto("@LIBRADOR", desLibrador)
                             AgregarValor("@NUMCAJA", numCaja)
-                            AgregarValor("@CODLIBRADOR", kodLibrador)
+                            AgregarValor("@CODLIBRADOR", codLibrador)
                         End If
                         cmd.CommandText = sql
                         cmd.ExecuteNonQuery()
@@ -403,13 +403,13 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     totalInteres = totalInteres.Replace(".", "")
                     totalInteres = totalInteres.Replace(",", ".")
                 End If
-                kodBanco = dtCambioChequesCA.Rows(Index)("CodBanco")
+                codBanco = dtCambioChequesCA.Rows(Index)("CodBanco")
                 numCheque = dtCambioChequesCA.Rows(Index)("NumCheque")
                 AgregarTexto("@NUMCHEQUE" & Index, numCheque)
                 If sistema = 1 Then
-                    AgregarTexto("@CODBANCO" & Index, kodBanco)
+                    AgregarTexto("@CODBANCO" & Index, codBanco)
                 Else
-                    AgregarValor("@CODBANCO" & Index, kodBanco)
+                    AgregarValor("@CODBANCO" & Index, codBanco)
                 End If
                 AgregarTexto("@TOTAL" & Index, totalCheque)
                 AgregarTexto("@INTERES" & Index, totalInteres)
@@ -470,9 +470,9 @@ Partial Public Class CambioEstadoChequeRecibido2018
             End If
 
             For Index = 0 To dtCambioCheque.Rows.Count - 1
-                kodBanco = dtCambioCheque.Rows(Index)("CodBanco")
+                codBanco = dtCambioCheque.Rows(Index)("CodBanco")
                 numCheque = dtCambioCheque.Rows(Index)("NumCheque")
-                kodForCobro = dtCambioCheque.Rows(Index)("CodForCobro")
+                codForCobro = dtCambioCheque.Rows(Index)("CodForCobro")
                 importeCheque = dtCambioCheque.Rows(Index)("Importe")
                 importeCheque = importeCheque.Replace(".", "")
                 importeCheque = importeCheque.Replace(",", ".")
@@ -480,7 +480,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
                 'Interes
                 InteresCobro_ref = dtCambioCheque.Rows(Index)("Interes")
-                If CDbl(kodForCobro) = 20 Then 'Vuelto
+                If CDbl(codForCobro) = 20 Then 'Vuelto
                     importeCheque = (Double.Parse(importeCheque, System.Globalization.CultureInfo.InvariantCulture) * -1).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 End If
 
@@ -490,12 +490,12 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     CodForCobro_ref_nocomisionable = 0
                 End If
 
-                If CDbl(kodForCobro) = 20 Or CDbl(kodForCobro) = 21 Then
+                If CDbl(codForCobro) = 20 Or CDbl(codForCobro) = 21 Then
                     CodForCobro_ref_nocomisionable = 1
                 End If
 
-                If kodBanco = "" Then
-                    kodBanco = "NULL"
+                If codBanco = "" Then
+                    codBanco = "NULL"
                     numCheque = "NULL"
                 End If
                 sql = ""
@@ -503,8 +503,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     " VALUES (" & codCambio & ",  @NUMCHEQUE, @CODBANCO, @CODFORCOBRO, @IMPORTE, @FECHAVCTO, " & CodForCobro_ref_nocomisionable & " ) "
                 cmd.Parameters.Clear()
                 AgregarValor("@NUMCHEQUE", numCheque)
-                AgregarValor("@CODBANCO", kodBanco)
-                AgregarValor("@CODFORCOBRO", kodForCobro)
+                AgregarValor("@CODBANCO", codBanco)
+                AgregarValor("@CODFORCOBRO", codForCobro)
                 AgregarTexto("@IMPORTE", importeCheque)
                 AgregarTexto("@FECHAVCTO", fechaVcto)
 
@@ -551,7 +551,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
             'MODIFICAMOS CHEQUERECIBIDO PARA LA CANCELACION DE CHEQUES
             sql = ""
             For Index = 0 To dtCambioChequesCA.Rows.Count - 1
-                kodBanco = dtCambioChequesCA.Rows(Index)("CodBanco")
+                codBanco = dtCambioChequesCA.Rows(Index)("CodBanco")
                 numCheque = dtCambioChequesCA.Rows(Index)("NumCheque")
                 If sistema = 1 Then
                     sql = " UPDATE CAJACHEQUESRECIBIDOS " & vbCrLf &
@@ -566,7 +566,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 End If
                 cmd.Parameters.Clear()
                 AgregarTexto("@NUMCHEQUE", numCheque)
-                AgregarValor("@CODBANCO", kodBanco)
+                AgregarValor("@CODBANCO", codBanco)
                 cmd.CommandText = sql
                 cmd.ExecuteNonQuery()
             Next
@@ -576,7 +576,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
             sql = ""
             For Index = 0 To dtCambioCheque.Rows.Count - 1
                 forcobro = dtCambioCheque.Rows(Index)("CodForCobro")
-                kodBanco = dtCambioCheque.Rows(Index)("CodBanco")
+                codBanco = dtCambioCheque.Rows(Index)("CodBanco")
                 numCheque = dtCambioCheque.Rows(Index)("NumCheque")
                 If CDbl(forcobro) = 2 Then
                     If sistema = 1 Then
@@ -592,7 +592,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     End If
                     cmd.Parameters.Clear()
                     AgregarTexto("@NUMCHEQUE", numCheque)
-                    AgregarValor("@CODBANCO", kodBanco)
+                    AgregarValor("@CODBANCO", codBanco)
                     cmd.CommandText = sql
                     cmd.ExecuteNonQuery()
                 End If

@@ -61,7 +61,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
         Dim numcheque As String
         Dim codBanco As String
-        Dim codCodlibrador As String
+        Dim codLibrador As String
         Dim codEstado As String
         Dim importe As String
         Dim fechavcto As String
@@ -144,7 +144,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 importe = importe.Replace(".", "")
                 importe = importe.Replace(",", ".")
                 codEstado = dtCambioCheque.Rows(ContadorReg).Item("CodEstado")
-                codCodlibrador = dtCambioCheque.Rows(ContadorReg).Item("CodLibrador")
+                codLibrador = dtCambioCheque.Rows(ContadorReg).Item("CodLibrador")
                 cotizacion1 = dtCambioCheque.Rows(ContadorReg).Item("Cotizacion1")
                 cotizacion2 = dtCambioCheque.Rows(ContadorReg).Item("Cotizacion2")
 
@@ -190,7 +190,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@codestado", ValorSql(codEstado))
                 cmd.Parameters.AddWithValue("@codusuario", codusuario)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
-                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codCodlibrador))
+                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codLibrador))
                 cmd.Parameters.AddWithValue("@cotizacion1", cotizacion1)
                 cmd.Parameters.AddWithValue("@cotizacion2", cotizacion2)
                 cmd.ExecuteNonQuery()
@@ -242,7 +242,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 importe = importe.Replace(".", "")
                 importe = importe.Replace(",", ".")
                 codEstado = dtCambioChequesCA.Rows(ContadorReg).Item("CodEstado")
-                codCodlibrador = dtCambioChequesCA.Rows(ContadorReg).Item("CodLibrador")
+                codLibrador = dtCambioChequesCA.Rows(ContadorReg).Item("CodLibrador")
                 cotizacion1 = dtCambioChequesCA.Rows(ContadorReg).Item("Cotizacion1")
                 cotizacion2 = dtCambioChequesCA.Rows(ContadorReg).Item("Cotizacion2")
 
@@ -283,7 +283,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@codsucursal", codSucursal)
                 cmd.Parameters.AddWithValue("@codusuario", codusuario)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
-                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codCodlibrador))
+                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codLibrador))
                 cmd.Parameters.AddWithValue("@cotizacion1", cotizacion1)
                 cmd.Parameters.AddWithValue("@cotizacion2", cotizacion2)
                 cmd.ExecuteNonQuery()
@@ -350,7 +350,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
         Dim numcheque As String
         Dim codBanco As String
-        Dim codCodlibrador As String
+        Dim codLibrador As String
         Dim codEstado As String
         Dim importe As String
         Dim fechavcto As String
@@ -438,7 +438,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 importe = importe.Replace(".", "")
                 importe = importe.Replace(",", ".")
                 codEstado = dtCambioCheque.Rows(ContadorReg).Item("CodEstado")
-                codCodlibrador = dtCambioCheque.Rows(ContadorReg).Item("CodLibrador")
+                codLibrador = dtCambioCheque.Rows(ContadorReg).Item("CodLibrador")
                 cotizacion1 = dtCambioCheque.Rows(ContadorReg).Item("Cotizacion1")
                 cotizacion2 = dtCambioCheque.Rows(ContadorReg).Item("Cotizacion2")
 
@@ -480,7 +480,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@codestado", ValorSql(codEstado))
                 cmd.Parameters.AddWithValue("@codusuario", codusuario)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
-                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codCodlibrador))
+                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codLibrador))
                 cmd.Parameters.AddWithValue("@cotizacion1", cotizacion1)
                 cmd.Parameters.AddWithValue("@cotizacion2", cotizacion2)
                 cmd.ExecuteNonQuery()
@@ -533,7 +533,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 importe = importe.Replace(".", "")
                 importe = importe.Replace(",", ".")
                 codEstado = dtCambioChequesCA.Rows(ContadorReg).Item("CodEstado")
-                codCodlibrador = dtCambioChequesCA.Rows(ContadorReg).Item("CodLibrador")
+                codLibrador = dtCambioChequesCA.Rows(ContadorReg).Item("CodLibrador")
                 cotizacion1 = dtCambioChequesCA.Rows(ContadorReg).Item("Cotizacion1")
                 cotizacion2 = dtCambioChequesCA.Rows(ContadorReg).Item("Cotizacion2")
 
@@ -571,7 +571,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 cmd.Parameters.AddWithValue("@codsucursal", codSucursal)
                 cmd.Parameters.AddWithValue("@codusuario", codusuario)
                 cmd.Parameters.AddWithValue("@codempresa", codempresa)
-                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codCodlibrador))
+                cmd.Parameters.AddWithValue("@codlibrador", ValorSql(codLibrador))
                 cmd.Parameters.AddWithValue("@cotizacion1", cotizacion1)
                 cmd.Parameters.AddWithValue("@cotizacion2", cotizacion2)
                 cmd.ExecuteNonQuery()
