@@ -65,7 +65,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
         Try
             Dim num As Integer = 0
-            Dim tipoCambio As String = ""
+            Dim interes As String = ""
             Dim comisionableBase As Integer = comisionable
 
             ' The codEstado argument is ignored. Each cheque row below replaces this value with
@@ -127,10 +127,10 @@ Partial Public Class CambioEstadoChequeRecibido2018
             For fila = 0 To dtCambioCheque.Rows.Count - 1
 
                 codForCobro = dtCambioCheque.Rows(fila).Item("CodForCobro")
-                tipoCambio = dtCambioCheque.Rows(fila).Item("Interes")
+                interes = dtCambioCheque.Rows(fila).Item("Interes")
                 ' A row with Interes "SI" is stored as commissionable; any other row keeps the
                 ' value passed in.
-                If tipoCambio = "SI" Then
+                If interes = "SI" Then
                     comisionable = 1
                 Else
                     comisionable = comisionableBase
@@ -296,9 +296,9 @@ Partial Public Class CambioEstadoChequeRecibido2018
                 importe = importe.Replace(",", ".")
 
                 fechaVcto = dtCambioCheque.Rows(fila).Item("FechaVcto")
-                tipoCambio = dtCambioCheque.Rows(fila).Item("Interes")
+                interes = dtCambioCheque.Rows(fila).Item("Interes")
 
-                If tipoCambio = "SI" Then
+                If interes = "SI" Then
                     num = 1
                 Else
                     num = 0

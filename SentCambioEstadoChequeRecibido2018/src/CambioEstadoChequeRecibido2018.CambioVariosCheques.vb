@@ -105,8 +105,8 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     End If
                 Else
                     '2 = Variable: Modalidad cobro "FLUJO o RECIBO" - Cobranza Original = "Recibo"
-                    Dim _tipocobrdor As Integer
-                    _tipocobrdor = sentFuncion.Validar_Tabla("CODCOBRADOR", "COBRADOR", "NUMCOBRADOR", "CCH", codempresa)
+                    Dim _codcobrador As Integer
+                    _codcobrador = sentFuncion.Validar_Tabla("CODCOBRADOR", "COBRADOR", "NUMCOBRADOR", "CCH", codempresa)
 
 
                     'GENERANDO UNA COBRANZA CON TIPO DE COBRO 5 CAMBIO DE CHEQUE
@@ -118,7 +118,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
                     "CODCLIENTE, CODCOBRADOR, MONEDARECIBO, CODUSUARIO, CODEMPRESA, CODSUCURSAL, CODMONEDA, FECGRA, VUELTOMR, FECHAPROCESO, IMPORTERECIBO, SALDORECIBO)" & vbCrLf &
                     "VALUES(@CODIGO, " & codMoneda & ",2 , @CODCOMPROBANTE, @NUMCAMBIO, 5, @TOTALCHEQUE, 0, @FECHACAMBIO, " & vbCrLf &
                     " 0, @COTIZACION1, @COTIZACION2, @COTIZACION1 , @COTIZACION2 , " & vbCrLf &
-                    " " & _codcliente & ", " & _tipocobrdor & ", " & codMoneda & ", " & codusuario & ", " & codempresa & ", " & codSucursal & ", " & vbCrLf &
+                    " " & _codcliente & ", " & _codcobrador & ", " & codMoneda & ", " & codusuario & ", " & codempresa & ", " & codSucursal & ", " & vbCrLf &
                     " " & codMoneda & ", GETDATE(), 0, @FECHACAMBIO, @TOTALCHEQUE,0) " & vbCrLf &
                     " SELECT @CODIGO AS CODIGO "
                     cmd.Parameters.Clear()
