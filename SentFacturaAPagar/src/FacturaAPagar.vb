@@ -633,19 +633,19 @@ Public Class FacturaAPagar
 
         Try
             Dim i As Integer
-            Dim impor As String
-            Dim imi As String
+            Dim importe As String
+            Dim impuesto As String
             Dim codigoiva As Long
 
             For i = 0 To detalleMIVA.Rows.Count - 1
                 ' Importe and Impuesto go through the same conversion as the instalments, e.g.
                 ' "10.000,50" becomes "10000.50".
-                impor = detalleMIVA.Rows(i)("Importe")
-                impor = impor.Replace(".", "")
-                impor = impor.Replace(",", ".")
-                imi = detalleMIVA.Rows(i)("Impuesto")
-                imi = imi.Replace(".", "")
-                imi = imi.Replace(",", ".")
+                importe = detalleMIVA.Rows(i)("Importe")
+                importe = importe.Replace(".", "")
+                importe = importe.Replace(",", ".")
+                impuesto = detalleMIVA.Rows(i)("Impuesto")
+                impuesto = impuesto.Replace(".", "")
+                impuesto = impuesto.Replace(",", ".")
                 sql = ""
                 ' Later checks overwrite earlier ones, so when more than one code is set,
                 ' Codigo_Compras wins, then Codigo_ConVentas. With all three empty the command
@@ -665,8 +665,8 @@ Public Class FacturaAPagar
                 ' All three key parameters are always added. The statement uses only the one it
                 ' names.
                 cmd.Parameters.AddWithValue("@CODIVA", detalleMIVA.Rows(i)("Codigo"))
-                cmd.Parameters.AddWithValue("@IMPORTEIVA", impor)
-                cmd.Parameters.AddWithValue("@IMPUESTO", imi)
+                cmd.Parameters.AddWithValue("@IMPORTEIVA", importe)
+                cmd.Parameters.AddWithValue("@IMPUESTO", impuesto)
                 cmd.Parameters.AddWithValue("@CODCONCOMPRA", Codigo_ConCompras)
                 cmd.Parameters.AddWithValue("@CODCONVENTAS", Codigo_ConVentas)
                 cmd.Parameters.AddWithValue("@CODCOMPRA", Codigo_Compras)

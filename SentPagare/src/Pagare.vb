@@ -219,15 +219,15 @@ Public Class Pagare
                                             If x = detFacturaAfectada.Rows.Count - 1 Then
                                                 saldoCuotaMonedaExtranjera = Convert.ToDouble(saldoPromocional * CotizacionMonedaFactura) / Cotizacion1
                                                 saldoCuotaMonedaExtranjera = Math.Round(saldoCuotaMonedaExtranjera, canDecimalPagare)
-                                                Dim prueba As String = saldoCuotaMonedaExtranjera
-                                                prueba = prueba.Replace(".", "")
-                                                prueba = prueba.Replace(",", ".")
+                                                Dim saldoMonedaExtranjera As String = saldoCuotaMonedaExtranjera
+                                                saldoMonedaExtranjera = saldoMonedaExtranjera.Replace(".", "")
+                                                saldoMonedaExtranjera = saldoMonedaExtranjera.Replace(",", ".")
                                                 sql = ""
-                                                sql = "UPDATE PAGARE SET IMPORTE = (IMPORTE + " & prueba & "), SALDOPAGARE = (SALDOPAGARE + " & prueba & ") WHERE CODPAGARE = " & CodigoPagare & ""
+                                                sql = "UPDATE PAGARE SET IMPORTE = (IMPORTE + " & saldoMonedaExtranjera & "), SALDOPAGARE = (SALDOPAGARE + " & saldoMonedaExtranjera & ") WHERE CODPAGARE = " & CodigoPagare & ""
                                                 cmd.CommandText = sql
                                                 cmd.ExecuteNonQuery()
                                                 sql = ""
-                                                sql = "UPDATE PAGARECUOTAS SET IMPORTE = (IMPORTE + " & prueba & "), SALDO = (SALDO + " & prueba & ") WHERE CODPAGARE = " & CodigoPagare & " AND NUMEROCUOTA = " & detCuotaPagare.Rows(y).Item("CUOTA") & ""
+                                                sql = "UPDATE PAGARECUOTAS SET IMPORTE = (IMPORTE + " & saldoMonedaExtranjera & "), SALDO = (SALDO + " & saldoMonedaExtranjera & ") WHERE CODPAGARE = " & CodigoPagare & " AND NUMEROCUOTA = " & detCuotaPagare.Rows(y).Item("CUOTA") & ""
                                                 cmd.CommandText = sql
                                                 cmd.ExecuteNonQuery()
                                             End If
