@@ -72,7 +72,7 @@ Public Class frmPrincipal
             servidor = ResDin.Sondeos
         End If
     End Sub
-    Private Sub frmSecciones_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmPrincipal_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
         Me.BackColor = cols.ObtenerColor_Barras
 
@@ -475,9 +475,9 @@ Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txtEnLinea_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtRecargo.KeyPress
-        Dim m_fr As New Comprobaciones.Comprobaciones
-        e.KeyChar = m_fr.textoNumerico(e.KeyChar, sender, 3)
+    Private Sub txtRecargo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtRecargo.KeyPress
+        Dim comprueba As New Comprobaciones.Comprobaciones
+        e.KeyChar = comprueba.textoNumerico(e.KeyChar, sender, 3)
     End Sub
 
     Private Sub txtRecargo_TextChanged(sender As Object, e As EventArgs) Handles txtRecargo.TextChanged
