@@ -68,14 +68,14 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
 
-        Dim dialogoCOG As New OpenFileDialog
-        dialogoCOG.Title = "Seleccione la imagen para el cliente"
-        dialogoCOG.InitialDirectory = Application.StartupPath
-        dialogoCOG.Filter = "Archivos de imagenes (*.bmp;*.jpg;*.gif)|*.bmp;*.jpg;*.gif"
-        dialogoCOG.FilterIndex = 1
-        dialogoCOG.RestoreDirectory = True
-        If dialogoCOG.ShowDialog() = DialogResult.OK Then
-            Dim rutaArchivo As String = dialogoCOG.FileName
+        Dim dialogoImagen As New OpenFileDialog
+        dialogoImagen.Title = "Seleccione la imagen para el cliente"
+        dialogoImagen.InitialDirectory = Application.StartupPath
+        dialogoImagen.Filter = "Archivos de imagenes (*.bmp;*.jpg;*.gif)|*.bmp;*.jpg;*.gif"
+        dialogoImagen.FilterIndex = 1
+        dialogoImagen.RestoreDirectory = True
+        If dialogoImagen.ShowDialog() = DialogResult.OK Then
+            Dim rutaArchivo As String = dialogoImagen.FileName
             If rutaArchivo.Length > 0 Then
                 If IsFileSizeValid(rutaArchivo) Then
                     ' The tag keeps the chosen path alongside the loaded image.
@@ -102,15 +102,15 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
 
-        Dim dialogoCOG As New ColorDialog
-        If dialogoCOG.ShowDialog() = DialogResult.OK Then
+        Dim dialogoColor As New ColorDialog
+        If dialogoColor.ShowDialog() = DialogResult.OK Then
             ' The tag stores the signed ARGB value as text, e.g. opaque red is "-65536"; that text
             ' is never empty.
-            Dim colorElegido As String = dialogoCOG.Color.ToArgb
+            Dim colorElegido As String = dialogoColor.Color.ToArgb
             If colorElegido.Length > 0 Then
                 picColor.Tag = colorElegido
-                picColor.BackColor = dialogoCOG.Color
-                lblEjemploColor.BackColor = dialogoCOG.Color
+                picColor.BackColor = dialogoColor.Color
+                lblEjemploColor.BackColor = dialogoColor.Color
             End If
         Else
         End If
