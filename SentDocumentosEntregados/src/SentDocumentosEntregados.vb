@@ -19,7 +19,7 @@ Public Class SentDocumentosEntregados
 
     Public Function Insertar(ByVal codEmpresa As String, ByVal codUsuario As String, ByVal CodCobrador As String,
                              ByVal codcomprobante As String, ByVal FechaPlanilla As String, ByVal NumeroPlanilla As String,
-                             ByVal codcoprobantePc As String,
+                             ByVal codcomprobantePc As String,
                              ByVal SucCodigo As String, ByVal ipmaquina As String, ByVal cor As Integer, ByVal OBSERVACION As String,
                              ByVal detDetalle As DataTable, ByVal cotizacion As String, ByVal codcliente As Long,
                              ByVal numeropagare As String, ByVal vcto As String, ByVal importepagare As String, ByVal moneda As String) As Boolean
@@ -46,7 +46,7 @@ Public Class SentDocumentosEntregados
             Parametro(cmd2, "@CODUSUARIO", codUsuario)
             Parametro(cmd2, "@CODEMPRESA", codEmpresa)
             Parametro(cmd2, "@COTIZACION", cotizacion)
-            Parametro(cmd2, "@CODCOMPROBANTEPC", codcoprobantePc)
+            Parametro(cmd2, "@CODCOMPROBANTEPC", codcomprobantePc)
             Parametro(cmd2, "@CODSUCURSAL", SucCodigo)
             Parametro(cmd2, "@IP", ipmaquina)
 
@@ -117,10 +117,10 @@ Public Class SentDocumentosEntregados
 
             If cor = 1 Then 'CHOFER
                 auditoria.InsertarMovimiento("Entrega de Documentos",
-                sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", SucCodigo, codEmpresa), sentfuncion.Descripcion_Tabla("DESCOMPROBANTE", "TIPOCOMPROBANTE", "CODCOMPROBANTE", codcoprobantePc, codEmpresa) & " Chofer = " & sentfuncion.Descripcion_Tabla("RTRIM(DESCHOFER)", "CHOFERES", "CODCHOFER", CodCobrador, codEmpresa), NumeroPlanilla, "", "", "", FechaPlanilla, FechaPlanilla, "", "", CStr(detDetalle.Rows.Count), 1, 0, 0, codUsuario, codEmpresa, cmd2)
+                sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", SucCodigo, codEmpresa), sentfuncion.Descripcion_Tabla("DESCOMPROBANTE", "TIPOCOMPROBANTE", "CODCOMPROBANTE", codcomprobantePc, codEmpresa) & " Chofer = " & sentfuncion.Descripcion_Tabla("RTRIM(DESCHOFER)", "CHOFERES", "CODCHOFER", CodCobrador, codEmpresa), NumeroPlanilla, "", "", "", FechaPlanilla, FechaPlanilla, "", "", CStr(detDetalle.Rows.Count), 1, 0, 0, codUsuario, codEmpresa, cmd2)
             Else 'Cobrador
                 auditoria.InsertarMovimiento("Entrega de Documentos",
-                sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", SucCodigo, codEmpresa), sentfuncion.Descripcion_Tabla("DESCOMPROBANTE", "TIPOCOMPROBANTE", "CODCOMPROBANTE", codcoprobantePc, codEmpresa) & " Cobrador = " & sentfuncion.Descripcion_Tabla("RTRIM(DESCOBRADOR)", "COBRADOR", "CODCOBRADOR", CodCobrador, codEmpresa), NumeroPlanilla, "", "", "", FechaPlanilla, FechaPlanilla, "", "", CStr(detDetalle.Rows.Count), 1, 0, 0, codUsuario, codEmpresa, cmd2)
+                sentfuncion.Descripcion_Tabla("DESSUCURSAL", "SUCURSAL", "CODSUCURSAL", SucCodigo, codEmpresa), sentfuncion.Descripcion_Tabla("DESCOMPROBANTE", "TIPOCOMPROBANTE", "CODCOMPROBANTE", codcomprobantePc, codEmpresa) & " Cobrador = " & sentfuncion.Descripcion_Tabla("RTRIM(DESCOBRADOR)", "COBRADOR", "CODCOBRADOR", CodCobrador, codEmpresa), NumeroPlanilla, "", "", "", FechaPlanilla, FechaPlanilla, "", "", CStr(detDetalle.Rows.Count), 1, 0, 0, codUsuario, codEmpresa, cmd2)
             End If
             myTrans.Commit()
             Return True

@@ -20,7 +20,7 @@ Public Class Pais
 #End Region
 
 #Region "Metodo Insertar"
-    Public Function Insertar(ByVal codPais As Integer, ByVal codUsuario As Integer, ByVal codEmpresa As String, ByVal numPais As String, ByVal desPais As String, ByVal prioRidad As String) As Integer
+    Public Function Insertar(ByVal codPais As Integer, ByVal codUsuario As Integer, ByVal codEmpresa As String, ByVal numPais As String, ByVal desPais As String, ByVal prioridad As String) As Integer
         cnn = New SqlConnection
         cnn = ser.Abrir
         ' The codPais argument is always replaced here, so a caller's value is never stored; the
@@ -57,7 +57,7 @@ Public Class Pais
             cmd.Parameters.AddWithValue("@NUMPAIS", numPais)
             cmd.Parameters.AddWithValue("@FECGRA", b)
             cmd.Parameters.AddWithValue("@DESPAIS", desPais)
-            cmd.Parameters.AddWithValue("@PRIORIDAD", prioRidad)
+            cmd.Parameters.AddWithValue("@PRIORIDAD", prioridad)
             cmd.ExecuteNonQuery()
         Finally
             cnn.Close()
