@@ -24,7 +24,7 @@ Partial Public Class frmPrincipal
         If txt.Name <> "txtBuscaCIF" = False Then
             Filtrar_DataGridView(sender.Text, "cif", Me.gridEmpleados)
         Else
-            Dim cont As Integer = Filtrar_DataGridView(sender.Text, "nombre", Me.gridEmpleados)
+            Filtrar_DataGridView(sender.Text, "nombre", Me.gridEmpleados)
         End If
     End Sub
 

@@ -112,9 +112,8 @@ Public Class frmPrincipal
 
         Dim sqlReader As DataTableReader = bd1.ConsultaBD_DataTableReader(cadena)
         While sqlReader.Read
-            Dim c3 As Integer
             If Not IsDBNull(sqlReader(0)) Then
-                c3 = cmbImpuesto.Items.Add(sqlReader(0))
+                cmbImpuesto.Items.Add(sqlReader(0))
             End If
         End While
 
@@ -303,9 +302,7 @@ Public Class frmPrincipal
 
         If File.Exists(Application.StartupPath & "\Documentacion\" & LCase(Replace(lblTitulo.Text, " ", "")) + ".pdf") Then
 
-            Dim p As System.Diagnostics.Process
-
-            p = System.Diagnostics.Process.Start(Application.StartupPath & "\Documentacion\" & LCase(Replace(lblTitulo.Text, " ", "")) + ".pdf")
+            System.Diagnostics.Process.Start(Application.StartupPath & "\Documentacion\" & LCase(Replace(lblTitulo.Text, " ", "")) + ".pdf")
 
         Else
 

@@ -15,7 +15,6 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
         Dim i, Index As Integer
         Dim codigoCobranza, codigoCheque, forcobro, coingreso, codigoIngreso As String
-        Dim librador As String
         Dim codEstado As Long = 1
         Dim codigoFormaCobro As String
         Dim codCambio As Integer
@@ -41,7 +40,6 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
             'GRABANDO CAMBIO DE CHEQUE VARIOS  EN TABLA FORMACOBRO
             'GRABAR CAMBIO DE CHEQUE EN TABLA COBRANZA PARA MODALIDAD FLUJO
-            If Val(librador) = 0 Then : librador = "NULL" : End If
 
             'como ya la cuenta bancaria ahora se coloca al agrupar varios cobros en un solo cambio ejemplo si compro 5 productos y necesito pagar al contado
             'busca todos los cheques recibidos para esta compra, la cuenta bancaria se coloca al agrupar los cheques vamos a usar programacion antigua

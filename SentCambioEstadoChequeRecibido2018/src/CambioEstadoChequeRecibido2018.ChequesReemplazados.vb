@@ -29,28 +29,13 @@ Partial Public Class CambioEstadoChequeRecibido2018
         cnn = ser.Abrir()
 
         Dim ContadorReg As Integer
-        Dim SerieComp As String
-        Dim NroTimbrado As String
-        Dim FecVencTimbrado As String
 
         Dim codcobranza As String
 
-        Dim totalCheque As String
-        Dim totalInteres As String
-        Dim numCaja As String
-        Dim cantidad As Integer
-        Dim cant As Integer
         Dim codigo As String
-        Dim cd As Integer = 0
-        Dim c As Integer = 0
 
-        Dim concepto As String
-        Dim codingreso As String
-        Dim codClientevto As String
         Dim codMoneda As String
         Dim codFormaCobro As String
-
-        totalCheque = "0.0"
 
         Dim CodigoChequeReemplazados As String
 
@@ -68,21 +53,11 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Dim fechaingreso As String
         Dim cotizacion1 As String
         Dim cotizacion2 As String
-        Dim libNo As String
-        Dim libSi As String
 
         ' These locals have not been assigned yet. Val of an unassigned string is 0, so each one
         ' starts as the text "NULL", which ValorSql later sends as DBNull.Value.
-        If Val(libNo) = 0 Then
-            libNo = "NULL"
-        End If
-
         If Val(codcobranza) = 0 Then
             codcobranza = "NULL"
-        End If
-
-        If Val(codingreso) = 0 Then
-            codingreso = "NULL"
         End If
 
         If Val(codigo) = 0 Then
@@ -324,22 +299,13 @@ Partial Public Class CambioEstadoChequeRecibido2018
         cnn = ser.Abrir()
 
         Dim ContadorReg As Integer
-        Dim SerieComp As String
-        Dim NroTimbrado As String
-        Dim FecVencTimbrado As String
 
         Dim codcobranza As String
 
 
-        Dim cantidad As Integer
-        Dim cant As Integer
         Dim codigo As String
-        Dim cd As Integer = 0
-        Dim c As Integer = 0
 
-        Dim concepto As String
         Dim codingreso As String
-        Dim codClientevto As String
         Dim codMoneda As String
         Dim codFormaCobro As String
 
@@ -357,12 +323,6 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Dim fechaingreso As String
         Dim cotizacion1 As String
         Dim cotizacion2 As String
-        Dim libNo As String
-        Dim libSi As String
-
-        If Val(libNo) = 0 Then
-            libNo = "NULL"
-        End If
 
         If Val(codcobranza) = 0 Then
             codcobranza = "NULL"

@@ -343,7 +343,6 @@ Public Class SentDebitos
         Dim objec As New BD.ABD
         cnn = objec.Abrir
         Dim empOrden As String
-        Dim drORD As SqlClient.SqlDataReader
         If Val(NroOrdenPago) = 0 Then
             NroOrdenPago = "NULL"
             empOrden = "NULL"
@@ -1054,8 +1053,6 @@ Public Class SentDebitos
         Dim objec As New BD.ABD
         cnn = objec.Abrir
 
-        Dim cantidad As Integer
-
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "AnularCheque")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
@@ -1555,13 +1552,11 @@ Public Class SentDebitos
                                       ByVal dtConciliar As DataTable, ByVal Nro_Planilla As String) As Boolean
 
         Dim objec As New BD.ABD
-        Dim cantidad As Integer
         cnn = objec.Abrir
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "ConciliarDebitosAutomatico2")
         cmd.Connection = cnn
         cmd.Transaction = myTrans
         Try
-            Dim sqlcredito As String = ""
             Dim codoperacion As Integer = 0
             Dim cod As Integer = 0
             Dim NroCompro As String = "0"

@@ -635,7 +635,6 @@ Public Class FacturaAPagar
             Dim i As Integer
             Dim importe As String
             Dim impuesto As String
-            Dim codigoiva As Long
 
             For i = 0 To detalleMIVA.Rows.Count - 1
                 ' Importe and Impuesto go through the same conversion as the instalments, e.g.

@@ -20,32 +20,22 @@ Public Class Pagare
                             ByVal detFacturaAfectada As DataTable, ByVal CodUsuario As Long, ByVal CodEmpresa As Long, ByVal CodSucursal As Long, ByVal cotizacionParaCalcular As Decimal, _
                             ByVal canDecimalPagare As Integer, ByVal codigoIp As String, ByVal TipoPagare As Long, ByVal candecimalespagare As Integer, ByVal generar As Boolean, ByVal numeroIngresado As Integer) As Long
         'cabecera
-        Dim stopNumeros As Integer
         Dim cantidadDecimales As Integer
         Dim CodigoFactura As Long
         Dim NumeroPagare As String
         Dim CodigoPagare As Long
-        Dim i As Integer
-        Dim j As Integer
-        Dim k As Integer
         Dim CodigoMoneda As Long
         Dim Cotizacion As Decimal
         Dim CotizacionMonedaFactura As Decimal
-        Dim SaldoPagare As Decimal
-        Dim registroAfectado As Integer
         Dim registroEncontrado As Integer
         Dim TotalImporte As Integer
         Dim cantidadNumero As Integer
         Dim codigo As Long
         Dim y As Integer
-        Dim cantidadSaldoCuota As Integer
         Dim saldoCalculoCuota As Decimal
         Dim saldoCalculoPrincipal As Decimal
         Dim parametrosCodigoCuota As Long
-        Dim CantidadRegistro As Integer
-        Dim CodigoMonedaFactura As Long
         Dim z As Integer
-        Dim d As Integer
         Dim cantidadDecimalDescontar As Integer
         Dim importeTotalCuota As Decimal
         Dim saldoPromocional As Decimal
@@ -63,10 +53,8 @@ Public Class Pagare
         Try
             'variable donde almacenamos los datos del pre-recibo
             'insertar para traer el mayor numero
-            registroAfectado = 0
             registroEncontrado = 0
             TotalImporte = 0
-            CantidadRegistro = 0
             sql = ""
             sql = "SELECT MAX(CODOPERACION)AS MAXCODOPERACION FROM PAGARE"
             Try
@@ -155,7 +143,6 @@ Public Class Pagare
                         End If
                     End If
                     sql = ""
-                    stopNumeros = detCuotaPagare.Rows.Count
                     sql = "INSERT INTO PAGARECUOTAS(CODPAGARE, NUMEROCUOTA, IMPORTE, SALDO, FECVENCIMIENTO) VALUES(" & CodigoPagare & ", @NUMEROCUOTA, @IMPORTE, @IMPORTE, @FECVENCIMIENTO)"
                     cmd.CommandText = sql
                     cmd.Parameters.Clear()
@@ -211,7 +198,6 @@ Public Class Pagare
                                     ElseIf saldoCalculoCuota > saldoPagareAfectado Then
 
                                         If y = detCuotaPagare.Rows.Count - 1 Then
-                                            Dim saldoCalculoCuotaCensado As Decimal
                                             Dim saldoCensado As Decimal
                                             Dim saldoCuotaMonedaExtranjera As Decimal
                                             saldoCensado = saldoCalculoCuota - saldoPagareAfectado
@@ -303,11 +289,6 @@ Public Class Pagare
         Finally
             cnn.Close()
         End Try
-        Dim detalleReciboAnular As Decimal
-        Dim CodigoVenta As Long
-        Dim cantidadPago As String
-        Dim k As Integer
-        Dim cantidadRegistro As Integer
         Dim importeVenta As Decimal
         Dim importe As String
         Try
@@ -536,7 +517,6 @@ Public Class Pagare
         Return dr
     End Function
     Public Function PagareTotal(ByVal codigo_operacion As Long, ByVal codigo_empresa As Long) As Boolean
-        Dim cantidad As Integer
         da = New System.Data.SqlClient.SqlDataAdapter
         dt = New DataTable("PAGAREFACTURA")
         cnn = New SqlClient.SqlConnection

@@ -191,12 +191,10 @@ Public Class SentTintometrico
         Dim baseTint As Integer
         Dim marcaTint As Integer
         Dim medidaTint As Integer
-        Dim Sucursal As Integer
 
         baseTint = CInt(base)
         marcaTint = ObtenerCodigoMarca(CInt(marca))
         medidaTint = ObtenerCodigoMedida(CInt(medida))
-        Sucursal = 17
         b = Now
 
         ser.Abrir(sqlc)

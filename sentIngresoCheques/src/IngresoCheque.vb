@@ -279,7 +279,6 @@ Public Class IngresoCheque
         Dim Fecha As Date = fechadevolucion
         Fecha = Fecha.AddMonths(1)
         Dim fechacuota As String = Fecha.ToShortDateString
-        Dim fechaayer As Integer = 0
         Try
             sql = ""
             ' All statements are joined into one batch run by a single ExecuteNonQuery inside the
