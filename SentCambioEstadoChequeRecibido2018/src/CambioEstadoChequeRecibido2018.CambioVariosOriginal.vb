@@ -45,8 +45,6 @@ Partial Public Class CambioEstadoChequeRecibido2018
         Dim importe As String
 
         Try
-            Dim resp As Boolean
-
             codEstado = 1
             If Val(codLibrador) = 0 Then
                 codLibrador = "NULL"
@@ -345,9 +343,7 @@ Partial Public Class CambioEstadoChequeRecibido2018
 
             tran.Commit()
 
-            resp = True
-
-            Return resp
+            Return True
 
 
         Catch ex As Exception
