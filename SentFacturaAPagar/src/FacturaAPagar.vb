@@ -1,4 +1,3 @@
-Imports System.Globalization
 Public Class FacturaAPagar
 
     ''' <summary>
@@ -24,7 +23,6 @@ Public Class FacturaAPagar
 
     Dim myTrans As SqlClient.SqlTransaction
 
-    Dim formato As New CultureInfo("es-PY", True)
     Dim fecha, b As Date
 
     ''' <summary>

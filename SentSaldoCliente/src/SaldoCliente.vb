@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.Globalization
 ''' <summary>
 ''' Fields cmd, dr and cnn are shared, so each call overwrites the previous call's command, reader
 ''' and connection references.
@@ -18,7 +17,6 @@ Public Class SaldoCliente
     Dim costo_promedio As Decimal
     Dim ds As DataSet
     Dim myTrans As SqlTransaction
-    Dim formato As New Globalization.CultureInfo("es-PY", True)
     Private fecha As DateTime
     Private b As DateTime
     ''' <summary>

@@ -1,7 +1,6 @@
 Imports BD.ABD
 Imports Funcion.Funcion
 Imports System.Data.SqlClient
-Imports System.Globalization
 
 Partial Public Class Sucursal
 
@@ -13,7 +12,6 @@ Partial Public Class Sucursal
     Private dr As SqlDataReader 'Lectura Hacia Adelante
     Private da As SqlDataAdapter 'Adaptador para el DataSet
     Private cnn As SqlConnection 'Conexion Sql
-    Private formato As New System.Globalization.CultureInfo("es-PY", True)
     Private myTrans As SqlTransaction
     Dim codSucursalNuevo As Long
 
