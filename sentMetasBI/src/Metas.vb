@@ -29,7 +29,7 @@ Public Class Metas
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "METAS")
         xcmd.Connection = cnn
         xcmd.Transaction = myTrans
-        Dim MaximoCodigo, maximoAnho As String
+        Dim codAnho, desMes As String
         Dim maximoMeta As Long
 
         If maximoMeta = 0 Then
@@ -38,8 +38,8 @@ Public Class Metas
 
         Try
             For contador As Integer = 0 To detalles.Rows.Count - 1
-                MaximoCodigo = detalles.Rows(contador).Item("CodAnho")
-                maximoAnho = funcion.textomes(detalles.Rows(contador).Item("Mes"))
+                codAnho = detalles.Rows(contador).Item("CodAnho")
+                desMes = funcion.textomes(detalles.Rows(contador).Item("Mes"))
 
                 ' MODIFICAR EN ORDEN DESCENDENTE LOS DECIMALES
                 Dim verde As String
@@ -73,7 +73,7 @@ Public Class Metas
             Next
             xcmd.Parameters.Clear()
 
-            auditoria.InsertarTabla("METAS", MaximoCodigo, codcentro & " - " & maximoAnho, 1, 0, 0, CodUsuario, CodEmpresa, xcmd)
+            auditoria.InsertarTabla("METAS", codAnho, codcentro & " - " & desMes, 1, 0, 0, CodUsuario, CodEmpresa, xcmd)
             myTrans.Commit()
 
             Insertar = maximoMeta
