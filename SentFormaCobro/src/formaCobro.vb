@@ -22,13 +22,13 @@ Public Class formaCobro
         Dim abd As New BD.ABD()
         cnn = abd.Abrir()
         Dim cmd As SqlCommand = cnn.CreateCommand
-        Dim maximoCliente As Long = sentfuncion.Maximo("codForCobro", "TipoFormaCobro") + 1
-        If maximoCliente = 0 Then
-            maximoCliente = 1
+        Dim codforcobro As Long = sentfuncion.Maximo("codForCobro", "TipoFormaCobro") + 1
+        If codforcobro = 0 Then
+            codforcobro = 1
         End If
         ' This result, read on the open connection, is the codForCobro the INSERT uses,
         ' replacing the value computed above.
-        maximoCliente = max.MaximoMas1("codForCobro", "TipoFormaCobro", cnn)
+        codforcobro = max.MaximoMas1("codForCobro", "TipoFormaCobro", cnn)
         b = Now
         ''Creamos la transaccion
         myTrans = cnn.BeginTransaction(IsolationLevel.ReadCommitted, "TipoFormaCobroInsertar")
@@ -53,7 +53,7 @@ Public Class formaCobro
             ' Only the Integer arguments and the generated key are put into the text directly.
             ' Free text goes through parameters.
             sql = "INSERT INTO TipoFormaCobro (codForCobro, numForCobro, desForCobro,cobranzas,caja,CODUSUARIO, CODEMPRESA, PRIORIDAD, FECGRA) " _
-            & " VALUES (" & maximoCliente & ", @numForCobro" _
+            & " VALUES (" & codforcobro & ", @numForCobro" _
             & ", @desForCobro,'" & cobranzas & "','" & caja & "', " & usugra _
             & "," & codempresa & ", @prioridad, getdate ())"
             cmd.CommandText = sql
