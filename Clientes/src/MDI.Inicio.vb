@@ -1,7 +1,7 @@
 ''' <summary>
-''' What the MDI window lacked to start: the designer's components container, AbreForm (every menu
+''' The start of the MDI window: the designer's components container, AbreForm (every menu
 ''' handler opens its screen through it) and the Load, Resize and Timer1 handlers its designer
-''' expects, written as MDIClientes2 (the window with the same menu) does them.
+''' expects, which work as those of MDIClientes2 (the window with the same menu) do.
 ''' </summary>
 Partial Public Class MDI
     Inherits System.Windows.Forms.Form

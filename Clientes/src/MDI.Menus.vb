@@ -2,10 +2,10 @@ Imports MetroFormCustomControls
 Imports Clientes.Tablas
 
 ''' <summary>
-''' The leaves of MDI's menu that had no handler: each does what the same item of MDIClientes2 (the
-''' window with MDI's menu layout) does, so both windows open the same screen with the same module
-''' key and permission call. MenuItem52_Click and MenuItem60_Click are taken by handlers of other
-''' items (see MDI.InformesPagares.vb), hence the _1 names.
+''' Leaves of MDI's menu: each does what the same item of MDIClientes2 (the window with MDI's
+''' menu layout) does, so both windows open the same screen with the same module key and
+''' permission call. MenuItem52_Click and MenuItem60_Click are names of other methods (see
+''' MDI.InformesPagares.vb), hence the _1 names.
 ''' </summary>
 Partial Public Class MDI
     Inherits System.Windows.Forms.Form

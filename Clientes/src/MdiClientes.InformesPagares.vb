@@ -232,7 +232,7 @@ Partial Public Class MdiClientes
         InformeZona()
     End Sub
     ' MenuInformeDepartamento opens RangoGeografia (MenuItem57_Click above), whose Departamento report
-    ' this routine also gives; with both handlers the item opened two windows.
+    ' this routine also gives, so no item's click runs it.
     Private Sub MenuInformeDepartamento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         InformeDepartamento()
     End Sub

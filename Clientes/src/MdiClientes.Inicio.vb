@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' What the MdiClientes window lacked to start: its constructor (InitializeComponent, the access
+''' The start of the MdiClientes window: its constructor (InitializeComponent, the access
 ''' library every menu handler calls, the report data), Dispose, the MDI container setting,
 ''' AbreForm, the geography listings of Informes > Tablas and the tick of "Optimizar Memoria".
 ''' </summary>

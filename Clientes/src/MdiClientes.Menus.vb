@@ -2,7 +2,7 @@ Imports MetroFormCustomControls
 Imports Clientes.Tablas
 
 ''' <summary>
-''' The leaves of MdiClientes's menu that had no code (Archivos > Tablas, Configuración del Sistema,
+''' Leaves of MdiClientes's menu (Archivos > Tablas, Configuración del Sistema,
 ''' Cambiar de Empresa, Salir, Monedas y Cotización): each does what the same item of MDIClientes2 does,
 ''' so both windows open the same screen with the same module key and permission call.
 ''' </summary>
