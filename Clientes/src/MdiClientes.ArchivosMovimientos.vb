@@ -26,9 +26,8 @@ Partial Public Class MdiClientes
 
             Dim Acceso As Boolean
             ' The buttons fill fixed parameter slots: navigation, delete, search, new, modify. A
-            ' button passed in the wrong slot gets that slot's permission. CLng throws if
-            ' UsuCodigo cannot be converted to a Long.
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
+            ' button passed in the wrong slot gets that slot's permission.
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
                 frm.cmdBuscarCodigo, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -50,7 +49,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar, _
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar, _
                                                             frm.cmdBuscarCodigo, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -76,7 +75,7 @@ Partial Public Class MdiClientes
             Dim Acceso As Boolean
             ' This variant takes no modify button, and this form supplies cmdBuscar instead of
             ' cmdBuscarCodigo in the search slot.
-            Acceso = sentFuncion.Otorgarpermisos_sin_AlgunBoton(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar, _
+            Acceso = sentFuncion.Otorgarpermisos_sin_AlgunBoton(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar, _
                                                                 frm.cmdBuscar, frm.cmdNuevo, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -101,7 +100,7 @@ Partial Public Class MdiClientes
             Dim Acceso As Boolean
             ' The permissions must be applied before ShowDialog below, because ShowDialog blocks
             ' until the form closes.
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
                                                                 frm.cmdBuscarCodigo, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -125,7 +124,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
                                                                frm.cmdBuscarCodigo, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -147,7 +146,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
+            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
                 Exit Sub
@@ -167,8 +166,6 @@ Partial Public Class MdiClientes
         Else
             AbreForm(frm)
             Dim Ingreso As Boolean
-            ' UsuCodigo is passed here without CLng. Option Strict Off lets VB convert it
-            ' implicitly to the parameter type.
             Ingreso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
             If Ingreso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -194,7 +191,7 @@ Partial Public Class MdiClientes
             ' cmdBuscarCodigo fills all seven slots ahead of cmdModificar. Only that button and
             ' cmdModificar receive permissions, and every slot's rule lands on the same search
             ' button.
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdBuscarCodigo,
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdBuscarCodigo,
                                             frm.cmdBuscarCodigo, frm.cmdBuscarCodigo, frm.cmdBuscarCodigo, frm.cmdBuscarCodigo, frm.cmdBuscarCodigo, frm.cmdBuscarCodigo,
                                             frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
@@ -217,7 +214,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
                                         frm.cmdBuscarCodigo, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -240,7 +237,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
+            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
                 Exit Sub
@@ -262,7 +259,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
+            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
                 Exit Sub
@@ -284,7 +281,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
+            Acceso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
                 Exit Sub
@@ -305,7 +302,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
                                                            frm.cmdBuscarCodigo, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -327,7 +324,7 @@ Partial Public Class MdiClientes
             AbreForm(frm)
 
             Dim Acceso As Boolean
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
                                                              frm.cmdBuscarCodigo, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -352,7 +349,7 @@ Partial Public Class MdiClientes
             Dim Acceso As Boolean
             ' As in the collections form, cmdBuscar takes the search slot here, not
             ' cmdBuscarCodigo.
-            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, CLng(Principal.UsuCodigo), "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
+            Acceso = sentFuncion.Otorgarpermisos_sin_reporte(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdAnterior, frm.cmdPrimero, frm.cmdSiguiente, frm.cmdUltimo, frm.cmdEliminar,
                                                            frm.cmdBuscar, frm.cmdNuevo, frm.cmdModificar, Principal.EmpCodigo)
             If Acceso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
@@ -375,7 +372,6 @@ Partial Public Class MdiClientes
         Else
             AbreForm(frm)
             Dim Ingreso As Boolean
-            ' UsuCodigo is converted implicitly here, as in the promissory-note handler.
             Ingreso = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdMostrar, Principal.EmpCodigo)
             If Ingreso = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
