@@ -409,7 +409,7 @@ Public Class Metas
         Linea6.SetBounds(a.Location.X - 2, a.Location.Y - 25, a.Width - 16, 3)
 
     End Sub
-    Private Sub Metas_BI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Metas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The form is passed here only to hide the frame; the positions computed from it do not
         ' matter while the labels are hidden.
@@ -1850,7 +1850,7 @@ Public Class Metas
 
     End Sub
 
-    Private Sub TextBox6_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMoneda6.KeyPress
+    Private Sub TxtMoneda6_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMoneda6.KeyPress
         Dim KeyAscii As Short = Asc(e.KeyChar)
 
         If InStr(StringCadena, Chr(KeyAscii)) = 0 Then
@@ -1882,7 +1882,7 @@ Public Class Metas
 
     End Sub
 
-    Private Sub TextBox7_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMoneda7.KeyPress
+    Private Sub TxtMoneda7_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtMoneda7.KeyPress
 
         Dim KeyAscii As Short = Asc(e.KeyChar)
 

@@ -37,7 +37,7 @@ Public Class ProcesoCuotasVenta
     ''' <summary>
     ''' Repaint on resize so the gradient stretches over the new client area.
     ''' </summary>
-    Private Sub Caja_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub ProcesoCuotasVenta_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         Me.Refresh()
     End Sub
 
@@ -45,7 +45,7 @@ Public Class ProcesoCuotasVenta
     ''' Texto builds the empty tables and hooks ESC. Limpiar then resets fields and decimals, and
     ''' Configuraciones loads the saved gradient colours.
     ''' </summary>
-    Private Sub Anular_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ProcesoCuotasVenta_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         AsignarEventos(Me)
         Texto()
         Limpiar()
@@ -149,7 +149,7 @@ Public Class ProcesoCuotasVenta
         End Select
     End Sub
 
-    Private Sub cmdProcesarr_Click(sender As Object, e As EventArgs) Handles cmdProcesar.Click
+    Private Sub cmdProcesar_Click(sender As Object, e As EventArgs) Handles cmdProcesar.Click
         Procesar()
     End Sub
 
