@@ -53,7 +53,7 @@ Partial Public Class MDI
 
     '======================================Clientes=============================================
     Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
-        Dim Direccion As New Cliente
+        Dim frmCliente As New Cliente
         ' The same ModuloCodigo text goes to both the access check and the permission call.
         ' Changing the wording or accents changes which module both calls check against.
         ModuloCodigo = "Clientes"
@@ -66,16 +66,16 @@ Partial Public Class MDI
             Exit Sub
         End If
 
-        Me.AbreForm(Direccion)
+        Me.AbreForm(frmCliente)
         ' The buttons are positional: previous, first, next, last, delete, search, new, modify,
         ' then the company code. Every Otorgarpermisos_sin_reporte call in this form passes them
         ' in this same order.
         If sentFuncion.Otorgarpermisos_sin_reporte( _
         ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", _
-        Direccion.cmdAnterior, Direccion.cmdPrimero, _
-        Direccion.cmdSiguiente, Direccion.cmdUltimo, _
-        Direccion.cmdEliminar, Direccion.cmdBuscar, _
-        Direccion.cmdNuevo, Direccion.cmdModificar, EmpCodigo) = False Then
+        frmCliente.cmdAnterior, frmCliente.cmdPrimero, _
+        frmCliente.cmdSiguiente, frmCliente.cmdUltimo, _
+        frmCliente.cmdEliminar, frmCliente.cmdBuscar, _
+        frmCliente.cmdNuevo, frmCliente.cmdModificar, EmpCodigo) = False Then
             MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             Exit Sub
         End If
@@ -163,33 +163,33 @@ Partial Public Class MDI
     '========================Control de Documentos======================================================
 
     Private Sub MenuItem29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
-        Dim RComcDet As New RangoFacturasaCobrarporFecha()
+        Dim facturas As New RangoFacturasaCobrarporFecha()
         ModuloCodigo = "Control de Documentos"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = False Then
             MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
             Exit Sub
         End If
-        Me.AbreForm(RComcDet)
+        Me.AbreForm(facturas)
 
         ' Report forms only have their show button governed by permissions, so cmdMostrar is the
         ' only control passed.
-        If sentFuncion.Otorgarpermisos_reportes(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", RComcDet.cmdMostrar, EmpCodigo) = False Then
+        If sentFuncion.Otorgarpermisos_reportes(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", facturas.cmdMostrar, EmpCodigo) = False Then
             MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             Exit Sub
         End If
     End Sub
 
     Private Sub MenuItem31_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem31.Click
-        Dim cheques As New RangoPagareporFecha
+        Dim pagares As New RangoPagareporFecha
         ModuloCodigo = "Pagaré por Fecha"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = False Then
             MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
             Exit Sub
         End If
-        Me.AbreForm(cheques)
+        Me.AbreForm(pagares)
 
         ' Only the show button is controlled here, as with the other report ranges.
-        If sentFuncion.Otorgarpermisos_reportes(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", cheques.cmdMostrar, EmpCodigo) = False Then
+        If sentFuncion.Otorgarpermisos_reportes(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", pagares.cmdMostrar, EmpCodigo) = False Then
             MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             Exit Sub
         End If
@@ -240,15 +240,15 @@ Partial Public Class MDI
     End Sub
 
     Private Sub MenuItem36_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem36.Click
-        Dim suelda As New RangoExtractoCuentasClientes
+        Dim extracto As New RangoExtractoCuentasClientes
         ModuloCodigo = "Extracto de Cuentas por Tipo de Cliente"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = False Then
             MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
             Exit Sub
         End If
-        Me.AbreForm(suelda)
+        Me.AbreForm(extracto)
 
-        If sentFuncion.Otorgarpermisos_reportes(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", suelda.cmdMostrar, EmpCodigo) = False Then
+        If sentFuncion.Otorgarpermisos_reportes(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", extracto.cmdMostrar, EmpCodigo) = False Then
             MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             Exit Sub
         End If

@@ -456,8 +456,8 @@ Partial Public Class MDI
         ' These two buttons are never placed on any form. They are passed in the new and modify
         ' positions of the permission call, so whatever that call does to them is not seen by the
         ' user.
-        Dim cliente As New MetroFormCustomControls.CustomButton
-        Dim proveedor As New MetroFormCustomControls.CustomButton
+        Dim VarNuevo As New MetroFormCustomControls.CustomButton
+        Dim VarModificar As New MetroFormCustomControls.CustomButton
         ModuloCodigo = "Cliente Ctas. Bancarias"
         Dim band As Long = sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas)
         If band = 0 Then
@@ -466,7 +466,7 @@ Partial Public Class MDI
             Me.AbreForm(Formulario)
             If Me.sentFuncion.Otorgarpermisos_sin_reporte(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO",
              Formulario.cmdAnterior, Formulario.cmdPrimero, Formulario.cmdSiguiente, Formulario.cmdUltimo, Formulario.cmdEliminar, Formulario.cmdBuscar,
-             cliente, proveedor, EmpCodigo) = False Then
+             VarNuevo, VarModificar, EmpCodigo) = False Then
                 MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
             End If
         End If

@@ -91,8 +91,8 @@ Partial Public Class MdiClientes
             ' IpMaquina changes in memory before the file is read, so it stays changed even if
             ' loading or saving the file then throws.
             IpMaquina = InBox
-            Dim AssemblyPath As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
-            Dim FileName As String = AssemblyPath.Location
+            Dim ensamblado As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+            Dim FileName As String = ensamblado.Location
             Dim DirectoryPath As String = FileName
             DirectoryPath = _
                 System.IO.Path.GetDirectoryName(FileName)

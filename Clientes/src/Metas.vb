@@ -12,7 +12,7 @@ Imports System.Data.SqlClient
 Public Class Metas
     Inherits System.Windows.Forms.Form
 
-    Private j As New sentMetasBI.Metas
+    Private sentMetas As New sentMetasBI.Metas
     Private sentFuncion As New Funcion.Funcion
     Private estado As Integer = 0
     ''' <summary>
@@ -116,21 +116,21 @@ Public Class Metas
     Private Sub Configuraciones()
         Dim asm As System.Reflection.Assembly
         asm = System.Reflection.Assembly.GetExecutingAssembly
-        Dim s As String
-        Dim i As String
+        Dim ubicacion As String
+        Dim carpeta As String
 
 
-        s = asm.Location
-        i = s
-        i = System.IO.Path.GetDirectoryName(s)
+        ubicacion = asm.Location
+        carpeta = ubicacion
+        carpeta = System.IO.Path.GetDirectoryName(ubicacion)
 
-        Dim copyFrom As New System.IO.FileInfo(i & "\OndaNet.xml")
+        Dim archivo As New System.IO.FileInfo(carpeta & "\OndaNet.xml")
         Dim xmlDoc As New System.Xml.XmlDocument
         Dim xmlNode As System.Xml.XmlNode
 
         ' A missing file makes Load throw, and nothing here catches it. Every add element needs
         ' both key and value attributes.
-        xmlDoc.Load(copyFrom.FullName)
+        xmlDoc.Load(archivo.FullName)
         For Each xmlNode In xmlDoc("configuration")("Usuario")
             If xmlNode.Name = "add" Then
                 If xmlNode.Attributes.GetNamedItem("key").Value = Me.Name.ToString Then
@@ -158,20 +158,20 @@ Public Class Metas
     Private Sub _Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         Dim asm As System.Reflection.Assembly
         asm = System.Reflection.Assembly.GetExecutingAssembly
-        Dim s As String
-        Dim i As String
+        Dim ubicacion As String
+        Dim carpeta As String
 
 
-        s = asm.Location
-        i = s
+        ubicacion = asm.Location
+        carpeta = ubicacion
 
-        i = System.IO.Path.GetDirectoryName(s)
+        carpeta = System.IO.Path.GetDirectoryName(ubicacion)
 
-        Dim copyTo As New System.IO.FileInfo(i & "\OndaNet.xml")
+        Dim archivo As New System.IO.FileInfo(carpeta & "\OndaNet.xml")
         Dim xmlDoc As New System.Xml.XmlDocument
         Dim xmlNode As System.Xml.XmlNode
 
-        xmlDoc.Load(copyTo.FullName)
+        xmlDoc.Load(archivo.FullName)
         For Each xmlNode In xmlDoc("configuration")("Usuario")
             If xmlNode.Name = "add" Then
                 If xmlNode.Attributes.GetNamedItem("key").Value = Me.Name.ToString Then
@@ -190,7 +190,7 @@ Public Class Metas
             End If
         Next
         ' The whole document is rewritten on every close.
-        xmlDoc.Save(copyTo.FullName)
+        xmlDoc.Save(archivo.FullName)
         Exit Sub
     End Sub
 
@@ -487,7 +487,7 @@ Public Class Metas
         ' checks compare against it, so changing the caption text changes behaviour.
         If cmdGrabar.Text = "&Grabar" Then
 
-            TextBox1.Text = j.Insertar(metasBI, TextBox3.Tag, UsuCodigo, EmpCodigo)
+            TextBox1.Text = sentMetas.Insertar(metasBI, TextBox3.Tag, UsuCodigo, EmpCodigo)
             ' TextBox1 receives the key returned by the insert. A value greater than zero counts
             ' as success, and only then is the form cleared, so an unsuccessful insert keeps the
             ' user's input.
@@ -501,7 +501,7 @@ Public Class Metas
 
 
         If cmdGrabar.Text = "&Grabar Mod." Then
-            reg = j.Modificar(metasBI, TextBox3.Tag, UsuCodigo, EmpCodigo)
+            reg = sentMetas.Modificar(metasBI, TextBox3.Tag, UsuCodigo, EmpCodigo)
             If reg = True Then
                 Mensaje("Registro modificado correctamente")
                 cmdGrabar.Text = "&Grabar"
@@ -542,7 +542,7 @@ Public Class Metas
         f.ShowDialog()
 
         If f.DialogResult = DialogResult.Yes Then
-            If j.Eliminar(metasBI, TextBox2.Text, TextBox3.Tag, UsuCodigo, EmpCodigo) Then
+            If sentMetas.Eliminar(metasBI, TextBox2.Text, TextBox3.Tag, UsuCodigo, EmpCodigo) Then
                 CargarDatos = True
                 Limpiar()
                 ' Limpiar and Ultimo run with CargarDatos already True, so Ultimo refetches the
@@ -623,7 +623,7 @@ Public Class Metas
             ' ds becomes a new DataSet object, so BindingContext hands out a fresh CurrencyManager
             ' starting at position 0. Siguiente right after a reload therefore lands on the second
             ' record.
-            ds = j.DsRecorrerCodigo(EmpCodigo)
+            ds = sentMetas.DsRecorrerCodigo(EmpCodigo)
 
             CargarDatos = False
 
@@ -651,7 +651,7 @@ Public Class Metas
 
             DsMover.Dispose()
             DsMover.Clear()
-            DsMover = j.DsRecorrerDescripcion(Val(TextBox2.Tag), Val(TextBox3.Tag), Val(FlatComboBox1.Tag))
+            DsMover = sentMetas.DsRecorrerDescripcion(Val(TextBox2.Tag), Val(TextBox3.Tag), Val(FlatComboBox1.Tag))
 
 
             TextBox2.DataBindings.Add(New Binding("Text", DsMover, "Table.CODANHO"))
@@ -711,7 +711,7 @@ Public Class Metas
 
         DsMover.Dispose()
         DsMover.Clear()
-        DsMover = j.DsRecorrerDescripcion(Val(Me.TextBox2.Text.Trim), Val(TextBox3.Tag), Val(FlatComboBox1.Tag))
+        DsMover = sentMetas.DsRecorrerDescripcion(Val(Me.TextBox2.Text.Trim), Val(TextBox3.Tag), Val(FlatComboBox1.Tag))
 
 
         TextBox3.DataBindings.Add(New Binding("Tag", DsMover, "Table.CODCENTRO"))
@@ -985,40 +985,40 @@ Public Class Metas
         CentroCosto.ReadOnly = True
         Style.GridColumnStyles.Add(CentroCosto)
 
-        Dim Centro As New DataGridTextBoxColumn
-        Centro.MappingName = "Mes"
-        Centro.HeaderText = "Mes"
-        Centro.Width = 125
-        Centro.ReadOnly = True
-        Style.GridColumnStyles.Add(Centro)
+        Dim MesCol As New DataGridTextBoxColumn
+        MesCol.MappingName = "Mes"
+        MesCol.HeaderText = "Mes"
+        MesCol.Width = 125
+        MesCol.ReadOnly = True
+        Style.GridColumnStyles.Add(MesCol)
 
-        Dim CodCentro As New DataGridTextBoxColumn
-        CodCentro.MappingName = "DesMes"
-        CodCentro.HeaderText = "DesMes"
-        CodCentro.Width = 125
-        CodCentro.ReadOnly = True
-        Style.GridColumnStyles.Add(CodCentro)
+        Dim DesMesCol As New DataGridTextBoxColumn
+        DesMesCol.MappingName = "DesMes"
+        DesMesCol.HeaderText = "DesMes"
+        DesMesCol.Width = 125
+        DesMesCol.ReadOnly = True
+        Style.GridColumnStyles.Add(DesMesCol)
 
-        Dim Postal As New DataGridTextBoxColumn
-        Postal.MappingName = "Verde"
-        Postal.HeaderText = "Verde"
-        Postal.Width = 125
-        Postal.ReadOnly = True
-        Style.GridColumnStyles.Add(Postal)
+        Dim VerdeCol As New DataGridTextBoxColumn
+        VerdeCol.MappingName = "Verde"
+        VerdeCol.HeaderText = "Verde"
+        VerdeCol.Width = 125
+        VerdeCol.ReadOnly = True
+        Style.GridColumnStyles.Add(VerdeCol)
 
-        Dim Telefono As New DataGridTextBoxColumn
-        Telefono.MappingName = "Amarillo"
-        Telefono.HeaderText = "Amarillo"
-        Telefono.Width = 125
-        Telefono.ReadOnly = True
-        Style.GridColumnStyles.Add(Telefono)
+        Dim AmarilloCol As New DataGridTextBoxColumn
+        AmarilloCol.MappingName = "Amarillo"
+        AmarilloCol.HeaderText = "Amarillo"
+        AmarilloCol.Width = 125
+        AmarilloCol.ReadOnly = True
+        Style.GridColumnStyles.Add(AmarilloCol)
 
-        Dim Fax As New DataGridTextBoxColumn
-        Fax.MappingName = "Rojo"
-        Fax.HeaderText = "Rojo"
-        Fax.Width = 125
-        Fax.ReadOnly = True
-        Style.GridColumnStyles.Add(Fax)
+        Dim RojoCol As New DataGridTextBoxColumn
+        RojoCol.MappingName = "Rojo"
+        RojoCol.HeaderText = "Rojo"
+        RojoCol.Width = 125
+        RojoCol.ReadOnly = True
+        Style.GridColumnStyles.Add(RojoCol)
 
         Style.RowHeadersVisible = False
         Style.AllowSorting = False
@@ -1290,7 +1290,7 @@ Public Class Metas
                 Dim dr As SqlDataReader
 
 
-                dr = j.DescripcionDet(codAnho, codcentro)
+                dr = sentMetas.DescripcionDet(codAnho, codcentro)
 
 
                 While dr.Read
@@ -1341,7 +1341,7 @@ Public Class Metas
 
         LimpiarDetalle()
 
-        dsDetalle = j.DsRecorrerDetalle(Val(TextBox1.Text), EmpCodigo)
+        dsDetalle = sentMetas.DsRecorrerDetalle(Val(TextBox1.Text), EmpCodigo)
 
         metasBI.Rows.Clear()
 
@@ -1548,7 +1548,7 @@ Public Class Metas
             ' The server-side delete runs first. The local row is removed only when that call
             ' reports success, so an unsuccessful delete leaves the grid as it was. The remaining
             ' rows are renumbered so Lin stays their 1-based position.
-            If j.EliminarDet(Me.TextBox2.Text, Me.TextBox3.Tag, Me.FlatComboBox1.Text, UsuCodigo, EmpCodigo) Then
+            If sentMetas.EliminarDet(Me.TextBox2.Text, Me.TextBox3.Tag, Me.FlatComboBox1.Text, UsuCodigo, EmpCodigo) Then
                 metasBI.Rows.RemoveAt(Linea - 1)
                 For i As Integer = 0 To metasBI.Rows.Count - 1
                     metasBI.Rows(i)("Lin") = i + 1

@@ -99,11 +99,11 @@ Public Class ProcesoCuotasVenta
         ' The settings file sits beside the running assembly. Load throws if it is missing, and
         ' the configuration/Usuario element must exist.
         Dim file As System.IO.FileInfo = New System.IO.FileInfo(ruta & "\ElriVo.xml")
-        Dim del As New System.Xml.XmlDocument
-        del.Load(file.FullName)
+        Dim xmldoc As New System.Xml.XmlDocument
+        xmldoc.Load(file.FullName)
 
         Dim node As System.Xml.XmlNode
-        For Each node In del("configuration")("Usuario")
+        For Each node In xmldoc("configuration")("Usuario")
             If node.Name = "add" Then
                 If (node.Attributes.GetNamedItem("key").Value = "DebitosClientesColor1") Then
                     TopLeftColor.Color = System.Drawing.Color.FromName(node.Attributes.GetNamedItem("value").Value.ToString)
@@ -125,11 +125,11 @@ Public Class ProcesoCuotasVenta
         Dim ruta As String = archivo
         ruta = System.IO.Path.GetDirectoryName(archivo)
         Dim file As System.IO.FileInfo = New System.IO.FileInfo(ruta & "\ElriVo.xml")
-        Dim del As New System.Xml.XmlDocument
-        del.Load(file.FullName)
+        Dim xmldoc As New System.Xml.XmlDocument
+        xmldoc.Load(file.FullName)
 
         Dim NODO As System.Xml.XmlNode
-        For Each NODO In del("configuration")("Usuario")
+        For Each NODO In xmldoc("configuration")("Usuario")
             If NODO.Name = "add" Then
                 If (NODO.Attributes.GetNamedItem("key").Value = "DebitosClientesColor1") Then
                     NODO.Attributes.GetNamedItem("value").Value = color1
@@ -139,7 +139,7 @@ Public Class ProcesoCuotasVenta
                 End If
             End If
         Next
-        del.Save(file.FullName)
+        xmldoc.Save(file.FullName)
     End Sub
 
     Private Sub Salir(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
