@@ -615,7 +615,6 @@ Public Class Metas
 
     Sub VerificarDatos()
 
-        Dim reg As Long
         ' The list is fetched only when CargarDatos is True. Grabar, Cancelar and Eliminar set it;
         ' otherwise navigation works on the cached set.
         If CargarDatos = True Then
@@ -1335,8 +1334,6 @@ Public Class Metas
     ''' Lin numbering as a typed line. MakeDataSet appends only while EstadoDetalle is not 2.
     ''' </summary>
     Public Sub CargarDetalle()
-        Dim dr As SqlDataReader
-
         Dim dsDetalle As DataTable
 
         LimpiarDetalle()
