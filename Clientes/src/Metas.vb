@@ -1365,9 +1365,7 @@ Public Class Metas
                 ' last line; with none, the grid is unbound.
                 If metasBI.Rows.Count Then
                     DataGrid1.DataSource = metasBI
-                    Dim tmp As Integer = metasBI.Rows.Count - 1
-                    Dim dgc As New DataGridCell(tmp, 0)
-                    DataGrid1.CurrentCell = dgc
+                    DataGrid1.CurrentCell = New DataGridCell(metasBI.Rows.Count - 1, 0)
                 Else
                     DataGrid1.TableStyles.Clear()
                     DataGrid1.DataSource = Nothing
@@ -1451,10 +1449,8 @@ Public Class Metas
 
         LimpiarDetalle()
         If metasBI.Rows.Count > 0 Then
-            Dim tmp As Integer = metasBI.Rows.Count - 1
-            Dim dgc As New DataGridCell(tmp, 0)
             ' Moves the grid cursor to the line just added.
-            DataGrid1.CurrentCell = dgc
+            DataGrid1.CurrentCell = New DataGridCell(metasBI.Rows.Count - 1, 0)
         Else
             DataGrid1.TableStyles.Clear()
             DataGrid1.DataSource = Nothing
@@ -1774,8 +1770,7 @@ Public Class Metas
     Private Sub TextBox3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox3.Validated
 
         ' The lookup result goes straight to Mensaje, which shows nothing for "0" or "".
-        Dim ms As String = Funcion.descripcion_rango(TextBox3, Label8, "NUMCOMISIONADMINISTRATIVA", " COMISIONADMINISTRATIVA", "DESCOMISIONADMINISTRATIVA", EmpCodigo)
-        Mensaje(ms)
+        Mensaje(Funcion.descripcion_rango(TextBox3, Label8, "NUMCOMISIONADMINISTRATIVA", " COMISIONADMINISTRATIVA", "DESCOMISIONADMINISTRATIVA", EmpCodigo))
         Exit Sub
 
     End Sub
@@ -1905,11 +1900,9 @@ Public Class Metas
     Private Sub TxtMoneda7_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtMoneda7.Validated
 
         Dim codigo_cod As String
-        Dim codigos As String
-        codigos = Me.TextBox3.Text.Trim
         ' Single quotes are doubled before the text is concatenated into the SQL literal, so a
         ' quote in the text stays inside the string.
-        codigo_cod = sentFuncion.ExecuteScalar("SELECT CODCOMISIONADMINISTRATIVA FROM COMISIONADMINISTRATIVA WHERE NUMCOMISIONADMINISTRATIVA = '" & codigos.Replace("'", "''") & "' ")
+        codigo_cod = sentFuncion.ExecuteScalar("SELECT CODCOMISIONADMINISTRATIVA FROM COMISIONADMINISTRATIVA WHERE NUMCOMISIONADMINISTRATIVA = '" & Me.TextBox3.Text.Trim.Replace("'", "''") & "' ")
 
 
         If Me.cmdGrabar.Text = "&Grabar" Then
