@@ -221,7 +221,7 @@ Partial Public Class MDIClientes2
                                         ByVal e As EventArgs) _
                                         Handles ToolStripMenuItem34.Click
         ' This form is shown with ShowDialog rather than AbreForm, and its permission call is the
-        ' eight-button variant.
+        ' seven-button variant.
         Dim varAplicarRecibo As New AplicarReciboCliente
         ModuloCodigo = "Aplicar Recibo Anticipos"
         If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
@@ -229,7 +229,7 @@ Partial Public Class MDIClientes2
             Exit Sub
         End If
 
-        ' This variant takes eight buttons and no modify button, ending with the new button and
+        ' This variant takes seven buttons and no modify button, ending with the new button and
         ' then the company code. The grant has to come before the modal ShowDialog below for the
         ' buttons to be set while the user works.
         If Not sentFuncion.Otorgarpermisos_sin_AlgunBoton(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", varAplicarRecibo.cmdAnterior, varAplicarRecibo.cmdPrimero, varAplicarRecibo.cmdSiguiente, varAplicarRecibo.cmdUltimo,
@@ -270,7 +270,7 @@ Partial Public Class MDIClientes2
     Private Sub ToolStripMenuItem36_Click(ByVal sender As Object, _
                             ByVal e As EventArgs) _
                             Handles ToolStripMenuItem36.Click
-        ' This follows the same pattern as the other modal handlers: access check, eight-button
+        ' This follows the same pattern as the other modal handlers: access check, seven-button
         ' grant, then ShowDialog.
         Dim varCobroCliente As New CobroCliente
 
