@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the cargo listing (Informes > Tablas), written like RangoClientesVendedor:
+''' Range screen of the cargo listing (Informes > Tablas):
 ''' cargo range ("*" searches); the data comes from SentInformes.InfCargoContacto.
 ''' </summary>
 Public Class RangoCargoContacto

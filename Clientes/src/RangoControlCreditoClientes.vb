@@ -1,8 +1,8 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the customers' credit limits against their balances, written like
-''' RangoClientesVendedor; the data comes from SentInformes.InfControlCreditoClientes.
+''' Range screen of the customers' credit limits against their balances; the data comes from
+''' SentInformes.InfControlCreditoClientes.
 ''' </summary>
 Public Class RangoControlCreditoClientes
     Inherits System.Windows.Forms.Form

@@ -1,8 +1,8 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the collection sheets (documents handed to the collectors), written like
-''' RangoClientesVendedor: collector range ("*" searches) and sheet dates; the data comes from
+''' Range screen of the collection sheets (documents handed to the collectors): collector range
+''' ("*" searches) and sheet dates; the data comes from
 ''' SentInformes.InfControlPlanilla.
 ''' </summary>
 Public Class RangoControlPlanilla

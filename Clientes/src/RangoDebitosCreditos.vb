@@ -1,8 +1,8 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the debits (invoices on account) and credits (receipts) between two dates, written
-''' like RangoClientesVendedor; the data comes from SentInformes.InfDebitosCreditos.
+''' Range screen of the debits (invoices on account) and credits (receipts) between two dates;
+''' the data comes from SentInformes.InfDebitosCreditos.
 ''' </summary>
 Public Class RangoDebitosCreditos
     Inherits System.Windows.Forms.Form

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the estado civil listing (Informes > Tablas), written like RangoClientesVendedor:
+''' Range screen of the estado civil listing (Informes > Tablas):
 ''' estado civil range ("*" searches); the data comes from SentInformes.InfEstadoCivil.
 ''' </summary>
 Public Class RangoEstadoCivil

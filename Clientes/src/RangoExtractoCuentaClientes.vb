@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the account statements by customer, written like RangoClientesVendedor: customer
+''' Range screen of the account statements by customer: customer
 ''' range ("*" searches) and dates; the data comes from SentInformes.InfExtractoCuentaClientes.
 ''' </summary>
 Public Class RangoExtractoCuentaClientes

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the account statement handed to one customer, written like RangoClientesVendedor:
+''' Range screen of the account statement handed to one customer:
 ''' the customer ("*" searches) and dates; the data comes from SentInformes.InfExtractoCuentaParaCliente.
 ''' </summary>
 Public Class RangoExtractoCuentaParaClientes

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the account summary by customer type, written like RangoClientesVendedor: type range
+''' Range screen of the account summary by customer type: type range
 ''' ("*" searches) and dates; the data comes from SentInformes.InfExtractoCuentasClientes.
 ''' </summary>
 Public Class RangoExtractoCuentasClientes

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the customers' balances at a date, written like RangoClientesVendedor: customer range
+''' Range screen of the customers' balances at a date: customer range
 ''' ("*" searches) and the date; the data comes from SentInformes.InfExtractoResumenHasta.
 ''' </summary>
 Public Class RangoExtractoResumenHasta

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the tipo de comprobante listing (Informes > Tablas), written like RangoClientesVendedor:
+''' Range screen of the tipo de comprobante listing (Informes > Tablas):
 ''' tipo de comprobante range ("*" searches); the data comes from SentInformes.InfTipoComprobante.
 ''' </summary>
 Public Class RangoTipoComprobante

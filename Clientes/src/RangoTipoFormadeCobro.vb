@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the collection-type listing (Informes > Tablas), written like RangoClientesVendedor:
+''' Range screen of the collection-type listing (Informes > Tablas):
 ''' the data comes from SentInformes.InfTipoFormaCobro over the report layout DsBalance.xsd.
 ''' </summary>
 Public Class RangoTipoFormadeCobro
@@ -116,7 +116,7 @@ Public Class RangoTipoFormadeCobro
     End Sub
 
     ''' <summary>
-    ''' The report layout beside the program (DsBalance.xsd), as RangoGeografia finds it.
+    ''' The report layout beside the program (DsBalance.xsd).
     ''' </summary>
     Private Function Direccion() As String
         Return System.IO.Path.Combine(New Funcion.Sistema().AppPath(False), "DsBalance.xsd")

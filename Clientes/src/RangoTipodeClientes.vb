@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the tipo de cliente listing (Informes > Tablas), written like RangoClientesVendedor:
+''' Range screen of the tipo de cliente listing (Informes > Tablas):
 ''' tipo de cliente range ("*" searches); the data comes from SentInformes.InfTipoCliente.
 ''' </summary>
 Public Class RangoTipodeClientes

@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the vendedor listing (Informes > Tablas), written like RangoClientesVendedor:
+''' Range screen of the vendedor listing (Informes > Tablas):
 ''' vendedor range ("*" searches); the data comes from SentInformes.InfVendedor.
 ''' </summary>
 Public Class RangoVendedor

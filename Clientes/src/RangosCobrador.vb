@@ -1,7 +1,7 @@
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' Range screen of the cobrador listing (Informes > Tablas), written like RangoClientesVendedor:
+''' Range screen of the cobrador listing (Informes > Tablas):
 ''' cobrador range ("*" searches); the data comes from SentInformes.InfCobrador.
 ''' </summary>
 Public Class RangosCobrador

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Systems of the company (Clientes > Seguridad > Sistemas): number and name; written like EstadoCheque,
+''' Systems of the company (Clientes > Seguridad > Sistemas): number and name,
 ''' through the data class of SentSistemas.
 ''' </summary>
 Public Class SISTEMAS

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' Users of the system (Clientes > Seguridad > Usuarios): number, name, password and account level (1:
-''' administrator); written like EstadoCheque, with the screen's own parameterised SQL over USUARIO.
+''' administrator), with the screen's own parameterised SQL over USUARIO.
 ''' </summary>
 Public Class Usuario
     Inherits System.Windows.Forms.Form
