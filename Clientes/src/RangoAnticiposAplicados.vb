@@ -1163,7 +1163,7 @@ Public Class RangoAnticiposAplicados
         If Me.sentFuncion.Descripcion_Tabla("DECIMALES", "MONEDA", "CODMONEDA", TextBox5.Tag, Principal.EmpCodigo) = "0" Then
             canDecimales = 0
         Else
-            canDecimales = CInt(Principal.CANDECIMALESIMPORTE)
+            canDecimales = Principal.CANDECIMALESIMPORTE
         End If
 
     End Sub

@@ -156,23 +156,23 @@ Public Class RangoCobroAplicacionCtaContable
             ' Type names are compared exactly, so derived types such as FlatRadioButton match no
             ' branch here.
             If Ctrl.GetType.Name = "TextBox" Or Ctrl.GetType.Name = "RadioButton" Or Ctrl.GetType.Name = "TxtConta" Or Ctrl.GetType.Name = "FlatComboBox" Or Ctrl.GetType.Name = "CheckedListBox" Or Ctrl.GetType.Name = "TxtMoneda" Then
-                CType(Ctrl, Control).Font = New Font("Microsoft Sans Serif", Tam_fuente1, FontStyle.Regular, GraphicsUnit.Point, 0)
-                CType(Ctrl, Control).ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR1)), CByte(fus.ColorGreen(CONCOLOR1)), CByte(fus.ColorBlue(CONCOLOR1)))
+                Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente1, FontStyle.Regular, GraphicsUnit.Point, 0)
+                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR1)), CByte(fus.ColorGreen(CONCOLOR1)), CByte(fus.ColorBlue(CONCOLOR1)))
             End If
 
             If Ctrl.GetType.Name = "Label" Or Ctrl.GetType.Name = "GroupBox" Then
-                CType(Ctrl, Control).Font = New Font("Microsoft Sans Serif", Tam_fuente2, FontStyle.Regular, GraphicsUnit.Point, 0)
-                CType(Ctrl, Control).ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR2)), CByte(fus.ColorGreen(CONCOLOR2)), CByte(fus.ColorBlue(CONCOLOR2)))
+                Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente2, FontStyle.Regular, GraphicsUnit.Point, 0)
+                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR2)), CByte(fus.ColorGreen(CONCOLOR2)), CByte(fus.ColorBlue(CONCOLOR2)))
             End If
 
             If Ctrl.GetType.Name = "CheckBox" Then
-                CType(Ctrl, Control).Font = New Font("Microsoft Sans Serif", Tam_fuente1, FontStyle.Regular, GraphicsUnit.Point, 0)
-                CType(Ctrl, Control).ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR4)), CByte(fus.ColorGreen(CONCOLOR4)), CByte(fus.ColorBlue(CONCOLOR4)))
+                Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente1, FontStyle.Regular, GraphicsUnit.Point, 0)
+                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR4)), CByte(fus.ColorGreen(CONCOLOR4)), CByte(fus.ColorBlue(CONCOLOR4)))
             End If
 
             If Ctrl.GetType.Name = "Button" Then
-                CType(Ctrl, Control).Font = New Font("Microsoft Sans Serif", Tam_fuente3, FontStyle.Regular, GraphicsUnit.Point, 0)
-                CType(Ctrl, Control).ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR3)), CByte(fus.ColorGreen(CONCOLOR3)), CByte(fus.ColorBlue(CONCOLOR3)))
+                Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente3, FontStyle.Regular, GraphicsUnit.Point, 0)
+                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR3)), CByte(fus.ColorGreen(CONCOLOR3)), CByte(fus.ColorBlue(CONCOLOR3)))
             End If
 
             If Ctrl.GetType.Name = "TxtConta" Then
@@ -861,7 +861,7 @@ Public Class RangoCobroAplicacionCtaContable
         End If
         ' canDecimales follows the currency's own DECIMALES column and is what the report
         ' receives. TxtMoneda1's decimals follow the company setting instead.
-        If sentFuncion.Descripcion_Tabla("DECIMALES", "MONEDA", "CODMONEDA", CStr(TextBox5.Tag), EmpCodigo) = "0" Then canDecimales = 0 Else canDecimales = CInt(CANDECIMALESIMPORTE)
+        If sentFuncion.Descripcion_Tabla("DECIMALES", "MONEDA", "CODMONEDA", CStr(TextBox5.Tag), EmpCodigo) = "0" Then canDecimales = 0 Else canDecimales = CANDECIMALESIMPORTE
     End Sub
     ''' <summary>
     ''' The item order here defines the indexes read in ArmarCondicion.
