@@ -662,9 +662,9 @@ Public Class RangoAnticiposAplicados
 
         Select Case e.KeyCode
 
-            ' 38 is Keys.Up. Up and Down walk a ring: Fecha1, Fecha2, TextBox1, TextBox2,
+            ' Up and Down walk a ring: Fecha1, Fecha2, TextBox1, TextBox2,
             ' TextBox3, TextBox4, TextBox12, TextBox13, TextBox5, TxtMoneda1, and back to Fecha1.
-            Case 38
+            Case Keys.Up
                 Me.Fecha2.Focus()
 
             Case Keys.Down
@@ -676,7 +676,7 @@ Public Class RangoAnticiposAplicados
     Private Sub TextBox2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
         Select Case e.KeyCode
 
-            Case 38
+            Case Keys.Up
                 TextBox1.Focus()
 
             Case Keys.Down
@@ -688,7 +688,7 @@ Public Class RangoAnticiposAplicados
     Private Sub TextBox3_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
         Select Case e.KeyCode
 
-            Case 38
+            Case Keys.Up
                 TextBox2.Focus()
 
             Case Keys.Down
