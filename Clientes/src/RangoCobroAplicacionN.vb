@@ -1015,10 +1015,9 @@ Public Class RangoCobroAplicacionN
 
     Sub InformeCobroAdelantado()
         Dim Path As String
-        Dim InfVerInformes As VerInformes, InfVerInformes2 As VerInformes
+        Dim InfVerInformes As VerInformes
         Dim Reporte As Reportes.InfCobroAplicacion
         Dim objComprobante As New Sistema
-        InfVerInformes2 = New VerInformes
 
         Path = objComprobante.AppPath(False)
         'Tratamiento del path (eliminar bin)

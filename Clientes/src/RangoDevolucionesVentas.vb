@@ -715,7 +715,6 @@ Public Class RangoDevolucionesVentas
         ' totales is always passed as 0 from this screen.
         Dim totales As Byte = 0
         Dim agrupado As Byte
-        Dim estado As Byte
         Dim modalidad As Byte
 
         ' 1 when "Resumen por Grupo" is ticked.

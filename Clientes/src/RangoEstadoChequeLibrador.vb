@@ -340,8 +340,6 @@ Public Class RangoEstadoChequeLibrador
 
     Private Sub cargarcombobox3()
         Dim presentacion As String
-        Dim unafila As DataRow
-        Dim contador As Long
         Dim midb As New BD.ABD
         Dim cn As SqlClient.SqlConnection
         Dim cm As New SqlClient.SqlCommand
@@ -355,11 +353,8 @@ Public Class RangoEstadoChequeLibrador
             cm.Parameters.AddWithValue("@CODEMPRESA", EmpCodigo)
             Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader()
             Try
-                contador = 0
-
                 While dr.Read()
                     ComboBox3.Items.Add(dr("ESTADO"))
-                    contador = contador + 1
                 End While
 
             Catch

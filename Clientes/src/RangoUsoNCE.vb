@@ -52,7 +52,6 @@ Public Class RangoUsoNCE
     Private Sub Configuraciones()
         Dim ensamblado = Reflection.Assembly.GetExecutingAssembly()
         Dim direc = ensamblado.Location
-        Dim direc2 = direc
         Dim direc3 As String
         direc3 = Path.GetDirectoryName(direc)
         ' Settings live in ElriVo.xml beside the running assembly; Load throws if the file is
@@ -88,7 +87,6 @@ Public Class RangoUsoNCE
     Private Sub _Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim ensamblado = Reflection.Assembly.GetExecutingAssembly()
         Dim direc = ensamblado.Location
-        Dim direc2 = direc
         Dim direc3 As String
         direc3 = Path.GetDirectoryName(direc)
         Dim fic As New FileInfo(direc3 & "\" & "ElriVo.xml")

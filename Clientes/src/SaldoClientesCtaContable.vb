@@ -709,8 +709,7 @@ Public Class SaldoClientesCtaContable
 
     Public Sub InformeResumenSaldoClientes()
         Dim Sistema As New Funcion.Sistema
-        Dim Crystal, Crystal2 As VerInformes
-        Crystal2 = New VerInformes
+        Dim Crystal As VerInformes
         Dim PathInforme As String
         PathInforme = Sistema.AppPath(0)
         If RadioButton1.Checked Then

@@ -633,10 +633,6 @@ Partial Public Class Tintometrico
     End Sub
 
     Private Sub Grabar()
-        Dim Path As String
-
-        Dim funcion As New Funcion.Sistema
-        Path = funcion.AppPath(False)
         Dim Base As Integer
         Dim Marca As Integer
         Dim Medida As Integer
