@@ -68,8 +68,8 @@ Public Class RangoClientesVendedor
     ''' and any other value restores it to Normal.
     ''' </summary>
     Public Sub Configuraciones()
-        Dim X As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly
-        Dim ArchConfig As String = X.Location
+        Dim ensamblado As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly
+        Dim ArchConfig As String = ensamblado.Location
         ArchConfig = Path.GetDirectoryName(ArchConfig)
         Dim file As New System.IO.FileInfo(ArchConfig & "\ElriVo.xml")
         Dim xmldoc As New XmlDocument
@@ -99,8 +99,8 @@ Public Class RangoClientesVendedor
     ''' Keys not already in the file are never created.
     ''' </summary>
     Private Sub RangoClientesVendedor_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        Dim X As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly
-        Dim ArchConfig As String = X.Location
+        Dim ensamblado As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly
+        Dim ArchConfig As String = ensamblado.Location
         ArchConfig = Path.GetDirectoryName(ArchConfig)
         Dim file As New System.IO.FileInfo(ArchConfig & "\ElriVo.xml")
         Dim xmldoc As New XmlDocument
@@ -132,7 +132,7 @@ Public Class RangoClientesVendedor
     ''' matched by short type name, so subclasses are not matched.
     ''' </summary>
     Private Sub AsignarEventos(ByVal elControl As Control)
-        Dim X As New Funcion.Funcion
+        Dim objFunciones As New Funcion.Funcion
         Dim TamanoControles1 As Single = TAMANO1 + 0.25
         Dim TamanoControles2 As Single = TAMANO2 + 0.25
         Dim TamanoControles3 As Single = TAMANO3 + 0.25
@@ -143,25 +143,25 @@ Public Class RangoClientesVendedor
             If Control2.GetType.Name = "TextBox" Or Control2.GetType.Name = "RadioButton" Or Control2.GetType.Name = "TxtConta" Or Control2.GetType.Name = "ComboBox" Or _
             Control2.GetType.Name = "TxtMoneda" Then
                 Control2.Font = New System.Drawing.Font("Microsoft Sans Serif", TamanoControles1, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-                Control2.ForeColor = Color.FromArgb(CByte(X.ColorRed(CONCOLOR1)), CByte(X.ColorGreen(CONCOLOR1)), CByte(X.ColorBlue(CONCOLOR1)))
+                Control2.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR1)), CByte(objFunciones.ColorGreen(CONCOLOR1)), CByte(objFunciones.ColorBlue(CONCOLOR1)))
             End If
             If Control2.GetType.Name = "Label" Or Control2.GetType.Name = "GroupBox" Then
                 Control2.Font = New System.Drawing.Font("Microsoft Sans Serif", TamanoControles2, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-                Control2.ForeColor = Color.FromArgb(CByte(X.ColorRed(CONCOLOR2)), CByte(X.ColorGreen(CONCOLOR2)), CByte(X.ColorBlue(CONCOLOR2)))
+                Control2.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR2)), CByte(objFunciones.ColorGreen(CONCOLOR2)), CByte(objFunciones.ColorBlue(CONCOLOR2)))
             End If
             If Control2.GetType.Name = "CheckBox" Then
                 Control2.Font = New System.Drawing.Font("Microsoft Sans Serif", TamanoControles1, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-                Control2.ForeColor = Color.FromArgb(CByte(X.ColorRed(CONCOLOR4)), CByte(X.ColorGreen(CONCOLOR4)), CByte(X.ColorBlue(CONCOLOR4)))
+                Control2.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR4)), CByte(objFunciones.ColorGreen(CONCOLOR4)), CByte(objFunciones.ColorBlue(CONCOLOR4)))
             End If
             If Control2.GetType.Name = "Button" Then
                 Control2.Font = New System.Drawing.Font("Microsoft Sans Serif", TamanoControles3, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-                Control2.ForeColor = Color.FromArgb(CByte(X.ColorRed(CONCOLOR3)), CByte(X.ColorGreen(CONCOLOR3)), CByte(X.ColorBlue(CONCOLOR3)))
+                Control2.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR3)), CByte(objFunciones.ColorGreen(CONCOLOR3)), CByte(objFunciones.ColorBlue(CONCOLOR3)))
             End If
             ' TxtMoneda also matches the first block, and this later block overrides it with the
             ' TAMANO3 size and CONCOLOR3 colour.
             If Control2.GetType.Name = "TxtMoneda" Then
                 Control2.Font = New System.Drawing.Font("Microsoft Sans Serif", TamanoControles3, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-                Control2.ForeColor = Color.FromArgb(CByte(X.ColorRed(CONCOLOR3)), CByte(X.ColorGreen(CONCOLOR3)), CByte(X.ColorBlue(CONCOLOR3)))
+                Control2.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR3)), CByte(objFunciones.ColorGreen(CONCOLOR3)), CByte(objFunciones.ColorBlue(CONCOLOR3)))
             End If
         Next
     End Sub

@@ -139,7 +139,7 @@ Public Class RangoCobroAplicacionCtaContable
     End Sub
     Private Sub AsignarEventos(ByVal elControl As System.Windows.Forms.Control)
         Dim Ctrl As System.Windows.Forms.Control
-        Dim fus As New Funcion.Funcion
+        Dim objFunciones As New Funcion.Funcion
         Dim Tam_fuente1, Tam_fuente2, Tam_fuente3, Tam_fuente4 As Single
         ' Each size is the configured TAMANO value plus 0.25 points, so 8 becomes 8.25.
         Tam_fuente1 = TAMANO1 + 0.25
@@ -157,22 +157,22 @@ Public Class RangoCobroAplicacionCtaContable
             ' branch here.
             If Ctrl.GetType.Name = "TextBox" Or Ctrl.GetType.Name = "RadioButton" Or Ctrl.GetType.Name = "TxtConta" Or Ctrl.GetType.Name = "FlatComboBox" Or Ctrl.GetType.Name = "CheckedListBox" Or Ctrl.GetType.Name = "TxtMoneda" Then
                 Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente1, FontStyle.Regular, GraphicsUnit.Point, 0)
-                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR1)), CByte(fus.ColorGreen(CONCOLOR1)), CByte(fus.ColorBlue(CONCOLOR1)))
+                Ctrl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR1)), CByte(objFunciones.ColorGreen(CONCOLOR1)), CByte(objFunciones.ColorBlue(CONCOLOR1)))
             End If
 
             If Ctrl.GetType.Name = "Label" Or Ctrl.GetType.Name = "GroupBox" Then
                 Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente2, FontStyle.Regular, GraphicsUnit.Point, 0)
-                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR2)), CByte(fus.ColorGreen(CONCOLOR2)), CByte(fus.ColorBlue(CONCOLOR2)))
+                Ctrl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR2)), CByte(objFunciones.ColorGreen(CONCOLOR2)), CByte(objFunciones.ColorBlue(CONCOLOR2)))
             End If
 
             If Ctrl.GetType.Name = "CheckBox" Then
                 Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente1, FontStyle.Regular, GraphicsUnit.Point, 0)
-                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR4)), CByte(fus.ColorGreen(CONCOLOR4)), CByte(fus.ColorBlue(CONCOLOR4)))
+                Ctrl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR4)), CByte(objFunciones.ColorGreen(CONCOLOR4)), CByte(objFunciones.ColorBlue(CONCOLOR4)))
             End If
 
             If Ctrl.GetType.Name = "Button" Then
                 Ctrl.Font = New Font("Microsoft Sans Serif", Tam_fuente3, FontStyle.Regular, GraphicsUnit.Point, 0)
-                Ctrl.ForeColor = Color.FromArgb(CByte(fus.ColorRed(CONCOLOR3)), CByte(fus.ColorGreen(CONCOLOR3)), CByte(fus.ColorBlue(CONCOLOR3)))
+                Ctrl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR3)), CByte(objFunciones.ColorGreen(CONCOLOR3)), CByte(objFunciones.ColorBlue(CONCOLOR3)))
             End If
 
             If Ctrl.GetType.Name = "TxtConta" Then

@@ -199,7 +199,7 @@ Public Class RangoEstadoChequeLibrador
     ''' the group boxes get neither the styling nor the Escape handler.
     ''' </summary>
     Private Sub AsignarEventos(ByVal elControl As Control)
-        Dim Miconf As New Funcion.Funcion
+        Dim objFunciones As New Funcion.Funcion
         Dim tam1 As Single = TAMANO1 + 0.25
         Dim tam2 As Single = TAMANO2 + 0.25
         Dim tam3 As Single = TAMANO3 + 0.25
@@ -210,25 +210,25 @@ Public Class RangoEstadoChequeLibrador
                 ctl.Font = New Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
                 ' Each colour component goes through CByte, so every value must be in 0–255 or the
                 ' conversion overflows.
-                ctl.ForeColor = Color.FromArgb(CByte(Miconf.ColorRed(CONCOLOR1)), CByte(Miconf.ColorGreen(CONCOLOR1)), CByte(Miconf.ColorBlue(CONCOLOR1)))
+                ctl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR1)), CByte(objFunciones.ColorGreen(CONCOLOR1)), CByte(objFunciones.ColorBlue(CONCOLOR1)))
             End If
             If ctl.GetType.Name = "Label" Or ctl.GetType.Name = "GroupBox" Then
                 ctl.Font = New Font("Microsoft Sans Serif", tam2, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-                ctl.ForeColor = Color.FromArgb(CByte(Miconf.ColorRed(CONCOLOR2)), CByte(Miconf.ColorGreen(CONCOLOR2)), CByte(Miconf.ColorBlue(CONCOLOR2)))
+                ctl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR2)), CByte(objFunciones.ColorGreen(CONCOLOR2)), CByte(objFunciones.ColorBlue(CONCOLOR2)))
             End If
             If ctl.GetType.Name = "CheckBox" Then
                 ctl.Font = New Font("Microsoft Sans Serif", tam1, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-                ctl.ForeColor = Color.FromArgb(CByte(Miconf.ColorRed(CONCOLOR4)), CByte(Miconf.ColorGreen(CONCOLOR4)), CByte(Miconf.ColorBlue(CONCOLOR4)))
+                ctl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR4)), CByte(objFunciones.ColorGreen(CONCOLOR4)), CByte(objFunciones.ColorBlue(CONCOLOR4)))
             End If
             If ctl.GetType.Name = "Button" Then
                 ctl.Font = New Font("Microsoft Sans Serif", tam3, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-                ctl.ForeColor = Color.FromArgb(CByte(Miconf.ColorRed(CONCOLOR3)), CByte(Miconf.ColorGreen(CONCOLOR3)), CByte(Miconf.ColorBlue(CONCOLOR3)))
+                ctl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR3)), CByte(objFunciones.ColorGreen(CONCOLOR3)), CByte(objFunciones.ColorBlue(CONCOLOR3)))
             End If
             ' "ComboBox" also matched the first block. Because this one runs later, its size and
             ' colour are the ones that stay.
             If ctl.GetType.Name = "ComboBox" Then
                 ctl.Font = New Font("Microsoft Sans Serif", tam3, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-                ctl.ForeColor = Color.FromArgb(CByte(Miconf.ColorRed(CONCOLOR3)), CByte(Miconf.ColorGreen(CONCOLOR3)), CByte(Miconf.ColorBlue(CONCOLOR3)))
+                ctl.ForeColor = Color.FromArgb(CByte(objFunciones.ColorRed(CONCOLOR3)), CByte(objFunciones.ColorGreen(CONCOLOR3)), CByte(objFunciones.ColorBlue(CONCOLOR3)))
             End If
             ' Every direct child, whatever its type, gets Salir, so Escape closes the form from
             ' any of them.
@@ -339,17 +339,17 @@ Public Class RangoEstadoChequeLibrador
     End Sub
 
     Private Sub cargarcombobox3()
-        Dim presentacion As String
+        Dim sql As String
         Dim midb As New BD.ABD
         Dim cn As SqlClient.SqlConnection
         Dim cm As New SqlClient.SqlCommand
         ComboBox3.Items.Add("TODOS")
         cn = midb.Abrir
-        presentacion = ""
+        sql = ""
 
-        presentacion = "SELECT CODESTADO AS CODIGO, DESESTADO AS ESTADO FROM ESTADOCHEQUE  WHERE CODEMPRESA = @CODEMPRESA "
+        sql = "SELECT CODESTADO AS CODIGO, DESESTADO AS ESTADO FROM ESTADOCHEQUE  WHERE CODEMPRESA = @CODEMPRESA "
         Try
-            cm = New SqlClient.SqlCommand(presentacion, cn)
+            cm = New SqlClient.SqlCommand(sql, cn)
             cm.Parameters.AddWithValue("@CODEMPRESA", EmpCodigo)
             Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader()
             Try
@@ -914,12 +914,12 @@ Public Class RangoEstadoChequeLibrador
             ' The binding copies Cotizacion1Venta from the first row into Text.
             TxtMoneda1.DataBindings.Add(New Binding("Text", DsMoneda, "Table.Cotizacion1Venta"))
 
-            Dim dhd As Decimal
+            Dim cotizacion As Decimal
             ' Dropping the binding straight away keeps that value as plain text, so the box is no
             ' longer tied to DsMoneda.
             TxtMoneda1.DataBindings.Clear()
             ' If Text is empty or not numeric, CDec throws and the Catch shows an error box.
-            dhd = CDec(TxtMoneda1.Text)
+            cotizacion = CDec(TxtMoneda1.Text)
             TxtMoneda1.TextoSQL(TxtMoneda1.Text)
         Catch ex As Exception
             MsgBox("Error" & vbCrLf & ex.Message)

@@ -361,7 +361,7 @@ Public Class RangoGeografia
 
 
     Private Sub AsignarEventos(ByVal elControl As Control)
-        Dim frmTemporal As Funcion.Funcion = New Funcion.Funcion
+        Dim objFunciones As Funcion.Funcion = New Funcion.Funcion
         ' TAMANO1 must convert to a number under the current culture, or CDbl throws. A value of
         ' "8" gives an 8.25-point font.
         Dim Tam1 As Single = CDbl(TAMANO1) + 0.25
@@ -382,23 +382,23 @@ Public Class RangoGeografia
                 ctl.Font = New Font("Microsoft Sans Serif", Tam1, FontStyle.Regular, GraphicsUnit.Point, 0)
                 ' Each channel is cast to Byte, so a ColorRed, ColorGreen or ColorBlue result
                 ' outside 0 to 255 raises an overflow here.
-                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(frmTemporal.ColorRed(CONCOLOR1), Byte), CType(frmTemporal.ColorGreen(CONCOLOR1), Byte), CType(frmTemporal.ColorBlue(CONCOLOR1), Byte))
+                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(objFunciones.ColorRed(CONCOLOR1), Byte), CType(objFunciones.ColorGreen(CONCOLOR1), Byte), CType(objFunciones.ColorBlue(CONCOLOR1), Byte))
             End If
 
             If ctl.GetType().Name = "Label" Or ctl.GetType().Name = "GroupBox" Then
                 ctl.Font = New Font("Microsoft Sans Serif", Tam2, FontStyle.Regular, GraphicsUnit.Point, 0)
-                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(frmTemporal.ColorRed(CONCOLOR2), Byte), CType(frmTemporal.ColorGreen(CONCOLOR2), Byte), CType(frmTemporal.ColorBlue(CONCOLOR2), Byte))
+                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(objFunciones.ColorRed(CONCOLOR2), Byte), CType(objFunciones.ColorGreen(CONCOLOR2), Byte), CType(objFunciones.ColorBlue(CONCOLOR2), Byte))
             End If
 
             If ctl.GetType().Name = "CheckBox" Then
                 ctl.Font = New Font("Microsoft Sans Serif", Tam1, FontStyle.Regular, GraphicsUnit.Point, 0)
-                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(frmTemporal.ColorRed(CONCOLOR4), Byte), CType(frmTemporal.ColorGreen(CONCOLOR4), Byte), CType(frmTemporal.ColorBlue(CONCOLOR4), Byte))
+                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(objFunciones.ColorRed(CONCOLOR4), Byte), CType(objFunciones.ColorGreen(CONCOLOR4), Byte), CType(objFunciones.ColorBlue(CONCOLOR4), Byte))
             End If
 
 
             If ctl.GetType().Name = "Button" Then
                 ctl.Font = New Font("Microsoft Sans Serif", Tam3, FontStyle.Regular, GraphicsUnit.Point, 0)
-                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(frmTemporal.ColorRed(CONCOLOR3), Byte), CType(frmTemporal.ColorGreen(CONCOLOR3), Byte), CType(frmTemporal.ColorBlue(CONCOLOR3), Byte))
+                ctl.ForeColor = System.Drawing.Color.FromArgb(CType(objFunciones.ColorRed(CONCOLOR3), Byte), CType(objFunciones.ColorGreen(CONCOLOR3), Byte), CType(objFunciones.ColorBlue(CONCOLOR3), Byte))
             End If
         Next
     End Sub
