@@ -157,7 +157,7 @@ Public Class Usuario
             Finally
                 cnn.Close()
             End Try
-            Consulta("INSERT INTO USUARIO (CODUSUARIO, CODEMPRESA, CODSUCURSAL, FECGRA, NUMUSUARIO, DESUSUARIO, PASSUSUARIO, NIVELCUENTA) VALUES (@Codigo, @EmpCodigo, @UsuCodigo, GETDATE(), @NUMUSUARIO, @DESUSUARIO, @PASSUSUARIO, @NIVELCUENTA)", "@Codigo", codigo, "@EmpCodigo", EmpCodigo, "@UsuCodigo", SucCodigo, "@NUMUSUARIO", TextBox1.Text.Trim, "@DESUSUARIO", TextBox2.Text.Trim, "@PASSUSUARIO", TextBox3.Text, "@NIVELCUENTA", Val(TextBox4.Text))
+            Consulta("INSERT INTO USUARIO (CODUSUARIO, CODEMPRESA, CODSUCURSAL, FECGRA, NUMUSUARIO, DESUSUARIO, PASSUSUARIO, NIVELCUENTA) VALUES (@Codigo, @EmpCodigo, @SucCodigo, GETDATE(), @NUMUSUARIO, @DESUSUARIO, @PASSUSUARIO, @NIVELCUENTA)", "@Codigo", codigo, "@EmpCodigo", EmpCodigo, "@SucCodigo", SucCodigo, "@NUMUSUARIO", TextBox1.Text.Trim, "@DESUSUARIO", TextBox2.Text.Trim, "@PASSUSUARIO", TextBox3.Text, "@NIVELCUENTA", Val(TextBox4.Text))
         Else
             codigo = CLng(Codigos.Rows(Posicion)(0))
             Consulta("UPDATE USUARIO SET DESUSUARIO = @DESUSUARIO, PASSUSUARIO = @PASSUSUARIO, NIVELCUENTA = @NIVELCUENTA, FECGRA = GETDATE() WHERE CODUSUARIO = @Codigo", "@Codigo", codigo, "@UsuCodigo", UsuCodigo, "@NUMUSUARIO", TextBox1.Text.Trim, "@DESUSUARIO", TextBox2.Text.Trim, "@PASSUSUARIO", TextBox3.Text, "@NIVELCUENTA", Val(TextBox4.Text))
