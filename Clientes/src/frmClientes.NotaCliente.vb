@@ -40,7 +40,7 @@ Partial Public Class frmClientes
     Dim cmdActivo As Button
 
     Private Function EliminarMensajeLLamada(codigoMensaje As Long, Tipo As String) As Boolean
-        EliminarMensajeLLamada = VERDADERO
+        EliminarMensajeLLamada = FALSO
         Dim path As String = ""
         ' This is the pending-call column by default. Notices and tasks override it below. Only
         ' the shared read-table delete uses it.
