@@ -158,7 +158,7 @@ Partial Public Class frmClientes
     Public Function validarDni(ByVal dni As String) As Boolean
         Dim resultado As Boolean = True
         'Validamos si el cliente es español
-        If dni.Length = 9 Then
+        If dni.Length <> 9 Then
             Return False
         Else
             If dni.Contains("X") = True Or dni.Contains("Y") = True Or dni.Contains("Z") = True Then
