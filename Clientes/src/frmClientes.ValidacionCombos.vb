@@ -101,8 +101,9 @@ Partial Public Class frmClientes
 
                         ' Val reads leading digits, so "15a" counts as 15 and text with no digits
                         ' counts as 0. The first due day must be 1 to 30, which rejects "0" and
-                        ' "31". An empty second or third day always passes.
-                        If Val(txtVenc1.Text) > 0 And Val(txtVenc1.Text) < 31 And (txtVenc2.Text <> "" = False Or (Val(txtVenc2.Text) >= 0 = False And Val(txtVenc2.Text) < 31)) And (txtVenc3.Text <> "" = False Or (Val(txtVenc3.Text) >= 0 = False And Val(txtVenc3.Text) < 31)) Then
+                        ' "31". An empty second or third day always passes; a filled one must be 0
+                        ' (how an empty one is saved) to 30.
+                        If Val(txtVenc1.Text) > 0 And Val(txtVenc1.Text) < 31 And (txtVenc2.Text <> "" = False Or (Val(txtVenc2.Text) >= 0 And Val(txtVenc2.Text) < 31)) And (txtVenc3.Text <> "" = False Or (Val(txtVenc3.Text) >= 0 And Val(txtVenc3.Text) < 31)) Then
 
                             If txtNomBanco.Text.Length > 0 Then
                                 ' Trimmed so an account made only of spaces counts as empty.
