@@ -211,7 +211,7 @@ CREATE TABLE IF NOT EXISTS configuracion_crm (vernumllamadas numeric(1), vernump
   verclientegenerico numeric(1), verextranjero numeric(1));
 -- Notes on the customer and who wrote them.
 CREATE TABLE IF NOT EXISTS observaciones (numreg numeric(18), "cod cliente" numeric(18), "cod usuario" numeric(18),
-  "telefono contactado" citext, observaciones citext);
+  "telefono contactado" citext, observaciones citext, idcliente numeric(18), tienda numeric(18));
 CREATE TABLE IF NOT EXISTS avisos (id numeric(18), "numReg observacion" numeric(18));
 CREATE TABLE IF NOT EXISTS usuarios (numreg numeric(18), nombre citext);
 CREATE TABLE IF NOT EXISTS tbclientesobservaciones (codigo numeric(18));

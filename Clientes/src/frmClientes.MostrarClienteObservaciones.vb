@@ -119,10 +119,10 @@ Partial Public Class frmClientes
         Dim Sql As String = "SELECT observaciones.NUMREG AS fecha, u1.nombre as 'Empleado', [telefono contactado], observaciones, avisos.id as 'IDAviso' FROM ([observaciones] LEFT JOIN avisos ON observaciones.NUMREG = avisos.[numReg observacion]) LEFT JOIN usuarios u1 ON  observaciones.[cod usuario] = u1.NUMREG WHERE (((observaciones.[cod cliente])=" & codigo
         If cnxWeb.idCliente > 0 Then
             'Si estoy conectado a la web, agrego las observaciones de todos los usuarios web para este cliente
-            Sql &= " OR [clientesWeb-observaciones].idCliente=" & cnxWeb.idCliente
+            Sql &= " OR observaciones.idCliente=" & cnxWeb.idCliente
             ' AND binds tighter than OR, so the shop filter narrows only the web-notes branch and
             ' never the rows matched by cod cliente.
-            If cnxWeb.tienda > 0 Then Sql &= " AND [clientesWeb-observaciones].tienda=" & cnxWeb.tienda
+            If cnxWeb.tienda > 0 Then Sql &= " AND observaciones.tienda=" & cnxWeb.tienda
         End If
         ' These two parentheses close the ones opened after WHERE, so any added OR stays inside
         ' the customer condition.
@@ -182,8 +182,8 @@ Partial Public Class frmClientes
         Dim Sql As String = "SELECT observaciones.NUMREG AS fecha, u1.nombre as 'Empleado', [telefono contactado], observaciones, avisos.id as 'IDAviso' FROM ([observaciones] LEFT JOIN avisos ON observaciones.NUMREG = avisos.[numReg observacion]) LEFT JOIN usuarios u1 ON  observaciones.[cod usuario] = u1.NUMREG WHERE (((observaciones.[cod cliente])=" & codigo
         If cnxWeb.idCliente > 0 Then
             'Si estoy conectado a la web, agrego las observaciones de todos los usuarios web para este cliente
-            Sql &= " OR [clientesWeb-observaciones].idCliente=" & cnxWeb.idCliente
-            If cnxWeb.tienda > 0 Then Sql &= " AND [clientesWeb-observaciones].tienda=" & cnxWeb.tienda
+            Sql &= " OR observaciones.idCliente=" & cnxWeb.idCliente
+            If cnxWeb.tienda > 0 Then Sql &= " AND observaciones.tienda=" & cnxWeb.tienda
         End If
         Sql &= ")) ORDER BY fecha DESC"
         Dim idObservacion As Long = 0
