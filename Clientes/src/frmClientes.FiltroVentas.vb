@@ -62,9 +62,9 @@ Partial Public Class frmClientes
                     conceptos = conceptos & lector("Concepto") & ", "
                 End While
                 lector.Close()
-                ' Drops the trailing ", " left by the loop, so "A, B, " becomes "A, B". The
-                ' joined line concepts replace the Tipo value.
-                fila("Tipo") = conceptos.Substring(0, conceptos.Length - 2)
+                ' Drops the trailing ", " left by the loop, so "A, B, " becomes "A, B", and a
+                ' document with no lines gets "". The joined line concepts replace the Tipo value.
+                fila("Tipo") = conceptos.Substring(0, Math.Max(conceptos.Length - 2, 0))
 
                 If cliente IsNot Nothing AndAlso conexionGestion.idCliente = 0 Then
                     If tipoVenta = "Presupuestos" Then
