@@ -91,7 +91,7 @@ Public Class frmClientesRenovacion
             ' deletes the row it was made on.
             codigoSeleccionado = CLng(gridRegistros.Rows(r).Cells("Cliente").Value)
             lblNomCliente.Text = CStr(gridRegistros.Rows(r).Cells("Cliente").Value)
-            txtEmail.Text = CStr(gridRegistros.Rows(r).Cells("Email").Value)
+            txtEmail.Text = Convert.ToString(gridRegistros.Rows(r).Cells("Email").Value)
             If gridRegistros.Columns("Borrar").Index = e.ColumnIndex Then
                 If bd.Delete_BD_Local("FAC_CLIENTES", " Where idCLIENTE = " & codigoSeleccionado) <> 0 Then
                     ' Back to "nothing selected" so the reload shows all pending clients.

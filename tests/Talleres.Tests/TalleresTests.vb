@@ -214,9 +214,12 @@ Public Class TalleresTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub ClientesRenovacion_ChangesTheMailOfTheCustomer()
-        Ejecutar({"INSERT INTO fac_clientes (idcliente, email, enviados) VALUES (9168, 'viejo@talleres.test', 0)"})
+    ' The customer's row has a mail, or none (NULL).
+    <Theory>
+    <InlineData("viejo@talleres.test")>
+    <InlineData(Nothing)>
+    Public Sub ClientesRenovacion_ChangesTheMailOfTheCustomer(ByVal correo As String)
+        Ejecutar({"INSERT INTO fac_clientes (idcliente, email, enviados) VALUES (9168, @p0, 0)"}, If(correo, CObj(DBNull.Value)))
         Dim vistos As New List(Of String)
         Dim t As System.Windows.Forms.Timer = Cerrar(vistos)
         Dim f As Form = Abrir("frmClientesRenovacion")
