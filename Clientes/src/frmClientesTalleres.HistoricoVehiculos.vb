@@ -102,9 +102,9 @@ Partial Public Class frmClientesTalleres
         Dim consulta As String = "select top 1 km from VehiculosKilometros_view where codigo = " & vehiculo
         Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(consulta)
         If dr.Read Then
-            ' A DBNull Kms value becomes an empty string; with no row at all the empty default is
+            ' A DBNull km value becomes an empty string; with no row at all the empty default is
             ' returned.
-            km = IIf(IsDBNull(dr("Kms")), "", dr("Kms"))
+            km = IIf(IsDBNull(dr("km")), "", dr("km"))
         End If
         dr.Close()
         Return km
@@ -112,12 +112,12 @@ Partial Public Class frmClientesTalleres
 
     Public Function ObtenerKilometrosAnteriores(ByVal vehiculo As Long) As String
         Dim km As String = ""
-        ' Ordered by fecha ascending and only the first row is read, so this returns the earliest
-        ' of the two rows, not the latest.
-        Dim consulta As String = "select top 2 km from VehiculosKilometros_view where codigo = " & vehiculo & " order by fecha asc"
+        ' Newest first, so the second row read is the reading before the latest; with a single
+        ' reading there is none and the empty default is returned.
+        Dim consulta As String = "select top 2 km from VehiculosKilometros_view where codigo = " & vehiculo & " order by fecha desc"
         Dim dr As DataTableReader = cf.ConsultaBD_DataTableReader(consulta)
-        If dr.Read Then
-            km = IIf(IsDBNull(dr("Kms")), "", dr("Kms"))
+        If dr.Read AndAlso dr.Read Then
+            km = IIf(IsDBNull(dr("km")), "", dr("km"))
         End If
         dr.Close()
         Return km
