@@ -74,7 +74,7 @@ Partial Class frmMuestraRespuesta
         Me.Controls.Add(Me.Panel1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Name = "frmMuestraRespuesta"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "frmMuestraRespuesta"
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()

@@ -117,6 +117,17 @@ Public Class FormsTests
     End Function
 
     <Fact>
+    Public Sub MuestraRespuesta_OpensWhereItsCallerPlacesIt()
+        Dim f As New frmMuestraRespuesta(New System.Drawing.Point(40, 30), "RESPUESTA")
+        f.Show()
+        Try
+            Assert.Equal(New System.Drawing.Point(40, 30), f.Location)
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RangoClientesVendedor_HandsTheReportTheClientsOfTheSellerRange()
         Dim filas As DataTable = Mostrar(New RangoClientesVendedor, "cmdMostrar", "TextBox4=V1", "TextBox6=V1")
         Assert.Equal(New String() {"C1", "C3"}, Columna(filas, "Campo3"))
