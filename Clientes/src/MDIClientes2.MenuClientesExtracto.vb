@@ -230,7 +230,16 @@ Partial Public Class MDIClientes2
 #Region "Opciones de Menu"
     Private Sub UsoDeNotasDeCréditosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UsoDeNotasDeCréditosToolStripMenuItem.Click
         Dim f05 As New RangoUsoNCE
-        AbreForm(f05)
+        ModuloCodigo = "Rango Nota Crédito Por cliente"
+        If sentFuncion.Entrar_OpciondeMenu(UsuCodigo, ModuloCodigo, EmpCodigo, NumSistemas) = 0 Then
+            MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
+        Else
+            AbreForm(f05)
+            If sentFuncion.Otorgarpermisos_reportes(ModuloCodigo, NumSistemas, UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", f05.cmdMostrar, EmpCodigo) = False Then
+                MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Error")
+                Exit Sub
+            End If
+        End If
     End Sub
 #End Region
 

@@ -325,6 +325,21 @@ Public Class VentanaPrincipalTests
         End Using
     End Sub
 
+    ' Uso de Notas de Créditos opens its screen under its own module: a user who may not print it sees no Mostrar.
+    <Fact>
+    Public Sub Menu_UsoDeNotasDeCreditos_DaLosDerechosDeSuModulo()
+        Leer("UPDATE MODULOUSUARIO SET INFORME = 0 WHERE CODUSUARIO = 1 AND CODMODULO = (SELECT CODMODULO FROM MODULOS WHERE DESMODULO = @p0 AND CODEMPRESA = 1)", "Rango Nota Crédito Por cliente")
+        Try
+            Using m As New Clientes.MDIClientes2
+                m.Show()
+                m.UsoDeNotasDeCréditosToolStripMenuItem.PerformClick()
+                Assert.False(CType(m.MdiChildren(0), Clientes.RangoUsoNCE).cmdMostrar.Visible)
+            End Using
+        Finally
+            Leer("UPDATE MODULOUSUARIO SET INFORME = 1 WHERE CODUSUARIO = 1")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub InformeReciboMigrados_MuestraLosRecibosPorCobrador()
         ClienteConMovimientos()
