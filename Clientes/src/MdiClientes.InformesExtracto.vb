@@ -225,7 +225,7 @@ Partial Public Class MdiClientes
 
     Private Sub MenuItem115_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem115.Click
         Dim F As New ClientesCredito
-        Principal.ModuloCodigo = "Listado de Clientes por Vendedor"
+        Principal.ModuloCodigo = "Listado de Clientes por Vendedor (Créditos)"
         If sentFuncion.Entrar_OpciondeMenu(Principal.UsuCodigo, Principal.ModuloCodigo, Principal.EmpCodigo, Principal.NumSistemas) = 0 Then
             MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
             Exit Sub
