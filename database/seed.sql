@@ -123,7 +123,8 @@ INSERT INTO modulos (codmodulo, codsistemas, codempresa, nummodulo, desmodulo, c
   (93, 1, 1, '93', 'Vendedor', 1, LOCALTIMESTAMP(3)),
   (94, 1, 1, '94', 'Zona', 1, LOCALTIMESTAMP(3)),
   (95, 1, 1, '95', 'Rango Nota Crédito Por cliente', 1, LOCALTIMESTAMP(3)),
-  (96, 1, 1, '96', 'Listado de Clientes por Vendedor (Créditos)', 1, LOCALTIMESTAMP(3));
+  (96, 1, 1, '96', 'Listado de Clientes por Vendedor (Créditos)', 1, LOCALTIMESTAMP(3)),
+  (97, 1, 1, '97', 'Rango de Geografía', 1, LOCALTIMESTAMP(3));
 
 INSERT INTO modulousuario (codmodulo, codusuario, codempresa, consultar, insertar, modificar, eliminar, informe, fecgra)
 SELECT codmodulo, 1, 1, 1, 1, 1, 1, 1, LOCALTIMESTAMP(3) FROM modulos WHERE codempresa = 1;

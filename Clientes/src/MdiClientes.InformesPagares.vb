@@ -214,19 +214,32 @@ Partial Public Class MdiClientes
     End Sub
 
     ''' <summary>
-    ''' The country, zone, department and city reports are delegated to their own routines. Unlike
-    ''' the other entries, none of these handlers sets Principal.ModuloCodigo or calls
-    ''' Entrar_OpciondeMenu.
+    ''' The country, zone and city reports are delegated to their own routines. Unlike the other
+    ''' entries, none of these handlers sets Principal.ModuloCodigo or calls Entrar_OpciondeMenu;
+    ''' the department entry opens RangoGeografia under its module, as the other entries do.
     ''' </summary>
     Private Sub MenuItem56_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuInformePais.Click
         InformePais()
     End Sub
     Private Sub MenuItem57_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuInformeDepartamento.Click
 
-        ' No access check or button permissions are applied before this window opens.
         Dim frm As New RangoGeografia
+        Principal.ModuloCodigo = "Rango de Geografía"
+
+        Dim encontro As Long
+        encontro = sentFuncion.Entrar_OpciondeMenu(Principal.UsuCodigo, Principal.ModuloCodigo, Principal.EmpCodigo, Principal.NumSistemas)
+        If encontro = 0 Then
+            MsgBox("Acceso Denegado", MsgBoxStyle.Critical, "Control de Acceso")
+            Exit Sub
+        End If
         AbreForm(frm)
 
+        Dim otorgo As Boolean
+        otorgo = sentFuncion.Otorgarpermisos_reportes(Principal.ModuloCodigo, Principal.NumSistemas, Principal.UsuCodigo, "MODULOS", "USUARIO", "SISTEMAS", "MODULOUSUARIO", frm.cmdRango, Principal.EmpCodigo)
+
+        If otorgo = False Then
+            MsgBox("Usuario no tiene Permiso", MsgBoxStyle.Information, "Error")
+        End If
     End Sub
     Private Sub MenuInformeZona_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuInformeZona.Click
         InformeZona()

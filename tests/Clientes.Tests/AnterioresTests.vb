@@ -366,6 +366,25 @@ Public Class AnterioresTests
         End Try
     End Sub
 
+    ' Por Vendedor (Créditos) and Geografía > Departamento open their screens under their own modules:
+    ' a user who may not print them sees no Mostrar.
+    <Fact>
+    Public Sub MdiClientes_CreditosYGeografia_DanLosDerechosDeSuModulo()
+        Leer("UPDATE MODULOUSUARIO SET INFORME = 0 WHERE CODUSUARIO = 1 AND CODMODULO IN (SELECT CODMODULO FROM MODULOS WHERE DESMODULO IN (@p0, @p1) AND CODEMPRESA = 1)",
+             "Listado de Clientes por Vendedor (Créditos)", "Rango de Geografía")
+        Try
+            Using m As New Clientes.MdiClientes
+                m.Show()
+                m.MenuItem115.PerformClick()
+                m.MenuInformeDepartamento.PerformClick()
+                Assert.False(CType(Array.Find(m.MdiChildren, Function(f) TypeOf f Is Clientes.ClientesCredito), Clientes.ClientesCredito).cmdMostrar.Visible)
+                Assert.False(CType(Array.Find(m.MdiChildren, Function(f) TypeOf f Is Clientes.RangoGeografia), Clientes.RangoGeografia).cmdRango.Visible)
+            End Using
+        Finally
+            Leer("UPDATE MODULOUSUARIO SET INFORME = 1 WHERE CODUSUARIO = 1")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MdiClientes_InformeZona_ListaLasZonasDeLaEmpresa()
         Dim cod As Long = CLng(Leer("SELECT ISNULL(MAX(CODZONA), 0) + 1 AS C FROM ZONA").Rows(0)(0))
