@@ -359,17 +359,21 @@ Partial Public Class CambioCheque
         ' An empty bank field is reported as a code that does not exist.
         If TextBox9.Text = "" Then
             Mensaje("El código de Banco ingresado no existe")
+            txtFocus.Text = "nolimpia"
             TextBox9.Focus()
 
         ElseIf TextBox19.Text.Trim = "" Then
             Mensaje("Ingrese el Número de Cheque")
+            txtFocus.Text = "nolimpia"
             TextBox19.Focus()
         ElseIf TextBox15.Text = "" Then
             Mensaje("Ingrese la Moneda del Cheque")
+            txtFocus.Text = "nolimpia"
             TextBox15.Focus()
 
         ElseIf CDate(Fecha2.Text) < CDate(Fecha1.Text) Then
             Mensaje("Fecha de Vencimiento no puede ser menor a la Fecha de Ingreso")
+            txtFocus.Text = "nolimpia"
             TextBox19.Focus()
 
         ElseIf TxtMoneda6.Text = 0 Then
@@ -378,9 +382,11 @@ Partial Public Class CambioCheque
             TxtMoneda6.Focus()
         ElseIf TextBox22.Text = "" Then
             Mensaje("Ingrese el Estado")
+            txtFocus.Text = "nolimpia"
             TextBox22.Focus()
         ElseIf TextBox21.Text = "" Then
             Mensaje("Ingrese el Librador")
+            txtFocus.Text = "nolimpia"
             TextBox21.Focus()
 
         Else
@@ -414,8 +420,9 @@ Partial Public Class CambioCheque
         End If
 
         ' These checks are separate Ifs, not ElseIf, so the "linea" branch above rewrites the
-        ' marker and this branch then runs in the same call. Adding a line is therefore always
-        ' followed by clearing the entry fields for the next one.
+        ' marker and this branch then runs in the same call. Adding a line is therefore followed
+        ' by clearing the entry fields for the next one; a line agregarDetalle refuses leaves
+        ' "nolimpia" instead, and its fields stay.
         If txtFocus.Text = "agregarNuevoDetalle()" Then
             agregarNuevoDetalle()
             TextBox24.Focus()

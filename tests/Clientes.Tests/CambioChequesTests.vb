@@ -201,4 +201,25 @@ Public Class CambioChequesTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CambioCheque_KeepsTheLineWhoseChequeNumberIsMissing()
+        Dim t As System.Windows.Forms.Timer = Responder()
+        Dim f As New CambioCheque
+        Try
+            f.Show()
+            filtro = "CH981"
+            CType(f.Controls.Find("RadioButton2", True)(0), RadioButton).Checked = True
+            CType(f.Controls.Find("cmdBuscar", True)(0), Button).PerformClick()
+            f.Controls.Find("TextBox24", True)(0).CausesValidation = False
+            Escribir(f, "TextBox24=CH8|2", "TxtMoneda6=60.000", "TextBox9=B98|9811", "TextBox19=", "TextBox21=L98|9811", "txtFocus=linea")
+            ' Enter on the drawer's name: txtFocus gets the focus with "linea".
+            GetType(Control).GetMethod("OnGotFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Controls.Find("txtFocus", True)(0), New Object() {EventArgs.Empty})
+            Assert.Equal("B98", f.Controls.Find("TextBox9", True)(0).Text)
+            Assert.Equal("L98", f.Controls.Find("TextBox21", True)(0).Text)
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
 End Class
