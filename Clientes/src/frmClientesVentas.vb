@@ -23,7 +23,9 @@ Partial Public Class frmClientes
 
         Dim Sql As String = ""
         'Aux ver anticipo
-        Sql = "SELECT * FROM anticipos WHERE PresupuestoAlbaran='" & campo_referencia & "' AND borrado=0 AND codcliente=" & Codigo_Cliente
+        Sql = "SELECT * FROM anticipos WHERE PresupuestoAlbaran=@PresupuestoAlbaran AND borrado=0 AND codcliente=" & Codigo_Cliente
+        Dim cmdAnticipos As New SqlClient.SqlCommand(Sql)
+        cmdAnticipos.Parameters.AddWithValue("@PresupuestoAlbaran", PresupuestoAlbaran)
 
         Dim dt_aux As New DataTable
         dt_aux.Columns.Add("id")
@@ -38,7 +40,7 @@ Partial Public Class frmClientes
         dt_aux.Columns.Add("Formas_Pago")
         dt_aux.Columns.Add("Codigo_Cliente")
 
-        Dim dtRRaux As Data.DataTableReader = cnn.ConsultaBD_DataTableReader(Sql)
+        Dim dtRRaux As Data.DataTableReader = cnn.ConsultaBD_DataTableReader(cmdAnticipos)
         Dim Filtro_Clientes As String, Campos As String
         Dim Saldo As Double, Acumulado As Double, Total_Factura As Double, Total_Cobros As Double
 
