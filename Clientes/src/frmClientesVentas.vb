@@ -137,7 +137,7 @@ Partial Public Class frmClientes
         Total_Pendiente_Cobro = Total_Factura - Total_Cobros
         Grid.DataSource = dt_aux
         ' An empty ledger or a zero final balance gives "Cobrado".
-        If Saldo < 0 Then
+        If Saldo > 0 Then
             Texto_Bizum = "Pdte."
         Else
             Texto_Bizum = "Cobrado"
