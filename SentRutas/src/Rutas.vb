@@ -34,10 +34,12 @@ Public Class Rutas
         ' command carries that transaction.
         cmd.Transaction = myTrans
 
-        ' The new key is one above what Maximo returns for codRuta in Rutas, so a result of 41
-        ' stores route 42.
+        ' The new key is one above the highest codRuta in Rutas, so a highest of 41 stores route
+        ' 42. It is read in the insert's transaction, locked to its end, so two users never get
+        ' the same one.
         Try
-            CodRuta = sentFuncion.Maximo("codRuta", "Rutas") + 1
+            cmd.CommandText = "SELECT ISNULL(MAX(codRuta), 0) + 1 FROM Rutas WITH (UPDLOCK, HOLDLOCK)"
+            CodRuta = cmd.ExecuteScalar()
 
             sql = ""
             ' FecGra takes the database server's clock, not the client's.
