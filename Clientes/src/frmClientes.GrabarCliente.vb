@@ -15,35 +15,36 @@ Partial Public Class frmClientes
         Dim guardado As Boolean = False
         If ComprobarDatosObligatorios() Then
             Dim sql As String = ""
-            sql &= "nombre='" & txtNombre.Text & "'"
-            sql &= ", nom_comercial='" & txtNomComercial.Text & "'"
-            sql &= ", cif='" & txtCif.Text & "'"
-            sql &= ", telefono='" & txtTelefono.Text & "'"
-            sql &= ", telefono2='" & txtTelefono2.Text & "'"
-            sql &= ", movil='" & txtMovil.Text & "'"
-            sql &= ", email='" & txtEmail.Text & "'"
-            sql &= ", web='" & txtWeb.Text & "'"
+            Dim cmd As New SqlClient.SqlCommand
+            sql &= Campo(cmd, "nombre", txtNombre.Text)
+            sql &= ", " & Campo(cmd, "nom_comercial", txtNomComercial.Text)
+            sql &= ", " & Campo(cmd, "cif", txtCif.Text)
+            sql &= ", " & Campo(cmd, "telefono", txtTelefono.Text)
+            sql &= ", " & Campo(cmd, "telefono2", txtTelefono2.Text)
+            sql &= ", " & Campo(cmd, "movil", txtMovil.Text)
+            sql &= ", " & Campo(cmd, "email", txtEmail.Text)
+            sql &= ", " & Campo(cmd, "web", txtWeb.Text)
 
-            sql &= ", dir_fac='" & txtDirFact.Text & "'"
-            sql &= ", pob_fac='" & txtPobFact.Text & "'"
-            sql &= ", prov_fac='" & txtProvFact.Text & "'"
-            sql &= ", cp_fac='" & txtCPFact.Text & "'"
-            sql &= ", pais_fac='" & cbPais_Fact.Text & "'"
+            sql &= ", " & Campo(cmd, "dir_fac", txtDirFact.Text)
+            sql &= ", " & Campo(cmd, "pob_fac", txtPobFact.Text)
+            sql &= ", " & Campo(cmd, "prov_fac", txtProvFact.Text)
+            sql &= ", " & Campo(cmd, "cp_fac", txtCPFact.Text)
+            sql &= ", " & Campo(cmd, "pais_fac", cbPais_Fact.Text)
 
-            sql &= ", dir_fis='" & txtDirEnt.Text & "'"
-            sql &= ", pob_fis='" & txtPobEnt.Text & "'"
-            sql &= ", prov_fis='" & txtProvEnt.Text & "'"
-            sql &= ", cp_fis='" & txtCPEnt.Text & "'"
-            sql &= ", pais_fis='" & cbPais_Ent.Text & "'"
+            sql &= ", " & Campo(cmd, "dir_fis", txtDirEnt.Text)
+            sql &= ", " & Campo(cmd, "pob_fis", txtPobEnt.Text)
+            sql &= ", " & Campo(cmd, "prov_fis", txtProvEnt.Text)
+            sql &= ", " & Campo(cmd, "cp_fis", txtCPEnt.Text)
+            sql &= ", " & Campo(cmd, "pais_fis", cbPais_Ent.Text)
 
-            sql &= ", tipo_cliente='" & IIf(cbTipoCliente.SelectedValue Is Nothing, vNullInt, cbTipoCliente.SelectedValue) & "'"
+            sql &= ", " & Campo(cmd, "tipo_cliente", IIf(cbTipoCliente.SelectedValue Is Nothing, vNullInt, cbTipoCliente.SelectedValue))
             If lblInfoDistribucion.Tag > vFalso Then
-                sql &= ", distribuidor_entidad='" & lblInfoDistribucion.Tag & "'"
+                sql &= ", " & Campo(cmd, "distribuidor_entidad", lblInfoDistribucion.Tag)
             Else
-                sql &= ", distribuidor_entidad=" & vNullInt & ""
+                sql &= ", " & Campo(cmd, "distribuidor_entidad", vNullInt)
             End If
-            sql &= ", es_distribuidor='" & CInt(chkDistribuidor.Checked) & "'"
-            sql &= ", zona='" & IIf(cbZona.SelectedValue Is Nothing, vNullInt, cbZona.SelectedValue) & "'"
+            sql &= ", " & Campo(cmd, "es_distribuidor", CInt(chkDistribuidor.Checked))
+            sql &= ", " & Campo(cmd, "zona", IIf(cbZona.SelectedValue Is Nothing, vNullInt, cbZona.SelectedValue))
 
             Dim codFpagoAux As Long = vNullInt
             If IsDBNull(cbFPago.SelectedValue) = False Then
@@ -51,28 +52,28 @@ Partial Public Class frmClientes
                     codFpagoAux = cbFPago.SelectedValue
                 End If
             End If
-            sql &= ", cod_fpago='" & codFpagoAux & "'"
+            sql &= ", " & Campo(cmd, "cod_fpago", codFpagoAux)
 
-            sql &= ", nombre_banco='" & txtNomBanco.Text & "'"
-            sql &= ", iban='" & txtIBAN.Text & "'"
-            sql &= ", swift='" & txtSwift.Text & "'"
-            sql &= ", cta_contable='" & Trim(txtCuenta.Text) & "'"
+            sql &= ", " & Campo(cmd, "nombre_banco", txtNomBanco.Text)
+            sql &= ", " & Campo(cmd, "iban", txtIBAN.Text)
+            sql &= ", " & Campo(cmd, "swift", txtSwift.Text)
+            sql &= ", " & Campo(cmd, "cta_contable", Trim(txtCuenta.Text))
 
-            sql &= ", f_vencimientos='" & IIf(cbVencimientos.SelectedValue Is Nothing, vNullInt, cbVencimientos.SelectedValue) & "'"
-            sql &= ", portes='" & IIf(cbPortes.Text = vCadenaVacia, vCadenaVacia, cbPortes.Text) & "'"
-            sql &= ", transportista='" & IIf(cbTransportista.SelectedValue Is Nothing, vNullInt, cbTransportista.SelectedValue) & "'"
-            sql &= ", riesgo_max='" & IIf(txtRiesgoMaximo.Text = vCadenaVacia, 0, txtRiesgoMaximo.Text) & "'"
-            sql &= ", contacto='" & txtContacto.Text & "'"
-            sql &= ", no_atender='" & chkNoAtender.Checked & "'"
-            sql &= ", cliente_muerto='" & chkClienteMuerto.Checked & "'"
-            sql &= ", vip='" & chkVip.Checked & "'"
+            sql &= ", " & Campo(cmd, "f_vencimientos", IIf(cbVencimientos.SelectedValue Is Nothing, vNullInt, cbVencimientos.SelectedValue))
+            sql &= ", " & Campo(cmd, "portes", IIf(cbPortes.Text = vCadenaVacia, vCadenaVacia, cbPortes.Text))
+            sql &= ", " & Campo(cmd, "transportista", IIf(cbTransportista.SelectedValue Is Nothing, vNullInt, cbTransportista.SelectedValue))
+            sql &= ", " & Campo(cmd, "riesgo_max", IIf(txtRiesgoMaximo.Text = vCadenaVacia, 0, txtRiesgoMaximo.Text))
+            sql &= ", " & Campo(cmd, "contacto", txtContacto.Text)
+            sql &= ", " & Campo(cmd, "no_atender", chkNoAtender.Checked)
+            sql &= ", " & Campo(cmd, "cliente_muerto", chkClienteMuerto.Checked)
+            sql &= ", " & Campo(cmd, "vip", chkVip.Checked)
 
-            sql &= ", descuento='" & IIf(txtDescuento.Text.Length = 0, vCeroDecimal, txtDescuento.Text) & "'"
-            sql &= ", pago_credito='" & optCredito.Checked & "'"
+            sql &= ", " & Campo(cmd, "descuento", IIf(txtDescuento.Text.Length = 0, vCeroDecimal, txtDescuento.Text))
+            sql &= ", " & Campo(cmd, "pago_credito", optCredito.Checked)
 
-            sql &= ", venc_1='" & IIf(txtVenc1.Text.Length = vNullInt, vNullInt0, txtVenc1.Text) & "'"
-            sql &= ", venc_2='" & IIf(txtVenc2.Text.Length = vNullInt, vNullInt0, txtVenc2.Text) & "'"
-            sql &= ", venc_3='" & IIf(txtVenc3.Text.Length = vNullInt, vNullInt0, txtVenc3.Text) & "'"
+            sql &= ", " & Campo(cmd, "venc_1", IIf(txtVenc1.Text.Length = vNullInt, vNullInt0, txtVenc1.Text))
+            sql &= ", " & Campo(cmd, "venc_2", IIf(txtVenc2.Text.Length = vNullInt, vNullInt0, txtVenc2.Text))
+            sql &= ", " & Campo(cmd, "venc_3", IIf(txtVenc3.Text.Length = vNullInt, vNullInt0, txtVenc3.Text))
 
             Dim codTarifaAux As Long = vNullInt
             If IsDBNull(cbTarifas.SelectedValue) = False Then
@@ -80,7 +81,7 @@ Partial Public Class frmClientes
                     codTarifaAux = cbTarifas.SelectedValue
                 End If
             End If
-            sql &= ", tarifa_distri='" & codTarifaAux & "'"
+            sql &= ", " & Campo(cmd, "tarifa_distri", codTarifaAux)
 
             Dim codEmpleadoAux As Long = vNullInt
             If IsDBNull(cbEmpleados.SelectedValue) = False Then
@@ -88,50 +89,51 @@ Partial Public Class frmClientes
                     codEmpleadoAux = cbEmpleados.SelectedValue
                 End If
             End If
-            sql &= ", empleado_visita='" & codEmpleadoAux & "'"
+            sql &= ", " & Campo(cmd, "empleado_visita", codEmpleadoAux)
 
-            sql &= ", email2='" & IIf(txtEmail2.Text.Length = vNullInt, vCadenaVacia, txtEmail2.Text) & "'"
-            sql &= ", facebook='" & IIf(txtFacebook.Text.Length = vNullInt, vCadenaVacia, txtFacebook.Text) & "'"
-            sql &= ", twitter='" & IIf(txtTwitter.Text.Length = vNullInt, vCadenaVacia, txtTwitter.Text) & "'"
-            sql &= ", whatsapp='" & IIf(txtWhatsapp.Text.Length = vNullInt, vCadenaVacia, txtWhatsapp.Text) & "'"
-            sql &= ", line='" & IIf(txtLine.Text.Length = vNullInt, vCadenaVacia, txtLine.Text) & "'"
-            sql &= ", youtube='" & IIf(txtYoutube.Text.Length = vNullInt, vCadenaVacia, txtYoutube.Text) & "'"
+            sql &= ", " & Campo(cmd, "email2", IIf(txtEmail2.Text.Length = vNullInt, vCadenaVacia, txtEmail2.Text))
+            sql &= ", " & Campo(cmd, "facebook", IIf(txtFacebook.Text.Length = vNullInt, vCadenaVacia, txtFacebook.Text))
+            sql &= ", " & Campo(cmd, "twitter", IIf(txtTwitter.Text.Length = vNullInt, vCadenaVacia, txtTwitter.Text))
+            sql &= ", " & Campo(cmd, "whatsapp", IIf(txtWhatsapp.Text.Length = vNullInt, vCadenaVacia, txtWhatsapp.Text))
+            sql &= ", " & Campo(cmd, "line", IIf(txtLine.Text.Length = vNullInt, vCadenaVacia, txtLine.Text))
+            sql &= ", " & Campo(cmd, "youtube", IIf(txtYoutube.Text.Length = vNullInt, vCadenaVacia, txtYoutube.Text))
 
-            sql &= ", ning_recargo='" & IIf(optNingunRecargo.Checked, vCierto, vFalso) & "'"
-            sql &= ", irpf='" & IIf(optIRPF.Checked, vCierto, vFalso) & "'"
+            sql &= ", " & Campo(cmd, "ning_recargo", IIf(optNingunRecargo.Checked, vCierto, vFalso))
+            sql &= ", " & Campo(cmd, "irpf", IIf(optIRPF.Checked, vCierto, vFalso))
             '' Recargos
             If optNingunRecargo.Checked Then
-                sql &= ", recargo='" & vCeroDecimal & "'"
-                sql &= ", r_equiv='" & vFalso & "'"
+                sql &= ", " & Campo(cmd, "recargo", vCeroDecimal)
+                sql &= ", " & Campo(cmd, "r_equiv", vFalso)
             ElseIf optIRPF.Checked Then
-                sql &= ", recargo='" & IIf(txtRecargo.Text.Length = 0, vCeroDecimal, txtRecargo.Text) & "'"
-                sql &= ", r_equiv='" & vFalso & "'"
+                sql &= ", " & Campo(cmd, "recargo", IIf(txtRecargo.Text.Length = 0, vCeroDecimal, txtRecargo.Text))
+                sql &= ", " & Campo(cmd, "r_equiv", vFalso)
             ElseIf optREquiv.Checked Then
-                sql &= ", recargo='" & IIf(txtRecargo.Text.Length = 0, vCeroDecimal, txtRecargo.Text) & "'"
-                sql &= ", r_equiv='" & vCierto & "'"
+                sql &= ", " & Campo(cmd, "recargo", IIf(txtRecargo.Text.Length = 0, vCeroDecimal, txtRecargo.Text))
+                sql &= ", " & Campo(cmd, "r_equiv", vCierto)
             End If
 
             If TieneHonorarios Then
-                sql &= ", honorarios='" & IIf(chkGenerico.Checked, vFalso, vVerdadero) & "'"
+                sql &= ", " & Campo(cmd, "honorarios", IIf(chkGenerico.Checked, vFalso, vVerdadero))
             End If
-            sql &= ", es_extranjero='" & chkEsExtranjero.Checked & "'"
+            sql &= ", " & Campo(cmd, "es_extranjero", chkEsExtranjero.Checked)
 
             If codigo = vNullInt Then
                 ' The new code is kept only once the insert has not thrown, so a save after a failed
                 ' insert inserts the customer again instead of updating a row that does not exist.
                 Dim codigoNuevo As Long = ProximoCod()
-                sql &= ", codigo='" & codigoNuevo & "'"
-                sql &= ", fecha_alta= '" & Date.Now.ToString(formatoFechaAnyoMesDiaMinusculas) & "'"
+                sql &= ", " & Campo(cmd, "codigo", codigoNuevo)
+                sql &= ", " & Campo(cmd, "fecha_alta", Date.Now.ToString(formatoFechaAnyoMesDiaMinusculas))
 
-                Dim filasInsertadas As Integer = conect.Insert_BD_Local(ConstantesVentas.tablas.clientes, sql, "")
+                Dim filasInsertadas As Integer = InsertarCampos(conect, ConstantesVentas.tablas.clientes, sql, cmd)
                 codigo = codigoNuevo
                 If filasInsertadas = vCeroEntero Then
-                    Dim sql_incidencia As String = "fecha_alta='" & Date.Now.ToString(formatoFechaAnyoMesDiaMinusculas) & "'"
-                    sql_incidencia &= ", hora='" & Date.Now.ToShortTimeString & "'"
-                    sql_incidencia &= ", descripcion='" & txtNombre.Text & "'"
-                    sql_incidencia &= ", empleado='" & usuario.codigo & "'"
+                    Dim cmdIncidencia As New SqlClient.SqlCommand
+                    Dim sql_incidencia As String = Campo(cmdIncidencia, "fecha_alta", Date.Now.ToString(formatoFechaAnyoMesDiaMinusculas))
+                    sql_incidencia &= ", " & Campo(cmdIncidencia, "hora", Date.Now.ToShortTimeString)
+                    sql_incidencia &= ", " & Campo(cmdIncidencia, "descripcion", txtNombre.Text)
+                    sql_incidencia &= ", " & Campo(cmdIncidencia, "empleado", usuario.codigo)
 
-                    Dim resultadoIncidencia As Integer = conect.Insert_BD_Local("incidencias", sql_incidencia, "")
+                    Dim resultadoIncidencia As Integer = InsertarCampos(conect, "incidencias", sql_incidencia, cmdIncidencia)
 
                     guardado = Imprimir.vCierto
 
@@ -162,7 +164,7 @@ Partial Public Class frmClientes
                     End If
                 End If
             Else
-                If conect.Update_BD_Local(ConstantesVentas.tablas.clientes, sql, ConstantesVentas.clientes.codigo & cIgual & codigo) = vCeroEntero Then
+                If ActualizarCampos(conect, ConstantesVentas.tablas.clientes, sql, ConstantesVentas.clientes.codigo & cIgual & codigo, cmd) = vCeroEntero Then
                     guardado = True
                     conect.GenerarIncidencia(ConstantesVentas.tablas.clientes, vCadenaVacia, vCadenaVacia, vCadenaVacia, ConstantesIncidencia.tipos.MODIFICACION, usuario.codigo, Clientes_Ventas.descripcion.MODIFICACION & cEspacioBlanco & txtNombre.Text)
                 End If
@@ -181,6 +183,26 @@ Partial Public Class frmClientes
             MenosDatos(cmdMenosDatos, vCierto)
         End If
         Return guardado
+    End Function
+
+    ' "columna=@columna" for a list of values as Insert_BD_Local and Update_BD_Local take it: the value
+    ' goes as the parameter @columna, as the text it reads as.
+    Private Shared Function Campo(ByVal cmd As SqlClient.SqlCommand, ByVal columna As String, ByVal valor As Object) As String
+        cmd.Parameters.AddWithValue("@" & columna, CStr(valor))
+        Return columna & "=@" & columna
+    End Function
+
+    ' The INSERT that Insert_BD_Local makes of the list, run with cmd's parameters.
+    Private Shared Function InsertarCampos(ByVal bd As ConexionBD.ConexionBD, ByVal tabla As String, ByVal campos As String, ByVal cmd As SqlClient.SqlCommand) As Integer
+        Dim pares As IEnumerable(Of String()) = campos.Split(","c).Where(Function(c) c.Trim() <> "").Select(Function(c) c.Split("="c))
+        cmd.CommandText = "INSERT INTO " & tabla & " (" & String.Join(", ", pares.Select(Function(p) p(0).Trim())) & ") VALUES (" & String.Join(", ", pares.Select(Function(p) p(1).Trim())) & ")"
+        Return bd.GrabacionBD(cmd)
+    End Function
+
+    ' The UPDATE that Update_BD_Local makes of the list and the condition, run with cmd's parameters.
+    Private Shared Function ActualizarCampos(ByVal bd As ConexionBD.ConexionBD, ByVal tabla As String, ByVal campos As String, ByVal condicion As String, ByVal cmd As SqlClient.SqlCommand) As Integer
+        cmd.CommandText = "UPDATE " & tabla & " SET " & campos.Trim().TrimEnd(","c) & " WHERE " & condicion
+        Return bd.GrabacionBD(cmd)
     End Function
 #End Region
 End Class
