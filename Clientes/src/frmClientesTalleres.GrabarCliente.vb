@@ -39,41 +39,42 @@ Partial Public Class frmClientesTalleres
 
 
             Dim sql As String = ""
-            sql = sql & "nombre='" & txtNombre.Text & "',"
-            sql = sql & "nom_comercial='" & txtNomComercial.Text & "',"
-            sql = sql & "cif='" & txtCif.Text & "',"
-            sql = sql & "telefono='" & txtTelefono.Text & "',"
-            sql = sql & "telefono2='" & txtTelefono2.Text & "',"
-            sql = sql & "movil='" & txtMovil.Text & "',"
-            sql = sql & "email='" & txtEmail.Text & "',"
-            sql = sql & "web='" & txtWeb.Text & "',"
+            Dim cmd As New SqlCommand
+            sql = sql & Campo(cmd, "nombre", txtNombre.Text) & ","
+            sql = sql & Campo(cmd, "nom_comercial", txtNomComercial.Text) & ","
+            sql = sql & Campo(cmd, "cif", txtCif.Text) & ","
+            sql = sql & Campo(cmd, "telefono", txtTelefono.Text) & ","
+            sql = sql & Campo(cmd, "telefono2", txtTelefono2.Text) & ","
+            sql = sql & Campo(cmd, "movil", txtMovil.Text) & ","
+            sql = sql & Campo(cmd, "email", txtEmail.Text) & ","
+            sql = sql & Campo(cmd, "web", txtWeb.Text) & ","
 
-            sql = sql & "direccion_fact='" & txtDirFact.Text & "',"
-            sql = sql & "poblacion_fact='" & txtPobFact.Text & "',"
-            sql = sql & "provincia_fact='" & txtProvFact.Text & "',"
-            sql = sql & "cp_fact='" & txtCPFact.Text & "',"
-            sql = sql & "id_pais_fact='" & cbPais_Fact.Text & "',"
+            sql = sql & Campo(cmd, "direccion_fact", txtDirFact.Text) & ","
+            sql = sql & Campo(cmd, "poblacion_fact", txtPobFact.Text) & ","
+            sql = sql & Campo(cmd, "provincia_fact", txtProvFact.Text) & ","
+            sql = sql & Campo(cmd, "cp_fact", txtCPFact.Text) & ","
+            sql = sql & Campo(cmd, "id_pais_fact", cbPais_Fact.Text) & ","
 
-            sql = sql & "direccion_ent='" & txtDirEnt.Text & "',"
-            sql = sql & "poblacion_ent='" & txtPobEnt.Text & "',"
-            sql = sql & "provincia_ent='" & txtProvEnt.Text & "',"
-            sql = sql & "cp_ent='" & txtCPEnt.Text & "',"
-            sql = sql & "id_pais_ent='" & cbPais_Ent.Text & "',"
+            sql = sql & Campo(cmd, "direccion_ent", txtDirEnt.Text) & ","
+            sql = sql & Campo(cmd, "poblacion_ent", txtPobEnt.Text) & ","
+            sql = sql & Campo(cmd, "provincia_ent", txtProvEnt.Text) & ","
+            sql = sql & Campo(cmd, "cp_ent", txtCPEnt.Text) & ","
+            sql = sql & Campo(cmd, "id_pais_ent", cbPais_Ent.Text) & ","
 
-            sql = sql & "tipo_cliente='" & IIf(cbTipoCliente.SelectedValue Is Nothing, tiClientes.Normal, cbTipoCliente.SelectedValue) & "',"
+            sql = sql & Campo(cmd, "tipo_cliente", IIf(cbTipoCliente.SelectedValue Is Nothing, tiClientes.Normal, cbTipoCliente.SelectedValue)) & ","
 
             If lblInfoDistribucion.Tag > 0 Then
-                sql = sql & "id_distri_principal='" & lblInfoDistribucion.Tag & "',"
+                sql = sql & Campo(cmd, "id_distri_principal", lblInfoDistribucion.Tag) & ","
             Else
                 sql = sql & "id_distri_principal=NULL,"
             End If
             If chkDistribuidor.Checked Then
-                sql = sql & "es_distribuidor='True',"
+                sql = sql & Campo(cmd, "es_distribuidor", "True") & ","
             Else
-                sql = sql & "es_distribuidor='False',"
+                sql = sql & Campo(cmd, "es_distribuidor", "False") & ","
             End If
 
-            sql = sql & "zona='" & IIf(cbZona.SelectedValue Is Nothing, tiZonas.Normal, cbZona.SelectedValue) & "',"
+            sql = sql & Campo(cmd, "zona", IIf(cbZona.SelectedValue Is Nothing, tiZonas.Normal, cbZona.SelectedValue)) & ","
 
 
             Dim dfPago As Long = datoNulo
@@ -81,67 +82,67 @@ Partial Public Class frmClientesTalleres
                 dfPago = cbFPago.SelectedValue
             End If
 
-            sql = sql & "id_forma_pago='" & dfPago & "',"
-            sql = sql & "banco='" & txtNomBanco.Text & "',"
-            sql = sql & "iban='" & txtIBAN.Text & "',"
-            sql = sql & "swift='" & txtSwift.Text & "',"
-            sql = sql & "cuenta_bancaria='" & Trim(txtCuenta.Text) & "',"
-            sql = sql & "id_vencimiento='" & IIf(cbVencimientos.SelectedValue Is Nothing, tiVencimientos.FechaFactura, cbVencimientos.SelectedValue) & "',"
-            sql = sql & "portes='" & IIf(cbPortes.Text = "", "", cbPortes.Text) & "',"
-            sql = sql & "id_transportista='" & IIf(cbTransportista.SelectedValue Is Nothing, tiTransportistas.Normal, cbTransportista.SelectedValue) & "',"
-            sql = sql & "riesgo_concedido='" & IIf(txtRiesgoMaximo.Text = "", datoNulo, txtRiesgoMaximo.Text) & "',"
-            sql = sql & "persona_contacto='" & txtContacto.Text & "',"
-            sql = sql & "no_atender='" & CStr(chkNoAtender.Checked) & "',"
-            sql = sql & "cliente_muerto='" & CStr(chkClienteMuerto.Checked) & "',"
-            sql = sql & "cliente_vip='" & CStr(chkVip.Checked) & "',"
+            sql = sql & Campo(cmd, "id_forma_pago", dfPago) & ","
+            sql = sql & Campo(cmd, "banco", txtNomBanco.Text) & ","
+            sql = sql & Campo(cmd, "iban", txtIBAN.Text) & ","
+            sql = sql & Campo(cmd, "swift", txtSwift.Text) & ","
+            sql = sql & Campo(cmd, "cuenta_bancaria", Trim(txtCuenta.Text)) & ","
+            sql = sql & Campo(cmd, "id_vencimiento", IIf(cbVencimientos.SelectedValue Is Nothing, tiVencimientos.FechaFactura, cbVencimientos.SelectedValue)) & ","
+            sql = sql & Campo(cmd, "portes", IIf(cbPortes.Text = "", "", cbPortes.Text)) & ","
+            sql = sql & Campo(cmd, "id_transportista", IIf(cbTransportista.SelectedValue Is Nothing, tiTransportistas.Normal, cbTransportista.SelectedValue)) & ","
+            sql = sql & Campo(cmd, "riesgo_concedido", IIf(txtRiesgoMaximo.Text = "", datoNulo, txtRiesgoMaximo.Text)) & ","
+            sql = sql & Campo(cmd, "persona_contacto", txtContacto.Text) & ","
+            sql = sql & Campo(cmd, "no_atender", CStr(chkNoAtender.Checked)) & ","
+            sql = sql & Campo(cmd, "cliente_muerto", CStr(chkClienteMuerto.Checked)) & ","
+            sql = sql & Campo(cmd, "cliente_vip", CStr(chkVip.Checked)) & ","
 
 
-            sql = sql & "descuento='" & IIf(txtDescuento.Text.Length = datoNulo, CStr(datoNulo), txtDescuento.Text) & "',"
+            sql = sql & Campo(cmd, "descuento", IIf(txtDescuento.Text.Length = datoNulo, CStr(datoNulo), txtDescuento.Text)) & ","
 
-            sql = sql & "avisar_financiera='" & CStr(optCredito.Checked) & "',"
+            sql = sql & Campo(cmd, "avisar_financiera", CStr(optCredito.Checked)) & ","
 
-            sql = sql & "venc_1='" & IIf(txtVenc1.Text.Length = datoNulo, datoNulo, txtVenc1.Text) & "',"
-            sql = sql & "venc_2='" & IIf(txtVenc2.Text.Length = datoNulo, datoNulo, txtVenc2.Text) & "',"
-            sql = sql & "venc_3='" & IIf(txtVenc3.Text.Length = datoNulo, datoNulo, txtVenc3.Text) & "',"
+            sql = sql & Campo(cmd, "venc_1", IIf(txtVenc1.Text.Length = datoNulo, datoNulo, txtVenc1.Text)) & ","
+            sql = sql & Campo(cmd, "venc_2", IIf(txtVenc2.Text.Length = datoNulo, datoNulo, txtVenc2.Text)) & ","
+            sql = sql & Campo(cmd, "venc_3", IIf(txtVenc3.Text.Length = datoNulo, datoNulo, txtVenc3.Text)) & ","
 
             Dim Tarifa As Long = datoNulo
             If IsDBNull(cbTarifas.SelectedValue) = False AndAlso (cbTarifas.SelectedValue Is Nothing) = False Then
                 Tarifa = cbTarifas.SelectedValue
             End If
 
-            sql = sql & "id_tarifa='" & CStr(Tarifa) & "',"
+            sql = sql & Campo(cmd, "id_tarifa", CStr(Tarifa)) & ","
 
             Dim IDcomercial As Long = datoNulo
             If IsDBNull(cbEmpleados.SelectedValue) = False AndAlso (cbEmpleados.SelectedValue Is Nothing) = False Then
                 IDcomercial = cbEmpleados.SelectedValue
             End If
 
-            sql = sql & "id_comercial='" & CStr(IDcomercial) & "',"
+            sql = sql & Campo(cmd, "id_comercial", CStr(IDcomercial)) & ","
 
 
-            sql = sql & "email2='" & IIf(txtEmail2.Text.Length = datoNulo, "", txtEmail2.Text) & "',"
-            sql = sql & "facebook='" & IIf(txtFacebook.Text.Length = datoNulo, "", txtFacebook.Text) & "',"
-            sql = sql & "twitter='" & IIf(txtTwitter.Text.Length = datoNulo, "", txtTwitter.Text) & "',"
-            sql = sql & "whatsapp='" & IIf(txtWhatsapp.Text.Length = datoNulo, "", txtWhatsapp.Text) & "',"
-            sql = sql & "line='" & IIf(txtLine.Text.Length = datoNulo, "", txtLine.Text) & "',"
-            sql = sql & "youtube='" & IIf(txtYoutube.Text.Length = datoNulo, "", txtYoutube.Text) & "',"
+            sql = sql & Campo(cmd, "email2", IIf(txtEmail2.Text.Length = datoNulo, "", txtEmail2.Text)) & ","
+            sql = sql & Campo(cmd, "facebook", IIf(txtFacebook.Text.Length = datoNulo, "", txtFacebook.Text)) & ","
+            sql = sql & Campo(cmd, "twitter", IIf(txtTwitter.Text.Length = datoNulo, "", txtTwitter.Text)) & ","
+            sql = sql & Campo(cmd, "whatsapp", IIf(txtWhatsapp.Text.Length = datoNulo, "", txtWhatsapp.Text)) & ","
+            sql = sql & Campo(cmd, "line", IIf(txtLine.Text.Length = datoNulo, "", txtLine.Text)) & ","
+            sql = sql & Campo(cmd, "youtube", IIf(txtYoutube.Text.Length = datoNulo, "", txtYoutube.Text)) & ","
 
             'Quitadoel anrticipo (porcentaje, perocentaje cta aho)
-            sql = sql & "porcentaje_anticipo='" & c_lbVacio & "',"
-            sql = sql & "porcentaje_cta_aho='" & c_lbVacio & "',"
+            sql = sql & Campo(cmd, "porcentaje_anticipo", c_lbVacio) & ","
+            sql = sql & Campo(cmd, "porcentaje_cta_aho", c_lbVacio) & ","
 
             If optNingunRecargo.Checked Then
-                sql = sql & "op_ningun_recargo='True',"
-                sql = sql & "tanto_po_recargo='" & CStr(datoNulo) & "',"
+                sql = sql & Campo(cmd, "op_ningun_recargo", "True") & ","
+                sql = sql & Campo(cmd, "tanto_po_recargo", CStr(datoNulo)) & ","
             ElseIf optIRPF.Checked = True Then
-                sql = sql & "op_ningun_recargo='True',"
-                sql = sql & "tanto_po_recargo='" & IIf(txtRecargo.Text.Length = datoNulo, CStr(datoNulo), txtRecargo.Text) & "',"
+                sql = sql & Campo(cmd, "op_ningun_recargo", "True") & ","
+                sql = sql & Campo(cmd, "tanto_po_recargo", IIf(txtRecargo.Text.Length = datoNulo, CStr(datoNulo), txtRecargo.Text)) & ","
             ElseIf optREquiv.Checked Then
-                sql = sql & "tanto_po_recargo='" & IIf(txtRecargo.Text.Length = datoNulo, CStr(datoNulo), txtRecargo.Text) & "',"
-                sql = sql & "op_ningun_recargo='False',"
+                sql = sql & Campo(cmd, "tanto_po_recargo", IIf(txtRecargo.Text.Length = datoNulo, CStr(datoNulo), txtRecargo.Text)) & ","
+                sql = sql & Campo(cmd, "op_ningun_recargo", "False") & ","
             End If
 
-            sql = sql & "es_extranjero='" & chkEsExtranjero.Checked & "',"
+            sql = sql & Campo(cmd, "es_extranjero", chkEsExtranjero.Checked) & ","
 
 
             If codigo = datoNulo Then
@@ -149,19 +150,20 @@ Partial Public Class frmClientesTalleres
 
                 codigo = NuevoIdCliente()
 
-                sql = sql & "codigo='" & CStr(codigo) & "',"
-                sql = sql & "fecha_creacion='" & Now.ToString(cteFormatoFechaMysql) & "',"
+                sql = sql & Campo(cmd, "codigo", CStr(codigo)) & ","
+                sql = sql & Campo(cmd, "fecha_creacion", Now.ToString(cteFormatoFechaMysql)) & ","
 
-                If conservar_bd.Insert_BD_Local(tabla, sql, "") = True Then
+                If InsertarCampos(conservar_bd, tabla, sql, cmd) = True Then
 
                     'Insertado OK:
 
                     Dim info As String
-                    info = c_lbFecha & Now.ToString(cteFormatoFechaMysql) & "',"
-                    info = info & c_lbHora & Now.ToShortTimeString() & "',"
-                    info = info & c_lbCliente & txtNombre.Text & "',"
-                    info = info & c_lbCodigo & reg.codigo & "',"
-                    conservar_bd.Insert_BD_Local(tabInfSis, info, "")
+                    Dim cmdInfo As New SqlCommand
+                    info = Campo(cmdInfo, "fecha", Now.ToString(cteFormatoFechaMysql)) & ","
+                    info = info & Campo(cmdInfo, "hora", Now.ToShortTimeString()) & ","
+                    info = info & Campo(cmdInfo, "cliente", txtNombre.Text) & ","
+                    info = info & Campo(cmdInfo, "codigo", reg.codigo) & ","
+                    InsertarCampos(conservar_bd, tabInfSis, info, cmdInfo)
 
 
                     Resultado = True
@@ -206,7 +208,7 @@ Partial Public Class frmClientesTalleres
             Else
 
                 'Actualiza registro existente:
-                If conservar_bd.Update_BD_Local(tabla, sql, c_lbVehMatricula & codigo) = True Then
+                If ActualizarCampos(conservar_bd, tabla, sql, c_lbVehMatricula & codigo, cmd) = True Then
 
                     'Actualizado OK:
 
@@ -248,6 +250,26 @@ cagada:
 
         Return Resultado
 
+    End Function
+
+    ' "columna=@columna" for a list of values as Insert_BD_Local and Update_BD_Local take it: the value
+    ' goes as the parameter @columna, as the text it reads as.
+    Private Shared Function Campo(ByVal cmd As SqlCommand, ByVal columna As String, ByVal valor As Object) As String
+        cmd.Parameters.AddWithValue("@" & columna, CStr(valor))
+        Return columna & "=@" & columna
+    End Function
+
+    ' The INSERT that Insert_BD_Local makes of the list, run with cmd's parameters.
+    Private Shared Function InsertarCampos(ByVal bd As ConexionBD.ConexionBD, ByVal tabla As String, ByVal campos As String, ByVal cmd As SqlCommand) As Integer
+        Dim pares As IEnumerable(Of String()) = campos.Split(","c).Where(Function(c) c.Trim() <> "").Select(Function(c) c.Split("="c))
+        cmd.CommandText = "INSERT INTO " & tabla & " (" & String.Join(", ", pares.Select(Function(p) p(0).Trim())) & ") VALUES (" & String.Join(", ", pares.Select(Function(p) p(1).Trim())) & ")"
+        Return bd.GrabacionBD(cmd)
+    End Function
+
+    ' The UPDATE that Update_BD_Local makes of the list and the condition, run with cmd's parameters.
+    Private Shared Function ActualizarCampos(ByVal bd As ConexionBD.ConexionBD, ByVal tabla As String, ByVal campos As String, ByVal condicion As String, ByVal cmd As SqlCommand) As Integer
+        cmd.CommandText = "UPDATE " & tabla & " SET " & campos.Trim().TrimEnd(","c) & " WHERE " & condicion
+        Return bd.GrabacionBD(cmd)
     End Function
 
 #End Region

@@ -34,10 +34,7 @@ Partial Public Class frmClientesTalleres
 
     ' Record of each customer added: date, time, name and the employee who added it.
     Private Const tabInfSis As String = "InfSistema"
-    Private Const c_lbFecha As String = "fecha='"
-    Private Const c_lbHora As String = "hora='"
     Private Const c_lbCliente As String = "cliente='"
-    Private Const c_lbCodigo As String = "codigo='"
 
     ' Contract printing on adding a customer (off in a workshop), its question and report templates.
     Private ImprimirContratoWL As Boolean = False
