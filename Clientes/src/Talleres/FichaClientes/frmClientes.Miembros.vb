@@ -150,14 +150,6 @@ Partial Public Class frmClientes
         Return cBD.ConsultaBD_DataTable(sql)
     End Function
 
-    Private Function Insert_BD_Local(tabla As String, valores As String, otros As String) As Integer
-        Return cBD.Insert_BD_Local(tabla, valores, otros)
-    End Function
-
-    Private Function Update_BD_Local(tabla As String, valores As String, condicion As String) As Integer
-        Return cBD.Update_BD_Local(tabla, valores, condicion)
-    End Function
-
     ' The customer the screen shows.
     Private ReadOnly Property REG_CODIGO As Long
         Get
