@@ -126,7 +126,7 @@ Partial Public Class frmClientes
 
                 Dim filasInsertadas As Integer = InsertarCampos(conect, ConstantesVentas.tablas.clientes, sql, cmd)
                 codigo = codigoNuevo
-                If filasInsertadas = vCeroEntero Then
+                If filasInsertadas > vCeroEntero Then
                     Dim cmdIncidencia As New SqlClient.SqlCommand
                     Dim sql_incidencia As String = Campo(cmdIncidencia, "fecha_alta", Date.Now.ToString(formatoFechaAnyoMesDiaMinusculas))
                     sql_incidencia &= ", " & Campo(cmdIncidencia, "hora", Date.Now.ToShortTimeString)
@@ -164,7 +164,7 @@ Partial Public Class frmClientes
                     End If
                 End If
             Else
-                If ActualizarCampos(conect, ConstantesVentas.tablas.clientes, sql, ConstantesVentas.clientes.codigo & cIgual & codigo, cmd) = vCeroEntero Then
+                If ActualizarCampos(conect, ConstantesVentas.tablas.clientes, sql, ConstantesVentas.clientes.codigo & cIgual & codigo, cmd) > vCeroEntero Then
                     guardado = True
                     conect.GenerarIncidencia(ConstantesVentas.tablas.clientes, vCadenaVacia, vCadenaVacia, vCadenaVacia, ConstantesIncidencia.tipos.MODIFICACION, usuario.codigo, Clientes_Ventas.descripcion.MODIFICACION & cEspacioBlanco & txtNombre.Text)
                 End If

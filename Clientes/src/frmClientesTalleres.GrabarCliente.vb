@@ -153,7 +153,7 @@ Partial Public Class frmClientesTalleres
                 sql = sql & Campo(cmd, "codigo", CStr(codigo)) & ","
                 sql = sql & Campo(cmd, "fecha_creacion", Now.ToString(cteFormatoFechaMysql)) & ","
 
-                If InsertarCampos(conservar_bd, tabla, sql, cmd) = True Then
+                If InsertarCampos(conservar_bd, tabla, sql, cmd) > 0 Then
 
                     'Insertado OK:
 
@@ -208,7 +208,7 @@ Partial Public Class frmClientesTalleres
             Else
 
                 'Actualiza registro existente:
-                If ActualizarCampos(conservar_bd, tabla, sql, c_lbVehMatricula & codigo, cmd) = True Then
+                If ActualizarCampos(conservar_bd, tabla, sql, c_lbVehMatricula & codigo, cmd) > 0 Then
 
                     'Actualizado OK:
 
