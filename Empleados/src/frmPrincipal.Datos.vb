@@ -130,10 +130,10 @@ Partial Public Class frmPrincipal
 
         If nuevo Then
             campos.Add("codigo")
-            ' Rows of a client's store carry the client and the store, as the list reads them.
-            If _database.tienda > 0 Then
+            ' Rows of a client carry the client, and of its store the store too, as the list reads them.
+            If _database.idCliente > 0 Then
                 Poner("idCliente", _database.idCliente)
-                Poner("tienda", _database.tienda)
+                If _database.tienda > 0 Then Poner("tienda", _database.tienda)
             End If
             cmd.CommandText = "INSERT INTO " & tabla & " (" & String.Join(", ", campos) & ") VALUES (@" & String.Join(", @", campos) & ")"
         Else

@@ -222,9 +222,9 @@ Partial Public Class frmPrincipal
         Dim consulta As String = ResourceStringReader.ReadString(386)
 
 
-        ' With tienda at 0, no client or store condition is appended and the base query runs as it
-        ' stands.
-        If _database.tienda > 0 Then
+        ' With idCliente at 0, no client or store condition is appended and the base query runs as
+        ' it stands; the store condition needs a store too, as in LoadPermissions.
+        If _database.idCliente > 0 Then
             consulta = consulta & ResourceStringReader.ReadString(1232) & CStr(_database.idCliente)
             If _database.tienda > 0 Then
                 consulta = consulta & ResourceStringReader.ReadString(250) & CStr(_database.tienda)
