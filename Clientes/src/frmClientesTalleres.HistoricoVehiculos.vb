@@ -135,7 +135,7 @@ Partial Public Class frmClientesTalleres
 
         If codigo > 0 Then
             ' For these two logins the prefix becomes a qualified column and the per-year limit is
-            ' removed; every other login keeps "orden, " and top(10).
+            ' removed; every other login keeps no prefix and top(10).
             If login = "mecanico_id" Then
                 orden = "Ordenes_view.tipoVehiculo_mecanico_id, "
                 limite = ""
