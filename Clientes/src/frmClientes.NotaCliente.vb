@@ -74,8 +74,8 @@ Partial Public Class frmClientes
                 ' When no row matches the code, nothing is copied or logged, but the delete is
                 ' still attempted.
                 If oDRM.Read Then
-                    Dim Inserc As String = "INSERT INTO TAGENDA (idFirebase,fechHora, usuario,    mensaje, estado, elementos, tipo, expirado,miLlamada,leerSms,pendiente,title,mostrar,termino,codigoAviso,idUsuario)" &
-                                                        " VALUES '" & codigoMensaje & "'"
+                    Dim Inserc As String = "INSERT INTO TAGENDA (codigoAviso,idFirebase,fechHora, usuario, estado, elementos, tipo, expirado,mensaje,miLlamada,leerSms,idUsuario,pendiente,title,termino,mostrar)" &
+                                                        " VALUES ('" & codigoMensaje & "'"
                     Inserc = Inserc & ",'" & LiteralSQL(oDRM(PARAMS_IDFIREBASE)) & "'"
                     Inserc = Inserc & ",'" & LiteralSQL(oDRM(PARAMS_FECHORA)) & "'"
                     Inserc = Inserc & ",'" & LiteralSQL(oDRM(PARAMS_USUARIO)) & "'"
@@ -91,7 +91,7 @@ Partial Public Class frmClientes
                     Inserc = Inserc & ",'" & LiteralSQL(oDRM(PARAMS_TITLE)) & "'"
                     ' Records when the item was removed from its table.
                     Inserc = Inserc & ",'" & LiteralSQL(DateTime.Now.ToString(FORMATO_FECHA_HORA)) & "'"
-                    Inserc = Inserc & ",'" & LiteralSQL(servidorCorreoPruebas) & "'"
+                    Inserc = Inserc & ",'" & LiteralSQL(servidorCorreoPruebas) & "')"
                     Dim nInsertados As Integer = cBD.Insert_BD_Local(NOMBRE_TABLA_AGENDA, Inserc, "")
 
                     ' The incident text is the type's text, then the code, the separator and the
