@@ -70,11 +70,11 @@ Partial Public Class frmClientes
     '________________________________________________________
     Private Function buscarCondiciones() As Long
 
-        ' With no rows this returns 0. Otherwise it takes the first row's idCondiciones plus one,
-        ' with NULL read as 0: a stored 7 gives 8, and NULL gives 1.
+        ' With no rows this returns 0. Otherwise it takes the highest idCondiciones plus one,
+        ' with NULL read as 0: a highest stored 7 gives 8, and only NULLs give 1.
         Dim idCondiciones As Long = 0
 
-        Dim Consulta As String = "SELECT idCondiciones FROM Clientes"
+        Dim Consulta As String = "SELECT TOP 1 idCondiciones FROM Clientes ORDER BY idCondiciones DESC"
         Dim resultado As DataTableReader = conn.ConsultaBD_DataTableReader(Consulta)
         If resultado.Read Then
             idCondiciones = IIf(IsDBNull(resultado("idCondiciones")) = True, 0, resultado("idCondiciones"))
