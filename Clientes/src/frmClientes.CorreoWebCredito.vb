@@ -12,9 +12,8 @@ Partial Public Class frmClientes
     Inherits System.Windows.Forms.Form
 
     Private Sub gridObservaciones_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridObservaciones.CellClick
-        ' Only rows from index 1 on are handled; the header (-1) and the first data row (0) both
-        ' fall through.
-        If e.RowIndex > 0 Then
+        ' Only data rows (index 0 on) are handled; the header (-1) falls through.
+        If e.RowIndex >= 0 Then
             If e.ColumnIndex = gridObservaciones.Columns("colBorrarObser").Index Then
                 'si clickamos sobre el icono de borrar observación en linea
                 Dim resp = MsgBox("Seguro que deseas eliminar esta observación del sistema?", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Borrar Observación")
@@ -30,7 +29,7 @@ Partial Public Class frmClientes
     End Sub
 
     Private Sub gridHistEnvios_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridHistEnvios.CellClick
-        If e.RowIndex > 0 Then
+        If e.RowIndex >= 0 Then
             If e.ColumnIndex = gridHistEnvios.Columns("colBorrarEnvioEmail").Index Then
                 'borrar envío en linea
                 bd1.Delete_BD_Local("tbHistoricoEnvios", "codigo=" & gridHistEnvios.CurrentRow.Cells(1).Value)
