@@ -60,33 +60,32 @@ Partial Public Class frmClientes
         Dim resultado As Boolean = False
         If conTicketbai Then
             If Me.Iniciales <> DatosEmpresa Then
-                ' When the company setup is incomplete, the warning is shown and the customer
-                ' check then decides. When it is complete, the sale opens without checking the
-                ' customer.
-                If DatosIncompletosTicketbai() = True Then
+                ' When the company setup is incomplete, the warning is shown and no sale opens.
+                ' When it is complete, the customer check decides.
+                If DatosIncompletosTicketbai() = False Then
                     If ClienteIncompletoTicketbai(codigo) Then
                         resultado = True
                     End If
                 Else
-                    resultado = True
+                    resultado = False
                 End If
             End If
         End If
         If conVerifactu Then
             If Me.Iniciales <> DatosEmpresa Then
-                If DatosIncompletosVerifactu() = True Then
+                If DatosIncompletosVerifactu() = False Then
                     If ClienteIncompletoVerifactu(codigo) Then
                         resultado = True
                     End If
                 Else
-                    resultado = True
+                    resultado = False
                 End If
             End If
         End If
 
         ' Stays False when neither TicketBAI nor VeriFactu is on, or when the initials equal
         ' DatosEmpresa, so no sale opens in those cases. With both on, a pass in either block
-        ' opens the sale, because the VeriFactu block never resets it to False.
+        ' opens the sale, unless the VeriFactu company setup is incomplete.
         If resultado Then
             ' Turned off so the sale window opened next is not kept behind this form.
             Me.TopMost = False
