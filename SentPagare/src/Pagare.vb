@@ -285,7 +285,7 @@ Public Class Pagare
             TablaDeRecibo = New System.Data.DataTable("PAGARE")
             da.Fill(TablaDeRecibo)
         Catch ex As Exception
-
+            Return False
         Finally
             cnn.Close()
         End Try
@@ -295,16 +295,19 @@ Public Class Pagare
             cnn = ser.Abrir()
             If cmd Is Nothing Then cmd = New SqlClient.SqlCommand
             cmd.Connection = cnn
+            cmd.Transaction = cnn.BeginTransaction()
             For i As Integer = 0 To TablaDeRecibo.Rows.Count - 1
                 CODPAGARE = TablaDeRecibo.Rows(i).Item("CODPAGARE")
                 sql = ""
                 sql = "SELECT CODPAGARE AS CODPAGARE, CODNUMEROCUOTA AS CODNUMEROCUOTA, CODVENTA AS CODVENTA, IMPORTE AS IMPORTE FROM PAGAREFACTURA WHERE CODPAGARE = " & CODPAGARE & " AND CODEMPRESA = " & codigo_empresa & ""
                 Try
                     da = New SqlClient.SqlDataAdapter(sql, cnn)
+                    da.SelectCommand.Transaction = cmd.Transaction
                     TablaDeDetalle = New System.Data.DataTable("PAGAREFACTURA")
                     da.Fill(TablaDeDetalle)
                 Catch ex As Exception
                     MsgBox(ex.ToString)
+                    Return False
                 Finally
 
                 End Try
@@ -315,6 +318,7 @@ Public Class Pagare
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.ToString())
+                    Return False
                 End Try
                 For j As Integer = 0 To TablaDeDetalle.Rows.Count - 1
                     importeVenta = TablaDeDetalle.Rows(j).Item("IMPORTE")
@@ -328,6 +332,7 @@ Public Class Pagare
                         cmd.ExecuteNonQuery()
                     Catch ex As Exception
                         MsgBox(ex.ToString)
+                        Return False
                     End Try
                 Next
                 sql = ""
@@ -346,6 +351,7 @@ Public Class Pagare
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
                     MsgBox(ex.ToString())
+                    Return False
                 End Try
                 sql = ""
                 sql = "DELETE FROM PAGARE WHERE CODPAGARE = " & CODPAGARE & " AND CODEMPRESA = " & codigo_empresa & ""
@@ -357,9 +363,11 @@ Public Class Pagare
                     Return False
                 End Try
             Next
+            cmd.Transaction.Commit()
         Catch ex As Exception
-
+            Return False
         Finally
+            If Not cmd Is Nothing AndAlso Not cmd.Transaction Is Nothing Then cmd.Transaction.Rollback()
             cnn.Close()
         End Try
         Return True
