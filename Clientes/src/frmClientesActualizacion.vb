@@ -123,7 +123,7 @@ Public Class frmClientesActualizacion
             End While
             dr.Close()
 
-            If bloquear Then conBase.Delete_BD_Local("CLIENTES", "CODIGO=" & codProg)
+            If bloquear Then btnEnviarRenovaciones.Enabled = False
 
         End If
     End Sub

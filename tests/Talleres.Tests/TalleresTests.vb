@@ -283,6 +283,27 @@ Public Class TalleresTests
         End Try
     End Sub
 
+    ' Sending with no customer of the program still to tell: the customer whose code is the program's stays.
+    <Fact>
+    Public Sub ClientesActualizacion_SendingWithNothingPendingKeepsTheCustomers()
+        Ejecutar({"INSERT INTO clientes (codigo, nombre, apellido1, apellido2, email, enviados) VALUES (9181, 'TALLERES', '9181', 'ACT', 'a@talleres.test', '0')"})
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
+                                   Pulsar(d.Controls.OfType(Of Button)().OrderBy(Function(b) b.Left).First())
+                               Next
+                           End Sub
+        t.Start()
+        Dim f As Form = Abrir("frmClientesActualizacion", "_codProg=9181")
+        Try
+            Pulsar(Control(f, "btnEnviarRenovaciones"))
+            Assert.Equal(1, CInt(Valor("SELECT COUNT(*) FROM clientes WHERE codigo = 9181")))
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
     ' As frmClientesTalleres opens it for a customer's new document.
     <Fact>
     Public Sub SelVehiculo_ReturnsTheVehicleChosen()
