@@ -98,9 +98,9 @@ Public Class frmAlbaranesBorrados
                         gridRegistros.Rows(Linea).Cells("total").Value = dr2("total")
                         gridRegistros.Rows(Linea).Cells("numero").Value = dr2("numero")
                         gridRegistros.Rows(Linea).Cells("Cliente").Value = dr2("Cliente")
-                        ' The hidden num_albaran cell gets the same number as the visible numero
-                        ' cell; the click handler reads both.
-                        gridRegistros.Rows(Linea).Cells("num_albaran").Value = NumeroAlbaran
+                        ' The hidden num_albaran cell gets the note's own number (the visible numero
+                        ' cell's where it has none); the click handler reads both.
+                        gridRegistros.Rows(Linea).Cells("num_albaran").Value = IIf(IsDBNull(dr2("num_albaran")), NumeroAlbaran, dr2("num_albaran"))
                         gridRegistros.Rows(Linea).Cells("Fecha_Albaran").Value = dr2("Fecha_Albaran")
 
                         TotalVentas += dr2("total")
