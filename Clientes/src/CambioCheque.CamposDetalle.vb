@@ -297,9 +297,9 @@ Partial Public Class CambioCheque
             Exit Sub
         End If
         If EsCheque() Then
-            ' This compares the parsed texts. The empty check above runs first, because an empty
-            ' date would fail in CDate.
-            If CDate(Fecha2.Text) < CDate(Fecha1.Text) Then
+            ' This compares the parsed texts. The empty checks run first, because an empty
+            ' date would fail in CDate; a blank entry date is left to the line's own check.
+            If Fecha1.FechaCadena <> "" AndAlso CDate(Fecha2.Text) < CDate(Fecha1.Text) Then
                 Mensaje("Fecha de vencimiento no puede ser menor a la fecha de ingreso")
                 Fecha2.Focus()
                 Exit Sub

@@ -370,8 +370,12 @@ Partial Public Class CambioCheque
             Mensaje("Ingrese la Moneda del Cheque")
             txtFocus.Text = "nolimpia"
             TextBox15.Focus()
+        ElseIf Fecha2.FechaCadena = "" Then
+            Mensaje("Ingrese la Fecha de Vencimiento")
+            txtFocus.Text = "nolimpia"
+            Fecha2.Focus()
 
-        ElseIf CDate(Fecha2.Text) < CDate(Fecha1.Text) Then
+        ElseIf Fecha1.FechaCadena = "" OrElse Fecha2.FechaDate < Fecha1.FechaDate Then
             Mensaje("Fecha de Vencimiento no puede ser menor a la Fecha de Ingreso")
             txtFocus.Text = "nolimpia"
             TextBox19.Focus()

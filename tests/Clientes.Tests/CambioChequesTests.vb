@@ -222,4 +222,29 @@ Public Class CambioChequesTests
         End Try
     End Sub
 
+    ' A blank due date, then a blank entry date (left and added): each is refused with a message.
+    <Fact>
+    Public Sub CambioCheque_RefusesTheLineWhoseDateIsBlank()
+        Dim t As System.Windows.Forms.Timer = Responder()
+        Dim f As New CambioCheque
+        Try
+            f.Show()
+            filtro = "CH981"
+            CType(f.Controls.Find("RadioButton2", True)(0), RadioButton).Checked = True
+            CType(f.Controls.Find("cmdBuscar", True)(0), Button).PerformClick()
+            f.Controls.Find("TextBox24", True)(0).CausesValidation = False
+            Escribir(f, "TextBox24=CH8|2", "TxtMoneda6=60.000", "TextBox9=B98|9811", "TextBox19=N983", "TextBox15=G98|9811", "Fecha1=05/07/2026", "Fecha2=",
+                     "TextBox22=0|9812", "TextBox21=L98|9811", "TextBox20=LIBRADOR NUEVO")
+            Pulsar(f.Controls.Find("Volcar2", True)(0))
+            Escribir(f, "Fecha1=", "Fecha2=10/07/2026")
+            GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Controls.Find("Fecha2", True)(0), New Object() {EventArgs.Empty})
+            Pulsar(f.Controls.Find("Volcar2", True)(0))
+            Assert.Equal(0, CType(CType(f.Controls.Find("dgDetalle", True)(0), DataGrid).DataSource, DataView).Count)
+            Assert.Equal("N983", f.Controls.Find("TextBox19", True)(0).Text)
+        Finally
+            f.Close()
+            t.Dispose()
+        End Try
+    End Sub
+
 End Class
