@@ -98,7 +98,7 @@ Partial Public Class frmClientes
             Dim drow As DataRow = dt_aux.NewRow
             drow("id") = dtRRaux.Item("id")
             drow("fecha") = Format(dtRRaux.Item("fecha"), "dd/MM/yyyy")
-            drow("abonos") = Math.Round(dtRRaux.Item("abonos"), Var_Decimales, Var_Round)
+            If Not IsDBNull(dtRRaux.Item("abonos")) Then drow("abonos") = Math.Round(dtRRaux.Item("abonos"), Var_Decimales, Var_Round)
             drow("Importe") = Math.Round(dtRRaux.Item("Importe"), Var_Decimales, Var_Round)
             drow("Saldo") = dtRRaux.Item("saldo")
             drow("Referencia") = dtRRaux.Item("Referencia")
