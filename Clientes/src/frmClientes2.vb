@@ -101,8 +101,8 @@ Partial Public Class frmClientes
 
                         Dim importe As Double = 0
 
-                        If IsNothing(gridPagos.Rows(e.RowIndex).Cells("FORMA_PAGO").Value) = False Then
-                            importe = gridPagos.Rows(e.RowIndex).Cells("FORMA_PAGO").Value
+                        If IsNothing(gridPagos.Rows(e.RowIndex).Cells("importePago").Value) = False Then
+                            importe = gridPagos.Rows(e.RowIndex).Cells("importePago").Value
                         End If
 
                         If TipoVenta = "ALBARAN" Then
