@@ -105,7 +105,7 @@ Partial Public Class frmClientes
                             importe = gridPagos.Rows(e.RowIndex).Cells("importePago").Value
                         End If
 
-                        If TipoVenta = "ALBARAN" Then
+                        If TipoVenta <> "ALBARAN" Then
                             BD.GenerarIncidencia("10", "Pago eliminado - Empleado_" & usuario.codigo, "", "", 0, CLng(usuario.codigo), "Pago Eliminado de la Factura: " & lblNumFacturaCobro.Text & ". Importe pagado: " & importe)
                         Else
                             BD.GenerarIncidencia("10", "Pago eliminado - Empleado_" & usuario.codigo, "", "", 0, CLng(usuario.codigo), "Pago Eliminado del Albarán: " & lblNumFacturaCobro.Text & ". Importe pagado: " & importe)
