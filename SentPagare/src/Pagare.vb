@@ -503,7 +503,7 @@ Public Class Pagare
         sql = ""
         sql = "SELECT PAGARECUOTAS.NUMEROCUOTA AS CUOTA, PAGARECUOTAS.IMPORTE AS IMPORTE, PAGARECUOTAS.FECVENCIMIENTO AS VENCIMIENTO FROM PAGARECUOTAS INNER JOIN PAGARE ON PAGARECUOTAS.CODPAGARE = PAGARE.CODPAGARE WHERE(Pagare.CODOPERACION = " & codigo_operacion & ")"
         cmd = New SqlClient.SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Return dr
     End Function
     Public Function DsRecorrerCodeudor(ByVal codigo_operacion As Long) As System.Data.SqlClient.SqlDataReader
@@ -512,7 +512,7 @@ Public Class Pagare
         sql = ""
         sql = "SELECT DISTINCT RTRIM(C.CEDULA) AS CEDULA, RTRIM(C.NOMBRE) + ' ' + RTRIM(C.APELLIDO) AS NOMBRE FROM PAGARE P INNER JOIN PAGAREDEUDORES PD ON P.CODPAGARE = PD.CODPAGARE INNER JOIN CODEUDORES C ON PD.CEDULA = C.CEDULA WHERE (P.CODOPERACION = " & codigo_operacion & ")"
         cmd = New SqlClient.SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Return dr
     End Function
     Public Function DsRecorrerFacturas(ByVal codigo_operacion As Long, ByVal codigo_empresa As Long) As System.Data.SqlClient.SqlDataReader
@@ -521,7 +521,7 @@ Public Class Pagare
         sql = ""
         sql = "SELECT DISTINCT (SELECT SUM(FC.IMPORTECUOTA)* V.COTIZACION1 / P.COTIZACION1 AS IMPORTE FROM FACTURACOBRAR FC WHERE FC.CODVENTA = V.CODVENTA) AS IMPORTE, (SELECT SUM(FC.SALDOCUOTA) AS SALDOCUOTA FROM FACTURACOBRAR FC WHERE FC.CODVENTA = V.CODVENTA) AS SALDO, TC.NUMTIPOCOMPRO AS NUMTIPOCOMPRO, V.NUMVENTA AS NUMVENTA, V.CODVENTA AS CODVENTA, M.NUMMONEDA AS NUMMONEDA, V.COTIZACION1 AS COTIZACION1 FROM TIPOCOMPROBANTE TC INNER JOIN VENTAS V ON TC.CODCOMPROBANTE = V.CODCOMPROBANTE INNER JOIN FACTURACOBRAR FC ON V.CODVENTA = FC.CODVENTA INNER JOIN PAGAREFACTURA PF ON FC.CODVENTA = PF.CODVENTA INNER JOIN PAGARECUOTAS PC ON PF.CODPAGARE = PC.CODPAGARE INNER JOIN PAGARE P ON PC.CODPAGARE = P.CODPAGARE INNER JOIN MONEDA M ON V.CODMONEDA = M.CODMONEDA WHERE (P.CODOPERACION = " & codigo_operacion & ") AND (P.CODEMPRESA = " & codigo_empresa & ")"
         cmd = New SqlClient.SqlCommand(sql, cnn)
-        dr = cmd.ExecuteReader
+        dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         Return dr
     End Function
     Public Function PagareTotal(ByVal codigo_operacion As Long, ByVal codigo_empresa As Long) As Boolean

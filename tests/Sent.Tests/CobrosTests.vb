@@ -130,6 +130,8 @@ Public Class CobrosTests
             End While
             dr.Close()
             Assert.Equal(2, cuotasLeidas)
+            ' Closing the reader closes its connection.
+            Assert.Equal(ConnectionState.Closed, CType(GetType(SentPagare.Pagare).GetField("cnn", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(p), SqlConnection).State)
             Assert.True(p.Eliminar(operacion, Emp))
             Assert.Equal(0, p.DsRecorrerDescripcion(operacion, Emp).Tables(0).Rows.Count)
             Assert.Equal(300000D, Saldo(98161, 1))
