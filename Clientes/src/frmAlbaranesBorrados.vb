@@ -197,21 +197,22 @@ Public Class frmAlbaranesBorrados
 
         Try
             Dim dr As DataTableReader
-            Dim sql As String = "Select * From " & TablaBase & " where " & NumVentaVarchar & " = " & NumRecepcion
+            Dim Filtro As String = " where " & NumVentaVarchar & " = " & NumRecepcion
             If bd.idCliente > 0 Then
-                sql &= " and cliente = " & bd.idCliente
-                If bd.tienda > 0 Then sql &= " and Tienda = " & bd.tienda
+                Filtro &= " and cliente = " & bd.idCliente
+                If bd.tienda > 0 Then Filtro &= " and Tienda = " & bd.tienda
             End If
+            Dim sql As String = "Select * From " & TablaBase & Filtro
 
             dr = bd.ConsultaBD_DataTableReader(sql)
 
-            ' The update runs only if a row matches, but its WHERE uses num_venta alone, with no
-            ' client or shop filter.
+            ' The update runs only if a row matches, and its WHERE is the same num_venta, client
+            ' and shop filter.
             If dr.Read = True Then
                 Dim Insert = "Update " & TablaBase & " set " &
                 NumAlbaranVarchar & " = " & NumAlbaran & ", " &
                 FechaActualizacion & " = '" & Fecha.ToString(FormatoFecha) & "'" &
-                " where " & NumVentaVarchar & " = " & NumRecepcion
+                Filtro
                 bd.Insert_BD_Local(TablaBase, Insert, "")
             End If
             Ok = True

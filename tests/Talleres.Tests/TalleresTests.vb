@@ -198,9 +198,11 @@ Public Class TalleresTests
     End Sub
 
     ' A note whose number (num_albaran) is not its external reference: that number's note is marked seen and keeps its number.
+    ' With the host's client set, another client's row of the same sale number keeps its own number.
     <Fact>
     Public Sub AlbaranesBorrados_RestoresTheNoteOfItsOwnNumber()
         Ejecutar({"INSERT INTO albaranes_ventas_auxiliar (id_ventas, ref_externa, cliente, tienda, fecha_auxiliar, modificado, num_albaran, num_venta) VALUES (9166, 9166, 9161, 0, CURRENT_DATE - 2, CURRENT_DATE - 2, 9169, 9166)",
+                  "INSERT INTO albaranes_ventas_auxiliar (id_ventas, cliente, tienda, fecha_auxiliar, modificado, num_albaran, num_venta) VALUES (9167, 9162, 0, CURRENT_DATE - 2, CURRENT_DATE - 2, 9170, 9166)",
                   "INSERT INTO total_albaranes (idventa, total) VALUES (9166, 80)", "INSERT INTO albaranes_ventas (numero, num_albaran, visto) VALUES (9166, 9169, 0)"})
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
@@ -210,13 +212,16 @@ Public Class TalleresTests
                            End Sub
         t.Start()
         Dim f As Form = Abrir("frmAlbaranesBorrados")
+        Global.Anfitrion.Anfitrion.bd.idCliente = 9161
         Try
             Pulsar(Control(f, "cmdComprobarAlbaranes"))
             Dim grid As DataGridView = CType(Control(f, "gridRegistros"), DataGridView)
             PulsarCelda(grid, "PasarAAlbaran", grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) Convert.ToString(r.Cells("numero").Value) = "9166").Index)
             Assert.Equal("1", Convert.ToString(Valor("SELECT visto FROM albaranes_ventas WHERE numero = 9166")))
             Assert.Equal("9169", Convert.ToString(Valor("SELECT num_albaran FROM albaranes_ventas_auxiliar WHERE id_ventas = 9166")))
+            Assert.Equal("9170", Convert.ToString(Valor("SELECT num_albaran FROM albaranes_ventas_auxiliar WHERE id_ventas = 9167")))
         Finally
+            Global.Anfitrion.Anfitrion.bd.idCliente = 0
             f.Close()
             t.Dispose()
         End Try
