@@ -700,8 +700,8 @@ Public Class Metas
     End Sub
 
     ''' <summary>
-    ''' Same two-step load as AsignarDataBinds, but keyed by the year text and the centre key that
-    ''' buscar stored in TextBox3.Tag.
+    ''' Same two-step load as AsignarDataBinds, but keyed by the year the search picked and the
+    ''' centre key that buscar stored in TextBox3.Tag.
     ''' </summary>
     Private Sub AsignarDataBindsBuscar(ByVal parametro_busqueda As Long)
 
@@ -710,9 +710,10 @@ Public Class Metas
 
         DsMover.Dispose()
         DsMover.Clear()
-        DsMover = sentMetas.DsRecorrerDescripcion(Val(Me.TextBox2.Text.Trim), Val(TextBox3.Tag), Val(FlatComboBox1.Tag))
+        DsMover = sentMetas.DsRecorrerDescripcion(parametro_busqueda, Val(TextBox3.Tag), Val(FlatComboBox1.Tag))
 
 
+        TextBox2.DataBindings.Add(New Binding("Text", DsMover, "Table.CODANHO"))
         TextBox3.DataBindings.Add(New Binding("Tag", DsMover, "Table.CODCENTRO"))
         TextBox3.DataBindings.Add(New Binding("Text", DsMover, "Table.NUMCENTRO"))
         Label8.DataBindings.Add(New Binding("Text", DsMover, "Table.DESCENTRO"))
