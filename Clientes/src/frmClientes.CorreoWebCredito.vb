@@ -194,7 +194,7 @@ Partial Public Class frmClientes
         ' letters are tested, so both http and https addresses open.
         If UrlCli.Length > 5 Then
             If LCase(UrlCli).Substring(0, 4) <> "http" Then
-                MsgBox("La dirección de tienda virtual debe comenzar por 'http://'", MsgBoxStyle.Exclamation, bd1)
+                MsgBox("La dirección de tienda virtual debe comenzar por 'http://'", MsgBoxStyle.Exclamation)
             Else
                 Process.Start(UrlCli)
             End If
